@@ -1,0 +1,30 @@
+using System;
+using System.Runtime.Serialization;
+using IKVM.Attributes;
+using IKVM.Runtime;
+
+namespace com.drg5.model
+{
+	/// <summary>
+	/// Subtype of ManDxM used for the principal diagnosis; it adds no state of its own.
+	/// </summary>
+	[Serializable]
+	public class ManPdxM : ManDxM
+	{
+
+		private const long serialVersionUID = 1L;
+
+		/// <summary>
+		/// Serialization constructor; the base class restores all state.
+		/// </summary>
+		[HideFromJava]
+		protected ManPdxM(SerializationInfo info, StreamingContext context)
+			: base(info, context)
+		{
+		}
+
+		public ManPdxM()
+		{
+		}
+	}
+}

@@ -1,0 +1,273 @@
+using System;
+using ds = gov.brivavik.tools.data;
+
+using stdLib = java.lang;
+
+namespace com.drg51.dao {
+
+    public partial class DRGDAOImpl : stdLib.Object, DRGDAO {
+
+        public virtual void initialC51BMDC() {
+            ServiceLocator locator = ServiceLocator.getInstance();
+
+            java.sql.Connection con = null;
+
+            stdLib.StringBuffer strSql = new stdLib.StringBuffer();
+            strSql.append("SELECT * \n");
+            strSql.append("FROM DRG_C51BMDC \n");
+            try {
+                java.lang.System.@out.println(" Start Load D51BMDC " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
+                // If no connection is returned, nothing is loaded, the existing table is kept, and
+                // the finish line is still printed.
+                if (null != con) {
+                    con.getAutoCommit();
+                    java.sql.PreparedStatement pStmt = con.prepareStatement(strSql.toString());
+                    java.sql.ResultSet rs = pStmt.executeQuery();
+                    java.util.ArrayList atts = new java.util.ArrayList();
+                    // The third argument marks key attributes. Only CODE is a key here, so records
+                    // are identified by code alone.
+                    atts.add(new ds.DataAttribute("CODE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new ds.DataAttribute("MDCMALE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new ds.DataAttribute("PDCMALE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new ds.DataAttribute("MDCFEM", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new ds.DataAttribute("PDCFEM", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new ds.DataAttribute("DESC_", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    // The static table is replaced only after the query has run, so if connecting
+                    // or querying fails, the previous c51bmdc table stays in place. From here on,
+                    // a failure leaves a new, empty table.
+                    DRGDAOImpl.c51bmdc = new ds.DataTable("c51bmdc", atts);
+                    if (null != rs) {
+                        java.util.ArrayList records = new java.util.ArrayList();
+                        while (rs.next()) {
+                            ds.GenericRecord record = new ds.GenericRecord(DRGDAOImpl.c51bmdc);
+                            for (int i = 0; i < atts.size(); i++) {
+                                ds.DataAttribute att = (ds.DataAttribute)atts.get(i);
+                                // Attribute names double as column names. Renaming an attribute
+                                // without renaming the DRG_C51BMDC column makes getObject throw,
+                                // and the load stops at the first row.
+                                record.setValueForKey(rs.getObject(att.name()), att.name());
+                            }
+                            records.add(record);
+                        }
+                        // Rows are buffered and added only after the whole result set has been
+                        // read. A failure partway through therefore leaves the new table empty
+                        // rather than half filled.
+                        for (int i = 0; i < records.size(); i++) {
+                            DRGDAOImpl.c51bmdc.@add((ds.GenericRecord)records.get(i));
+                        }
+                    }
+                    rs.close();
+                }
+                java.lang.System.@out.println(" Finish Load D51BMDC " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+            }
+            catch (java.lang.Exception ex) {
+                // Every failure is logged and swallowed, so callers cannot tell a failed load from
+                // a successful one. They see only an empty or stale table.
+                this.log.error("Exception : ", ex);
+            }
+            finally {
+                // The connection is closed on every path, including after a failure or when the
+                // result set was null.
+                if (con != null) {
+                    try {
+                        con.close();
+                    } catch (java.sql.SQLException ex) {
+                        this.log.error("Exception : ", ex);
+                    }
+                }
+            }
+        }
+
+        public virtual void initialC51AX() {
+            ServiceLocator locator = ServiceLocator.getInstance();
+
+            java.sql.Connection con = null;
+
+            stdLib.StringBuffer strSql = new stdLib.StringBuffer();
+            strSql.append("SELECT * \n");
+            strSql.append("FROM DRG_C51AX \n");
+            try {
+                java.lang.System.@out.println(" Start Load D51AX " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
+                if (null != con) {
+                    con.getAutoCommit();
+                    java.sql.PreparedStatement pStmt = con.prepareStatement(strSql.toString());
+                    java.sql.ResultSet rs = pStmt.executeQuery();
+                    java.util.ArrayList atts = new java.util.ArrayList();
+                    // CODE and AX together form the key. The same code may appear once for each
+                    // axis value.
+                    atts.add(new ds.DataAttribute("CODE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new ds.DataAttribute("AX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    // CL is declared as Float, but the value stored is whatever object the driver
+                    // returns for the column, unconverted.
+                    atts.add(new ds.DataAttribute("CL", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
+                    // As in initialC51BMDC, the old c51ax table survives a failed connect or query
+                    // but is replaced by an empty one if reading rows fails.
+                    DRGDAOImpl.c51ax = new ds.DataTable("c51ax", atts);
+                    if (null != rs) {
+                        java.util.ArrayList records = new java.util.ArrayList();
+                        while (rs.next()) {
+                            ds.GenericRecord record = new ds.GenericRecord(DRGDAOImpl.c51ax);
+                            for (int i = 0; i < atts.size(); i++) {
+                                ds.DataAttribute att = (ds.DataAttribute)atts.get(i);
+                                record.setValueForKey(rs.getObject(att.name()), att.name());
+                            }
+                            records.add(record);
+                        }
+                        // Records are added only after the result set is fully read, so the table
+                        // is never partly filled.
+                        for (int i = 0; i < records.size(); i++) {
+                            DRGDAOImpl.c51ax.@add((ds.GenericRecord)records.get(i));
+                        }
+                    }
+                    rs.close();
+                }
+                java.lang.System.@out.println(" Finish Load D51AX " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+            }
+            catch (java.lang.Exception ex) {
+                this.log.error("Exception : ", ex);
+            }
+            finally {
+                if (con != null) {
+                    try {
+                        con.close();
+                    } catch (java.sql.SQLException ex) {
+                        this.log.error("Exception : ", ex);
+                    }
+                }
+            }
+        }
+
+        public virtual void initialC51PROC() {
+            ServiceLocator locator = ServiceLocator.getInstance();
+
+            java.sql.Connection con = null;
+
+            stdLib.StringBuffer strSql = new stdLib.StringBuffer();
+            strSql.append("SELECT * \n");
+            strSql.append("FROM DRG_C51PROC \n");
+            try {
+                java.lang.System.@out.println(" Start Load D51PROC " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
+                if (null != con) {
+                    con.getAutoCommit();
+                    java.sql.PreparedStatement pStmt = con.prepareStatement(strSql.toString());
+                    java.sql.ResultSet rs = pStmt.executeQuery();
+                    java.util.ArrayList atts = new java.util.ArrayList();
+                    // The key spans CODE, ORP and ORPTYPE, so one procedure code can have several
+                    // rows that differ in ORP or ORPTYPE.
+                    atts.add(new ds.DataAttribute("CODE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new ds.DataAttribute("ORP", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new ds.DataAttribute("ORPTYPE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new ds.DataAttribute("SEX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new ds.DataAttribute("SITE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    // PROCGR, PCPART and EXTLEV are declared as Float, while the stored values are
+                    // the raw driver objects for those columns.
+                    atts.add(new ds.DataAttribute("PROCGR", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
+                    atts.add(new ds.DataAttribute("PCPART", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
+                    atts.add(new ds.DataAttribute("EXTLEV", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
+                    atts.add(new ds.DataAttribute("DESC_", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new ds.DataAttribute("DRGUSE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new ds.DataAttribute("MAYUN", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    // The c51proc table is swapped in only after the query succeeds. A failure
+                    // while reading rows leaves it empty.
+                    DRGDAOImpl.c51proc = new ds.DataTable("c51proc", atts);
+                    if (null != rs) {
+                        java.util.ArrayList records = new java.util.ArrayList();
+                        while (rs.next()) {
+                            ds.GenericRecord record = new ds.GenericRecord(DRGDAOImpl.c51proc);
+                            for (int i = 0; i < atts.size(); i++) {
+                                ds.DataAttribute att = (ds.DataAttribute)atts.get(i);
+                                // Every attribute name here must exist as a column in DRG_C51PROC,
+                                // or the load aborts at the first row.
+                                record.setValueForKey(rs.getObject(att.name()), att.name());
+                            }
+                            records.add(record);
+                        }
+                        // Buffering first means a read error keeps partial procedure rows out of
+                        // the table.
+                        for (int i = 0; i < records.size(); i++) {
+                            DRGDAOImpl.c51proc.@add((ds.GenericRecord)records.get(i));
+                        }
+                    }
+                    rs.close();
+                }
+                java.lang.System.@out.println(" Finish Load D51PROC " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+            }
+            catch (java.lang.Exception ex) {
+                this.log.error("Exception : ", ex);
+            }
+            finally {
+                if (con != null) {
+                    try {
+                        con.close();
+                    } catch (java.sql.SQLException ex) {
+                        this.log.error("Exception : ", ex);
+                    }
+                }
+            }
+        }
+
+        public virtual void initialC51DA() {
+            ServiceLocator locator = ServiceLocator.getInstance();
+
+            java.sql.Connection con = null;
+
+            stdLib.StringBuffer strSql = new stdLib.StringBuffer();
+            strSql.append("SELECT * \n");
+            strSql.append("FROM DRG_C51DA \n");
+            try {
+                java.lang.System.@out.println(" Start Load D51DA " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
+                if (null != con) {
+                    con.getAutoCommit();
+                    java.sql.PreparedStatement pStmt = con.prepareStatement(strSql.toString());
+                    java.sql.ResultSet rs = pStmt.executeQuery();
+                    java.util.ArrayList atts = new java.util.ArrayList();
+                    // DAGGER and ASTERISK together form the key, so a dagger code may pair with
+                    // several asterisk codes, one row per pair.
+                    atts.add(new ds.DataAttribute("DAGGER", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new ds.DataAttribute("ASTERISK", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new ds.DataAttribute("PDX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new ds.DataAttribute("SDX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    // The c51da table replaces the previous one only after the query has
+                    // succeeded.
+                    DRGDAOImpl.c51da = new ds.DataTable("c51da", atts);
+                    if (null != rs) {
+                        java.util.ArrayList records = new java.util.ArrayList();
+                        while (rs.next()) {
+                            ds.GenericRecord record = new ds.GenericRecord(DRGDAOImpl.c51da);
+                            for (int i = 0; i < atts.size(); i++) {
+                                ds.DataAttribute att = (ds.DataAttribute)atts.get(i);
+                                record.setValueForKey(rs.getObject(att.name()), att.name());
+                            }
+                            records.add(record);
+                        }
+                        // Pairs are added only after every row has been read, so a failure
+                        // mid-read leaves the table empty.
+                        for (int i = 0; i < records.size(); i++) {
+                            DRGDAOImpl.c51da.@add((ds.GenericRecord)records.get(i));
+                        }
+                    }
+                    rs.close();
+                }
+                java.lang.System.@out.println(" Finish Load D51DA " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+            }
+            catch (java.lang.Exception ex) {
+                // Errors are logged and not rethrown, so a failed load of the dagger/asterisk
+                // pairs is visible only in the log.
+                this.log.error("Exception : ", ex);
+            }
+            finally {
+                if (con != null) {
+                    try {
+                        con.close();
+                    } catch (java.sql.SQLException ex) {
+                        this.log.error("Exception : ", ex);
+                    }
+                }
+            }
+        }
+    }
+}

@@ -1,0 +1,600 @@
+using System;
+using System.Runtime.CompilerServices;
+using com.drg5.model;
+using com.drg5.model.util;
+using ikvm.@internal;
+using IKVM.Attributes;
+namespace com.drg51.module
+{
+	/// <summary>
+	/// Assigns the group for one major diagnostic category; process delegates straight to
+	/// innerProcess, which builds fresh per-case flags on every call.
+	/// </summary>
+	[Implements(new string[] { "com.drg51.module.MasterModule" })]
+	public class MDC28 : java.lang.Object, MasterModule
+	{
+		// Scans secondary diagnoses once and records whether any carries the 99CX flag. Null or
+		// empty input leaves md unchanged.
+		[LineNumberTable(new byte[] { 3, 104, 100, 116, 104, 103, 239, 60, 234, 72 })]
+		internal static MDC28D initSdx(ManDxM[] manSdxDesc, MDC28D md)
+		{
+			if (manSdxDesc != null && ((Array)manSdxDesc).Length > 0)
+			{
+				for (int i = 0; i < ((Array)manSdxDesc).Length; i++)
+				{
+					// The isSdxAx99CX test keeps the first matching diagnosis: its index is stored
+					// and later matches do not overwrite it.
+					if (Condition.chkAxAndPdc(manSdxDesc[i].getAx(), "99CX") && !md.isSdxAx99CX())
+					{
+						md.setSdxAx99CX(true);
+						// The real index is narrowed to a byte, so it must fit in 0..255 to be
+						// kept unchanged.
+						md.setNumSdxAx99CX((byte)manSdxDesc[i].getRealIndex());
+					}
+				}
+			}
+			return md;
+		}
+
+		// Sets two independent flags if any procedure carries 28PBX or 99PFX. Null or empty input
+		// leaves both false.
+		[LineNumberTable(new byte[]
+		{
+			16, 107, 100, 116, 104, 135, 116, 104, 231, 57,
+			234, 75
+		})]
+		internal static MDC28D initProc(ManProcM[] manProcDesc, MDC28D md)
+		{
+			if (manProcDesc != null && ((Array)manProcDesc).Length > 0)
+			{
+				for (int i = 0; i < ((Array)manProcDesc).Length; i++)
+				{
+					// A single procedure may set both flags, since the two checks are not
+					// exclusive.
+					if (Condition.chkAxAndPdc(manProcDesc[i].getAx(), "28PBX") && !md.isProcAx28PBX())
+					{
+						md.setProcAx28PBX(true);
+					}
+					if (Condition.chkAxAndPdc(manProcDesc[i].getAx(), "99PFX") && !md.isProcAx99PFX())
+					{
+						md.setProcAx99PFX(true);
+					}
+				}
+			}
+			return md;
+		}
+
+		// Picks the group from discharge type first, then age, then flagged diagnoses and
+		// procedures. Every branch writes dc and drg together as a pair.
+		[LineNumberTable(new byte[]
+		{
+			32, 102, 98, 109, 109, 109, 107, 107, 103, 108,
+			117, 119, 107, 144, 107, 37, 135, 112, 107, 112,
+			107, 109, 120, 103, 37, 135, 106, 107, 107, 98,
+			133, 103, 37, 135, 106, 107, 107, 135, 103, 37,
+			135, 106, 107, 107, 135, 103, 37, 135, 106, 107,
+			107, 135, 103, 37, 135, 106, 107, 107, 135, 103,
+			37, 135, 106, 107, 107, 135, 103, 37, 135, 106,
+			107, 107, 135, 103, 37, 135, 107, 107, 107, 136,
+			103, 37, 135, 107, 107, 107, 136, 103, 37, 135,
+			107, 107, 107, 136, 103, 37, 135, 107, 107, 107,
+			136, 103, 37, 135, 107, 107, 107, 136, 103, 37,
+			135, 107, 107, 107, 136, 103, 37, 135, 107, 107,
+			107, 136, 103, 37, 135, 107, 107, 107, 136, 103,
+			37, 135, 107, 107, 107, 136, 103, 37, 135, 107,
+			107, 107, 136, 103, 37, 135, 107, 107, 107, 136,
+			103, 37, 135, 107, 107, 107, 136, 103, 37, 135,
+			107, 107, 107, 136, 103, 37, 135, 107, 107, 107,
+			136, 103, 37, 135, 107, 107, 107, 136, 103, 37,
+			135, 107, 107, 107, 136, 103, 37, 135, 107, 107,
+			107, 136, 103, 37, 135, 107, 107, 107, 136, 103,
+			37, 135, 107, 107, 107, 136, 103, 37, 135, 107,
+			107, 107, 136, 103, 37, 135, 107, 107, 107, 136,
+			103, 37, 135, 107, 107, 107, 136, 103, 37, 135,
+			107, 107, 107, 136, 103, 37, 135, 107, 107, 107,
+			136, 103, 37, 135, 107, 107, 107, 133, 105, 104,
+			107, 107, 165, 104, 107, 107, 227, 159, 13, 243,
+			160, 248, 107, 107, 107, 200, 114, 114, 117, 119,
+			107, 112, 109, 107, 112, 109, 107, 144, 107, 144,
+			117, 119, 107, 112, 109, 107, 112, 112, 107, 37,
+			135, 107, 112, 107, 37, 135, 107, 144, 107, 176,
+			107, 144, 114, 117, 119, 107, 112, 109, 104, 107,
+			144, 107, 144, 109, 104, 107, 144, 107, 176, 107,
+			37, 135, 107, 112, 107, 37, 135, 107, 109, 107,
+			37, 135, 107, 141, 104, 107, 141, 107, 235, 70
+		})]
+		private static DRGM innerProcess(DRGM drgM)
+		{
+			MDC28D md = new MDC28D();
+			int num = 0;
+			// Flags must be filled before the branches below, which read them.
+			md = MDC28.initSdx(drgM.getManSdxDesc(), md);
+			md = MDC28.initProc(drgM.getManProc(), md);
+			// An invalid discharge type gets the error group and error 8, and is marked so the
+			// caller moves on to the next record. No other branch runs.
+			if (!Condition.isValidDischT(drgM.getDischT()))
+			{
+				drgM.setDc("2650");
+				drgM.setDrg("26509");
+				drgM.setErr(8);
+				drgM.setNextRecord(true);
+			}
+			else if (Condition.isEquals(drgM.getDischT(), "1"))
+			{
+				// The newborn test (age 0 and under 28 days) comes before every other test in each
+				// discharge branch, so a newborn never reaches the age bands or procedure checks.
+				if (drgM.getAge() == 0f && drgM.getAgeDay() < 28)
+				{
+					drgM.setDc("2850");
+					drgM.setDrg("28509");
+				}
+				else if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "28EX") && md.isSdxAx99CX() && md.isProcAx99PFX())
+				{
+					drgM.setDc("2868");
+					drgM.setDrg("28689");
+				}
+				else if (drgM.getManProc() != null && ((Array)drgM.getManProc()).Length > 0)
+				{
+					// num holds the rank of the group chosen so far; 0 means none yet. A procedure
+					// replaces the group only when none is set or its rank is equal to or lower
+					// than the current one, so the lowest rank in the list wins regardless of
+					// order. For example, procedures ranked 5 then 3 end at rank 3, and ranked 3
+					// then 5 also stay at rank 3.
+					foreach (ManProcM manProcM in drgM.getManProc())
+					{
+						// Rank 1 always wins, so the loop stops at once without recording num.
+						if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PB"))
+						{
+							// A rank 1 match is always taken, whatever was chosen earlier.
+							if (num >= 1 || num == 0)
+							{
+								drgM.setDc("2804");
+								drgM.setDrg("28049");
+								break;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PC"))
+						{
+							if (num >= 2 || num == 0)
+							{
+								drgM.setDc("2805");
+								drgM.setDrg("28059");
+								num = 2;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PD"))
+						{
+							if (num >= 3 || num == 0)
+							{
+								drgM.setDc("2806");
+								drgM.setDrg("28069");
+								num = 3;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PE"))
+						{
+							if (num >= 4 || num == 0)
+							{
+								drgM.setDc("2807");
+								drgM.setDrg("28079");
+								num = 4;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PF"))
+						{
+							if (num >= 5 || num == 0)
+							{
+								drgM.setDc("2808");
+								drgM.setDrg("28089");
+								num = 5;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PG"))
+						{
+							if (num >= 6 || num == 0)
+							{
+								drgM.setDc("2809");
+								drgM.setDrg("28099");
+								num = 6;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PH"))
+						{
+							if (num >= 7 || num == 0)
+							{
+								drgM.setDc("2810");
+								drgM.setDrg("28109");
+								num = 7;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PJ"))
+						{
+							if (num >= 8 || num == 0)
+							{
+								drgM.setDc("2811");
+								drgM.setDrg("28119");
+								num = 8;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PK"))
+						{
+							if (num >= 9 || num == 0)
+							{
+								drgM.setDc("2812");
+								drgM.setDrg("28129");
+								num = 9;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PL"))
+						{
+							if (num >= 10 || num == 0)
+							{
+								drgM.setDc("2813");
+								drgM.setDrg("28139");
+								num = 10;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PM"))
+						{
+							if (num >= 11 || num == 0)
+							{
+								drgM.setDc("2814");
+								drgM.setDrg("28149");
+								num = 11;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PN"))
+						{
+							if (num >= 12 || num == 0)
+							{
+								drgM.setDc("2815");
+								drgM.setDrg("28159");
+								num = 12;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PP"))
+						{
+							if (num >= 13 || num == 0)
+							{
+								drgM.setDc("2816");
+								drgM.setDrg("28169");
+								num = 13;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PQ"))
+						{
+							if (num >= 14 || num == 0)
+							{
+								drgM.setDc("2817");
+								drgM.setDrg("28179");
+								num = 14;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PR"))
+						{
+							if (num >= 15 || num == 0)
+							{
+								drgM.setDc("2818");
+								drgM.setDrg("28189");
+								num = 15;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PS"))
+						{
+							if (num >= 16 || num == 0)
+							{
+								drgM.setDc("2819");
+								drgM.setDrg("28199");
+								num = 16;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PT"))
+						{
+							if (num >= 17 || num == 0)
+							{
+								drgM.setDc("2820");
+								drgM.setDrg("28209");
+								num = 17;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PU"))
+						{
+							if (num >= 18 || num == 0)
+							{
+								drgM.setDc("2821");
+								drgM.setDrg("28219");
+								num = 18;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PV"))
+						{
+							if (num >= 19 || num == 0)
+							{
+								drgM.setDc("2822");
+								drgM.setDrg("28229");
+								num = 19;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PW"))
+						{
+							if (num >= 21 || num == 0)
+							{
+								drgM.setDc("2823");
+								drgM.setDrg("28239");
+								num = 21;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PX"))
+						{
+							if (num >= 22 || num == 0)
+							{
+								drgM.setDc("2824");
+								drgM.setDrg("28249");
+								num = 22;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PY"))
+						{
+							if (num >= 23 || num == 0)
+							{
+								drgM.setDc("2825");
+								drgM.setDrg("28259");
+								num = 23;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PZ"))
+						{
+							if (num >= 24 || num == 0)
+							{
+								drgM.setDc("2826");
+								drgM.setDrg("28269");
+								num = 24;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QA"))
+						{
+							if (num >= 25 || num == 0)
+							{
+								drgM.setDc("2827");
+								drgM.setDrg("28279");
+								num = 25;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QB"))
+						{
+							if (num >= 26 || num == 0)
+							{
+								drgM.setDc("2828");
+								drgM.setDrg("28289");
+								num = 26;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QC"))
+						{
+							if (num >= 27 || num == 0)
+							{
+								drgM.setDc("2829");
+								drgM.setDrg("28299");
+								num = 27;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QD"))
+						{
+							if (num >= 28 || num == 0)
+							{
+								drgM.setDc("2830");
+								drgM.setDrg("28309");
+								num = 28;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QE"))
+						{
+							if (num >= 29 || num == 0)
+							{
+								drgM.setDc("2831");
+								drgM.setDrg("28319");
+								num = 29;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QF"))
+						{
+							if (num >= 30 || num == 0)
+							{
+								drgM.setDc("2832");
+								drgM.setDrg("28329");
+								num = 30;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QG"))
+						{
+							if (num >= 31 || num == 0)
+							{
+								drgM.setDc("2833");
+								drgM.setDrg("28339");
+								num = 31;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QH"))
+						{
+							if (num >= 32 || num == 0)
+							{
+								drgM.setDc("2834");
+								drgM.setDrg("28349");
+								num = 32;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QJ"))
+						{
+							if (num >= 33 || num == 0)
+							{
+								drgM.setDc("2835");
+								drgM.setDrg("28359");
+								num = 33;
+							}
+						}
+						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QK"))
+						{
+							if (num >= 34 || num == 0)
+							{
+								drgM.setDc("2836");
+								drgM.setDrg("28369");
+								num = 34;
+							}
+						}
+						else if (Condition.IsORProc(manProcM))
+						{
+							if (num >= 35 || num == 0)
+							{
+								drgM.setDc("2837");
+								drgM.setDrg("28379");
+								num = 35;
+							}
+						}
+						else if (num >= 36 || num == 0)
+						{
+							drgM.setDc("2869");
+							drgM.setDrg("28699");
+							num = 36;
+						}
+					}
+				}
+				else if (num >= 36 || num == 0)
+				{
+					drgM.setDc("2869");
+					drgM.setDrg("28699");
+				}
+			}
+			else if (Condition.isEquals(drgM.getDischT(), "2") || Condition.isEquals(drgM.getDischT(), "3") || Condition.isEquals(drgM.getDischT(), "5"))
+			{
+				if (drgM.getAge() == 0f && drgM.getAgeDay() < 28)
+				{
+					drgM.setDc("2851");
+					drgM.setDrg("28519");
+				}
+				else if (drgM.getAge() <= 11f)
+				{
+					drgM.setDc("2852");
+					drgM.setDrg("28529");
+				}
+				else if (drgM.getAge() <= 65f)
+				{
+					drgM.setDc("2853");
+					drgM.setDrg("28539");
+				}
+				else
+				{
+					drgM.setDc("2854");
+					drgM.setDrg("28549");
+				}
+			}
+			else if (Condition.isEquals(drgM.getDischT(), "4"))
+			{
+				if (drgM.getAge() == 0f && drgM.getAgeDay() < 28)
+				{
+					drgM.setDc("2855");
+					drgM.setDrg("28559");
+				}
+				else if (drgM.getAge() <= 11f)
+				{
+					drgM.setDc("2856");
+					drgM.setDrg("28569");
+				}
+				else if (drgM.getAge() <= 65f)
+				{
+					if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "28BX"))
+					{
+						drgM.setDc("2857");
+						drgM.setDrg("28579");
+					}
+					else if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "28CX"))
+					{
+						drgM.setDc("2858");
+						drgM.setDrg("28589");
+					}
+					else
+					{
+						drgM.setDc("2859");
+						drgM.setDrg("28599");
+					}
+				}
+				else
+				{
+					drgM.setDc("2860");
+					drgM.setDrg("28609");
+				}
+			}
+			else if (Condition.isEquals(drgM.getDischT(), "8") || Condition.isEquals(drgM.getDischT(), "9"))
+			{
+				if (drgM.getAge() == 0f && drgM.getAgeDay() < 28)
+				{
+					drgM.setDc("2861");
+					drgM.setDrg("28619");
+				}
+				else if (drgM.getAge() <= 11f)
+				{
+					if (md.isProcAx28PBX())
+					{
+						drgM.setDc("2801");
+						drgM.setDrg("28019");
+					}
+					else
+					{
+						drgM.setDc("2862");
+						drgM.setDrg("28629");
+					}
+				}
+				else if (drgM.getAge() <= 65f)
+				{
+					if (md.isProcAx28PBX())
+					{
+						drgM.setDc("2802");
+						drgM.setDrg("28029");
+					}
+					else
+					{
+						drgM.setDc("2863");
+						drgM.setDrg("28639");
+					}
+				}
+				else if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "28BX"))
+				{
+					drgM.setDc("2864");
+					drgM.setDrg("28649");
+				}
+				else if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "28CX"))
+				{
+					drgM.setDc("2865");
+					drgM.setDrg("28659");
+				}
+				else if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "28DX"))
+				{
+					drgM.setDc("2866");
+					drgM.setDrg("28669");
+				}
+				else if (md.isProcAx28PBX())
+				{
+					drgM.setDc("2803");
+					drgM.setDrg("28039");
+				}
+				else
+				{
+					drgM.setDc("2867");
+					drgM.setDrg("28679");
+				}
+			}
+			// Any discharge type that passes validation but matches none of the branches returns
+			// with dc and drg unchanged.
+			return drgM;
+		}
+		[LineNumberTable((ushort)50)]
+		public MDC28()
+		{
+		}
+		[LineNumberTable((ushort)448)]
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		public virtual DRGM process(DRGM drgM)
+		{
+			return MDC28.innerProcess(drgM);
+		}
+	}
+}

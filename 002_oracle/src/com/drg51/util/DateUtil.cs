@@ -1,0 +1,159 @@
+using System;
+
+using System.Runtime.CompilerServices;
+
+using IKVM.Attributes;
+
+using IKVM.Runtime;
+
+namespace com.drg51.util
+{
+	/// <summary>
+	/// Day-count helpers; the shared SimpleDateFormat fields are not thread-safe if used
+	/// concurrently.
+	/// </summary>
+	public class DateUtil : global::java.lang.Object
+	{
+		protected internal static global::java.text.SimpleDateFormat dateformat;
+
+		protected internal static global::java.text.SimpleDateFormat tsformat;
+
+		[LineNumberTable(new byte[] {
+			159, 161, 121, 249, 61})]
+		static DateUtil()
+		{
+			global::com.drg51.util.DateUtil.dateformat = new global::java.text.SimpleDateFormat("dd/MM/yyyy", global::java.util.Locale.US);
+			global::com.drg51.util.DateUtil.tsformat = new global::java.text.SimpleDateFormat("dd/MM/yyyy HH:mm:ss", global::java.util.Locale.US);
+		}
+
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		public static int setDifTest(global::java.util.Calendar calendar1, global::java.util.Calendar calendar2)
+		{
+			int num = 0;
+			// Walks the later calendar back month by month, adding each month's day count, until
+			// it reaches the earlier year. This mutates calendar1.
+			while (calendar1.get(1) > calendar2.get(1))
+			{
+				num += calendar1.get(5);
+				calendar1.add(2, -1);
+				calendar1.set(5, calendar1.getActualMaximum(5));
+			}
+			while (calendar1.get(2) > calendar2.get(2))
+			{
+				num += calendar1.get(5);
+				calendar1.add(2, -1);
+				calendar1.set(5, calendar1.getActualMaximum(5));
+			}
+			// Example: 3 Feb 2021 against 28 Dec 2020 adds 3 for February, 31 for January, then 31
+			// - 28, giving 37.
+			num += calendar1.get(5) - calendar2.get(5);
+			return num;
+		}
+
+		[LineNumberTable(17)]
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		public DateUtil()
+		{
+		}
+
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		[LineNumberTable(new byte[] {
+			159, 166, 117, 103, 117, 103, 130, 104, 98, 147, 
+			144, 112, 147, 144, 98, 106, 104, 238, 61, 240, 
+			69, 151, 147, 98, 106, 104, 238, 61, 240, 69, 
+			212, 112, 234, 84, 112, 232, 86})]
+		public static int diffDate(global::java.util.Date firstDate, global::java.util.Date secondDate)
+		{
+			// A missing date yields -1 instead of throwing.
+			if (firstDate == null || secondDate == null)
+			{
+				return -1;
+			}
+			global::java.util.Calendar calendar = global::java.util.Calendar.getInstance(new global::java.util.Locale("en", "EN"));
+			calendar.setTime(firstDate);
+			global::java.util.Calendar calendar2 = global::java.util.Calendar.getInstance(new global::java.util.Locale("en", "EN"));
+			calendar2.setTime(secondDate);
+			int result = 0;
+			// Calendar fields 1, 2 and 5 are YEAR, MONTH and DAY_OF_MONTH.
+			if (calendar.get(1) == calendar2.get(1))
+			{
+				if (calendar.get(2) == calendar2.get(2))
+				{
+					result = calendar.get(5) - calendar2.get(5);
+					if (result < 0)
+					{
+						// Same month, so the absolute day difference is the answer in either
+						// order.
+						result = global::java.lang.Math.abs(result);
+					}
+				}
+				else if (calendar.get(2) > calendar2.get(2))
+				{
+					// Steps the later date back into the earlier date's month, summing full
+					// months. The order of the arguments decides which branch runs, but the result
+					// is always non-negative.
+					while (calendar.get(2) > calendar2.get(2))
+					{
+						result += calendar.get(5);
+						calendar.add(2, -1);
+						calendar.set(5, calendar.getActualMaximum(5));
+					}
+					result += calendar.get(5) - calendar2.get(5);
+				}
+				else if (calendar.get(2) < calendar2.get(2))
+				{
+					while (calendar2.get(2) > calendar.get(2))
+					{
+						result += calendar2.get(5);
+						calendar2.add(2, -1);
+						calendar2.set(5, calendar2.getActualMaximum(5));
+					}
+					result += calendar2.get(5) - calendar.get(5);
+				}
+			}
+			else if (calendar.get(1) > calendar2.get(1))
+			{
+				result = setDifTest(calendar, calendar2);
+			}
+			else if (calendar.get(1) < calendar2.get(1))
+			{
+				result = setDifTest(calendar2, calendar);
+			}
+			return result;
+		}
+
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		[LineNumberTable(new byte[] {
+			80, 98, 117, 103, 117, 135, 130, 100, 232, 61, 
+			233, 69, 122, 97})]
+		public static int diffDate2(global::java.util.Date firstDate, global::java.util.Date secondDate)
+		{
+			try
+			{
+				int num = 0;
+				// Counts whole days forward until the first date is no longer before the second;
+				// if the first date is not before the second, the result is 0, not negative.
+				global::java.util.Calendar calendar = global::java.util.Calendar.getInstance(new global::java.util.Locale("th", "TH"));
+				calendar.setTime(firstDate);
+				global::java.util.Calendar calendar2 = global::java.util.Calendar.getInstance(new global::java.util.Locale("th", "TH"));
+				calendar2.setTime(secondDate);
+				while (calendar.before(calendar2))
+				{
+					num++;
+					calendar.add(5, 1);
+				}
+				return num;
+			}
+			catch (global::System.Exception ex)
+			{
+				// Only Java exceptions (including NullPointerException for a null date) become -1;
+				// others are rethrown.
+				if (global::IKVM.Runtime.ByteCodeHelper.MapException<global::java.lang.Exception>(ex, global::IKVM.Runtime.ByteCodeHelper.MapFlags.Unused) == null)
+				{
+					throw;
+				}
+				return -1;
+			}
+		}
+	}
+}

@@ -1,0 +1,2 @@
+Public Class PatientFormEvent
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmRegis_OPD
+    Inherits _eClaim.Framework.WinApp.PatientForm
+
+    Friend WithEvents txtCost_PPCom As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV18 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV05 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV06 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV15 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV16 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV14 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV13 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV12 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV11 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV10 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV09 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV08 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV07 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV02 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_SEV01 As Framework.Components._eClaim_TextBox
+    Friend WithEvents PanelServiceCost2 As System.Windows.Forms.Panel
+    Friend WithEvents txtCost_HCU As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_HC As Framework.Components._eClaim_TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblCountCData As System.Windows.Forms.Label
+    Friend WithEvents lblCountNewData As System.Windows.Forms.Label
+    Friend WithEvents cmdDisplayValidationResult As System.Windows.Forms.Button
+    Friend WithEvents txtCost_HC07 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtHC07_1 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtHC07_2 As Framework.Components._eClaim_TextBox
+    Friend WithEvents lblMTTMonth As System.Windows.Forms.Label
+    Friend WithEvents txtHC08_2 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtHC08_1 As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtCost_HC08 As Framework.Components._eClaim_TextBox
+    Friend WithEvents lblHN As System.Windows.Forms.Label
+    Friend WithEvents lblFirstName As System.Windows.Forms.Label
+    Friend WithEvents lblLastName As System.Windows.Forms.Label
+    Friend WithEvents rdUUC2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdUUC1 As System.Windows.Forms.RadioButton
+    Friend WithEvents pnlLab As System.Windows.Forms.Panel
+    Friend WithEvents DateLMP As Janus.Windows.CalendarCombo.CalendarCombo
+    Friend WithEvents flpLab As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents DateChildDob As Janus.Windows.CalendarCombo.CalendarCombo
+    Friend WithEvents btnPPEdit As System.Windows.Forms.Button
+    Friend WithEvents btnPPUpdate As System.Windows.Forms.Button
+    Friend WithEvents TabPageF5 As System.Windows.Forms.TabPage
+    Friend WithEvents pnlTabCA As System.Windows.Forms.Panel
+    Friend WithEvents txtSumRadio As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtSumCa As Framework.Components._eClaim_TextBox
+    Friend WithEvents txtSumCaRadio As Framework.Components._eClaim_TextBox
+    Friend WithEvents panelCA4 As System.Windows.Forms.Panel
+    Friend WithEvents btnRadEdit As System.Windows.Forms.Button
+    Friend WithEvents btnRadDel As System.Windows.Forms.Button
+End Class
