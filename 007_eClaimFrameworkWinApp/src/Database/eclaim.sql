@@ -1,0 +1,1 @@
+-- The program's tables, on MariaDB (lower-case names, utf8mb4).
