@@ -20,7 +20,8 @@ Public Class clsDataAccess
 
     Public Shared Lc_DataAcc As New clsDataAccess
 
-    Public Shared G_ConnMDB As New OleDbConnection
+    ' Made on the first Access connection (Mono has no OLE DB: its constructor throws there).
+    Public Shared G_ConnMDB As OleDbConnection
     Public Shared G_ConnMySql As New MySqlConnection
 
     Public Shared G_DBPathName As String = ""
@@ -67,8 +68,8 @@ Public Class clsDataAccess
                 G_ConnMySql.ConnectionString = builder.ConnectionString
                 G_ConnMySql.Open()
             Else
+                If G_ConnMDB Is Nothing Then G_ConnMDB = New OleDbConnection
                 If G_ConnMDB.State = ConnectionState.Open Then Return True
-                G_ConnMDB.Close()
                 G_ConnMDB.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & G_DBPathName
                 G_ConnMDB.Open()
             End If
@@ -79,7 +80,7 @@ Public Class clsDataAccess
     End Function
 
     Public Sub CloseConnection()
-        G_ConnMDB.Close()
+        If G_ConnMDB IsNot Nothing Then G_ConnMDB.Close()
         G_ConnMySql.Close()
     End Sub
 
