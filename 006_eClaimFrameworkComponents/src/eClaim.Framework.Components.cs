@@ -652,6 +652,27 @@ namespace _eClaim.Framework.Components
         Text,
         Integer,
         Double,
-        Boolean
+        Boolean,
+
+        // Other names the screens' designers use: boxes formatted "#,##0.00" (money, decimals)
+        // take Double, count and quantity boxes take Integer. Numeric and Number also appear on a
+        // few unformatted count boxes; Double shows those as plain numbers too.
+        Numeric = Double,
+        Currency = Double,
+        Number = Double,
+        Decimal = Double,
+        eClaim_Currency = Double,
+        MoneyIcon = Double,
+        DecimalNumber = Double,
+        DbData = Double,
+        Curency = Double,
+        decimal_type = Double,
+        IntType = Integer,
+        WholeNumber = Integer,
+        eClaim_Integer = Integer,
+        Int = Integer,
+        Numeric_Integer = Integer,
+        MISNumeric = Integer,
+        DbNumeric = Integer
     }
 }
