@@ -7,8 +7,6 @@ using IKVM.Runtime;
 using gov.brivavik.tools.data;
 
 using com.drg51.constant;
-using com.drg51.utility;
-using com.drg51.service;
 
 namespace com.drg51.dao{
     public partial class DRGDAOImpl : java.lang.Object , DRGDAO

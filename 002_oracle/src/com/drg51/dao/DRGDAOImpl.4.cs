@@ -7,6 +7,7 @@ using ikvm.@internal;
 using gov.brivavik.tools.data;
 using System;
 using System.Runtime.CompilerServices;
+using Condition = com.drg51.util.Condition;
 
 namespace com.drg51.dao
 {

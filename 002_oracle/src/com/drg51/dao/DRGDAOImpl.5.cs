@@ -11,6 +11,7 @@ using com.drg51.util;
 using gov.brivavik.tools.data;
 
 using StringBuffer = java.lang.StringBuffer;
+using Condition = com.drg51.util.Condition;
 
 namespace com.drg51.dao {
 

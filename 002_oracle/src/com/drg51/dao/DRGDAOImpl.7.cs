@@ -2,12 +2,12 @@ using com.drg5.model;
 using com.drg5.model.util;
 using com.drg51.util;
 using gov.brivavik.tools.data;
-using gov.brivavik.tools.data.rdbms;
 using IKVM.Runtime;
 using java.lang;
 using java.util;
 using org.apache.log4j;
 using Object = java.lang.Object;
+using Condition = com.drg51.util.Condition;
 
 namespace com.drg51.dao
 {

@@ -1,6 +1,7 @@
 #pragma warning disable 1591
 
-using compat;
+using IKVM.Attributes;
+using System.Runtime.CompilerServices;
 
 namespace com.drg51.module
 {

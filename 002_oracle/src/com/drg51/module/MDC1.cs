@@ -8,7 +8,6 @@ namespace com.drg51.module
 	using IKVM.Attributes;
 
 	using Modifiers = IKVM.Attributes.Modifiers;
-	using SourceFile = global::IKVM.Attributes.SourceFileAttribute;
 
 
 	[Implements(new string[]{"com.drg51.module.MasterModule"})]

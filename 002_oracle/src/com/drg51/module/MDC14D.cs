@@ -4,7 +4,7 @@ namespace com.drg51.module
     /// <summary>
     /// dodatkowe elementy dla algorytmu
     /// </summary>
-    public class MDC14D : _Array
+    public class MDC14D : java.lang.Object
   {
     private bool sdxAx14BX;
     private bool sdxAx14CX_1;

@@ -357,7 +357,7 @@ public virtual DRGM process(DRGM drgM)
 					if ((com.drg5.model.util.Condition.chkAxAndPdc(sdx[i].getAx(), "15BX")) && (!data.isSdxAx15BX()))
 					{
 						data.setSdxAx15BX(true);
-						data.setNumSdxAx15BX(sdx[i].getRealIndex());
+						data.setNumSdxAx15BX((sbyte)sdx[i].getRealIndex());
 						data.setCntSdxAx15BX((sbyte) (data.getCntSdxAx15BX() + 1));
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(sdx[i].getAx(), "15BX"))
@@ -365,13 +365,13 @@ public virtual DRGM process(DRGM drgM)
 						data.setCntSdxAx15BX((sbyte) (data.getCntSdxAx15BX() + 1));
 						if (data.getNumSdxAx15BX2() == - 1)
 						{
-							data.setNumSdxAx15BX2(sdx[i].getRealIndex());
+							data.setNumSdxAx15BX2((sbyte)sdx[i].getRealIndex());
 						}
 					}
 					if ((com.drg5.model.util.Condition.chkAxAndPdc(sdx[i].getAx(), "15CX")) && (!data.isSdxAx15CX()))
 					{
 						data.setSdxAx15CX(true);
-						data.setNumSdxAx15CX(sdx[i].getRealIndex());
+						data.setNumSdxAx15CX((sbyte)sdx[i].getRealIndex());
 						data.setCntSdxAx15CX((sbyte) (data.getCntSdxAx15CX() + 1));
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(sdx[i].getAx(), "15CX"))
@@ -379,7 +379,7 @@ public virtual DRGM process(DRGM drgM)
 						data.setCntSdxAx15CX((sbyte) (data.getCntSdxAx15CX() + 1));
 						if (data.getNumSdxAx15CX2() == - 1)
 						{
-							data.setNumSdxAx15CX2(sdx[i].getRealIndex());
+							data.setNumSdxAx15CX2((sbyte)sdx[i].getRealIndex());
 						}
 					}
 				}

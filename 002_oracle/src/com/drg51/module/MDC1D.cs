@@ -4,7 +4,6 @@ namespace com.drg51.module
 	using IKVM.Attributes;
 	
 	using Modifiers = IKVM.Attributes.Modifiers;
-	using SourceFile = global::IKVM.Attributes.SourceFileAttribute;
 
 	/// <summary>
 	/// Per-episode flags built by MDC1.initSdx and MDC1.initProc. A new instance is created for

@@ -15,7 +15,7 @@ namespace com.drg51.module {
         
         // Scans the procedures once and raises a flag for each of the 24PBX, 99PCX and 99PDX
         // groups that any procedure's Ax matches; flags are only ever set, never cleared.
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [LineNumberTable(new byte[] {
                 159, 187, 110, 103, 116, 104, 135, 116, 104, 135, 
                 116, 104, 231, 53, 237, 79})]
@@ -48,7 +48,7 @@ namespace com.drg51.module {
             return flags;
         }
         
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [LineNumberTable(new byte[] {
                 15, 102, 98, 98, 141, 104, 106, 104, 141, 203, 
                 130, 113, 102, 107, 117, 107, 39, 138, 122, 120, 
@@ -273,12 +273,12 @@ namespace com.drg51.module {
             return drg;
         }
         
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [LineNumberTable(42)]
         public MDC24() {
         }
         
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [LineNumberTable(237)]
         public virtual com.drg5.model.DRGM process(com.drg5.model.DRGM drgM) {
             return innerProcess(drgM);

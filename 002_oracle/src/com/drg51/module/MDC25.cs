@@ -12,7 +12,7 @@ namespace com.drg51.module {
             "com.drg51.module.MasterModule"})]
     public class MDC25 : java.lang.Object, com.drg51.module.MasterModule {
         
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [LineNumberTable(new byte[] {
                 159, 177, 107, 100, 116, 104, 135, 116, 104, 231, 
                 57, 234, 75})]
@@ -35,7 +35,7 @@ namespace com.drg51.module {
             return flags;
         }
         
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [LineNumberTable(new byte[] {
                 1, 102, 98, 130, 141, 104, 106, 104, 103, 107, 
                 164, 103, 107, 226, 70, 113, 115, 103, 112, 106, 
@@ -251,12 +251,12 @@ namespace com.drg51.module {
             return drg;
         }
         
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [LineNumberTable(33)]
         public MDC25() {
         }
         
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [LineNumberTable(224)]
         public virtual com.drg5.model.DRGM process(com.drg5.model.DRGM drgM) {
             return innerProcess(drgM);

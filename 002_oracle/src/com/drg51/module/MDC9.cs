@@ -4,13 +4,11 @@ using com.drg5.model;
 using com.drg5.model.util;
 using IKVM.Attributes;
 using ikvm.@internal;
-using ikvm.runtime;
 using java.lang;
 using java.text;
 using java.util;
 using Math = System.Math;
 using ArithmeticException = System.ArithmeticException;
-using NullPointerException = System.NullPointerException;
 using StringBuilder = System.Text.StringBuilder;
 namespace com.drg51.module
 {

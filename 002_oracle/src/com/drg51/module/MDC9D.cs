@@ -1,5 +1,4 @@
 using com.drg5.model.util;
-using ikvm.runtime;
 namespace com.drg51.module
 {
 	using ImplementsAttribute = IKVM.Attributes.ImplementsAttribute;

@@ -6,6 +6,7 @@ using com.drg51.@delegate;
 using com.drg51.util;
 using com.drg5.model;
 using com.drg5.model.util;
+using Condition = com.drg5.model.util.Condition;
 namespace com.drg51.module
 {
     [Implements(new string[] { "com.drg51.module.MasterModule" })]

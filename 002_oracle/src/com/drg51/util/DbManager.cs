@@ -4,7 +4,6 @@ using com.drg51.constant;
 using ikvm.@internal;
 using java.lang;
 using java.sql;
-using oracle.jdbc.pool;
 using IKVM.Attributes;
 
 namespace com.drg51.util
@@ -40,22 +39,12 @@ namespace com.drg51.util
 		public static javax.sql.DataSource getDataSource(int dbType)
 		{
 			// The first call fixes the data source. Later calls return it whatever dbType they
-			// pass. Type 1 or an unknown type leaves it null.
+			// pass. Type 1, 3 or an unknown type leaves it null.
 			if (ds == null)
 			{
 				int dbType2 = dbType;
 				switch (dbType2)
 				{
-					case 3:
-					{
-						OracleDataSource ods = new OracleDataSource();
-						ods.setNetworkProtocol("tcp");
-						ods.setURL(Constant.ORACLE_URL);
-						ods.setUser(Constant.ORACLE_USER_NAME);
-						ods.setPassword(Constant.ORACLE_PASSWORD);
-						ds = ods;
-						break;
-					}
 					case 2:
 					{
 						AccessDataSource adb = new AccessDataSource();
@@ -101,19 +90,10 @@ namespace com.drg51.util
 				}
 				case 3:
 				{
-					// A first connection is opened through DriverManager and not kept. The
-					// returned connection comes from a new data source with implicit statement
-					// caching.
+					// The connection comes through DriverManager, as for the other types.
 					Class.forName(Constant.ORACLE_CLASS, getCallerId());
-					DriverManager.getConnection(Constant.ORACLE_URL,
+					result = DriverManager.getConnection(Constant.ORACLE_URL,
 						Constant.ORACLE_USER_NAME, Constant.ORACLE_PASSWORD, getCallerId());
-					OracleDataSource ods = new OracleDataSource();
-					ods.setImplicitCachingEnabled(true);
-					ods.setNetworkProtocol("tcp");
-					ods.setURL(Constant.ORACLE_URL);
-					ods.setUser(Constant.ORACLE_USER_NAME);
-					ods.setPassword(Constant.ORACLE_PASSWORD);
-					result = ods.getConnection();
 					break;
 				}
 			}

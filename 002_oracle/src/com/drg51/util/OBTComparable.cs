@@ -1,5 +1,4 @@
 using System;
-using ikvm.runtime;
 namespace com.drg51.util
 {
 	using IKVM.Attributes;

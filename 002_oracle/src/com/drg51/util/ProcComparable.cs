@@ -1,7 +1,8 @@
 #pragma warning disable 1591
 
 using System;
-using compat;
+using IKVM.Attributes;
+using System.Runtime.CompilerServices;
 using java.util;
 
 namespace com.drg51.util

@@ -1,6 +1,4 @@
 using com.drg5.model;
-using com.drg5.util;
-using com.drg5.util.exceptions;
 using IKVM.Attributes;
 using IKVM.Runtime;
 using java.lang;

@@ -1,0 +1,102 @@
+using System;
+using MySql.Data.MySqlClient;
+using Xunit;
+
+namespace Drg.Tests
+{
+	/// <summary>
+	/// Reference rows the tests group against, in the grouper's own database (drg4). The grouper
+	/// loads its tables once per process, so every row is in place before the first grouping.
+	/// </summary>
+	public sealed class DrgRows : IDisposable
+	{
+		private const string Server = "Server=127.0.0.1;Port=3306;Database=drg4;Uid=eclaim;Pwd=eclaim;SslMode=None";
+
+		// Principal F101 in MDC 20 (PDC 20A gives DC 2050); secondary E871 with CC row 1, whose
+		// CCL in DC column 1 is 2, so the DRG is 2050 + level 2.
+		private static readonly string[] Rows =
+		{
+			"INSERT INTO drg_c51i10 (code,mdc,pdc,cc,maincc,ccrow,hiv_ax,trauma,sex,accpdx,ageduse,agemin,agemax,agedmin) VALUES ('F101','20','20A',0,'',0,'','','B','Y','N',0,124,0)",
+			"INSERT INTO drg_c51i10 (code,mdc,pdc,cc,maincc,ccrow,hiv_ax,trauma,sex,accpdx,ageduse,agemin,agemax,agedmin) VALUES ('E871','10','10C',1,'E871',1,'','','B','Y','N',0,124,0)",
+			"INSERT INTO drg_c51dc (mdc,dc,dccol,drgx,cname) VALUES ('20','2050',1,0,'test DC')",
+			"INSERT INTO drg_c51cclm (ccrow,ccl) VALUES (1,'2')",
+			"INSERT INTO drg_c51drg (mdc,dc,drg,rw,wtlos,ot,mdf,drgname) VALUES ('20','2050','20502',1.5,6,12,0,'test DRG')",
+		};
+
+		private static readonly string[] Cleanup =
+		{
+			"DELETE FROM drg_c51i10 WHERE code IN ('F101','E871')",
+			"DELETE FROM drg_c51dc WHERE dc = '2050'",
+			"DELETE FROM drg_c51cclm WHERE ccrow = 1",
+			"DELETE FROM drg_c51drg WHERE drg = '20502'",
+		};
+
+		public DrgRows()
+		{
+			Run(Cleanup);
+			Run(Rows);
+			// As clsDrgCaller sets them: the program's own database server, over MySQL.
+			com.drg51.constant.Constant.MYSQL_URL = "jdbc:mysql://127.0.0.1:3306/drg4";
+			com.drg51.constant.Constant.MYSQL_USER_NAME = "eclaim";
+			com.drg51.constant.Constant.MYSQL_PASSWORD = "eclaim";
+			com.drg51.constant.Constant.CURRENTDB = com.drg51.constant.Constant.MYSQL;
+		}
+
+		public void Dispose()
+		{
+			Run(Cleanup);
+		}
+
+		private static void Run(string[] statements)
+		{
+			using (var connection = new MySqlConnection(Server))
+			{
+				connection.Open();
+				foreach (string sql in statements)
+				{
+					using (var command = new MySqlCommand(sql, connection)) command.ExecuteNonQuery();
+				}
+			}
+		}
+	}
+
+	public class DrgCalculateTests : IClassFixture<DrgRows>
+	{
+		private static java.util.Calendar Date(int year, int month, int day)
+		{
+			java.util.Calendar c = java.util.Calendar.getInstance();
+			c.set(year, month - 1, day, 0, 0, 0);
+			return c;
+		}
+
+		private static com.drg5.model.DRGM Group(string pdx, params string[] sdx)
+		{
+			return new com.drg51.drgcal.DRGCalculate().DRGCal(pdx, 1, 0, 0f, "1",
+				Date(1980, 5, 10), Date(2024, 1, 1), Date(2024, 1, 16), "0930", "1000", sdx, new string[0], 0);
+		}
+
+		[Fact]
+		public void ClaimGetsDrgWeightsMdcAndAgeFromTheRows()
+		{
+			com.drg5.model.DRGM result = Group("F101", "E871");
+
+			Assert.Equal(0, result.getErr());
+			Assert.Equal("20", result.getManPdx().getMdc());
+			Assert.Equal("20502", result.getDrg());
+			Assert.Equal(43f, result.getAge());
+			Assert.Equal(15, result.getLos());
+			Assert.Equal(1.5, result.getRw());
+			// A 15-day stay is past the outlier threshold 12: 1.5 * (1 + 0.0481 * 3 / 6).
+			Assert.Equal(1.536075, result.getAdjRw(), 6);
+		}
+
+		[Fact]
+		public void PrincipalDiagnosisMissingFromI10GivesError2()
+		{
+			com.drg5.model.DRGM result = Group("Z999");
+
+			Assert.Equal(2, result.getErr());
+			Assert.Equal("26509", result.getDrg());
+		}
+	}
+}
