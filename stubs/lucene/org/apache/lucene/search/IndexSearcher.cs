@@ -1,0 +1,27 @@
+// Stands for org.apache.lucene.search.IndexSearcher (Java Lucene 3.0): searches an index opened from a Directory,
+// handing on to Lucene.Net 4.8's IndexSearcher over a DirectoryReader.
+using org.apache.lucene.document;
+using org.apache.lucene.store;
+
+namespace org.apache.lucene.search
+{
+	public class IndexSearcher
+	{
+		private readonly Lucene.Net.Search.IndexSearcher net;
+
+		public IndexSearcher(Directory path)
+		{
+			this.net = new Lucene.Net.Search.IndexSearcher(Lucene.Net.Index.DirectoryReader.Open(path.net));
+		}
+
+		public virtual TopDocs search(Query query, int n)
+		{
+			return new TopDocs(this.net.Search(query.net, n));
+		}
+
+		public virtual Document doc(int i)
+		{
+			return new Document(this.net.Doc(i));
+		}
+	}
+}
