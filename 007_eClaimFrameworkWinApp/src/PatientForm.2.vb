@@ -31,10 +31,10 @@ Partial Public Class PatientForm
         End Set
     End Property
 
-    Dim Lc_isSave As Boolean = True
-    Dim Lc_DateSave As String = ""
-    Dim Lc_HCodeName As String = ""
-    Dim Lc_ICD10DV As New DataView
+    Protected Lc_isSave As Boolean = True
+    Protected Lc_DateSave As String = ""
+    Protected Lc_HCodeName As String = ""
+    Protected Lc_ICD10DV As New DataView
     Public Sub New()
 
         MyBase.New()

@@ -14,6 +14,35 @@ Partial Public Class PatientForm
         OP
         IP
     End Enum
+    Protected Enum FormState
+        AddNew
+        Edit
+    End Enum
+
+    ' Each registration form overrides these with its own work.
+    Public Overridable Sub Save()
+    End Sub
+    Public Overridable Function SearchReg(ByVal strClaimNo As String) As Boolean
+        Return False
+    End Function
+    Public Overridable Sub search12F(ByVal id As String)
+    End Sub
+    Public Overridable Sub CleardataControl()
+    End Sub
+    Public Overridable Sub LockCtrl()
+    End Sub
+    Public Overridable Sub UnLockCtrl()
+    End Sub
+    Public Overridable Sub setFormByMaininscl()
+    End Sub
+    Public Overridable Sub EnableControlByMaininscl()
+    End Sub
+    Public Overridable Sub setPanelPPCOM()
+    End Sub
+    Public Overridable Sub CheckANC()
+    End Sub
+    Public Overridable Sub CheckAttachment()
+    End Sub
 
 #End Region
 #Region "New 24 04 2014"
