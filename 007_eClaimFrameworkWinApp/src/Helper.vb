@@ -248,7 +248,7 @@ Public Class Helper
     ''' The folder must exist, or GetFiles throws.
     ''' </summary>
     Public Shared Function AttachCount(ByVal hcode As String, ByVal eclaim_no As String) As Integer
-        Return System.IO.Directory.GetFiles(Application.StartupPath & "\datas\attach\", String.Format("{0}_{1}_*", hcode, eclaim_no)).Length
+        Return System.IO.Directory.GetFiles(Application.StartupPath & "\Datas\Attach\", String.Format("{0}_{1}_*", hcode, eclaim_no)).Length
     End Function
 
     ''' <summary>
@@ -257,7 +257,7 @@ Public Class Helper
     ''' in place.
     ''' </summary>
     Public Shared Sub DeleteAllAttach(ByVal hcode As String, ByVal eclaim_no As String)
-        For Each filename In System.IO.Directory.GetFiles(Application.StartupPath & "\datas\attach\", String.Format("{0}_{1}_*", hcode, eclaim_no))
+        For Each filename In System.IO.Directory.GetFiles(Application.StartupPath & "\Datas\Attach\", String.Format("{0}_{1}_*", hcode, eclaim_no))
             File.Delete(filename)
         Next
     End Sub
@@ -266,7 +266,7 @@ Public Class Helper
     ''' Renames every hcode_00000000000_* file so that its eleven zeros become eclaim_no.
     ''' </summary>
     Public Shared Sub RenameTempAttach(ByVal hcode As String, ByVal eclaim_no As String)
-        For Each filename In System.IO.Directory.GetFiles(Application.StartupPath & "\datas\attach\", String.Format("{0}_{1}_*", hcode, "00000000000"))
+        For Each filename In System.IO.Directory.GetFiles(Application.StartupPath & "\Datas\Attach\", String.Format("{0}_{1}_*", hcode, "00000000000"))
             ' Replace works on the whole path, so the eleven zeros must not appear anywhere else
             ' in it, such as in the startup folder or in hcode, or that part is rewritten too.
             ' File.Move throws if a file with the new name already exists.

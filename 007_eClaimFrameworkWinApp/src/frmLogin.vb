@@ -95,7 +95,7 @@ Public Class frmLogin
             End If
 
             If System.IO.File.Exists(Application.StartupPath & "/Config/ConfigDB.xml") = False Then
-                My.Computer.FileSystem.CopyFile(Application.StartupPath & "/bin/ConfigDB.xml", Application.StartupPath & "/Config/configDB.xml")
+                My.Computer.FileSystem.CopyFile(Application.StartupPath & "/bin/ConfigDB.xml", Application.StartupPath & "/Config/ConfigDB.xml")
             End If
 
             Dim xml As New XmlDocument
