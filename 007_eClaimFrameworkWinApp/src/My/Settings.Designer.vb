@@ -87,6 +87,16 @@ Namespace My
                 Return CType(Me("ConnectionString"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8090/InsertDBService")>  _
+        Public ReadOnly Property eClaimFrameworkWinApp_InsertDBService_InsertDBService() As String
+            Get
+                Return CType(Me("eClaimFrameworkWinApp_InsertDBService_InsertDBService"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
