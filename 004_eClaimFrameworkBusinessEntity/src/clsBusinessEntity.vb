@@ -29,7 +29,7 @@ Partial Public Class clsBusinessEntity
                                     "m_sum_oprefer", _
                                     "m_sev7", _
                                     "m_sev6"}
-    Dim Lc_myComm As OleDb.OleDbCommand = New OleDb.OleDbCommand
+    Dim Lc_myComm As OleDb.OleDbCommand
     Dim Lc_myComm_MySql As MySqlCommand = New MySqlCommand
     Dim _oleDbTransaction As OleDb.OleDbTransaction
     Dim Lc_myTr_MySql As MySqlTransaction

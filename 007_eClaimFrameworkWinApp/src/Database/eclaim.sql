@@ -1,5 +1,74 @@
 -- The program's tables, on MariaDB (lower-case names, utf8mb4).
 
+-- part-004
+CREATE TABLE IF NOT EXISTS m_diagnosis (
+  ECLAIM_NO varchar(13) NOT NULL,
+  HCODE varchar(255) NULL,
+  CLASS varchar(50) NULL,
+  SUBCLASS varchar(50) NULL,
+  SEQ varchar(3) NULL,
+  SDX1 varchar(50) NULL,
+  SDX1_NAME varchar(255) NULL,
+  DRDX varchar(50) NULL,
+  DATEIN varchar(10) NULL,
+  TIMEIN varchar(4) NULL,
+  KEY (ECLAIM_NO)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS m_12_registerdata (
+  ID int NOT NULL AUTO_INCREMENT,
+  HN varchar(255) NOT NULL,
+  AN varchar(255) NULL,
+  SEQ varchar(15) NULL,
+  DATEADM varchar(10) NOT NULL,
+  TIMEADM varchar(4) NULL,
+  DATEDSC varchar(10) NULL,
+  TIMEDSC varchar(4) NULL,
+  PERSON_TYPE varchar(50) NULL,
+  PID varchar(13) NULL,
+  TITLE varchar(30) NULL,
+  FNAME varchar(40) NULL,
+  LNAME varchar(40) NULL,
+  NAMEPAT varchar(110) NULL,
+  DOB varchar(50) NULL,
+  SEX varchar(1) NULL,
+  WEIGHT varchar(50) NULL,
+  MARRY_STATUS varchar(50) NULL,
+  NATIONS varchar(3) NULL,
+  OCCUPA varchar(4) NULL,
+  HMAIN varchar(6) NULL,
+  REFER_STATUS varchar(1) NULL,
+  HMAIN_REFER_IN varchar(6) NULL,
+  HMAIN_REFER_OUT varchar(6) NULL,
+  DISCHS varchar(1) NULL,
+  DISCHT varchar(1) NULL,
+  STATUS varchar(1) NULL,
+  INSCL varchar(3) NULL,
+  UUC varchar(1) NULL,
+  IDTYPE varchar(1) NULL,
+  GOVCODE varchar(6) NULL,
+  GOVNAME varchar(255) NULL,
+  DOCNO varchar(30) NULL,
+  OWNRIGHTPID varchar(13) NULL,
+  OWNNAME varchar(255) NULL,
+  PERMITNO varchar(30) NULL,
+  SUBINSCL varchar(2) NULL,
+  RELATE_INSCL varchar(1) NULL,
+  HTYPE varchar(1) NULL,
+  SVCTYPE varchar(1) NULL,
+  IMPORTKEY varchar(20) NULL,
+  PRIMARY KEY (ID)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS m_12_diagnosis (
+  ID varchar(11) NOT NULL,
+  SUBCLASS varchar(50) NULL,
+  DIAG varchar(50) NULL,
+  DRDX varchar(50) NULL,
+  SEQ int NULL,
+  KEY (ID)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
 -- DRG grouper (002): the reference tables com.drg51.dao.DRGDAOImpl loads, in the database the
 -- grouper's MySQL settings name (com.drg51.constant.Constant: DRG4). The reference data itself is
 -- not shipped.
