@@ -453,7 +453,8 @@ Partial Public Class ClsBusiness
                 _sqlBuilder.Append(" Or genericname like @q2")
             End If
             If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
-                _sqlBuilder.Append(" limit 50")
+                _sqlBuilder.Insert(0, "(")
+                _sqlBuilder.Append(" limit 50)")
             End If
 
             _sqlBuilder.Append(" UNION ")

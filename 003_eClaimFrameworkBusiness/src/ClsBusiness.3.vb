@@ -13,7 +13,7 @@ Partial Public Class ClsBusiness
     ''' <summary>
     ''' Read by MapSev7 through the shared field, not through Me.
     ''' </summary>
-    Public Shared Lc_Business As ClsBusiness
+    Public Shared Lc_Business As New ClsBusiness
 
     ''' <summary>
     ''' Runs the command and loads every row. With no matches the result is an empty table that
@@ -24,6 +24,7 @@ Partial Public Class ClsBusiness
         Dim dt As New DataTable
         Dim dr = cmd.ExecuteReader()
         dt.Load(dr)
+        RememberCommand(dt, cmd)
         Return dt
     End Function
 
@@ -204,7 +205,7 @@ Partial Public Class ClsBusiness
         _sqlBuilder = New StringBuilder
         Try
 
-            _sqlBuilder.Append("select count(type) from m_12_adp where ID = '{0}' and TYPE = '16'  and code not in ('30001') ")
+            _sqlBuilder.AppendFormat("select count(type) from m_12_adp where ID = '{0}' and TYPE = '16'  and code not in ('30001') ", SqlValue(code))
 
             Lc_SQL = _sqlBuilder.ToString
             Lc_Ds = GetDataAdp(Lc_SQL, "Table1")

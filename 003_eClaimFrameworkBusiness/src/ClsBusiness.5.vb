@@ -125,8 +125,21 @@ Partial Public Class ClsBusiness
 
 
     End Function
+    ''' <summary>
+    ''' Puts every diagnosis code of each claim into dx and every procedure code into proc1,
+    ''' comma-separated in seq order. A claim with no diagnosis rows keeps its dx.
+    ''' </summary>
     Sub fillDx_Proc(ByRef dt As DataTable)
-
+        For Each dr As DataRow In dt.Rows
+            Dim diag As DataTable = GetDiagnosis(dr("eclaim_no").ToString)
+            If diag IsNot Nothing AndAlso diag.Rows.Count > 0 Then
+                dr("dx") = String.Join(",", diag.Rows.Cast(Of DataRow).Select(Function(r) r("sdx1").ToString))
+            End If
+            Dim proc As DataTable = GetProcedures(dr("eclaim_no").ToString)
+            If proc IsNot Nothing Then
+                dr("proc1") = String.Join(",", proc.Rows.Cast(Of DataRow).Select(Function(r) r("proc1").ToString))
+            End If
+        Next
     End Sub
 #End Region
 #End Region

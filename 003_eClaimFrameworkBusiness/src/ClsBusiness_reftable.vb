@@ -7,7 +7,7 @@ Imports _eClaim.Framework.Common
 Imports _eClaim.Framework.BusinessEntity
 
 Partial Public Class ClsBusiness
-    Private subfundfield As String
+    Private subfundfield As String = "a.eclaim_no,a.hn,a.an,a.pid,a.titles,a.fname,a.lname,a.dateadm,a.datedsc,a.status,a.filename,a.filename_send,b.*"
 
     ''' <summary>
     ''' Escapes text for a quoted SQL literal by doubling single quotes. When TypeDBValue is 4,
@@ -261,7 +261,7 @@ Partial Public Class ClsBusiness
     Public Function selectAppealUnionLog(ByVal filename_send As String) As DataTable
         ' union all keeps duplicates, so a claim that is both in the file and a parent of one
         ' appears twice.
-        Lc_SQL = String.Format("select * from (select {0} from m_registerdata a left join m_sum_subfund b on a.tran_id=b.tran_id where filename_send = '{1}' union all select {0} from m_registerdata a left join m_sum_subfund b on a.tran_id = b.tran_id where a.eclaim_no in (select parent_eclaim_no from m_registerdata where filename_send = '{1}')) order by ipacc ", subfundfield, SqlValue(filename_send))
+        Lc_SQL = String.Format("select * from (select {0} from m_registerdata a left join m_sum_subfund b on a.tran_id=b.tran_id where filename_send = '{1}' union all select {0} from m_registerdata a left join m_sum_subfund b on a.tran_id = b.tran_id where a.eclaim_no in (select parent_eclaim_no from m_registerdata where filename_send = '{1}')) as t order by ipacc ", subfundfield, SqlValue(filename_send))
         Return GetDataAdp(Lc_SQL, "subfund").Tables(0)
     End Function
     Public Function listInvoice() As DataTable

@@ -195,9 +195,9 @@ Partial Public Class ClsBusiness
                 If strRW = "More" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) > " & strRW_Num)
                 If strRW = "Equal" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) = " & strRW_Num)
             ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
-                If strRW = "Less" Then _sqlBuilder.Append(" AND If(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) < " & strRW_Num)
-                If strRW = "More" Then _sqlBuilder.Append(" AND If(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) > " & strRW_Num)
-                If strRW = "Equal" Then _sqlBuilder.Append(" AND If(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) = " & strRW_Num)
+                If strRW = "Less" Then _sqlBuilder.Append(" AND If(IsNull(r.RW_LORNETRO), 0, r.RW_LORNETRO + 0) < " & strRW_Num)
+                If strRW = "More" Then _sqlBuilder.Append(" AND If(IsNull(r.RW_LORNETRO), 0, r.RW_LORNETRO + 0) > " & strRW_Num)
+                If strRW = "Equal" Then _sqlBuilder.Append(" AND If(IsNull(r.RW_LORNETRO), 0, r.RW_LORNETRO + 0) = " & strRW_Num)
             End If
             If strStatus <> "" Then _sqlBuilder.Append(" AND STATUS = '" & EscapeSqlText(strStatus) & "'")
             ' "1" keeps UCS only, "2" keeps everything else, and any other value adds no

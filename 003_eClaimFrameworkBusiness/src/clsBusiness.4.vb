@@ -8,20 +8,6 @@ Imports _eClaim.Framework.Common
 Imports _eClaim.Framework.DataAccess
 Partial Public Class ClsBusiness
 
-    ''' <summary>
-    ''' Doubles single quotes for every database. Backslashes are doubled only for type 4, whose
-    ''' string literals treat a backslash as an escape. Returns Nothing for Nothing, which the
-    ''' concatenation in the callers turns into ''.
-    ''' </summary>
-    Private Function SqlValue(ByVal value As String) As String
-        If value Is Nothing Then Return Nothing
-        Dim escaped As String = value.Replace("'", "''")
-        If Val(CStr(clsDataAccess.Lc_DataAcc.TypeDBValue)) = 4 Then
-            escaped = escaped.Replace("\", "\\")
-        End If
-        Return escaped
-    End Function
-
     Public Function GetLab(ByVal strClaimNo As String) As System.Data.DataTable
         Dim Ds As System.Data.DataSet = Nothing
         _sqlBuilder = New StringBuilder
