@@ -1,4 +1,4 @@
-Partial Public Class ClaimFormDataSet
+Partial Public Class M12DS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class M_12_REGISTERDATADataTable

@@ -9,7 +9,7 @@ Partial Public Class EclaimDS
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function AddM_DRUGRow( _
+        Public Overloads Function AddM_DRUGRow( _
                     ByVal ECLAIM_NO As String,  _
                     ByVal HCODE As String,  _
                     ByVal DIDSTD As String,  _
@@ -54,7 +54,7 @@ Partial Public Class EclaimDS
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function AddM_DRUGRow( _
+        Public Overloads Function AddM_DRUGRow( _
                     ByVal ECLAIM_NO As String,  _
                     ByVal HCODE As String,  _
                     ByVal DIDSTD As String,  _

@@ -412,7 +412,7 @@ Partial Public Class clsBusinessEntity
 #End Region
 
 #Region "AVRU"
-    Public Function Insert_M12Register(ByVal dr As ClaimFormDataSet.M_12_REGISTERDATARow)
+    Public Function Insert_M12Register(ByVal dr As M12DS.M_12_REGISTERDATARow)
         Dim cmd As System.Data.Common.DbCommand = clsDataAccess.Lc_DataAcc.getCommand
         cmd.CommandText = "Insert into m_12_registerdata (HN,AN,SEQ,DATEADM,TIMEADM,DATEDSC,TIMEDSC,PERSON_TYPE,PID,TITLE,FNAME,LNAME,NAMEPAT,DOB,SEX,WEIGHT,MARRY_STATUS,NATIONS,OCCUPA,HMAIN,REFER_STATUS,HMAIN_REFER_IN,HMAIN_REFER_OUT,DISCHS,DISCHT,STATUS,INSCL,UUC,IDTYPE,GOVCODE,GOVNAME,DOCNO,OWNRIGHTPID,OWNNAME,PERMITNO,SUBINSCL,RELATE_INSCL,IMPORTKEY) values(@HN,@AN,@SEQ,@DATEADM,@TIMEADM,@DATEDSC,@TIMEDSC,@PERSON_TYPE,@PID,@TITLE,@FNAME,@LNAME,@NAMEPAT,@DOB,@SEX,@WEIGHT,@MARRY_STATUS,@NATIONS,@OCCUPA,@HMAIN,@REFER_STATUS,@HMAIN_REFER_IN,@HMAIN_REFER_OUT,@DISCHS,@DISCHT,@STATUS,@INSCL,@UUC,@IDTYPE,@GOVCODE,@GOVNAME,@DOCNO,@OWNRIGHTPID,@OWNNAME,@PERMITNO,@SUBINSCL,@RELATE_INSCL,@IMPORTKEY)"
         cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@HN", dr.HN))
@@ -471,7 +471,7 @@ Partial Public Class clsBusinessEntity
     ''' Adds one diagnosis row linked to a registration through ID. There is no Try, so exceptions
     ''' propagate.
     ''' </summary>
-    Public Function Insert_M12Diag(ByVal dr As ClaimFormDataSet.M_12_DIAGNOSISRow)
+    Public Function Insert_M12Diag(ByVal dr As M12DS.M_12_DIAGNOSISRow)
         Dim cmd As System.Data.Common.DbCommand = clsDataAccess.Lc_DataAcc.getCommand
         cmd.CommandText = "insert into m_12_diagnosis (ID,SUBCLASS,DIAG,DRDX,SEQ) VALUES (@ID,@SUBCLASS,@DIAG,@DRDX,@SEQ)"
         cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@ID", dr.ID))
@@ -485,7 +485,7 @@ Partial Public Class clsBusinessEntity
     ''' Adds one procedure row linked through ID. Parameter names must match the placeholders in the
     ''' statement.
     ''' </summary>
-    Public Function Insert_M12Proc(ByVal dr As ClaimFormDataSet.M_12_PROCEDURESRow)
+    Public Function Insert_M12Proc(ByVal dr As M12DS.M_12_PROCEDURESRow)
         Dim cmd As System.Data.Common.DbCommand = clsDataAccess.Lc_DataAcc.getCommand
         cmd.CommandText = "insert into m_12_procedures (ID,SUBCLASS,PROCC,DRPROC,DATEIN,TIMEIN,SEQ) VALUES (@ID,@SUBCLASS,@PROCC,@DRPROC,@DATEIN,@TIMEIN,@SEQ)"
         cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@ID", dr.ID))
@@ -500,7 +500,7 @@ Partial Public Class clsBusinessEntity
     ''' <summary>
     ''' Adds one charge item with its amount for the registration ID.
     ''' </summary>
-    Public Function Insert_M12Sev(ByVal dr As ClaimFormDataSet.M_12_SERVICEITEMRow)
+    Public Function Insert_M12Sev(ByVal dr As M12DS.M_12_SERVICEITEMRow)
         Dim cmd As System.Data.Common.DbCommand = clsDataAccess.Lc_DataAcc.getCommand
         cmd.CommandText = "insert into m_12_serviceitem (ID,CHRGITEM,AMOUNT) VALUES (@ID,@CHRGITEM,@AMOUNT)"
         cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@ID", dr.ID))
@@ -512,7 +512,7 @@ Partial Public Class clsBusinessEntity
     ''' Only dr.ID is used. Every service item for that ID is removed, whatever charge item the row
     ''' holds.
     ''' </summary>
-    Public Function Delete_M12Sev(ByVal dr As ClaimFormDataSet.M_12_SERVICEITEMRow)
+    Public Function Delete_M12Sev(ByVal dr As M12DS.M_12_SERVICEITEMRow)
         Dim cmd As System.Data.Common.DbCommand = clsDataAccess.Lc_DataAcc.getCommand
         cmd.CommandText = "delete from m_12_serviceitem where ID=@ID"
         cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@ID", dr.ID))
@@ -522,7 +522,7 @@ Partial Public Class clsBusinessEntity
     ''' Only dr.ID is used. Of that ID's service items, only those with charge items 'TT' and 'PD'
     ''' are removed.
     ''' </summary>
-    Public Function Delete_M12CHT(ByVal dr As ClaimFormDataSet.M_12_SERVICEITEMRow)
+    Public Function Delete_M12CHT(ByVal dr As M12DS.M_12_SERVICEITEMRow)
         Dim cmd As System.Data.Common.DbCommand = clsDataAccess.Lc_DataAcc.getCommand
         cmd.CommandText = "delete from m_12_serviceitem where ID=@ID and chrgitem in ('TT','PD')"
         cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@ID", dr.ID))

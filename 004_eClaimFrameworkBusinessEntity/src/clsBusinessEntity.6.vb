@@ -22,7 +22,7 @@ Partial Public Class clsBusinessEntity
     End Function
 
     '------------ Insert M_12_AER ------------
-    Public Function Insert_M12Aer(ByVal dr As ClaimFormDataSet.M_12_AERRow)
+    Public Function Insert_M12Aer(ByVal dr As M12DS.M_12_AERRow)
         'ใช้ DbCommand แบบ Parameter
         Dim dbcmd As System.Data.Common.DbCommand = Lc_DataAcc.getCommand()
 
@@ -47,7 +47,7 @@ Partial Public Class clsBusinessEntity
 
 
     '--- M_ 12 ADP ----
-    Public Function Insert_M12Adp(ByVal dr As ClaimFormDataSet.M_12_ADPRow) As Boolean
+    Public Function Insert_M12Adp(ByVal dr As M12DS.M_12_ADPRow) As Boolean
         Dim dbcmd As System.Data.Common.DbCommand = Lc_DataAcc.getCommand()
         dbcmd.CommandText = "insert into m_12_adp (ID,CODE,TMLTCODE,TYPE,QTY,RATE,CAGCODE,DOSE,CA_TYPE,SERIALNO,TOTCOPAY,USE_STATUS,TOTPAY,QTYDAY) VALUES (@ID,@CODE,@TMLTCODE,@TYPE,@QTY,@RATE,@CAGCODE,@DOSE,@CA_TYPE,@SERIALNO,@TOTCOPAY,@USE_STATUS,@TOTPAY,@QTYDAY)"
         dbcmd.Parameters.Add(Lc_DataAcc.createParameter("@ID", dr.ID))
@@ -76,7 +76,7 @@ Partial Public Class clsBusinessEntity
     ''' Returns Boolean: ExecuteNonQuery's row count converts to True when nonzero and to False
     ''' when zero. With no Try, exceptions reach the caller.
     ''' </summary>
-    Public Function Insert_M12LVD(ByVal dr As ClaimFormDataSet.m_12_lvdRow) As Boolean
+    Public Function Insert_M12LVD(ByVal dr As M12DS.m_12_lvdRow) As Boolean
         Dim dbcmd As System.Data.Common.DbCommand = Lc_DataAcc.getCommand()
         dbcmd.CommandText = "insert into m_12_lvd (ID,SEQLVD,DATEOUT,TIMEOUT,DATEIN,TIMEIN,QTYDAY) values (@ID,@SEQLVD,@DATEOUT,@TIMEOUT,@DATEIN,@TIMEIN,@QTYDAY)"
         dbcmd.Parameters.Add(Lc_DataAcc.createParameter("@ID", dr.ID))
@@ -92,7 +92,7 @@ Partial Public Class clsBusinessEntity
 
     '------------ INSERT M_12_DRUG------------
 
-    Public Function Insert_M12Drug(ByVal dr As ClaimFormDataSet.M_12_DRUGRow) As Boolean
+    Public Function Insert_M12Drug(ByVal dr As M12DS.M_12_DRUGRow) As Boolean
         Dim dbcmd As System.Data.Common.DbCommand = Lc_DataAcc.getCommand()
         dbcmd.CommandText = "insert into m_12_drug (ID,DID,DIDNAME,AMOUNT,DRUGPRIC,DRUGCOST,DIDSTD,UNIT,UNIT_PACK,DRUGREMARK,PA_NO,TOTCOPAY,USE_STATUS,TOTPAY,SIGCODE,SIGTEXT) values (@ID,@DID,@DIDNAME,@AMOUNT,@DRUGPRIC,@DRUGCOST,@DIDSTD,@UNIT,@UNIT_PACK,@DRUGREMARK,@PA_NO,@TOTCOPAY,@USE_STATUS,@TOTPAY,@SIGCODE,@SIGTEXT)"
         dbcmd.Parameters.Add(Lc_DataAcc.createParameter("@ID", dr.ID))
