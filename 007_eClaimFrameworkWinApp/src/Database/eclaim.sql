@@ -22,6 +22,33 @@ CREATE TABLE IF NOT EXISTS `l_cabreast` (
   `type` VARCHAR(100)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
+CREATE TABLE IF NOT EXISTS `l_caformula` (
+  `caf_claimcode` VARCHAR(20),
+  `cafname` VARCHAR(100),
+  `capcode` VARCHAR(15),
+  `cagcode` VARCHAR(10),
+  `ca_type` VARCHAR(1),
+  `caf_rate` DECIMAL(18,4),
+  `caf_unit` VARCHAR(20),
+  `dose` VARCHAR(50),
+  `strength` VARCHAR(50),
+  `strength_unit` VARCHAR(50),
+  `input_type` VARCHAR(1),
+  `startdate` DATETIME,
+  `expdate` DATETIME
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_cagroup` (
+  `cagcode` VARCHAR(10),
+  `cagname` VARCHAR(100)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_caprotocol` (
+  `capcode` VARCHAR(15),
+  `capname` VARCHAR(255),
+  `cagcode` VARCHAR(10)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
 CREATE TABLE IF NOT EXISTS `l_company_instlot` (
   `lot_no` VARCHAR(100),
   `company_id` VARCHAR(100),
@@ -56,6 +83,20 @@ CREATE TABLE IF NOT EXISTS `l_confighcode` (
 CREATE TABLE IF NOT EXISTS `l_databaseversion` (
   `version` VARCHAR(100) NOT NULL,
   PRIMARY KEY (`version`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_demand` (
+  `seq` INT,
+  `name` VARCHAR(255),
+  `maininscl` VARCHAR(10),
+  `demand_claim` VARCHAR(10),
+  `svctype` VARCHAR(1),
+  `page6` VARCHAR(1),
+  `page7` VARCHAR(1),
+  `page8` VARCHAR(1),
+  `oprefer_mode` VARCHAR(10),
+  `startdate` DATETIME,
+  `expdate` DATETIME
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_department` (
@@ -200,6 +241,12 @@ CREATE TABLE IF NOT EXISTS `l_icd10_chk` (
   `validate_grp` VARCHAR(100)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
+CREATE TABLE IF NOT EXISTS `l_icdcm` (
+  `code` VARCHAR(20),
+  `desc_r` VARCHAR(255),
+  `valid` VARCHAR(1)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
 CREATE TABLE IF NOT EXISTS `l_inst_surgery_type` (
   `type` VARCHAR(100),
   `side` VARCHAR(100),
@@ -233,6 +280,10 @@ CREATE TABLE IF NOT EXISTS `l_intensive_care_units` (
   `gyear` VARCHAR(100)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
+CREATE TABLE IF NOT EXISTS `l_labcat` (
+  `maininscl` VARCHAR(10)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
 CREATE TABLE IF NOT EXISTS `l_laboratory` (
   `lab_id` VARCHAR(100),
   `lab_name` VARCHAR(255),
@@ -247,6 +298,17 @@ CREATE TABLE IF NOT EXISTS `l_lookupversion` (
 CREATE TABLE IF NOT EXISTS `l_marital_status` (
   `mar_code` VARCHAR(100),
   `mar_name` VARCHAR(255)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_medical_supplies` (
+  `code` VARCHAR(30),
+  `name` VARCHAR(255),
+  `unit` VARCHAR(50),
+  `cost` DECIMAL(18,4),
+  `editable` VARCHAR(1),
+  `maininscl` VARCHAR(10),
+  `startdate` DATETIME,
+  `expdate` DATETIME
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_nation` (
@@ -426,6 +488,11 @@ CREATE TABLE IF NOT EXISTS `l_specialdiag` (
   `chk_cancer` VARCHAR(100),
   `flag1` VARCHAR(100),
   `startdate` DATETIME
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_titles` (
+  `titlecode` VARCHAR(10),
+  `titlename` VARCHAR(100)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_unaccpid` (
