@@ -1,0 +1,89 @@
+Imports Xunit
+Imports _eClaim.Framework.DataAccess
+Imports _eClaim.Framework.Business
+
+' The screens of 007 and the checks of 008 query through ClsBusiness.Lc_Business on MariaDB.
+Public Class ClsBusinessTests
+    Implements IDisposable
+
+    Private ReadOnly biz As ClsBusiness = ClsBusiness.Lc_Business
+
+    Public Sub New()
+        clsDataAccess.Lc_DataAcc.TypeDB = "4"
+        clsDataAccess.G_DBIPServer = "127.0.0.1"
+        clsDataAccess.G_DBPortServer = "3306"
+        clsDataAccess.G_DBUserName = "eclaim"
+        clsDataAccess.G_DBPassword = "eclaim"
+        Cleanup()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Cleanup()
+        clsDataAccess.Lc_DataAcc.CloseConnection()
+    End Sub
+
+    Private Sub Exec(ByVal sql As String)
+        Dim cmd = clsDataAccess.Lc_DataAcc.getCommand()
+        cmd.CommandText = sql
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    Private Sub Cleanup()
+        Exec("delete from l_c40drg where drg like 'T03%'")
+        Exec("delete from l_specialdiag where code like 'T03%'")
+        Exec("delete from m_registerdata where eclaim_no like 'T03%'")
+        Exec("delete from l_drug where didstd like 'T03%'")
+        Exec("delete from l_drug_lornetro where didstd like 'T03%'")
+    End Sub
+
+    ' A lookup: the DRG name of a code, "" for an unknown code.
+    <Fact>
+    Public Sub FnDRGNameGivesTheNameOfAKnownDrgOnly()
+        Exec("insert into l_c40drg (drg, drgname) values ('T0301', 'Test DRG')")
+        Assert.Equal("Test DRG", biz.FnDRGName("T0301"))
+        Assert.Equal("", biz.FnDRGName("T0399"))
+    End Sub
+
+    ' 008 runs its checks with ExecuteQuery from a BackgroundWorker, never opening the connection.
+    <Fact>
+    Public Sub ExecuteQueryOpensTheConnectionItself()
+        Exec("insert into l_specialdiag (code, cost) values ('T0301', 15000)")
+        clsDataAccess.Lc_DataAcc.CloseConnection()
+        Dim dt As DataTable = biz.ExecuteQuery("select * from l_specialdiag where code in ('T0301','T0302')")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(15000.0, CDbl(dt.Rows(0)("cost")))
+    End Sub
+
+    ' frmImportREP: rows read with SelectAll, changed, written back with AdapterUpdate.
+    <Fact>
+    Public Sub SelectAllThenAdapterUpdateSavesTheChangedRow()
+        Exec("insert into m_registerdata (eclaim_no, hn, status) values ('T0300000001', 'HN1', '3')")
+        Dim dt As DataTable = biz.SelectAll("m_registerdata where eclaim_no like 'T03%'").Tables(0)
+        Assert.Equal("m_registerdata", dt.TableName)
+        dt.Rows(0)("STATUS") = "4"
+        Assert.Equal(1, biz.AdapterUpdate(dt))
+        Assert.Equal("4", biz.ExecuteValue("select status from m_registerdata where eclaim_no = 'T0300000001'").ToString)
+    End Sub
+
+    ' frmTextAppeal: a claim read by FnTableRegisterData is saved again under a new number.
+    <Fact>
+    Public Sub AdapterUpdateInsertsACopyOfARowReadByALookup()
+        Exec("insert into m_registerdata (eclaim_no, hn, status) values ('T0300000001', 'HN1', '4')")
+        Dim dt As DataTable = biz.FnTableRegisterData("T0300000001", "").Tables(0)
+        dt.Rows(0).SetAdded()
+        dt.Rows(0)("ECLAIM_NO") = "T0300000002"
+        Assert.Equal(1, biz.AdapterUpdate(dt))
+        Assert.Equal("HN1", biz.ExecuteValue("select hn from m_registerdata where eclaim_no = 'T0300000002'").ToString)
+    End Sub
+
+    ' The MySQL branch of the drug search: "limit 50" before UNION needs its SELECT in parentheses.
+    <Fact>
+    Public Sub FnTableDrugFindsDrugsOfBothListsByName()
+        Exec("insert into l_drug (didstd, tradename, genericname) values ('T0301', 'TESTDRUGA', 'X')")
+        Exec("insert into l_drug_lornetro (didstd, tradename, genericname) values ('T0302', 'TESTDRUGB', 'X')")
+        Dim ds As DataSet = biz.FnTableDrug("testdrug", "")
+        Assert.NotNull(ds)
+        Assert.Equal({"T0301", "T0302"}, ds.Tables("Table1").Rows.Cast(Of DataRow).Select(Function(r) r("didstd").ToString).OrderBy(Function(s) s).ToArray)
+    End Sub
+
+End Class
