@@ -379,4 +379,127 @@ Partial Public Class ClsBusiness
 
 #End Region
 
+#Region "Users"
+
+    ''' <summary>
+    ''' Logs a user in: "auth@isnormal@aid@username@ontimes" for a user whose name and password
+    ''' match and who is not disabled (isnormal 1 = user, 2 = administrator, 0 = disabled),
+    ''' "NULL" when none matches, "error" when the query fails.
+    ''' </summary>
+    Public Function LoginAdmin(ByVal username As String, ByVal password As String) As String
+        Try
+            Dim dr As DataRow = FindUser(username, password)
+            If dr Is Nothing OrElse dr("isnormal").ToString = "0" Then Return "NULL"
+            Return String.Join("@", {dr("auth").ToString, dr("isnormal").ToString, dr("aid").ToString, dr("username").ToString, dr("ontimes").ToString})
+        Catch ex As Exception
+            Return "error"
+        End Try
+    End Function
+
+    Private Function FindUser(ByVal username As String, ByVal password As String) As DataRow
+        Dim cmd As DbCommand = Lc_DataAcc.getCommand()
+        cmd.CommandText = MapDBpath("select * from l_username where username = @username and passwords = @passwords")
+        cmd.Parameters.Add(Lc_DataAcc.createParameter("@username", If(username, "")))
+        cmd.Parameters.Add(Lc_DataAcc.createParameter("@passwords", If(password, "")))
+        Dim dt As DataTable = GetDataAdp(cmd)
+        If dt.Rows.Count = 0 Then Return Nothing
+        Return dt.Rows(0)
+    End Function
+
+    ''' <summary>
+    ''' True while no user exists yet, so the first one must be made.
+    ''' </summary>
+    Public Function EmptyUser() As Boolean
+        Return CastInt(ExecuteValue("select count(*) from l_username")) = 0
+    End Function
+
+    ''' <summary>
+    ''' "True|aid" when name and password match a user, otherwise "False|".
+    ''' </summary>
+    Public Function ChkAdmin(ByVal username As String, ByVal password As String) As String
+        Dim dr As DataRow = FindUser(username, password)
+        If dr Is Nothing Then Return "False|"
+        Return "True|" & dr("aid").ToString
+    End Function
+
+    ''' <summary>
+    ''' True when name and password match an administrator (isnormal 2).
+    ''' </summary>
+    Public Function SetAdmin(ByVal username As String, ByVal password As String) As Boolean
+        Dim dr As DataRow = FindUser(username, password)
+        Return dr IsNot Nothing AndAlso dr("isnormal").ToString = "2"
+    End Function
+
+    Public Function ChkUserNameDup(ByVal username As String) As Boolean
+        Dim cmd As DbCommand = Lc_DataAcc.getCommand()
+        cmd.CommandText = MapDBpath("select count(*) from l_username where username = @username")
+        cmd.Parameters.Add(Lc_DataAcc.createParameter("@username", If(username, "")))
+        Return CastInt(cmd.ExecuteScalar()) > 0
+    End Function
+
+    ''' <summary>
+    ''' The id for a new user: "A" and the highest number in use plus one, 9 digits
+    ''' ("A000000001" is the first user's).
+    ''' </summary>
+    Public Function ChkMaxUserName() As String
+        Dim maxId As String = ExecuteValue("select max(aid) from l_username").ToString
+        Return "A" & (CLng(Val(maxId.TrimStart("A"c))) + 1).ToString("000000000")
+    End Function
+
+    ''' <summary>
+    ''' Every user: username, passwords, auth, in table "Table1".
+    ''' </summary>
+    Public Function ReadData_LUsername() As DataSet
+        Return GetDataAdp("select username, passwords, auth, isnormal, aid from l_username order by aid", "Table1")
+    End Function
+
+#End Region
+
+#Region "Lookups of the registration screens"
+
+    ''' <summary>
+    ''' The highest version in l_lookupversion, "" when there is none.
+    ''' </summary>
+    Public Function ChkLookupVersion() As String
+        Return ExecuteValue("select max(version) from l_lookupversion").ToString
+    End Function
+
+    ''' <summary>
+    ''' Sub-schemes of a main scheme: INSCL, INSCL_SHORT_NAME.
+    ''' </summary>
+    Public Function LkTableInscl(ByVal maininscl As String) As DataTable
+        Dim cmd As DbCommand = Lc_DataAcc.getCommand()
+        cmd.CommandText = MapDBpath("select inscl, inscl_short_name from l_inscl where maininscl = @maininscl order by inscl")
+        cmd.Parameters.Add(Lc_DataAcc.createParameter("@maininscl", If(maininscl, "")))
+        Return GetDataAdp(cmd)
+    End Function
+
+    ''' <summary>
+    ''' Project codes valid on gdate (yyyyMMdd, Buddhist era; "" for all): code, name, maininscl,
+    ''' in table "Table1".
+    ''' </summary>
+    Public Function LkTableProjCode(ByVal gdate As String) As DataSet
+        Dim cmd As DbCommand = Lc_DataAcc.getCommand()
+        cmd.CommandText = "select * from l_projectcode"
+        If gdate <> "" Then
+            cmd.CommandText &= " where (startdate is null or @gdate between startdate and expdate)"
+            cmd.Parameters.Add(Lc_DataAcc.createDateParameter("@gdate", eclaimDateToDate(gdate)))
+        End If
+        cmd.CommandText = MapDBpath(cmd.CommandText & " order by code")
+        Dim dt As DataTable = GetDataAdp(cmd)
+        dt.TableName = "Table1"
+        Dim ds As New DataSet
+        ds.Tables.Add(dt)
+        Return ds
+    End Function
+
+    ''' <summary>
+    ''' Relations to the right holder: RELATION_FLAG, DESCRIPTION.
+    ''' </summary>
+    Public Function LkTableRelation() As DataTable
+        Return GetDataAdp("select relation_flag, description from l_relation order by relation_flag")
+    End Function
+
+#End Region
+
 End Class

@@ -247,6 +247,12 @@ CREATE TABLE IF NOT EXISTS `l_icdcm` (
   `valid` VARCHAR(1)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
+CREATE TABLE IF NOT EXISTS `l_inscl` (
+  `inscl` VARCHAR(3),
+  `inscl_short_name` VARCHAR(100),
+  `maininscl` VARCHAR(10)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
 CREATE TABLE IF NOT EXISTS `l_inst_surgery_type` (
   `type` VARCHAR(100),
   `side` VARCHAR(100),
@@ -336,13 +342,22 @@ CREATE TABLE IF NOT EXISTS `l_ppcom` (
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_projectcode` (
-  `code` VARCHAR(100)
+  `code` VARCHAR(100),
+  `name` VARCHAR(255),
+  `maininscl` VARCHAR(100),
+  `startdate` DATETIME,
+  `expdate` DATETIME
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_province` (
   `province_name` VARCHAR(255),
   `lornetro_zonename` VARCHAR(255),
   `province_id` VARCHAR(100)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_relation` (
+  `relation_flag` VARCHAR(1),
+  `description` VARCHAR(255)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_serviceother` (
@@ -502,11 +517,10 @@ CREATE TABLE IF NOT EXISTS `l_unaccpid` (
 CREATE TABLE IF NOT EXISTS `l_username` (
   `ontimes` VARCHAR(100),
   `username` VARCHAR(255),
-  `aid` INT NOT NULL AUTO_INCREMENT,
+  `aid` VARCHAR(100),
   `auth` VARCHAR(100),
   `passwords` VARCHAR(100),
-  `isnormal` VARCHAR(100),
-  PRIMARY KEY (`aid`)
+  `isnormal` VARCHAR(100)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_validatedata` (
@@ -661,7 +675,9 @@ CREATE TABLE IF NOT EXISTS `m_12_serviceitem` (
 
 CREATE TABLE IF NOT EXISTS `m_18_diag` (
   `seq` VARCHAR(100),
-  `dateadm` VARCHAR(100)
+  `dateadm` VARCHAR(100),
+  `18fpid` VARCHAR(100),
+  `diag` VARCHAR(100)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `m_18_person` (
@@ -672,7 +688,9 @@ CREATE TABLE IF NOT EXISTS `m_18_person` (
 
 CREATE TABLE IF NOT EXISTS `m_18_proc` (
   `seq` VARCHAR(100),
-  `dateadm` VARCHAR(100)
+  `dateadm` VARCHAR(100),
+  `18fpid` VARCHAR(100),
+  `proc1` VARCHAR(100)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `m_18_service` (
