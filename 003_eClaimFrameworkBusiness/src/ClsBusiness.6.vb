@@ -502,4 +502,43 @@ Partial Public Class ClsBusiness
 
 #End Region
 
+#Region "Validate"
+
+    ''' <summary>
+    ''' Checks a saved claim (a row of m_registerdata) against the diagnosis and procedure rules
+    ''' of its project code: the rule kinds con_chk_icd10 / con_chk_icd09 of l_projectcode and the
+    ''' code lists of l_icd10_chk / l_icd09_chk of type 'l_projectcode'. Returns the CODE_ID (of
+    ''' l_validatedata) of each failed check, "PJ10" for the diagnoses and "PJ09" for the
+    ''' procedures; an empty array when the claim passes.
+    ''' </summary>
+    Public Function newValidate(ByVal dr As DataRow) As String()
+        Dim errors As New List(Of String)
+        Dim eclaimNo As String = dr("eclaim_no").ToString
+        Dim projcode As String = dr("projcode").ToString.Trim
+        If projcode = "" Then Return errors.ToArray
+
+        ' The principal diagnosis comes first: some rules look at it alone.
+        Dim icd10 As New List(Of String)
+        If dr("pdx").ToString.Trim <> "" Then icd10.Add(dr("pdx").ToString.Trim)
+        Dim diag As DataTable = GetDiagnosis(eclaimNo)
+        If diag IsNot Nothing Then
+            For Each r As DataRow In diag.Rows
+                If Not icd10.Contains(r("sdx1").ToString.Trim) Then icd10.Add(r("sdx1").ToString.Trim)
+            Next
+        End If
+        Dim icd09 As New List(Of String)
+        Dim proc As DataTable = GetProcedures(eclaimNo)
+        If proc IsNot Nothing Then
+            For Each r As DataRow In proc.Rows
+                icd09.Add(r("proc1").ToString.Trim)
+            Next
+        End If
+
+        If icd10.Count > 0 AndAlso ValidateIcd10(projcode, "l_projectcode", icd10.ToArray, icd09.ToArray) = ValidateResult.NotPass Then errors.Add("PJ10")
+        If ValidateIcd09(projcode, "l_projectcode", icd09.ToArray) = ValidateResult.NotPass Then errors.Add("PJ09")
+        Return errors.ToArray
+    End Function
+
+#End Region
+
 End Class

@@ -34,6 +34,10 @@ Public Class ClsBusinessTests
         Exec("delete from m_registerdata where eclaim_no like 'T03%'")
         Exec("delete from l_drug where didstd like 'T03%'")
         Exec("delete from l_drug_lornetro where didstd like 'T03%'")
+        Exec("delete from l_username where username like 'T03%'")
+        Exec("delete from m_serviceitem where eclaim_no like 'T03%'")
+        Exec("delete from m_diagnosis where eclaim_no like 'T03%'")
+        Exec("delete from m_procedures where eclaim_no like 'T03%'")
     End Sub
 
     ' A lookup: the DRG name of a code, "" for an unknown code.
@@ -84,6 +88,29 @@ Public Class ClsBusinessTests
         Dim ds As DataSet = biz.FnTableDrug("testdrug", "")
         Assert.NotNull(ds)
         Assert.Equal({"T0301", "T0302"}, ds.Tables("Table1").Rows.Cast(Of DataRow).Select(Function(r) r("didstd").ToString).OrderBy(Function(s) s).ToArray)
+    End Sub
+
+    ' frmLogin: a user made by frmFirstLogin logs in; a user set to status 0 is refused.
+    <Fact>
+    Public Sub LoginAdminGivesTheUsersRightsUnlessTheUserIsDisabled()
+        Exec("insert into l_username (aid, username, passwords, auth, isnormal) values ('T03000001', 'T03admin', 'pw', 'T|T|T|T|T|T', '2')")
+        Assert.Equal(New String() {"T|T|T|T|T|T", "2", "T03000001", "T03admin", ""}, biz.LoginAdmin("T03admin", "pw").Split("@"c))
+        Assert.Equal("NULL", biz.LoginAdmin("T03admin", "wrong"))
+        Exec("update l_username set isnormal = '0' where username = 'T03admin'")
+        Assert.Equal("NULL", biz.LoginAdmin("T03admin", "pw"))
+    End Sub
+
+    ' frmImportREP shows an ORF file's claims with all their diagnosis and procedure codes.
+    <Fact>
+    Public Sub SelectRepOfAnOrfFileListsEveryDiagnosisAndProcedure()
+        Exec("insert into m_registerdata (eclaim_no, hn, pid, person_type, dateadm, timeadm, titles, fname, lname, pdx, filename_send) values ('T0300000001', 'HN1', '1', '1', '25670101', '0800', '01 Mr', 'A', 'B', 'A01', 'T03ORF')")
+        Exec("insert into m_serviceitem (eclaim_no, servicetype) values ('T0300000001', '0')")
+        Exec("insert into m_diagnosis (eclaim_no, sdx1, seq) values ('T0300000001', 'A01', '1'), ('T0300000001', 'B02', '2')")
+        Exec("insert into m_procedures (eclaim_no, proc1, seq) values ('T0300000001', '8801', '1')")
+        Dim dt As DataTable = biz.SelectRep("T03ORF")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("A01,B02", dt.Rows(0)("dx").ToString)
+        Assert.Equal("8801", dt.Rows(0)("proc1").ToString)
     End Sub
 
 End Class

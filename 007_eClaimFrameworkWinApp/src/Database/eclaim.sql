@@ -346,7 +346,9 @@ CREATE TABLE IF NOT EXISTS `l_projectcode` (
   `name` VARCHAR(255),
   `maininscl` VARCHAR(100),
   `startdate` DATETIME,
-  `expdate` DATETIME
+  `expdate` DATETIME,
+  `con_chk_icd10` VARCHAR(100),
+  `con_chk_icd09` VARCHAR(100)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_province` (
