@@ -45,6 +45,7 @@ namespace _eClaim.Framework.WinApp.Test
 			// 
 			// dgvMain
 			// 
+			this.dgvMain.AllowUserToAddRows = false;
 			this.dgvMain.BackgroundColor = System.Drawing.SystemColors.ControlLightLight;
 			this.dgvMain.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize;
 			this.dgvMain.Dock = System.Windows.Forms.DockStyle.Top;
