@@ -1429,3 +1429,8 @@ CREATE TABLE IF NOT EXISTS drg4.drg_c51cclm (
   ccl TEXT NULL,
   PRIMARY KEY (ccrow)
 ) DEFAULT CHARSET=utf8mb4;
+
+-- part-a2
+-- The ICU pop-up's hospitel list (FnTableHotel): the hospitel's code and name per scheme and
+-- intensive care item code (code).
+ALTER TABLE `l_hospitel` ADD COLUMN IF NOT EXISTS `hcode` VARCHAR(100), ADD COLUMN IF NOT EXISTS `hname` VARCHAR(255);
