@@ -213,7 +213,9 @@ CREATE TABLE IF NOT EXISTS `l_hospitel` (
   `maininscl` VARCHAR(100),
   `enabled` VARCHAR(100),
   `code` VARCHAR(100),
-  `name` VARCHAR(255)
+  `name` VARCHAR(255),
+  `hcode` VARCHAR(100),
+  `hname` VARCHAR(255)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_icd09_chk` (
@@ -1432,7 +1434,3 @@ CREATE TABLE IF NOT EXISTS drg4.drg_c51cclm (
   PRIMARY KEY (ccrow)
 ) DEFAULT CHARSET=utf8mb4;
 
--- part-a2
--- The ICU pop-up's hospitel list (FnTableHotel): the hospitel's code and name per scheme and
--- intensive care item code (code).
-ALTER TABLE `l_hospitel` ADD COLUMN IF NOT EXISTS `hcode` VARCHAR(100), ADD COLUMN IF NOT EXISTS `hname` VARCHAR(255);
