@@ -673,29 +673,47 @@ CREATE TABLE IF NOT EXISTS `m_12_serviceitem` (
   PRIMARY KEY (`id`, `chrgitem`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
+-- The 18-file import (frmImport18FileNew) fills these by column position and saves them through a
+-- command builder, so the column order is the order of the fields it reads and the keys are its keys.
 CREATE TABLE IF NOT EXISTS `m_18_diag` (
-  `seq` VARCHAR(100),
-  `dateadm` VARCHAR(100),
-  `18fpid` VARCHAR(100),
-  `diag` VARCHAR(100)
+  `18fpid` VARCHAR(100) NOT NULL,
+  `seq` VARCHAR(100) NOT NULL,
+  `dateadm` VARCHAR(100) NOT NULL,
+  `subclass` VARCHAR(100),
+  `diag` VARCHAR(100) NOT NULL,
+  PRIMARY KEY (`18fpid`, `seq`, `dateadm`, `diag`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `m_18_person` (
-  `18fpid` VARCHAR(100),
+  `18fpid` VARCHAR(100) NOT NULL,
+  `hn` VARCHAR(100),
   `pid` VARCHAR(100),
-  `hn` VARCHAR(100)
+  `fname` VARCHAR(100),
+  `lname` VARCHAR(100),
+  `dob` VARCHAR(100),
+  `sex` VARCHAR(100),
+  `marry_status` VARCHAR(100),
+  `nations` VARCHAR(100),
+  `occupa` VARCHAR(100),
+  PRIMARY KEY (`18fpid`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `m_18_proc` (
-  `seq` VARCHAR(100),
-  `dateadm` VARCHAR(100),
-  `18fpid` VARCHAR(100),
-  `proc1` VARCHAR(100)
+  `18fpid` VARCHAR(100) NOT NULL,
+  `seq` VARCHAR(100) NOT NULL,
+  `dateadm` VARCHAR(100) NOT NULL,
+  `proc1` VARCHAR(100) NOT NULL,
+  PRIMARY KEY (`18fpid`, `seq`, `dateadm`, `proc1`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `m_18_service` (
-  `18fpid` VARCHAR(100),
-  `dateadm` VARCHAR(100)
+  `18fpid` VARCHAR(100) NOT NULL,
+  `seq` VARCHAR(100) NOT NULL,
+  `dateadm` VARCHAR(100) NOT NULL,
+  `refer_status` VARCHAR(100),
+  `hmain_refer_in` VARCHAR(100),
+  `hmain_refer_out` VARCHAR(100),
+  PRIMARY KEY (`18fpid`, `seq`, `dateadm`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `m_diagnosis` (
