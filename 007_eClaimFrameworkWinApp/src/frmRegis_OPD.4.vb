@@ -310,7 +310,7 @@ Partial Public Class frmRegis_OPD
                 End If
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 'Save Table HC
-                DelTables_M_HC(Reg.ECLAIM_NO)
+                Lc_BusinessEntity.DelTables_M_HC(Reg.ECLAIM_NO)
                 ' Eight fixed slots. For slots 4 to 6 the HC name and the text box suffix
                 ' differ: HC04 reads txtCost_HC03, HC05 reads txtCost_HC06 and HC06 reads
                 ' txtCost_HC05.
@@ -376,7 +376,7 @@ Partial Public Class frmRegis_OPD
                     ' InstTables_M_HC returns True on success, so isError holds a success flag
                     ' despite its name; the final message shows success only when the last
                     ' value stored here is True.
-                    isError = InstTables_M_HC(Reg.ECLAIM_NO, Reg.HCODE, Lc_HC_NAME, Lc_F_HC, Lc_Cost_HC)
+                    isError = Lc_BusinessEntity.InstTables_M_HC(Reg.ECLAIM_NO, Reg.HCODE, Lc_HC_NAME, Lc_F_HC, Lc_Cost_HC)
                     If Not isError Then
                         MessageBox.Show("มีข้อผิดพลาดในการบันทึกข้อมูล ค่าใช้จ่ายสูง", "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub
@@ -388,25 +388,25 @@ Partial Public Class frmRegis_OPD
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 'Save Table HC_CABREAST
 
-                DelTables_M_HC_CABREAST(Reg.ECLAIM_NO)
+                Lc_BusinessEntity.DelTables_M_HC_CABREAST(Reg.ECLAIM_NO)
 
                 If Not dtHC_CA Is Nothing Then
                     For Each rs As EclaimDS.M_HC_CABREASTRow In dtHC_CA
-                        InstTables_M_HC_CABREAST(Reg.ECLAIM_NO, Reg.HCODE, rs.CA_BREAST_NAME, rs.UNIT_CABREAST, rs.RATE_CABREAST, rs.COST, rs.CAPCODE, rs.CAGCODE, rs.CAPNAME, rs.CAGNAME, rs.CAFNAME, rs.UNITNAME, rs.PAYRATE, rs.Dose, rs.CA_TYPE, rs.STRENGTH, rs.STRENGTH_UNIT, rs.TOTDOSE, rs.TOTDOSE_UNIT)
+                        Lc_BusinessEntity.InstTables_M_HC_CABREAST(Reg.ECLAIM_NO, Reg.HCODE, rs.CA_BREAST_NAME, rs.UNIT_CABREAST, rs.RATE_CABREAST, rs.COST, rs.CAPCODE, rs.CAGCODE, rs.CAPNAME, rs.CAGNAME, rs.CAFNAME, rs.UNITNAME, rs.PAYRATE, rs.Dose, rs.CA_TYPE, rs.STRENGTH, rs.STRENGTH_UNIT, rs.TOTDOSE, rs.TOTDOSE_UNIT)
                     Next
                 End If
 
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 'Save Table HC_OPHEART
 
-                DelTables_M_HC_OPHEART(Reg.ECLAIM_NO)
+                Lc_BusinessEntity.DelTables_M_HC_OPHEART(Reg.ECLAIM_NO)
 
                 For item As Integer = 0 To lsvOPHeart.Items.Count - 1
                     Dim itemValue As ListViewItem = lsvOPHeart.Items(item)
                     Dim _Lc_Group As String = itemValue.SubItems(0).Text
                     Dim _Lc_Deil As String = itemValue.SubItems(1).Text
 
-                    isError = InstTables_M_HC_OPHEART(Reg.ECLAIM_NO, Reg.HCODE, _Lc_Group, _Lc_Deil)
+                    isError = Lc_BusinessEntity.InstTables_M_HC_OPHEART(Reg.ECLAIM_NO, Reg.HCODE, _Lc_Group, _Lc_Deil)
 
                     If Not isError Then
                         MessageBox.Show("มีข้อผิดพลาดในการบันทึกข้อมูล การตรวจวินิจฉัยราคาแพง และ หัตถการโรคหัวใจ ", "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -417,11 +417,11 @@ Partial Public Class frmRegis_OPD
 
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 'Save Table M_HC_LL
-                DelTables_M_HC_LL(Reg.ECLAIM_NO)
+                Lc_BusinessEntity.DelTables_M_HC_LL(Reg.ECLAIM_NO)
 
                 ' Index 0 means no leukemia type selected, so no row is written.
                 If Me.cboLeukemiaType.SelectedIndex > 0 Then
-                    InstTables_M_HC_LL(Reg.ECLAIM_NO, Reg.HCODE, Me.cboLeukemiaType.SelectedValue, Me.cboLeukemiaProtocol.SelectedValue, "1", Me.txtLLPrice.Text)
+                    Lc_BusinessEntity.InstTables_M_HC_LL(Reg.ECLAIM_NO, Reg.HCODE, Me.cboLeukemiaType.SelectedValue, Me.cboLeukemiaProtocol.SelectedValue, "1", Me.txtLLPrice.Text)
                 End If
 
 
@@ -460,7 +460,7 @@ Partial Public Class frmRegis_OPD
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 'Save Table Ppcom
 
-                DelTables_M_PPCOM(Reg.ECLAIM_NO)
+                Lc_BusinessEntity.DelTables_M_PPCOM(Reg.ECLAIM_NO)
 
                 Try
                     For Each rs As EclaimDS.M_PPCOMRow In dtPPCom
@@ -468,7 +468,7 @@ Partial Public Class frmRegis_OPD
                         ' HCODE before insert.
                         rs.ECLAIM_NO = Reg.ECLAIM_NO
                         rs.HCODE = Reg.HCODE
-                        InsPPCom(rs)
+                        Lc_BusinessEntity.InsPPCom(rs)
                     Next
                 Catch ex As Exception
                     Log(ex)
@@ -556,14 +556,14 @@ Partial Public Class frmRegis_OPD
                 End If
                 '==================== Update Status Claim No =============================
                 If ClsVariableShare.WinApp_ModeSave = "edit_return" Then
-                    Update_Status(ClsVariableShare.WinApp_ParentClaimNo, "5", "")
+                    Lc_BusinessEntity.Update_Status(ClsVariableShare.WinApp_ParentClaimNo, "5", "")
 
 
                     ClsVariableShare.WinApp_ModeSave = ""
                     ClsVariableShare.WinApp_ParentClaimNo = ""
                 End If
                 If Not ClsVariableShare.WinApp_12FID = "" Then
-                    Update_M_12_STATUS(ClsVariableShare.WinApp_12FID)
+                    Lc_BusinessEntity.Update_M_12_STATUS(ClsVariableShare.WinApp_12FID)
                 End If
                 Dim sb As New System.Text.StringBuilder
                 ' The row is read back from M_REGISTERDATA so validation sees what was stored.
@@ -588,20 +588,20 @@ Partial Public Class frmRegis_OPD
                     ' validation status. isError now takes the result of
                     ' Update_ValidateResult, and that result drives the final message.
                     Reg.STATUS = "2"
-                    isError = Update_ValidateResult(Reg.ECLAIM_NO, String.Join(",", validateResult), Reg.getEclaimHashCode(Nothing))
+                    isError = Lc_BusinessEntity.Update_ValidateResult(Reg.ECLAIM_NO, String.Join(",", validateResult), Reg.getEclaimHashCode(Nothing))
                     LoadValidateResult(Reg.ECLAIM_NO, "")
                     ' Yes leaves the claim in "edit" mode and exits without the final message
                     ' or locking the controls. No falls through to the normal result message.
                     If MessageBox.Show("ข้อมูลไม่ผ่านการตรวจสอบขั้นต้น ต้องการแก้ไขข้อมูลหรือไม่" & vbCrLf & sb.ToString, "ผลการตรวจสอบ", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                         ClsVariableShare.WinApp_ModeSave = "edit"
                         If ClsVariableShare.WinApp_DBType = "4" Then
-                            Inst_L_ACCESSING_DATA(ClsVariableShare.WinApp_UserName, Reg.ECLAIM_NO)
+                            Lc_BusinessEntity.Inst_L_ACCESSING_DATA(ClsVariableShare.WinApp_UserName, Reg.ECLAIM_NO)
                         End If
                         Exit Sub
                     End If
                 Else
                     Reg.STATUS = "0"
-                    isError = Update_ValidateResult(Reg.ECLAIM_NO, "", Reg.getEclaimHashCode(Nothing))
+                    isError = Lc_BusinessEntity.Update_ValidateResult(Reg.ECLAIM_NO, "", Reg.getEclaimHashCode(Nothing))
                     cmdDisplayValidationResult.Hide()
                 End If
 
@@ -614,7 +614,7 @@ Partial Public Class frmRegis_OPD
                 Lc_isSave = True
                 ClsVariableShare.WinApp_ParentClaimNo = ""
                 If ClsVariableShare.WinApp_DBType = "4" Then
-                    Del_L_ACCESSING_DATA(ClsVariableShare.WinApp_UserName)
+                    Lc_BusinessEntity.Del_L_ACCESSING_DATA(ClsVariableShare.WinApp_UserName)
                 End If
             Else
                 MessageBox.Show("มีข้อผิดพลาดในการบันทึกข้อมูล", "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Error)
