@@ -1429,3 +1429,60 @@ CREATE TABLE IF NOT EXISTS drg4.drg_c51cclm (
   ccl TEXT NULL,
   PRIMARY KEY (ccrow)
 ) DEFAULT CHARSET=utf8mb4;
+
+-- part-a1
+-- The registration screens' lookups and the search screens (ClsBusiness.7).
+CREATE TABLE IF NOT EXISTS `l_appeal_reason` (
+  `reason_id` VARCHAR(10),
+  `reason_name` VARCHAR(255),
+  `maininscl` VARCHAR(10)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_occupation` (
+  `occ_code` VARCHAR(4),
+  `occ_name` VARCHAR(255)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+-- Leukemia/lymphoma types and their protocols; ptype I (in-patient), O (out-patient), B (both).
+CREATE TABLE IF NOT EXISTS `l_ll_type` (
+  `ll_type` VARCHAR(1),
+  `ll_name` VARCHAR(255),
+  `ptype` VARCHAR(1)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_ll_protocol` (
+  `ll_type` VARCHAR(1),
+  `protocolcode` VARCHAR(15),
+  `ptype` VARCHAR(1)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+-- The in-patient screen's service types; seq is the box's index.
+CREATE TABLE IF NOT EXISTS `l_demand_ipd` (
+  `seq` INT,
+  `name` VARCHAR(255),
+  `maininscl` VARCHAR(10),
+  `svctype` VARCHAR(1),
+  `startdate` DATETIME,
+  `expdate` DATETIME
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_caradio` (
+  `car_claimcode` VARCHAR(20),
+  `car_name` VARCHAR(255),
+  `car_unit` VARCHAR(20),
+  `car_rate` DECIMAL(18,4),
+  `cagcode` VARCHAR(10),
+  `ca_type` VARCHAR(1),
+  `startdate` DATETIME,
+  `expdate` DATETIME
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+-- Project codes paid as OP refer (con_chk_oprefer Y: HC too, N: not HC) or paying special
+-- diagnoses in full (con_chk_speclaidiag Y).
+ALTER TABLE `l_projectcode` ADD COLUMN IF NOT EXISTS `con_chk_oprefer` VARCHAR(1), ADD COLUMN IF NOT EXISTS `con_chk_speclaidiag` VARCHAR(1);
+ALTER TABLE `l_caformula` ADD COLUMN IF NOT EXISTS `totdose` VARCHAR(50), ADD COLUMN IF NOT EXISTS `totdose_unit` VARCHAR(50);
+-- Statement numbers (004 Update_Statements), shown by the search screen.
+ALTER TABLE `m_registerdata` ADD COLUMN IF NOT EXISTS `recno` VARCHAR(100), ADD COLUMN IF NOT EXISTS `resno` VARCHAR(100);
+-- The 18-file search screen's columns.
+ALTER TABLE `m_18_person` ADD COLUMN IF NOT EXISTS `fname` VARCHAR(255), ADD COLUMN IF NOT EXISTS `lname` VARCHAR(255);
+ALTER TABLE `m_18_service` ADD COLUMN IF NOT EXISTS `seq` VARCHAR(100);
