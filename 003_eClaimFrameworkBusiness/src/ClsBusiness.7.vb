@@ -168,14 +168,14 @@ Partial Public Class ClsBusiness
     ''' box's index) and OPREFER_MODE.
     ''' </summary>
     Public Function CheckTableDEMAND_validate(ByVal demand_claim As String, ByVal gdate As String, ByVal maininscl As String) As DataTable
-        Return DemandRows("l_demand", "demand_claim", If(demand_claim, ""), gdate, maininscl)
+        Return DemandRows("l_demand", "demand_claim", demand_claim, gdate, maininscl)
     End Function
 
     ''' <summary>
     ''' The claim type of an imported visit's UCAE code, with SEQ, SVCTYPE and OPREFER_MODE.
     ''' </summary>
     Public Function CheckTableDEMAND16FILE(ByVal ucae As String, ByVal gdate As String, ByVal maininscl As String) As DataTable
-        Return DemandRows("l_demand", "demand_claim", If(ucae, ""), gdate, maininscl)
+        Return DemandRows("l_demand", "demand_claim", ucae, gdate, maininscl)
     End Function
 
     ''' <summary>
