@@ -324,7 +324,7 @@ Partial Public Class ClsBusiness
             cmd.Parameters.Add(Lc_DataAcc.createParameter("@demand", demand_claim))
             cmd.Parameters.Add(Lc_DataAcc.createParameter("@demand_part", demand_claim & "|%"))
         End If
-        AppendDateRange(cmd, If(person_type = "2", "datedsc", "dateadm"), dateFrom, dateTo)
+        AppendSearchDates(cmd, If(person_type = "2", "datedsc", "dateadm"), dateFrom, dateTo)
         cmd.CommandText = MapDBpath(_sqlBuilder.ToString & " order by eclaim_no")
         Return GetDataAdp(cmd)
     End Function
@@ -346,7 +346,7 @@ Partial Public Class ClsBusiness
         AppendEqual(cmd, "person_type", person_type)
         AppendEqual(cmd, "status", status)
         AppendEqual(cmd, "svctype", svctype)
-        AppendDateRange(cmd, If(person_type = "2", "datedsc", "dateadm"), dateFrom, dateTo)
+        AppendSearchDates(cmd, If(person_type = "2", "datedsc", "dateadm"), dateFrom, dateTo)
         cmd.CommandText = MapDBpath(_sqlBuilder.ToString & " order by id")
         Return GetDataAdp(cmd)
     End Function
@@ -389,7 +389,7 @@ Partial Public Class ClsBusiness
         cmd.Parameters.Add(Lc_DataAcc.createParameter(name, value.Trim))
     End Sub
 
-    Private Sub AppendDateRange(ByVal cmd As DbCommand, ByVal column As String, ByVal dateFrom As String, ByVal dateTo As String)
+    Private Sub AppendSearchDates(ByVal cmd As DbCommand, ByVal column As String, ByVal dateFrom As String, ByVal dateTo As String)
         If dateFrom <> "" Then
             _sqlBuilder.Append(" and " & column & " >= @datefrom")
             cmd.Parameters.Add(Lc_DataAcc.createParameter("@datefrom", dateFrom))

@@ -1483,6 +1483,3 @@ ALTER TABLE `l_projectcode` ADD COLUMN IF NOT EXISTS `con_chk_oprefer` VARCHAR(1
 ALTER TABLE `l_caformula` ADD COLUMN IF NOT EXISTS `totdose` VARCHAR(50), ADD COLUMN IF NOT EXISTS `totdose_unit` VARCHAR(50);
 -- Statement numbers (004 Update_Statements), shown by the search screen.
 ALTER TABLE `m_registerdata` ADD COLUMN IF NOT EXISTS `recno` VARCHAR(100), ADD COLUMN IF NOT EXISTS `resno` VARCHAR(100);
--- The 18-file search screen's columns.
-ALTER TABLE `m_18_person` ADD COLUMN IF NOT EXISTS `fname` VARCHAR(255), ADD COLUMN IF NOT EXISTS `lname` VARCHAR(255);
-ALTER TABLE `m_18_service` ADD COLUMN IF NOT EXISTS `seq` VARCHAR(100);
