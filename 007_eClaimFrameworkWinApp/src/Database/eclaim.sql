@@ -35,7 +35,9 @@ CREATE TABLE IF NOT EXISTS `l_caformula` (
   `strength_unit` VARCHAR(50),
   `input_type` VARCHAR(1),
   `startdate` DATETIME,
-  `expdate` DATETIME
+  `expdate` DATETIME,
+  `totdose` VARCHAR(50),
+  `totdose_unit` VARCHAR(50)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_cagroup` (
@@ -350,7 +352,9 @@ CREATE TABLE IF NOT EXISTS `l_projectcode` (
   `startdate` DATETIME,
   `expdate` DATETIME,
   `con_chk_icd10` VARCHAR(100),
-  `con_chk_icd09` VARCHAR(100)
+  `con_chk_icd09` VARCHAR(100),
+  `con_chk_oprefer` VARCHAR(1),
+  `con_chk_speclaidiag` VARCHAR(1)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `l_province` (
@@ -1002,6 +1006,8 @@ CREATE TABLE IF NOT EXISTS `m_registerdata` (
   `prov2` VARCHAR(100),
   `hmain2` VARCHAR(100),
   `htype` VARCHAR(100),
+  `recno` VARCHAR(100),
+  `resno` VARCHAR(100),
   PRIMARY KEY (`eclaim_no`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
@@ -1451,4 +1457,51 @@ CREATE TABLE IF NOT EXISTS drg4.drg_c51cclm (
   ccl TEXT NULL,
   PRIMARY KEY (ccrow)
 ) DEFAULT CHARSET=utf8mb4;
+
+-- part-a1
+-- The registration screens' lookups and the search screens (ClsBusiness.7).
+CREATE TABLE IF NOT EXISTS `l_appeal_reason` (
+  `reason_id` VARCHAR(10),
+  `reason_name` VARCHAR(255),
+  `maininscl` VARCHAR(10)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_occupation` (
+  `occ_code` VARCHAR(4),
+  `occ_name` VARCHAR(255)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+-- Leukemia/lymphoma types and their protocols; ptype I (in-patient), O (out-patient), B (both).
+CREATE TABLE IF NOT EXISTS `l_ll_type` (
+  `ll_type` VARCHAR(1),
+  `ll_name` VARCHAR(255),
+  `ptype` VARCHAR(1)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_ll_protocol` (
+  `ll_type` VARCHAR(1),
+  `protocolcode` VARCHAR(15),
+  `ptype` VARCHAR(1)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+-- The in-patient screen's service types; seq is the box's index.
+CREATE TABLE IF NOT EXISTS `l_demand_ipd` (
+  `seq` INT,
+  `name` VARCHAR(255),
+  `maininscl` VARCHAR(10),
+  `svctype` VARCHAR(1),
+  `startdate` DATETIME,
+  `expdate` DATETIME
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `l_caradio` (
+  `car_claimcode` VARCHAR(20),
+  `car_name` VARCHAR(255),
+  `car_unit` VARCHAR(20),
+  `car_rate` DECIMAL(18,4),
+  `cagcode` VARCHAR(10),
+  `ca_type` VARCHAR(1),
+  `startdate` DATETIME,
+  `expdate` DATETIME
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
