@@ -18,6 +18,7 @@ for dll in tests/*/bin/Debug/*.Tests.dll; do
   out=$(cd "$(dirname "$dll")" && mono "$runner" "$(basename "$dll")" -noshadow 2>&1) || status=1
   echo "$out"
   line=$(echo "$out" | grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" | tail -n 1)
+  if [ -z "$line" ] && echo "$out" | grep -qE "Total: 0$"; then continue; fi
   if [ -z "$line" ]; then failed=$((failed + 1)); status=1; continue; fi
   total=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/')
   errors=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
