@@ -540,7 +540,8 @@ CREATE TABLE IF NOT EXISTS `l_validatedata` (
 
 CREATE TABLE IF NOT EXISTS `l_warning_error` (
   `type` VARCHAR(100),
-  `code` VARCHAR(100)
+  `code` VARCHAR(100),
+  `explain` VARCHAR(255)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `m_12_adp` (
