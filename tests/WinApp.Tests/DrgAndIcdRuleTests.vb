@@ -24,7 +24,7 @@ Public Class DrgScreenRows
         "INSERT INTO drg4.drg_c51drg (mdc,dc,drg,rw,wtlos,ot,mdf,drgname) VALUES ('20','2051','20510',2,4,8,0,'part-b12 DRG')",
         "INSERT INTO l_c40drg (drg,drgname) VALUES ('20510','B12 grouped')",
         "INSERT INTO l_warning_error (type,code,`explain`) VALUES ('e','2','B12 PDx not in I10')",
-        "INSERT INTO l_confighcode (hcode,province_id) VALUES ('10012','10')",
+        "INSERT INTO l_confighcode (hcode,province_id) SELECT '10012','10' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM l_confighcode)",
         "INSERT INTO l_demand_ipd (seq,name,maininscl,svctype) VALUES (0,'B12 IP','NHS','I')"}
 
     Private Shared ReadOnly Cleanup As String() = {
@@ -44,6 +44,8 @@ Public Class DrgScreenRows
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each s In Cleanup : TestDatabase.Sql(s) : Next
+        ' frmRegis_IPD keeps the hospital it loaded for later screens.
+        ClsVariableShare.WinApp_HCode = ""
     End Sub
 End Class
 
@@ -101,6 +103,7 @@ Public Class DrgAndIcdRuleTests
     ''' <summary>Opens the claim on frmRegis_IPD and clicks its ExplorerBar item, as a user does.</summary>
     Private Shared Sub ClickRegisItem(ByVal claimNo As String, ByVal key As String, ByVal onDialog As Action(Of Form), ByVal d As Dialogs)
         ' The claim's attachments are looked up beside the exe; the runner's folder has none.
+        Dim attachPath As String = EclaimModule.attachPath
         EclaimModule.attachPath = IO.Path.GetTempPath()
         Dim regis As New frmRegis_IPD
         Try
@@ -113,15 +116,16 @@ Public Class DrgAndIcdRuleTests
         Finally
             regis.Close()
             regis.Dispose()
+            EclaimModule.attachPath = attachPath
         End Try
     End Sub
 
     <Fact>
     Public Sub IpdClaimOpensCheckDrgPersonAndCalculateShowsTheGroupersResult()
         TestDatabase.Connect()
-        SaveClaim("H12DRG0000001", "F115", "Z736")
         Dim shown As New Dictionary(Of String, String)
         Try
+            SaveClaim("H12DRG0000001", "F115", "Z736")
             Using d As New Dialogs
                 ClickRegisItem("H12DRG0000001", "Item4",
                     Sub(f)
@@ -153,9 +157,9 @@ Public Class DrgAndIcdRuleTests
     <Fact>
     Public Sub PrincipalDiagnosisNotInI10ShowsTheErrorCodeAndItsExplanation()
         TestDatabase.Connect()
-        SaveClaim("H12DRG0000002", "Q998")
         Dim shownError As String = Nothing
         Try
+            SaveClaim("H12DRG0000002", "Q998")
             Using d As New Dialogs
                 ClickRegisItem("H12DRG0000002", "Item4",
                     Sub(f)
@@ -173,10 +177,10 @@ Public Class DrgAndIcdRuleTests
     <Fact>
     Public Sub CheckDrgGroupGroupsTheListedClaims()
         TestDatabase.Connect()
-        SaveClaim("H12DRG0000003", "F115")
-        SaveClaim("H12DRG0000004", "Q998")
         Dim frm As New frmCheckDRG_Group
         Try
+            SaveClaim("H12DRG0000003", "F115")
+            SaveClaim("H12DRG0000004", "Q998")
             frm.Show()
             frm.date1.Value = New Date(2011, 11, 11)
             frm.date2.Value = New Date(2011, 11, 11)
@@ -211,19 +215,20 @@ Public Class DrgAndIcdRuleTests
     <Fact>
     Public Sub CheckIcdRuleShowsEachClaimsMergeReplaceOrReorderRule()
         TestDatabase.Connect()
-        Using dir = FSDirectory.Open(RulePath)
-            Using writer As New IndexWriter(dir, New IndexWriterConfig(LuceneVersion.LUCENE_48, New StandardAnalyzer(LuceneVersion.LUCENE_30)) With {.OpenMode = OpenMode.CREATE})
-                AddRule(writer, "k11 k12", "combine = k19")
-                AddRule(writer, "k21 staywith k22", "change icd k21 to k29")
-                AddRule(writer, "when_k31 comewith k32", "first dx: k32")
-            End Using
-        End Using
-        SaveClaim("H12ICD0000001", "K11", "K12", "K13")
-        SaveClaim("H12ICD0000002", "K21", "K22")
-        SaveClaim("H12ICD0000003", "K31", "K32")
-        SaveClaim("H12ICD0000004", "K41", "K42")
         Dim frm As New frmCheckICDRule
         Try
+            ' One rule of each form APIRule queries: merge, replace, reorder.
+            Using dir = FSDirectory.Open(RulePath)
+                Using writer As New IndexWriter(dir, New IndexWriterConfig(LuceneVersion.LUCENE_48, New StandardAnalyzer(LuceneVersion.LUCENE_30)) With {.OpenMode = OpenMode.CREATE})
+                    AddRule(writer, "k11 k12", "combine = k19")
+                    AddRule(writer, "k21 staywith k22", "change icd k21 to k29")
+                    AddRule(writer, "when_k31 comewith k32", "first dx: k32")
+                End Using
+            End Using
+            SaveClaim("H12ICD0000001", "K11", "K12", "K13")
+            SaveClaim("H12ICD0000002", "K21", "K22")
+            SaveClaim("H12ICD0000003", "K31", "K32")
+            SaveClaim("H12ICD0000004", "K41", "K42")
             frm.Show()
             frm.date1.Value = New Date(2011, 11, 11)
             frm.date2.Value = New Date(2011, 11, 11)
@@ -241,7 +246,7 @@ Public Class DrgAndIcdRuleTests
             For Each claimNo In {"H12ICD0000001", "H12ICD0000002", "H12ICD0000003", "H12ICD0000004"}
                 DeleteClaim(claimNo)
             Next
-            System.IO.Directory.Delete(RulePath, True)
+            If IO.Directory.Exists(RulePath) Then IO.Directory.Delete(RulePath, True)
         End Try
     End Sub
 
