@@ -11,7 +11,7 @@ SOCK=/run/mysqld/eclaim.sock
 mariadb --socket=$SOCK -uroot -e "DROP DATABASE IF EXISTS drg4; DROP DATABASE IF EXISTS eclaim; CREATE DATABASE eclaim CHARACTER SET utf8mb4;"
 mariadb --socket=$SOCK -uroot eclaim < 007_eClaimFrameworkWinApp/src/Database/eclaim.sql || { echo "0 passed, 1 failed"; exit 1; }
 
-export DISPLAY=${DISPLAY:-:99} MONO_IOMAP=all
+export DISPLAY=${DISPLAY:-:99} MONO_IOMAP=all LANG=th_TH.UTF-8
 runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 passed=0; failed=0; status=0
 for dll in tests/*/bin/Debug/*.Tests.dll; do
