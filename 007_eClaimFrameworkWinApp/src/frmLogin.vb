@@ -74,7 +74,7 @@ Public Class frmLogin
         Finally
         End Try
     End Sub
-    Private Sub frmLogin_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmLogin_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
 
         ' ตรวจสอบความเป็นโปรแกรมเมอร์
         If EclaimModule.ProgrammmerVersion = True Then
