@@ -36,7 +36,8 @@ Public Class frmAboutBox
 
         ' contact.html must be in the startup folder.
         WebBrowser1.Url = New System.Uri("file:///" & Application.StartupPath & "/contact.html")
-        WebBrowser1.Document.Encoding = "UTF-8"
+        ' Mono's WebBrowser has no engine here and gives no Document.
+        If WebBrowser1.Document IsNot Nothing Then WebBrowser1.Document.Encoding = "UTF-8"
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)

@@ -1,0 +1,108 @@
+Imports System.IO
+Imports Xunit
+
+''' <summary>
+''' The program's start (first login, login, main menu) and its settings screens: users, hospital
+''' code, doctors, backup and restore, patch and e-Pac files. Rows made here use user names t7...,
+''' hospital code 10007 and doctor codes T7..., and are removed afterwards.
+''' </summary>
+Public Class StartAndSettingsTests
+
+    Private Shared ReadOnly TestDir As String = Path.GetDirectoryName(GetType(StartAndSettingsTests).Assembly.Location)
+
+    ''' <summary>
+    ''' The files frmLogin expects beside the exe (bin\ConfigDB.xml, bin\eClaim2008.mdb) are put
+    ''' beside the test runner, and the configuration the screens write goes to a copy of its own.
+    ''' </summary>
+    Private Shared Function UseConfigCopy() As String
+        TestDatabase.Connect()
+        Dim exeBin As String = Path.Combine(Application.StartupPath, "bin")
+        Directory.CreateDirectory(exeBin)
+        For Each f In {"ConfigDB.xml", "eClaim2008.mdb"}
+            If Not File.Exists(Path.Combine(exeBin, f)) Then File.Copy(Path.Combine(TestDir, "bin", f), Path.Combine(exeBin, f))
+        Next
+        For Each f In {"DRG.dll", "contact.html"}
+            If Not File.Exists(Path.Combine(Application.StartupPath, f)) Then File.Copy(Path.Combine(TestDir, f), Path.Combine(Application.StartupPath, f))
+        Next
+        Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Datas"))
+        Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Config"))
+        Dim config As String = Path.Combine(Path.GetTempPath(), "t7_ConfigDB.xml")
+        File.Copy(Path.Combine(TestDir, "bin", "ConfigDB.xml"), config, True)
+        ClsVariableShare.XmlConfigDbPath = config
+        Return config
+    End Function
+
+    Private Shared Function Value(ByVal sql As String) As String
+        Dim cmd = DataAccess.clsDataAccess.Lc_DataAcc.getCommand()
+        cmd.CommandText = sql
+        Return Convert.ToString(cmd.ExecuteScalar())
+    End Function
+
+    ''' <summary>Answers Yes to a Yes/No message box.</summary>
+    Private Shared Sub ClickYes(ByVal f As Form)
+        For Each b As Button In f.Controls.OfType(Of Button)()
+            If b.DialogResult = DialogResult.Yes Then b.PerformClick() : Exit Sub
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FirstLoginMakesTheUserThenAWrongPasswordWarnsAndTheRightOneOpensTheMainMenu()
+        UseConfigCopy()
+        ' The user table is this test's alone: it is set aside, emptied, and put back afterwards.
+        TestDatabase.Sql("drop table if exists t7_username_keep")
+        TestDatabase.Sql("create table t7_username_keep as select * from l_username")
+        TestDatabase.Sql("delete from l_username")
+        Dim login As New frmLogin
+        Try
+            Using d As New Dialogs
+                d.OnDialog = Sub(f)
+                                 Dim first = TryCast(f, frmFirstLogin)
+                                 If first Is Nothing Then Exit Sub
+                                 first.MistxtUserNameAdd.Text = "t7first"
+                                 first.MistxtPasswordAdd.Text = "t7pass1"
+                                 first.MistxtPasswordAgainAdd.Text = "t7pass1"
+                                 first.cmdLogin.PerformClick()
+                             End Sub
+                login.Show()
+                For i = 1 To 20
+                    Application.DoEvents()
+                Next
+                Assert.Contains(d.Seen, Function(s) s.Contains("ครั้งแรก"))
+            End Using
+            Assert.Equal("2", Value("select isnormal from l_username where username = 't7first' and passwords = 't7pass1'"))
+
+            Using d As New Dialogs
+                login.txtUserName.Text = "t7first"
+                login.txtPWD.Text = "wrong"
+                login.cmdLogin.PerformClick()
+                Assert.Contains(d.Seen, Function(s) s.Contains("ไม่ถูกต้อง"))
+            End Using
+            Assert.False(Application.OpenForms.OfType(Of frmMain)().Any())
+
+            Using d As New Dialogs
+                login.txtUserName.Text = "t7first"
+                login.txtPWD.Text = "t7pass1"
+                login.cmdLogin.PerformClick()
+            End Using
+            Dim main As frmMain = Application.OpenForms.OfType(Of frmMain)().Single()
+            Assert.Equal("t7first", ClsVariableShare.WinApp_UserName)
+
+            ' Each item of the settings menu opens its screen.
+            Dim opened As New List(Of String)
+            For Each item As ToolStripItem In main.mnuSetting.DropDownItems
+                Using d As New Dialogs
+                    d.OnDialog = Sub(f) opened.Add(f.GetType().Name)
+                    item.PerformClick()
+                End Using
+            Next
+            main.Dispose()
+            Assert.Equal({"frmUserManagement", "frmDocter", "frmBackupRestoreDatabase", "frmUpdateTableOffline", "frmUpdateePac", "frmTextAppeal", "frmAboutBox"}, opened)
+        Finally
+            login.Dispose()
+            TestDatabase.Sql("delete from l_username")
+            TestDatabase.Sql("insert into l_username select * from t7_username_keep")
+            TestDatabase.Sql("drop table t7_username_keep")
+        End Try
+    End Sub
+
+End Class
