@@ -402,8 +402,8 @@ Public Class frmUserManagement
             End If
 
             Dim Ls_UserName As String = dgvUserNameList.Rows(dgvUserNameList.CurrentRow.Index).Cells("Column1").Value.ToString
-            Call ShowAllUserName()
             If Lc_BusinessEntity.UpdateRole(Lc_DataIPD, Ls_UserName) = True Then
+                Call ShowAllUserName()
                 MessageBox.Show("ทำการปรับปรุงสิทธิสำเร็จ")
             Else
                 MessageBox.Show("ทำการปรับปรุงสิทธิไม่สำเร็จ")
@@ -438,8 +438,8 @@ Public Class frmUserManagement
 
             ' Split string based on pipe
             Dim words As String() = str.Split(specials)
-            chkOPD.Checked = (words(0) = "T")
-            chkIPD.Checked = (words(1) = "T")
+            chkIPD.Checked = (words(0) = "T")
+            chkOPD.Checked = (words(1) = "T")
             chkService.Checked = (words(2) = "T")
             chkSetting.Checked = (words(3) = "T")
             chkHelp.Checked = (words(4) = "T")

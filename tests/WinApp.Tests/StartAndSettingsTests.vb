@@ -38,10 +38,10 @@ Public Class StartAndSettingsTests
         Return Convert.ToString(cmd.ExecuteScalar())
     End Function
 
-    ''' <summary>Answers Yes to a Yes/No message box.</summary>
+    ''' <summary>Answers Yes to a Yes/No message box (Mono's Yes button has no DialogResult of its own).</summary>
     Private Shared Sub ClickYes(ByVal f As Form)
         For Each b As Button In f.Controls.OfType(Of Button)()
-            If b.DialogResult = DialogResult.Yes Then b.PerformClick() : Exit Sub
+            If b.DialogResult = DialogResult.Yes OrElse b.Text = "Yes" Then b.PerformClick() : Exit Sub
         Next
     End Sub
 
@@ -102,6 +102,62 @@ Public Class StartAndSettingsTests
             TestDatabase.Sql("delete from l_username")
             TestDatabase.Sql("insert into l_username select * from t7_username_keep")
             TestDatabase.Sql("drop table t7_username_keep")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AdminAddsAUserDisablesItAndGivesItRights()
+        UseConfigCopy()
+        TestDatabase.Sql("delete from l_username where username in ('t7adm', 't7user')")
+        TestDatabase.Sql("insert into l_username (ontimes, username, aid, auth, passwords, isnormal) values (null, 't7adm', 'A700000001', 'T|T|T|T|T|T', 't7pass1', '2')")
+        Dim frm As New frmUserManagement
+        Try
+            frm.Show()
+            frm.MisUserAdmin.Text = "t7adm"
+            frm.MisPWDAdmin.Text = "t7pass1"
+            frm.cmdLoginAdmin.PerformClick()
+            Assert.True(frm.TabControl1.TabPages(2).Enabled)
+
+            frm.TabControl1.SelectedTab = frm.TabPage1
+            Using d As New Dialogs With {.OnDialog = AddressOf ClickYes}
+                frm.MistxtUserNameAdd.Text = "t7user"
+                frm.MistxtPasswordAdd.Text = "t7pw22"
+                frm.MistxtPasswordAgainAdd.Text = "t7pw22"
+                frm.chkUser.Checked = True
+                frm.cmdAddANDSave.PerformClick()
+            End Using
+            Assert.Equal("1|T|T|F|F|F|T", Value("select concat(isnormal, '|', auth) from l_username where username = 't7user' and passwords = 't7pw22'"))
+
+            frm.TabControl1.SelectedTab = frm.TabPage2
+            Using d As New Dialogs With {.OnDialog = AddressOf ClickYes}
+                frm.MistxtEditUserName.Text = "t7user"
+                frm.MistxtEditPassword.Text = "t7pw22"
+                frm.chkStatus0.Checked = True
+                frm.cmdEditSave.PerformClick()
+            End Using
+            Assert.Equal("0", Value("select isnormal from l_username where username = 't7user'"))
+            Assert.Equal("NULL", Business.ClsBusiness.Lc_Business.LoginAdmin("t7user", "t7pw22"))
+
+            ' Rights: the user's row is chosen in the list, the boxes ticked, then saved; a click on
+            ' the row shows them again.
+            frm.TabControl1.SelectedTab = frm.TabPage3
+            Dim row As DataGridViewRow = frm.dgvUserNameList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "t7user")
+            frm.dgvUserNameList.CurrentCell = row.Cells(0)
+            frm.cmdClearAll.PerformClick()
+            frm.chkIPD.Checked = True
+            frm.chkSetting.Checked = True
+            Using d As New Dialogs
+                frm.cmdAdjust.PerformClick()
+                Assert.Contains(d.Seen, Function(s) s.Contains("สำเร็จ"))
+            End Using
+            Assert.Equal("T|F|F|T|F|F", Value("select auth from l_username where username = 't7user'"))
+            frm.cmdSelectAll.PerformClick()
+            row = frm.dgvUserNameList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "t7user")
+            GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.dgvUserNameList, {New DataGridViewCellEventArgs(0, row.Index)})
+            Assert.Equal({True, False, False, True, False, False}, {frm.chkIPD.Checked, frm.chkOPD.Checked, frm.chkService.Checked, frm.chkSetting.Checked, frm.chkHelp.Checked, frm.chkOprefer.Checked})
+        Finally
+            frm.Dispose()
+            TestDatabase.Sql("delete from l_username where username in ('t7adm', 't7user')")
         End Try
     End Sub
 
