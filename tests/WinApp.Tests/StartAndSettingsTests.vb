@@ -161,4 +161,59 @@ Public Class StartAndSettingsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub HospitalCodeAndDoctorsAreSavedAndShownWhenTheScreensOpenAgain()
+        Dim config As String = UseConfigCopy()
+        TestDatabase.Sql("drop table if exists t7_confighcode_keep")
+        TestDatabase.Sql("create table t7_confighcode_keep as select * from l_confighcode")
+        TestDatabase.Sql("insert into l_hospital (province_id, hmain, hname) values ('T7', '10007', 'โรงพยาบาลทดสอบเจ็ด')")
+        TestDatabase.Sql("insert into l_province (province_name, province_id) values ('จังหวัดทดสอบเจ็ด', 'T7')")
+        Try
+            ' The program's start (frmLogin) adds the default-scheme nodes the screen writes to.
+            Using login As New frmLogin
+                login.Show()
+            End Using
+            Using frm As New frmConfigHmain, d As New Dialogs
+                frm.Show()
+                frm.txtHCode.Text = "10007"
+                frm.cmdSearchHCode.PerformClick()
+                Assert.Equal("จังหวัดทดสอบเจ็ด", frm.txtProvinceName.Text)
+                frm.ComboInscl1.Right_id = "OFC"
+                frm.cmdSaveHcode.PerformClick()
+                Assert.Contains(d.Seen, Function(s) s.Contains("บันทึกเสร็จ"))
+            End Using
+            Assert.Equal("10007|T7", Value("select concat(hcode, '|', province_id) from l_confighcode"))
+            Dim xml As New Xml.XmlDocument
+            xml.Load(config)
+            Assert.Equal("OFC", xml.SelectSingleNode("/Configuration/Configurations/DefaultMaininscl").InnerText)
+            Using frm As New frmConfigHmain
+                frm.Show()
+                Assert.Equal({"10007", "โรงพยาบาลทดสอบเจ็ด"}, {frm.txtHCode.Text, frm.txtHcodeName.Text})
+            End Using
+
+            Using frm As New frmDocter
+                frm.Show()
+                frm.txtDocCode.Text = "T7D001"
+                frm.txtDocName.Text = "หมอเจ็ด"
+                frm.txtSpecialist.Text = "ศัลย์"
+                frm.cmdSave.PerformClick()
+            End Using
+            Using frm As New frmDocter
+                frm.Show()
+                Dim item As ListViewItem = frm.lsvDocter.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "T7D001")
+                Assert.Equal("หมอเจ็ด|ศัลย์", item.SubItems(1).Text & "|" & item.SubItems(2).Text)
+                item.Selected = True
+                frm.cmdDelete.PerformClick()
+            End Using
+            Assert.Equal("0", Value("select count(*) from l_docter where doccode = 'T7D001'"))
+        Finally
+            TestDatabase.Sql("delete from l_confighcode")
+            TestDatabase.Sql("insert into l_confighcode select * from t7_confighcode_keep")
+            TestDatabase.Sql("drop table t7_confighcode_keep")
+            TestDatabase.Sql("delete from l_hospital where hmain = '10007'")
+            TestDatabase.Sql("delete from l_province where province_id = 'T7'")
+            TestDatabase.Sql("delete from l_docter where doccode like 'T7D%'")
+        End Try
+    End Sub
+
 End Class
