@@ -216,4 +216,60 @@ Public Class StartAndSettingsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub BackupWritesAZipOfTheTablesAndRestoreBringsTheRowsBack()
+        UseConfigCopy()
+        TestDatabase.Sql("drop table if exists t7_confighcode_keep")
+        TestDatabase.Sql("create table t7_confighcode_keep as select * from l_confighcode")
+        TestDatabase.Sql("delete from l_confighcode")
+        TestDatabase.Sql("insert into l_confighcode (hcode, province_id) values ('10007', 'T7')")
+        TestDatabase.Sql("insert into l_docter (doccode, docname) values ('T7D002', 'หมอสำรอง')")
+        Dim backupDir As String = Path.Combine(Application.StartupPath, "Datas", "Backup")
+        Dim restoreZip As String = Path.Combine(Path.GetTempPath(), "t7_restore.zip")
+        Try
+            If Directory.Exists(backupDir) Then
+                For Each old In Directory.GetFiles(backupDir, "eclaim_10007*.zip")
+                    File.Delete(old)
+                Next
+            End If
+            ClsVariableShare.WinApp_HCode = ""
+            Using frm As New frmBackupRestoreDatabase, d As New Dialogs
+                frm.Show()
+                frm.cmdBackupAcc.PerformClick()
+                Assert.Contains(d.Seen, Function(s) s.Contains("เสร็จเรียบร้อย"))
+            End Using
+            Dim zipPath As String = Directory.GetFiles(backupDir, "eclaim_10007_*.zip").Single()
+            Using zip As New ICSharpCode.SharpZipLib.Zip.ZipFile(zipPath)
+                Assert.Equal(GetTableListForBackup().Length, CInt(zip.Count))
+                Dim doctors As String = New StreamReader(zip.GetInputStream(zip.GetEntry("L_DOCTER.xml"))).ReadToEnd()
+                Assert.Contains("T7D002", doctors)
+                ' The restore is tried on the hospital-code table alone, the one table here that
+                ' no other screen's test writes: an archive holding only that entry of the backup.
+                Using outStream As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(File.Create(restoreZip))
+                    outStream.PutNextEntry(New ICSharpCode.SharpZipLib.Zip.ZipEntry("L_confighcode.xml"))
+                    zip.GetInputStream(zip.GetEntry("L_confighcode.xml")).CopyTo(outStream)
+                End Using
+            End Using
+            TestDatabase.Sql("delete from l_confighcode")
+            Using frm As New frmBackupRestoreDatabase, d As New Dialogs With {.OnDialog = AddressOf ClickYes}
+                frm.Show()
+                frm.TabControl1.SelectedTab = frm.TabPage2
+                frm.txtFileName.Text = restoreZip
+                frm.btnRestoreDatabase.PerformClick()
+                Assert.Contains(d.Seen, Function(s) s.Contains("สำเร็จ"))
+            End Using
+            Assert.Equal("10007|T7", Value("select group_concat(concat(hcode, '|', province_id)) from l_confighcode"))
+        Finally
+            TestDatabase.Sql("delete from l_confighcode")
+            TestDatabase.Sql("insert into l_confighcode select * from t7_confighcode_keep")
+            TestDatabase.Sql("drop table t7_confighcode_keep")
+            TestDatabase.Sql("delete from l_docter where doccode like 'T7D%'")
+            ClsVariableShare.WinApp_HCode = ""
+            File.Delete(restoreZip)
+            For Each written In Directory.GetFiles(backupDir, "eclaim_10007_*.zip")
+                File.Delete(written)
+            Next
+        End Try
+    End Sub
+
 End Class
