@@ -45,6 +45,19 @@ Public Class StartAndSettingsTests
         Next
     End Sub
 
+    ''' <summary>A file made the way the screens read it: one XML entry zipped, then clsFunction.Encrypt.</summary>
+    Private Shared Function EncryptedZip(ByVal entryName As String, ByVal xml As String) As String
+        Dim zipped As New MemoryStream
+        Using outStream As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(zipped)
+            outStream.PutNextEntry(New ICSharpCode.SharpZipLib.Zip.ZipEntry(entryName))
+            Dim bytes As Byte() = Text.Encoding.UTF8.GetBytes(xml)
+            outStream.Write(bytes, 0, bytes.Length)
+        End Using
+        Dim file As String = Path.Combine(Path.GetTempPath(), "t7_" & entryName & ".edp")
+        IO.File.WriteAllBytes(file, Common.clsFunction.Encrypt(zipped.ToArray()))
+        Return file
+    End Function
+
     <Fact>
     Public Sub FirstLoginMakesTheUserThenAWrongPasswordWarnsAndTheRightOneOpensTheMainMenu()
         UseConfigCopy()
@@ -269,6 +282,54 @@ Public Class StartAndSettingsTests
             For Each written In Directory.GetFiles(backupDir, "eclaim_10007_*.zip")
                 File.Delete(written)
             Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PatchFileRunsItsStatementsOnTheDatabase()
+        UseConfigCopy()
+        Dim file As String = EncryptedZip("patch.xml", "<DatabasePatch><PatchVersion></PatchVersion><PatchData>" &
+            "<Version value=""1""><Patch MySql=""1"" Access=""0"">insert into l_docter (doccode, docname) values ('T7P001', 'patched');" &
+            "update l_docter set specialist = 'MySql' where doccode = 'T7P001'</Patch>" &
+            "<Patch MySql=""0"" Access=""1"">update l_docter set specialist = 'Access' where doccode = 'T7P001'</Patch></Version></PatchData></DatabasePatch>")
+        Try
+            Using frm As New frmUpdateTableOffline, d As New Dialogs
+                frm.Show()
+                frm.txtFileName.Text = file
+                frm.btnImportXml.PerformClick()
+                Assert.Contains("ทำการปรับปรุงข้อมูลแล้ว", d.Seen.Single())
+            End Using
+            Assert.Equal("patched|MySql", Value("select concat(docname, '|', specialist) from l_docter where doccode = 'T7P001'"))
+        Finally
+            TestDatabase.Sql("delete from l_docter where doccode = 'T7P001'")
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EPacFileCopiesTheAcceptedClaimForCorrectionAndMarksTheOriginal()
+        UseConfigCopy()
+        ClsVariableShare.WinApp_HCode = "10007"
+        Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Datas", "Attach"))
+        TestDatabase.Sql("insert into m_registerdata (eclaim_no, hcode, hn, dateadm, timeadm, status, filename_send) values ('00000007007', '10007', 't7hn01', '25691201', '0930', '4', 't7send.ecd')")
+        TestDatabase.Sql("insert into m_diagnosis (eclaim_no, hcode, class, sdx1) values ('00000007007', '10007', '1', 'A09')")
+        Dim file As String = EncryptedZip("ePac_v2.xml", "<NewDataSet><Table><ECLAIM_NO>00000007007</ECLAIM_NO><HN>t7hn01</HN>" &
+            "<DATEADM>25691201</DATEADM><TIMEADM>0930</TIMEADM><epac_id>T7EP1</epac_id></Table></NewDataSet>")
+        Try
+            Using frm As New frmUpdateePac, d As New Dialogs
+                frm.Show()
+                frm.txtFileName.Text = file
+                frm.btnImportXml.PerformClick()
+                Assert.Empty(d.Seen)
+                Assert.Equal("ปรับสถานะข้อมูลแล้ว", frm.lsvResult.Items.Cast(Of ListViewItem)().Single().SubItems(3).Text)
+            End Using
+            Assert.Equal("6|T7EP1", Value("select concat(status, '|', epac_id) from m_registerdata where eclaim_no = '00000007007'"))
+            Assert.Equal("0|E|t7send.ecd|A09", Value("select concat(r.status, '|', r.source, '|', r.filename, '|', d.sdx1) from m_registerdata r join m_diagnosis d on d.eclaim_no = r.eclaim_no where r.parent_eclaim_no = '00000007007'"))
+        Finally
+            TestDatabase.Sql("delete from m_diagnosis where eclaim_no in (select eclaim_no from m_registerdata where eclaim_no = '00000007007' or parent_eclaim_no = '00000007007')")
+            TestDatabase.Sql("delete from m_registerdata where eclaim_no = '00000007007' or parent_eclaim_no = '00000007007'")
+            ClsVariableShare.WinApp_HCode = ""
+            IO.File.Delete(file)
         End Try
     End Sub
 
