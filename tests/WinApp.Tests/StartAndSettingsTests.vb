@@ -333,4 +333,24 @@ Public Class StartAndSettingsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TextAppealCopiesTheClaimAsAnAppeal()
+        UseConfigCopy()
+        TestDatabase.Sql("insert into m_registerdata (eclaim_no, hcode, hn, dateadm, timeadm, status) values ('00000007017', '10007', 't7hn02', '25691202', '1000', '4')")
+        TestDatabase.Sql("insert into m_diagnosis (eclaim_no, hcode, class, sdx1) values ('00000007017', '10007', '1', 'J18')")
+        Try
+            Using frm As New frmTextAppeal, d As New Dialogs
+                frm.Show()
+                frm.TextBox1.Text = "00000007017"
+                frm.Button1.PerformClick()
+                Assert.Empty(d.Seen)
+            End Using
+            Assert.Equal("7|0000000701", Value("select concat(status, '|', epac_id) from m_registerdata where eclaim_no = '00000007017'"))
+            Assert.Equal("0|A|J18", Value("select concat(r.status, '|', r.source, '|', d.sdx1) from m_registerdata r join m_diagnosis d on d.eclaim_no = r.eclaim_no where r.parent_eclaim_no = '00000007017'"))
+        Finally
+            TestDatabase.Sql("delete from m_diagnosis where eclaim_no in (select eclaim_no from m_registerdata where eclaim_no = '00000007017' or parent_eclaim_no = '00000007017')")
+            TestDatabase.Sql("delete from m_registerdata where eclaim_no = '00000007017' or parent_eclaim_no = '00000007017'")
+        End Try
+    End Sub
+
 End Class

@@ -1190,6 +1190,7 @@ CREATE TABLE IF NOT EXISTS `m_sum_oprefer` (
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS `m_sum_subfund` (
+  `eclaim_no` VARCHAR(100),
   `item_code` VARCHAR(100),
   `item_req_qty` VARCHAR(100),
   `totl_amt` VARCHAR(100),
