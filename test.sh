@@ -12,10 +12,12 @@ mariadb --socket=$SOCK -uroot -e "DROP DATABASE IF EXISTS drg4; DROP DATABASE IF
 mariadb --socket=$SOCK -uroot eclaim < 007_eClaimFrameworkWinApp/src/Database/eclaim.sql || { echo "0 passed, 1 failed"; exit 1; }
 
 export DISPLAY=${DISPLAY:-:99} MONO_IOMAP=all LANG=th_TH.UTF-8
-runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+runner_dir="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48"
 passed=0; failed=0; status=0
 for dll in tests/*/bin/Debug/*.Tests.dll; do
-  out=$(cd "$(dirname "$dll")" && mono "$runner" "$(basename "$dll")" -noshadow 2>&1) || status=1
+  # The runner runs from the tests' folder, so the screens' Application.StartupPath is that folder.
+  cp -n "$runner_dir"/* "$(dirname "$dll")"/
+  out=$(cd "$(dirname "$dll")" && mono xunit.console.exe "$(basename "$dll")" -noshadow 2>&1) || status=1
   echo "$out"
   line=$(echo "$out" | grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" | tail -n 1)
   if [ -z "$line" ] && echo "$out" | grep -qE "Total: 0$"; then continue; fi
