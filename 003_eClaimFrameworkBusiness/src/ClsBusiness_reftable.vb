@@ -7,7 +7,7 @@ Imports _eClaim.Framework.Common
 Imports _eClaim.Framework.BusinessEntity
 
 Partial Public Class ClsBusiness
-    Private subfundfield As String = "a.eclaim_no,a.hn,a.an,a.pid,a.titles,a.fname,a.lname,a.dateadm,a.datedsc,a.status,a.filename,a.filename_send,b.*"
+    Private subfundfield As String = "a.eclaim_no,a.hn,a.an,a.pid,a.titles,a.fname,a.lname,a.dateadm,a.datedsc,a.status,a.filename,a.filename_send,b.item_code,b.item_req_qty,b.totl_amt,b.item_pay_qty,b.act_amt,b.deny,b.tran_id,b.fund_type,b.ipacc,b.hcode,b.sub_fund,b.total_rate,b.ps_af,b.adjrw_lornetro,b.pre_payment_rate,b.pre_payment_act_amt,b.point,b.item_source,b.fund_af,b.cancel_payment,b.charge_rule,b.expense_amt"
 
     ''' <summary>
     ''' Escapes text for a quoted SQL literal by doubling single quotes. When TypeDBValue is 4,
