@@ -541,7 +541,6 @@ Public Class Helper
                     col.DefaultCellStyle = cellStyle1
                 End If
             Next
-            .Columns("FILENAME_SEND").Width = 0
             .Columns("FILENAME_SEND").Visible = False
 
             AddHandler .CellFormatting, AddressOf dataGridView1_CellFormatting
@@ -918,7 +917,6 @@ Public Class Helper
             .Columns("SELF_COST").DefaultCellStyle = cellStyle1
             .Columns("CHARGE_RULE").DefaultCellStyle = cellStyle1
             .Columns("COST").DefaultCellStyle = cellStyle1
-            .Columns("FILENAME_SEND").Width = 0
             .Columns("FILENAME_SEND").Visible = False
 
             AddHandler .CellFormatting, AddressOf dataGridView1_CellFormatting

@@ -13,11 +13,13 @@ Public Class ImportTests
     Implements IDisposable
 
     Private Const HCODE As String = "10010"
+    ''' <summary>The hospital as the program shows and stores it (Win_HCODE, claims' HCODE): code, space, name.</summary>
+    Private Const HCODENAME As String = HCODE & " โรงพยาบาลทดสอบ"
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "b10import" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
         TestDatabase.Connect()
-        ClsVariableShare.WinApp_HCode = HCODE & " โรงพยาบาลทดสอบ"
+        ClsVariableShare.WinApp_HCode = HCODENAME
         Directory.CreateDirectory(dir)
         Cleanup()
     End Sub
@@ -40,8 +42,8 @@ Public Class ImportTests
     Private Shared Sub SeedClaims(ByVal status As String)
         For i = 1 To 2
             TestDatabase.Sql(String.Format("insert into m_registerdata (eclaim_no, hn, pid, fname, lname, hcode, person_type, dateadm, timeadm, status, tran_id, filename_send, maininscl) " &
-                "values ('10010900{0:000}', 'H1090{0}', '110010900{0:0000}', 'ทดสอบ', 'นำเข้า', '10010', '1', '2024-01-0{0}', '0800', '{1}', 'T10{0}', 'eclaim_10010_OP_25670101', 'UCS')", i, status))
-            TestDatabase.Sql(String.Format("insert into m_diagnosis (eclaim_no, hcode, class, subclass, seq, sdx1) values ('10010900{0:000}', '10010', 'D', '1', '1', 'J0{0}')", i))
+                "values ('10010900{0:000}', 'H1090{0}', '110010900{0:0000}', 'ทดสอบ', 'นำเข้า', '{2}', '1', '2024-01-0{0}', '0800', '{1}', 'T10{0}', 'eclaim_10010_OP_25670101', 'UCS')", i, status, HCODENAME))
+            TestDatabase.Sql(String.Format("insert into m_diagnosis (eclaim_no, hcode, class, subclass, seq, sdx1) values ('10010900{0:000}', '{1}', 'D', '1', '1', 'J0{0}')", i, HCODENAME))
         Next
     End Sub
 
@@ -69,6 +71,44 @@ Public Class ImportTests
         Directory.Delete(export, True)
         File.WriteAllBytes(ecd, clsFunction.Encrypt(File.ReadAllBytes(ecd)))
         Return ecd
+    End Function
+
+    ''' <summary>A zip of the given XML entries, in order, passed through clsFunction.Encrypt: a file as the claims office returns it.</summary>
+    Private Function WriteReturnFile(ByVal name As String, ByVal ParamArray entries() As DataTable) As String
+        Dim ms As New MemoryStream
+        Using zip As New ZipOutputStream(ms)
+            For Each t In entries
+                zip.PutNextEntry(New ZipEntry(t.TableName & ".xml"))
+                Dim ds As New DataSet("Root")
+                ds.Tables.Add(t)
+                ds.WriteXml(zip)
+            Next
+        End Using
+        Dim file = Path.Combine(dir, name)
+        IO.File.WriteAllBytes(file, clsFunction.Encrypt(ms.ToArray))
+        Return file
+    End Function
+
+    Private Shared Function Table(ByVal name As String, ByVal columns As String, ByVal ParamArray rows()() As Object) As DataTable
+        Dim t As New DataTable(name)
+        For Each c In columns.Split(","c)
+            t.Columns.Add(c)
+        Next
+        For Each r In rows
+            t.Rows.Add(r)
+        Next
+        Return t
+    End Function
+
+    ''' <summary>A statement (REP) for the two claims of file eclaim_10010_OP_25670101: claim 1 passed, claim 2 refused; and a payment.</summary>
+    Private Function RepFile() As String
+        Const cols = "ECLAIM_NO,HCODE,HN,PID,DATEADM,STATUS,REP,TRAN_ID,FILENAME_SEND,IPACC,FUND_AF"
+        Dim reg = Table("M_REGISTERDATA", cols,
+            New Object() {"10010900001", "10010", "H10901", "1100109000001", "2024-01-01", "4", "REP10001", "T101", "eclaim_10010_OP_25670101", "1", "UCS"},
+            New Object() {"10010900002", "10010", "H10902", "1100109000002", "2024-01-02", "3", "REP10001", "T102", "eclaim_10010_OP_25670101", "2", "UCS"})
+        Dim subfund = Table("M_SUM_SUBFUND", "TRAN_ID,IPACC,HCODE,SUB_FUND,ACT_AMT",
+            New Object() {"T101", "1", "10010", "OP", "350.00"})
+        Return WriteReturnFile("REP_10010_test.ecd", reg, subfund)
     End Function
 
     ''' <summary>The export of the seeded claims: every table of strTableList, read by claim number.</summary>
@@ -111,6 +151,113 @@ Public Class ImportTests
             Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าสำเร็จ ข้อมูล 2 รายการ"))
         End Using
         Assert.Equal(before, ClaimRows())
+    End Sub
+
+    <Fact>
+    Public Sub ImportREP_Statement_SetsStatusAndPayments()
+        SeedClaims("1")
+        Dim rep = RepFile()
+        Using frm As New frmImportREP, d As New Dialogs
+            frm.Show()
+            Pick(frm, rep)
+            frm.btnImportREP.PerformClick()
+            IO.File.AppendAllText("/tmp/b10seen.txt", String.Join(vbLf, d.Seen) & vbLf) :             Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าผลการตรวจสอบข้อมูลแล้ว"))
+        End Using
+        Assert.Equal("10010900001|4|REP10001;10010900002|3|REP10001;", StatusRows())
+        Assert.Equal("350.00", Rows("select act_amt from m_sum_subfund where tran_id = 'T101'").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub ImportREP2_Statement_SetsStatusFundsAndPayments()
+        SeedClaims("1")
+        Dim rep = RepFile()
+        Using frm As New frmImportREP2, d As New Dialogs
+            frm.Show()
+            Pick(frm, rep)
+            frm.btnImportREP.PerformClick()
+            IO.File.AppendAllText("/tmp/b10seen.txt", String.Join(vbLf, d.Seen) & vbLf) :             Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าผลการตรวจสอบข้อมูลแล้ว"))
+            Assert.Equal(2, frm.DataGridView1.Rows.Count)
+        End Using
+        Assert.Equal("10010900001|4|REP10001;10010900002|3|REP10001;", StatusRows())
+        Assert.Equal(2, Rows("select * from m_sumfund where filename_send = 'eclaim_10010_OP_25670101'").Rows.Count)
+        Assert.Equal("350.00", Rows("select act_amt from m_sum_subfund where tran_id = 'T101'").Rows(0)(0))
+    End Sub
+
+    Private Shared Function StatusRows() As String
+        Dim sb As New Text.StringBuilder
+        For Each r As DataRow In Rows("select eclaim_no, status, rep from m_registerdata where eclaim_no like '100109%' order by eclaim_no").Rows
+            sb.Append(String.Join("|", r.ItemArray) & ";")
+        Next
+        Return sb.ToString
+    End Function
+
+    ''' <summary>
+    ''' The office's appeal result (APPEAL_LORNETRO first, then the claim's tables): appeal claim 3 of
+    ''' claim 1 (transaction T101), with its diagnosis, payment and service item.
+    ''' </summary>
+    Private Function AppealFile() As String
+        Dim reg = Table("APPEAL_LORNETRO", "ECLAIM_NO,HCODE,HN,PID,DATEADM,TIMEADM,PERSON_TYPE,STATUS,TRAN_ID,PARENT_TRAN_ID,PARENT_ECLAIM_NO,EPAC_ID,FILENAME_SEND,IPACC",
+            New Object() {"10010900003", "10010", "H10901", "1100109000001", "2024-01-01", "0800", "1", "4", "T103", "T101", "10010900001", "EP10001", "APPEAL_10010_test", "1"})
+        Dim diag = Table("M_DIAGNOSIS", "ECLAIM_NO,HCODE,CLASS,SUBCLASS,SEQ,SDX1", New Object() {"10010900003", "10010", "D", "1", "1", "J09"})
+        Dim subfund = Table("M_SUM_SUBFUND", "TRAN_ID,IPACC,HCODE,SUB_FUND,ACT_AMT", New Object() {"T103", "1", "10010", "OP", "500.00"})
+        Dim item = Table("M_SERVICEITEM", "ECLAIM_NO,HCODE,SERVICETYPE", New Object() {"10010900003", "10010", "0"})
+        Return WriteReturnFile("APPEAL_10010_test.ecd", reg, diag, subfund, item)
+    End Function
+
+    <Fact>
+    Public Sub ImportREP2_Appeal_MarksTheAppealedClaimAndAddsTheAppeal()
+        SeedClaims("4")
+        Dim appeal = AppealFile()
+        Using frm As New frmImportREP2, d As New Dialogs
+            frm.Show()
+            Pick(frm, appeal)
+            frm.btnImportREP.PerformClick()
+            Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าข้อมูลอุทธรณ์โดยสปสช.แล้ว"))
+        End Using
+        Assert.Equal("10010900001|7|;10010900002|4|;10010900003|4|;", StatusRows())
+        Assert.Equal("EP10001", Rows("select epac_id from m_registerdata where eclaim_no = '10010900001'").Rows(0)(0))
+        Assert.Equal("J09", Rows("select sdx1 from m_diagnosis where eclaim_no = '10010900003'").Rows(0)(0))
+        Assert.Equal("500.00", Rows("select act_amt from m_sum_subfund where tran_id = 'T103'").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub ImportLornetroAppeal_ReplacesTheClaimsOfTheFile()
+        SeedClaims("4")
+        TestDatabase.Sql("insert into m_registerdata (eclaim_no, hcode, status) values ('10010900003', '10010', '1')")
+        TestDatabase.Sql("insert into m_diagnosis (eclaim_no, hcode, sdx1) values ('10010900003', '10010', 'X01')")
+        Dim appeal = AppealFile()
+        Using frm As New frmImportLornetroAppeal, d As New Dialogs
+            frm.Show()
+            Pick(frm, appeal)
+            frm.btnImportREP.PerformClick()
+            Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าข้อมูลอุทธรณ์โดยสปสช.แล้ว"))
+        End Using
+        Assert.Equal("10010900001|4|;10010900002|4|;10010900003|4|;", StatusRows())
+        Dim claim = Rows("select r.hcode, r.hn, r.tran_id, d.sdx1, d.hcode from m_registerdata r join m_diagnosis d on r.eclaim_no = d.eclaim_no where r.eclaim_no = '10010900003'")
+        Assert.Equal(HCODENAME & "|H10901|T103|J09|" & HCODENAME, String.Join("|", claim.Rows(0).ItemArray))
+        Assert.Equal(1, claim.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub WrongKindOfFile_ShowsTheMessage_AndChangesNothing()
+        SeedClaims("1")
+        Dim export = ExportEcd()
+        Dim before = ClaimRows()
+        Using frm As New frmImportREP2, d As New Dialogs
+            frm.Show()
+            Pick(frm, export)
+            frm.btnImportREP.PerformClick()
+            Assert.Equal({"ไฟล์ที่นำเข้าผิดประเภท กรุณานำไฟล์ตอบกลับ(REP)นำเข้าใหม่อีกครั้ง"}, d.Seen.Select(Function(s) s.Split("|"c)(2).Trim))
+        End Using
+        Dim rep = RepFile()
+        Using frm As New frmImportLornetroAppeal, d As New Dialogs
+            frm.Show()
+            Pick(frm, rep)
+            frm.btnImportREP.PerformClick()
+            Assert.Equal({"ไฟล์ที่นำเข้าผิดประเภท"}, d.Seen.Select(Function(s) s.Split("|"c)(2).Trim))
+        End Using
+        Assert.Equal(before, ClaimRows())
+        Assert.Equal(0, Rows("select * from m_sum_subfund where tran_id like 'T10%'").Rows.Count)
     End Sub
 
 End Class
