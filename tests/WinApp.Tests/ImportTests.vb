@@ -34,8 +34,8 @@ Public Class ImportTests
             TestDatabase.Sql("delete from " & t & " where eclaim_no like '100109%'")
         Next
         TestDatabase.Sql("delete from m_sum_subfund where tran_id like 'T10%'")
-        TestDatabase.Sql("delete from l_drug_hosp where didstd like 'H10%'")
-        TestDatabase.Sql("delete from l_drug where didstd like 'H10%'")
+        TestDatabase.Sql("delete from l_drug_hosp where didstd like '100109%'")
+        TestDatabase.Sql("delete from l_drug where didstd like '100109%'")
     End Sub
 
     ''' <summary>Two claims of hospital 10010 with a diagnosis each, in the state a sent claim has.</summary>
@@ -161,7 +161,7 @@ Public Class ImportTests
             frm.Show()
             Pick(frm, rep)
             frm.btnImportREP.PerformClick()
-            IO.File.AppendAllText("/tmp/b10seen.txt", String.Join(vbLf, d.Seen) & vbLf) :             Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าผลการตรวจสอบข้อมูลแล้ว"))
+                        Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าผลการตรวจสอบข้อมูลแล้ว"))
         End Using
         Assert.Equal("10010900001|4|REP10001;10010900002|3|REP10001;", StatusRows())
         Assert.Equal("350.00", Rows("select act_amt from m_sum_subfund where tran_id = 'T101'").Rows(0)(0))
@@ -175,7 +175,7 @@ Public Class ImportTests
             frm.Show()
             Pick(frm, rep)
             frm.btnImportREP.PerformClick()
-            IO.File.AppendAllText("/tmp/b10seen.txt", String.Join(vbLf, d.Seen) & vbLf) :             Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าผลการตรวจสอบข้อมูลแล้ว"))
+                        Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าผลการตรวจสอบข้อมูลแล้ว"))
             Assert.Equal(2, frm.DataGridView1.Rows.Count)
         End Using
         Assert.Equal("10010900001|4|REP10001;10010900002|3|REP10001;", StatusRows())
@@ -259,5 +259,49 @@ Public Class ImportTests
         Assert.Equal(before, ClaimRows())
         Assert.Equal(0, Rows("select * from m_sum_subfund where tran_id like 'T10%'").Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub HospDrugImport_ReadsCodesFromATextFile()
+        TestDatabase.Sql("insert into l_drug (didstd, tradename, genericname) values ('100109000000000000000001', 'ยาทดสอบหนึ่ง', 'TEST ONE'), ('100109000000000000000002', 'ยาทดสอบสอง', 'TEST TWO')")
+        TestDatabase.Sql("insert into l_drug_hosp (didstd, flag_hosp, workingcode, hcode) values ('100109000000000000000002', '1', '100109000000000000000002', '10010')")
+        Dim list = Path.Combine(dir, "drugs.txt")
+        File.WriteAllLines(list, {"100109000000000000000001", "100109000000000000000002", "100109000000000000000009", "1001090"})
+        Dim result As String = Nothing
+        ' The file dialog and the result form open while Dialogs is busy with the import form: a
+        ' timer of their own answers them.
+        Dim nested As New Timer With {.Interval = 50}
+        AddHandler nested.Tick, Sub()
+                                    For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If TypeOf f Is frmHospDrugImportResult AndAlso f.Visible Then
+                                            result = DirectCast(f, frmHospDrugImportResult).TextBox1.Text
+                                            f.Close()
+                                        ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType.Namespace = "System.Windows.Forms" Then
+                                            AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                        End If
+                                    Next
+                                End Sub
+        nested.Start()
+        Using frm As New frmHospDrug, d As New Dialogs
+            d.OnDialog = Sub(f)
+                             Dim import = DirectCast(f, frmHospDrugImport)
+                             import.OpenFileDialog1.FileName = list
+                             import.btnBrowse.PerformClick()
+                             import.btnImport.PerformClick()
+                         End Sub
+            frm.Show()
+            frm.btnImport.PerformClick()
+            Assert.Contains(frm.dgvDrug.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(0).Value) = "100109000000000000000001")
+        End Using
+        nested.Dispose()
+        Assert.Equal("10010", Rows("select hcode from l_drug_hosp where didstd = '100109000000000000000001'").Rows(0)(0))
+        Assert.Equal("100109000000000000000002" & vbTab & "รหัสซ้ำ" & vbCrLf &
+                     "100109000000000000000009" & vbTab & "ไม่มีข้อมูลยารหัสนี้" & vbCrLf &
+                     "1001090" & vbTab & "รหัสไม่ครบ 24 หลัก", result.Trim.Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
+    End Sub
+
+    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
 
 End Class
