@@ -663,6 +663,7 @@ Public Class frmImportFormatText
 
                 Dim newReg As New RegisterData()
                 newReg.ReadFormattedText(val)
+                newReg.HCODE = hcode
 
                 ' Rejected rows still advance line so the reader keeps its place.
                 If Not newReg.IsImportable Then ' ไม่พบ required field 

@@ -304,4 +304,64 @@ Public Class ImportTests
     End Function
 
 
+    ''' <summary>Claims the text screens made for hospital 10010, with their diagnoses and service items.</summary>
+    Private Shared Function TextClaims() As DataTable
+        Return Rows("select r.hn, r.an, r.fname, r.lname, r.person_type, r.dateadm, r.status, s.sumsall_1 from m_registerdata r left join m_serviceitem s on r.eclaim_no = s.eclaim_no and s.servicetype = '0' where r.hcode = '" & HCODENAME & "' and r.fname like 'B10%' order by r.fname")
+    End Function
+
+    Private Shared Sub CleanupTextClaims()
+        For Each t In {"m_diagnosis", "m_procedures", "m_serviceitem", "m_hc", "m_hc_opheart", "m_serviceother", "m_instrument", "m_specialdiag"}
+            TestDatabase.Sql("delete from " & t & " where eclaim_no in (select eclaim_no from m_registerdata where hcode = '" & HCODENAME & "' and fname like 'B10%')")
+        Next
+        TestDatabase.Sql("delete from m_registerdata where hcode = '" & HCODENAME & "' and fname like 'B10%'")
+    End Sub
+
+    <Fact>
+    Public Sub ImportText_CsvFile_MakesAClaimPerLine()
+        CleanupTextClaims()
+        Dim csv = Path.Combine(dir, "opd.txt")
+        ' The screen reads the file in the machine's ANSI code page (Encoding.Default).
+        File.WriteAllLines(csv, {"1,B10ONE,IMPORT,1,19800101,20240105,20240105,1,1,,,J00,,,,", "1,B10TWO,IMPORT,2,19900101,20240106,20240106,1,1,,,J01,,,,"}, Text.Encoding.Default)
+        Try
+            Using frm As New frmImportText, d As New Dialogs
+                frm.Show()
+                DirectCast(frm.Controls.Find("ExpTree1", True)(0), ExpTreeLib.ExpTree).ExpandANode(dir)
+                frm.lv1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "opd.txt").Selected = True
+                frm.btnImport.PerformClick()
+                Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าข้อมูลไม่สำเร็จ 0 record"))
+            End Using
+            Dim claims = TextClaims()
+            Assert.Equal(2, claims.Rows.Count)
+            Assert.Equal("B10ONE|IMPORT|1|25670105", String.Join("|", claims.Rows(0).ItemArray.Skip(2).Take(4)))
+            ' The file's charges: 500 in SEV05 and 500 in SEV11.
+            Assert.Equal(1000D, CDec(claims.Rows(0)("sumsall_1")))
+        Finally
+            CleanupTextClaims()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportFormatText_IpdFormattedText_MakesTheAdmission()
+        CleanupTextClaims()
+        Dim ipadt = String.Join("|", {"AN10001", "H10001", "0", "3100109000001", "B10IPD IMPORT", "19800101", "1", "", "", "099", "20240105", "0800", "20240107", "1000", "", "2", "1", "1", "", "IP",
+                                      "", "", "", "", "", "", "", "10010", "", "", "1", "", "", "", "", "", "", "", "", "", "", "", "", "", "", ""})
+        Dim txt = Path.Combine(dir, "ipd.txt")
+        File.WriteAllText(txt, String.Join(vbLf, {"<IPADT>", ipadt, "</IPADT>", "<IPBILL>", "AN10001|1|1|1200.00", "</IPBILL>", "<IPADDPAY>", "</IPADDPAY>", "<IPDX>", "</IPDX>", "<IPOP>", "</IPOP>"}), Text.Encoding.Default)
+        Try
+            Using frm As New frmImportFormatText, d As New Dialogs
+                frm.Show()
+                DirectCast(frm.Controls.Find("ExpTree1", True)(0), ExpTreeLib.ExpTree).ExpandANode(dir)
+                frm.lv1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "ipd.txt").Selected = True
+                frm.btnImport.PerformClick()
+                Assert.Equal(0, frm.lsvPrevalidate.Items.Count)
+                Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าข้อมูลสำเร็จ"))
+            End Using
+            Dim claims = TextClaims()
+            Assert.Equal("H10001|AN10001|B10IPD|IMPORT|2|25670105", String.Join("|", claims.Rows(0).ItemArray.Take(6)))
+            Assert.Equal(1200D, CDec(claims.Rows(0)("sumsall_1")))
+        Finally
+            CleanupTextClaims()
+        End Try
+    End Sub
+
 End Class
