@@ -364,4 +364,32 @@ Public Class ImportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Import18File_TextFiles_FillTheM18Tables()
+        Dim folder = Path.Combine(dir, "18files")
+        Directory.CreateDirectory(folder)
+        Dim line = Function(f As String()) String.Join("|", f)
+        File.WriteAllText(Path.Combine(folder, "person.txt"), line({"HOSP", "B10NAME", "B10P1", "", "", "H10181", "19800101", "HID1", "10010", "1", "", "", "", "", "", "1", "2", "", "1"}) & vbLf, Text.Encoding.Default)
+        File.WriteAllText(Path.Combine(folder, "service.txt"), line({"HOSP", "B10P1", "S1", "20240105", "", "", "", "", "", "", "", "", "", "0800", "1", "0900"}) & vbLf, Text.Encoding.Default)
+        ' As frmExport18File writes DIAG.txt: the type in field 4, the code in field 5.
+        File.WriteAllText(Path.Combine(folder, "diag.txt"), line({"HOSP", "B10P1", "S1", "20240105", "1", "J00"}) & vbLf, Text.Encoding.Default)
+        File.WriteAllText(Path.Combine(folder, "procedure.txt"), line({"HOSP", "B10P1", "S1", "20240105", "8901"}) & vbLf, Text.Encoding.Default)
+        Try
+            Using frm As New frmImport18FileNew, d As New Dialogs
+                frm.Show()
+                Assert.True(frm.ExpTree1.ExpandANode(folder))
+                frm.btnImport18.PerformClick()
+                Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าข้อมูลเสร็จเรียบร้อย"))
+            End Using
+            Assert.Equal("B10P1|HID1|B10NAME|H10181|19800101|1|10010|1|1|2", String.Join("|", Rows("select * from m_18_person where 18fpid = 'B10P1'").Rows(0).ItemArray))
+            Assert.Equal("B10P1|S1|20240105|1|0800|0900", String.Join("|", Rows("select * from m_18_service where 18fpid = 'B10P1'").Rows(0).ItemArray))
+            Assert.Equal("J00", Rows("select diag from m_18_diag where 18fpid = 'B10P1'").Rows(0)(0))
+            Assert.Equal("8901", Rows("select proc1 from m_18_proc where 18fpid = 'B10P1'").Rows(0)(0))
+        Finally
+            For Each t In {"m_18_person", "m_18_service", "m_18_diag", "m_18_proc"}
+                TestDatabase.Sql("delete from " & t & " where 18fpid like 'B10%'")
+            Next
+        End Try
+    End Sub
+
 End Class
