@@ -30,6 +30,11 @@ Public Class ImportTests
     End Sub
 
     Private Shared Sub Cleanup()
+        ' The plain XML import gives the claims new numbers.
+        For Each t In {"m_diagnosis", "m_serviceitem"}
+            TestDatabase.Sql("delete from " & t & " where eclaim_no in (select eclaim_no from m_registerdata where hn like 'H1090%' and hcode = '" & HCODENAME & "')")
+        Next
+        TestDatabase.Sql("delete from m_registerdata where hn like 'H1090%' and hcode = '" & HCODENAME & "'")
         For Each t In {"m_registerdata", "m_diagnosis", "m_serviceitem", "m_sumfund"}
             TestDatabase.Sql("delete from " & t & " where eclaim_no like '100109%'")
         Next
@@ -55,7 +60,7 @@ Public Class ImportTests
     ''' Writes an .ecd the way frmExportData2 does: one XML per table in Datas\Export, zipped with
     ''' FastZip, the bytes passed through clsFunction.Encrypt.
     ''' </summary>
-    Private Function WriteEcd(ByVal name As String, ByVal tables As IEnumerable(Of DataTable)) As String
+    Private Function WriteEcd(ByVal name As String, ByVal tables As IEnumerable(Of DataTable), Optional ByVal encrypt As Boolean = True) As String
         Dim export = Path.Combine(dir, "Export")
         Directory.CreateDirectory(export)
         For Each t In tables
@@ -69,7 +74,7 @@ Public Class ImportTests
         Dim ecd = Path.Combine(dir, name)
         Call New FastZip().CreateZip(ecd, export, True, "")
         Directory.Delete(export, True)
-        File.WriteAllBytes(ecd, clsFunction.Encrypt(File.ReadAllBytes(ecd)))
+        If encrypt Then File.WriteAllBytes(ecd, clsFunction.Encrypt(File.ReadAllBytes(ecd)))
         Return ecd
     End Function
 
@@ -112,9 +117,9 @@ Public Class ImportTests
     End Function
 
     ''' <summary>The export of the seeded claims: every table of strTableList, read by claim number.</summary>
-    Private Function ExportEcd() As String
+    Private Function ExportEcd(Optional ByVal encrypt As Boolean = True) As String
         Dim claims = {"10010900001", "10010900002"}
-        Return WriteEcd("eclaim_10010_OP_test.ecd", EclaimModule.strTableList.Select(Function(t) ClsBusiness.Lc_Business.ExTable(t, claims).Tables(0)).ToList())
+        Return WriteEcd(If(encrypt, "eclaim_10010_OP_test.ecd", "eclaim_10010_OP_test.zip"), EclaimModule.strTableList.Select(Function(t) ClsBusiness.Lc_Business.ExTable(t, claims).Tables(0)).ToList(), encrypt)
     End Function
 
     ''' <summary>Picks the folder in the screen's tree and ticks the file in its list, as a user does.</summary>
@@ -390,6 +395,24 @@ Public Class ImportTests
                 TestDatabase.Sql("delete from " & t & " where 18fpid like 'B10%'")
             Next
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportXml_PlainZip_AddsTheClaimsUnderNewNumbers()
+        SeedClaims("1")
+        Dim zip = ExportEcd(False)
+        Cleanup()
+        Dim next1 = CLng(ClsBusiness.Lc_Business.GetNewClaimNo())
+
+        Using frm As New frmImportXML, d As New Dialogs
+            frm.Show()
+            Pick(frm, zip)
+            frm.cmdImport.PerformClick()
+            Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าสำเร็จ ข้อมูล 2 รายการ"))
+        End Using
+        Dim claims = Rows("select r.eclaim_no, r.hn, d.sdx1 from m_registerdata r left join m_diagnosis d on r.eclaim_no = d.eclaim_no where r.hn like 'H1090%' and r.hcode = '" & HCODENAME & "' order by r.hn")
+        Assert.Equal((next1).ToString("00000000000") & "|H10901|J01;" & (next1 + 1).ToString("00000000000") & "|H10902|J02;",
+                     String.Concat(claims.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray) & ";")))
     End Sub
 
 End Class
