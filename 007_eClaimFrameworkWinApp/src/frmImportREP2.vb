@@ -688,6 +688,8 @@ Public Class frmImportREP2
 
                         s = zipfile.GetInputStream(zipfile.GetEntry(entryname & ".xml")) 'M_REGISTERDATA >tran68
 
+                        ' ReadXml matches element names by case: the file's are upper case, as the export writes them.
+                        For Each col As DataColumn In dt1.Columns : col.ColumnName = col.ColumnName.ToUpper : Next
                         Using s1 = New System.IO.BufferedStream(s)
                             dt1.ReadXml(s1)
                             s1.Dispose()

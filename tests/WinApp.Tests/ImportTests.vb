@@ -415,4 +415,22 @@ Public Class ImportTests
                      String.Concat(claims.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray) & ";")))
     End Sub
 
+    <Fact>
+    Public Sub ImportREP2_Op43File_ReplacesTheClaimsAndTheirTables()
+        SeedClaims("1")
+        Dim reg = Table("M_REGISTER", "ECLAIM_NO,HCODE,HN,PID,DATEADM,TIMEADM,PERSON_TYPE,STATUS,REP,TRAN_ID,FILENAME_SEND,IPACC",
+            New Object() {"10010900001", "10010", "H10901", "1100109000001", "25670101", "0800", "1", "4", "REP10043", "T101", "eclaim_10010_OP43_25670101", "1"})
+        Dim diag = Table("M_DIAGNOSIS", "ECLAIM_NO,HCODE,CLASS,SUBCLASS,SEQ,SDX1", New Object() {"10010900001", "10010", "D", "1", "1", "J43"})
+        Dim op43 = WriteReturnFile("eclaim_10010_OP43_25670101.ecd", reg, diag)
+        Using frm As New frmImportREP2, d As New Dialogs
+            frm.Show()
+            Pick(frm, op43)
+            frm.Button1.PerformClick()
+            Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าผลการตรวจสอบข้อมูลแล้ว"))
+        End Using
+        Assert.Equal("10010900001|4|REP10043;10010900002|1|;", StatusRows())
+        Assert.Equal("J43", Rows("select sdx1 from m_diagnosis where eclaim_no = '10010900001'").Rows(0)(0))
+        Assert.Equal(1, Rows("select * from m_sumfund where filename_send = 'eclaim_10010_OP43_25670101'").Rows.Count)
+    End Sub
+
 End Class
