@@ -271,17 +271,24 @@ Public Class ImportTests
         TestDatabase.Sql("insert into l_drug_hosp (didstd, flag_hosp, workingcode, hcode) values ('100109000000000000000002', '1', '100109000000000000000002', '10010')")
         Dim list = Path.Combine(dir, "drugs.txt")
         File.WriteAllLines(list, {"100109000000000000000001", "100109000000000000000002", "100109000000000000000009", "1001090"})
-        Dim result As String = Nothing
+        Dim saved = Path.Combine(dir, "refused.txt")
+        Dim saving As Boolean = False
         ' The file dialog and the result form open while Dialogs is busy with the import form: a
         ' timer of their own answers them.
         Dim nested As New Timer With {.Interval = 50}
         AddHandler nested.Tick, Sub()
                                     For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If TypeOf f Is frmHospDrugImportResult AndAlso f.Visible Then
-                                            result = DirectCast(f, frmHospDrugImportResult).TextBox1.Text
-                                            f.Close()
+                                        Dim res = TryCast(f, frmHospDrugImportResult)
+                                        If res IsNot Nothing AndAlso res.Visible AndAlso Not saving Then
+                                            ' The user saves the refused codes to a file, then closes the list.
+                                            saving = True
+                                            res.SaveFileDialog1.FileName = saved
+                                            res.BeginInvoke(Sub()
+                                                                res.cmdSave.PerformClick()
+                                                                res.cmdClose.PerformClick()
+                                                            End Sub)
                                         ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType.Namespace = "System.Windows.Forms" Then
-                                            AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                            AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
                                         End If
                                     Next
                                 End Sub
@@ -299,9 +306,9 @@ Public Class ImportTests
         End Using
         nested.Dispose()
         Assert.Equal("10010", Rows("select hcode from l_drug_hosp where didstd = '100109000000000000000001'").Rows(0)(0))
-        Assert.Equal("100109000000000000000002" & vbTab & "รหัสซ้ำ" & vbCrLf &
-                     "100109000000000000000009" & vbTab & "ไม่มีข้อมูลยารหัสนี้" & vbCrLf &
-                     "1001090" & vbTab & "รหัสไม่ครบ 24 หลัก", result.Trim.Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
+        Assert.Equal({"100109000000000000000002" & vbTab & "รหัสซ้ำ",
+                      "100109000000000000000009" & vbTab & "ไม่มีข้อมูลยารหัสนี้",
+                      "1001090" & vbTab & "รหัสไม่ครบ 24 หลัก"}, File.ReadAllLines(saved).Where(Function(l) l <> ""))
     End Sub
 
     Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
@@ -431,6 +438,29 @@ Public Class ImportTests
         Assert.Equal("10010900001|4|REP10043;10010900002|1|;", StatusRows())
         Assert.Equal("J43", Rows("select sdx1 from m_diagnosis where eclaim_no = '10010900001'").Rows(0)(0))
         Assert.Equal(1, Rows("select * from m_sumfund where filename_send = 'eclaim_10010_OP43_25670101'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub HospDrug_AddAndDeleteADrug()
+        Const code = "100109000000000000000003"
+        TestDatabase.Sql("insert into l_drug (didstd, tradename, genericname, unit, cost) values ('" & code & "', 'B10DRUG', 'B10 GENERIC', 'TAB', 2.5)")
+        Using frm As New frmHospDrug, d As New Dialogs
+            frm.Show()
+            frm.txtDrugID.Text = code
+            Assert.True(frm.dvgDisplayDrug.Visible)
+            ' The user double-clicks the drug in the list under the code box.
+            frm.GetType.GetMethod("dvgDisplayDrug_CellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {frm.dvgDisplayDrug, New DataGridViewCellEventArgs(0, 0)})
+            Assert.Equal("B10DRUG", frm.txtDrugName.Text)
+            frm.cmdAdd_INSTRUMENT.PerformClick()
+            Assert.Equal("10010", Rows("select hcode from l_drug_hosp where didstd = '" & code & "'").Rows(0)(0))
+
+            Dim row = frm.dgvDrug.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = code)
+            frm.dgvDrug.ClearSelection()
+            row.Selected = True
+            frm.cmdDel_INSTRUMENT.PerformClick()
+            Assert.Empty(d.Seen)
+        End Using
+        Assert.Equal(0, Rows("select * from l_drug_hosp where didstd = '" & code & "'").Rows.Count)
     End Sub
 
 End Class
