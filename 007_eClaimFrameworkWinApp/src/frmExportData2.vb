@@ -56,9 +56,10 @@ Public Class frmExportData2
             '--กรณีส่งออกข้อมูลในกรณีการใช้แบบเดี่ยว---
 
             cboExportSource.Items.Clear()
-            ' This replaces the designer items and adds index 3 for appeal data. Export, display,
-            ' validate and the mode handler all switch on these indexes, so the order must stay.
-            cboExportSource.Items.AddRange(New Object() {"เลือก", "1=ไฟล์สำหรับส่งไปยังสปสช.", "2=XML", "3=ข้อมูล Appeal"})
+            ' This replaces the designer items and adds index 3 for appeal data and 4 and 5 for the
+            ' 16-file and 18-file exports. Export, display, validate and the mode handler all
+            ' switch on these indexes, so the order must stay.
+            cboExportSource.Items.AddRange(New Object() {"เลือก", "1=ไฟล์สำหรับส่งไปยังสปสช.", "2=XML", "3=ข้อมูล Appeal", "4=ส่งออกข้อมูล 16 แฟ้ม", "5=ส่งออกข้อมูล 18 แฟ้ม"})
             cboExportSource.SelectedIndex = 0
             cboStatus.SelectedIndex = 0
 
