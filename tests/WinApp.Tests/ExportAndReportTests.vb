@@ -315,8 +315,32 @@ Public Class ExportAndReportTests
             Dim text = String.Join("|", rows.SelectMany(Function(r) r.Cells).Select(Function(c) c.ToString))
             Assert.Contains("H11D1", text)
             Assert.Contains("H11D2", text)
-            Assert.DoesNotContain("H11D", If(sheet.GetRow(9), sheet.CreateRow(9)).Cells.Select(Function(c) c.ToString))
+            Assert.DoesNotContain(If(sheet.GetRow(9), sheet.CreateRow(9)).Cells, Function(c) c.ToString.Contains("H11D"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub StatementListOpensTheInvoiceOfItsFile()
+        Dim a = SaveClaim("H11S1"), b = SaveClaim("H11S2")
+        ' As the REP import leaves claims paid by the fund: status 4, a transaction and its fund rows.
+        made.Add("delete from m_sum_subfund where tran_id like 'T11%'")
+        For Each no In {a, b}
+            TestDatabase.Sql("update m_registerdata set status='4', tran_id='T11" & no & "', filename='H11STATEMENT', date_send='25690101' where eclaim_no='" & no & "'")
+            TestDatabase.Sql("insert into m_sum_subfund(tran_id,hcode,fund_type,act_amt) values('T11" & no & "','10011','OP','120')")
+        Next
+        Dim invoice As DataTable = Nothing
+        Using d As New Dialogs
+            d.OnDialog = Sub(dlg) If TypeOf dlg Is frmReportInvoiceView Then invoice = CType(CType(dlg, frmReportInvoiceView).dgv1.DataSource, DataTable)
+            Dim f As New frmReport2
+            f.Show()
+            f.cmdSearchData.PerformClick()
+            Dim row = f.dgv1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("filename").Value.ToString = "H11STATEMENT")
+            Assert.Equal(240.0, CDbl(row.Cells(2).Value))
+            row.Selected = True
+            f.cmdDisplayData.PerformClick()
+            f.Close()
+        End Using
+        Assert.Equal({"H11S1", "H11S2"}, invoice.Rows.Cast(Of DataRow).Select(Function(r) r("hn").ToString).OrderBy(Function(x) x).ToArray)
     End Sub
 
 End Class
