@@ -53,7 +53,8 @@ Public Class ExportAndReportTests
         For Each statement In made
             TestDatabase.Sql(statement)
         Next
-        For Each f In files
+        ' The export's staging files in Datas\Export too.
+        For Each f In files.Concat(Directory.GetFiles(startup & "/Datas/Export"))
             If File.Exists(f) Then File.Delete(f)
         Next
     End Sub
