@@ -541,7 +541,8 @@ Public Class Helper
                     col.DefaultCellStyle = cellStyle1
                 End If
             Next
-            .Columns("FILENAME_SEND").Width = 0
+            ' .NET takes a width under MinimumWidth as MinimumWidth; Mono throws, so it is given here.
+            .Columns("FILENAME_SEND").Width = .Columns("FILENAME_SEND").MinimumWidth
             .Columns("FILENAME_SEND").Visible = False
 
             AddHandler .CellFormatting, AddressOf dataGridView1_CellFormatting
@@ -918,7 +919,8 @@ Public Class Helper
             .Columns("SELF_COST").DefaultCellStyle = cellStyle1
             .Columns("CHARGE_RULE").DefaultCellStyle = cellStyle1
             .Columns("COST").DefaultCellStyle = cellStyle1
-            .Columns("FILENAME_SEND").Width = 0
+            ' .NET takes a width under MinimumWidth as MinimumWidth; Mono throws, so it is given here.
+            .Columns("FILENAME_SEND").Width = .Columns("FILENAME_SEND").MinimumWidth
             .Columns("FILENAME_SEND").Visible = False
 
             AddHandler .CellFormatting, AddressOf dataGridView1_CellFormatting

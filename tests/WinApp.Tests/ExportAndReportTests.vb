@@ -63,7 +63,7 @@ Public Class ExportAndReportTests
     ''' Saves an outpatient claim as frmRegis_OPD's Save does: RegisterData.Insert under a new claim
     ''' number, then the validation result and hash.
     ''' </summary>
-    Private Function SaveClaim(ByVal hn As String, Optional ByVal pdx As String = "J00", Optional ByVal projcode As String = "") As String
+    Private Function SaveClaim(ByVal hn As String, Optional ByVal pdx As String = "J00", Optional ByVal projcode As String = "", Optional ByVal scheme As String = "NHS") As String
         Dim reg As New RegisterData
         ' Numbers of this test's own: other helpers' rows in the shared database can upset GetNewClaimNo.
         reg.ECLAIM_NO = "110110000" & (claims.Count + 1).ToString("00")
@@ -71,7 +71,7 @@ Public Class ExportAndReportTests
         reg.HN = hn
         reg.PID = Pid
         reg.PERSON_TYPE = "1"
-        reg.MAININSCL = "NHS"
+        reg.MAININSCL = scheme
         reg.TITLES = "3 นาย"
         reg.FNAME = "ทดสอบ"
         reg.LNAME = hn
@@ -293,26 +293,27 @@ Public Class ExportAndReportTests
 
     <Fact>
     Public Sub FundReportFillsItsTemplateWithTheClaims()
-        Dim a = SaveClaim("H11D1"), b = SaveClaim("H11D2")
-        Dim book = Path.Combine(Path.GetTempPath(), "Report_CS.xls")
+        Dim a = SaveClaim("H11D1", scheme:="UCS"), b = SaveClaim("H11D2", scheme:="UCS")
+        Dim book = Path.Combine(Path.GetTempPath(), "Report.xls")
         files.Add(book)
         Using d As New Dialogs
             Dim f As New frmReportFund
             f.Show()
-            f.cboInscl.Right_id = "NHS"
             f.chkAdm.Checked = True
             f.dateAdm1.Value = Visit
             f.dateAdm2.Value = Visit
             f.cmdFind.PerformClick()
             Assert.Equal("2", f.txtAllData.Text)
-            Assert.Equal("2", f.txtDataOPD.Text)
             f.cmdExp.PerformClick()
             f.Close()
+            Assert.Empty(d.Seen)
         End Using
         Using s = File.OpenRead(book)
             Dim sheet = New HSSFWorkbook(s).GetSheetAt(0)
+            Assert.Equal("2  รายการ", sheet.GetRow(3).GetCell(3).ToString)
+            Assert.Equal("2  รายการ", sheet.GetRow(3).GetCell(12).ToString)
             Dim rows = {sheet.GetRow(7), sheet.GetRow(8)}
-            Assert.All(rows, Sub(r) Assert.NotNull(r))
+            Assert.Equal({"1", "2"}, rows.Select(Function(r) r.GetCell(0).ToString).ToArray)
             Dim text = String.Join("|", rows.SelectMany(Function(r) r.Cells).Select(Function(c) c.ToString))
             Assert.Contains("H11D1", text)
             Assert.Contains("H11D2", text)
