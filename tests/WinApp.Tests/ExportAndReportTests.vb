@@ -280,6 +280,7 @@ Public Class ExportAndReportTests
             Assert.Equal("2", f.txtAllData.Text)
             f.cmdExp.PerformClick()
             f.Close()
+            Assert.Empty(d.Seen)
         End Using
         Using s = File.OpenRead(book)
             Dim sheet = New HSSFWorkbook(s).GetSheetAt(0)
