@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+﻿Imports System.Data.OleDb
 Imports _eClaim.Framework.Business
 Imports _eClaim.Framework.BusinessEntity
 Imports _eClaim.Framework.Components
@@ -303,9 +303,10 @@ Public Class frmCalSev12
             If dgvItem.SelectedRows.Count = 0 Then Exit Sub
 
             Dim row As DataGridViewRow = dgvItem.SelectedRows(0)
-            ' Removing the bound grid row deletes its DataRow. AcceptChanges then drops the
-            ' deleted row, so Rows.Count and the sums count only the remaining items.
-            dgvItem.Rows.Remove(row)
+            ' The bound row's DataRow is deleted (Mono's Rows.Remove drops only the grid row).
+            ' AcceptChanges then drops the deleted row, so Rows.Count and the sums count only the
+            ' remaining items.
+            CType(row.DataBoundItem, DataRowView).Delete()
             dt.AcceptChanges()
             CalculateCost()
             If dt.Rows.Count = 0 Then

@@ -1,0 +1,122 @@
+Imports System.Reflection
+Imports Xunit
+Imports _eClaim.Framework.WinApp
+
+''' <summary>
+''' The claim-item pop-ups the registration screens open: each is opened as its opener opens it,
+''' finds lookup rows this class inserts (codes T9...), computes, adds and deletes items, and
+''' hands its table to the claim.
+''' </summary>
+Public Class ClaimItemTests
+    Implements IDisposable
+
+    Const AdmitText As String = "15/12/2569"   ' dateAdmit.Text: dd/MM/yyyy, Buddhist year
+
+    Public Sub New()
+        TestDatabase.Connect()
+        Cleanup()
+        EclaimModule.Reg = Nothing
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Cleanup()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+        Next
+    End Sub
+
+    Private Shared Sub Cleanup()
+        For Each t In {"l_sev6", "l_sev7", "l_sev8", "l_sev12", "l_sev13", "l_sev15", "l_intensive_care_units", "l_medical_supplies", "l_serviceother", "l_specialdiag", "l_instrumentitem"}
+            TestDatabase.Sql("delete from " & t & " where code like 'T9%'")
+        Next
+    End Sub
+
+    ' A control of a form by its designer name (the designer's fields are Friend).
+    Private Shared Function C(Of T)(ByVal f As Form, ByVal name As String) As T
+        Return CType(f.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(f, Nothing), T)
+    End Function
+
+    ' Raises a control's event as the UI does (OnLeave, OnCellDoubleClick, ...).
+    Private Shared Sub Raise(ByVal ctl As Control, ByVal method As String, ByVal e As EventArgs)
+        ctl.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
+    End Sub
+
+    Private Shared Sub Pick(ByVal grid As DataGridView, ByVal row As Integer)
+        Raise(grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row))
+    End Sub
+
+    ''' <summary>
+    ''' The SEV pop-ups' common job: typing a code or a name lists the lookup rows, a pick fills
+    ''' the item, the quantity gives the rate, the request is capped at the rate, add and delete
+    ''' edit the list, the totals follow. Returns the form with one item left (code2).
+    ''' </summary>
+    Private Shared Sub FindComputeAddDelete(ByVal f As Form, ByVal code As String, ByVal namePart As String, ByVal code2 As String)
+        Dim txtCode = C(Of TextBox)(f, "txtCode")
+        Dim grid = C(Of DataGridView)(f, "dgvDisplayItem")
+        Dim items = C(Of DataGridView)(f, "dgvItem")
+        Using d As New Dialogs
+            ' a code not in the lookup finds nothing and adds nothing
+            txtCode.Text = "T9NONE"
+            Assert.Equal(0, grid.Rows.Count)
+            Assert.Equal("", C(Of TextBox)(f, "txtName").Text)
+            C(Of Button)(f, "cmdAddItem").PerformClick()
+            Assert.Equal(0, items.Rows.Count)
+            Assert.Contains("กรุณาเลือกรหัสรายการ", Assert.Single(d.Seen))
+
+            ' by name
+            txtCode.Text = namePart
+            Assert.True(grid.Rows.Count >= 1)
+            Assert.Equal(code2, CStr(grid.Rows(grid.Rows.Count - 1).Cells(0).Value))
+
+            ' by code: pick, 3 x 120 = 360, a request of 450 is capped at 360 with 90 excess
+            txtCode.Text = code
+            Assert.Equal(1, grid.Rows.Count)
+            Pick(grid, 0)
+            Assert.Equal("T9 item A", C(Of TextBox)(f, "txtName").Text)
+            C(Of TextBox)(f, "txtQty").Text = "3"
+            Assert.Equal("360.00", C(Of TextBox)(f, "txtRateCost").Text)
+            C(Of TextBox)(f, "txtTOTPay1").Text = "450"
+            Raise(C(Of TextBox)(f, "txtTOTPay1"), "OnLeave", EventArgs.Empty)
+            Assert.Equal("360.00", C(Of TextBox)(f, "txtTOTPay1").Text)
+            Assert.Equal("90.00", C(Of TextBox)(f, "txtTOTCOPay").Text)
+            C(Of Button)(f, "cmdAddItem").PerformClick()
+
+            txtCode.Text = code2
+            Pick(grid, 0)
+            C(Of TextBox)(f, "txtQty").Text = "2"
+            C(Of TextBox)(f, "txtTOTPay1").Text = "100"
+            Raise(C(Of TextBox)(f, "txtTOTPay1"), "OnLeave", EventArgs.Empty)
+            C(Of Button)(f, "cmdAddItem").PerformClick()
+            Assert.Equal(2, items.Rows.Count)
+            Assert.Equal(460D, CDec(C(Of TextBox)(f, "txtTotal_TOTPAY1").Text))
+            Assert.Equal(90D, CDec(C(Of TextBox)(f, "txtTotal_TOTCOPAY").Text))
+
+            items.ClearSelection()
+            items.Rows(0).Selected = True
+            C(Of Button)(f, "cmdDelItem").PerformClick()
+            Assert.Equal(1, items.Rows.Count)
+            Assert.Equal(100D, CDec(C(Of TextBox)(f, "txtTotal_TOTPAY1").Text))
+            Assert.Equal(1, d.Seen.Count)
+        End Using
+    End Sub
+
+    Private Shared Sub InsertItems(ByVal table As String, ByVal prefix As String)
+        TestDatabase.Sql(String.Format("insert into {0} (code, maininscl, name, unit, cost) values ('{1}A', 'UCS', 'T9 item A', 'u', 120), ('{1}B', 'UCS', 'T9 item B twelve', 'u', 50)", table, prefix))
+    End Sub
+
+    <Fact>
+    Public Sub Sev12_FindsComputesAddsDeletes_AndHandsItsTableToTheClaim()
+        InsertItems("l_sev12", "T9S12")
+        EclaimModule.dtSev12 = Nothing
+        Dim f As New frmCalSev12
+        f.maininscl = "UCS"
+        f.gdate = AdmitText
+        f.Show()
+        FindComputeAddDelete(f, "T9S12A", "twelve", "T9S12B")
+        f.cmdClose.PerformClick()
+        Assert.Equal(1, EclaimModule.dtSev12.Rows.Count)
+        Assert.Equal("T9S12B", EclaimModule.dtSev12(0).CODE)
+        Assert.Equal(100D, CDec(EclaimModule.Reg.SEV12))
+    End Sub
+
+End Class
