@@ -286,7 +286,7 @@ Public Class frmCalSev6
                 Exit Sub
             End If
             Dim dr As DataGridViewRow = dgvItem.SelectedRows(0)
-            dgvItem.Rows.Remove(dr)
+            CType(dr.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
             ' Removing the bound grid row marks its DataRow deleted. AcceptChanges drops it from
             ' dt.Rows, so Rows.Count and the sums in CalculateCost no longer see it.
             dt.AcceptChanges()

@@ -329,7 +329,7 @@ Public Class frmCalSev8
         Try
             If dgvItem.SelectedRows.Count = 0 Then Return
             Dim dr As DataGridViewRow = dgvItem.SelectedRows(0)
-            dgvItem.Rows.Remove(dr)
+            CType(dr.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
             ' Removing a bound grid row only marks loaded rows as Deleted. AcceptChanges drops
             ' them so Rows.Count and the totals in CalculateCost do not meet deleted rows.
             dt.AcceptChanges()

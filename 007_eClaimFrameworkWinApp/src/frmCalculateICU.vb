@@ -470,7 +470,7 @@ Public Class frmCalculateICU
             End If
 
             Dim row As DataGridViewRow = Me.dgvItem.SelectedRows(0)
-            Me.dgvItem.Rows.Remove(row)
+            CType(row.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
 
             ' Removing the bound grid row only marks a row loaded from dtIcu as Deleted.
             ' AcceptChanges drops it from dt, so CalculateCost and the copy made on close never
@@ -521,7 +521,7 @@ Public Class frmCalculateICU
 
             'Delete
             Dim row2 As DataGridViewRow = Me.dgvItem.SelectedRows(0)
-            Me.dgvItem.Rows.Remove(row2)
+            CType(row2.DataBoundItem, DataRowView).Delete()
             dt.AcceptChanges()
 
             CalculateCost()

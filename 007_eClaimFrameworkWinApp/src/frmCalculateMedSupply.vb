@@ -363,7 +363,7 @@ Public Class frmCalculateMedSupply
                 Exit Sub
             End If
             Dim dr As DataGridViewRow = dgvItem.SelectedRows(0)
-            dgvItem.Rows.Remove(dr)
+            CType(dr.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
             ' Commits the removal so the deleted row leaves dt; CalculateCost would otherwise read
             ' fields of a deleted row.
             dt.AcceptChanges()

@@ -335,7 +335,7 @@ Public Class frmSev13
 
             Dim selectedRow As DataGridViewRow = dgvItem.SelectedRows(0)
 
-            dgvItem.Rows.Remove(selectedRow)
+            CType(selectedRow.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
 
             ' Removing a bound grid row can leave a row marked Deleted. Accepting changes drops it
             ' from the table so the sums below do not read a deleted row.

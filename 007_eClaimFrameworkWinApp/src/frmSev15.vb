@@ -289,7 +289,7 @@ Public Class frmSev15
             If dgvItem.SelectedRows.Count = 0 Then Exit Sub
             Dim eachRow As DataGridViewRow = dgvItem.SelectedRows(0)
 
-            dgvItem.Rows.Remove(eachRow)
+            CType(eachRow.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
             ' Removing a bound grid row only marks its DataRow as Deleted. AcceptChanges drops it,
             ' so Rows.Count and the sums in CalculateCost do not touch a deleted row.
             dt.AcceptChanges()

@@ -104,19 +104,35 @@ Public Class ClaimItemTests
         TestDatabase.Sql(String.Format("insert into {0} (code, maininscl, name, unit, cost) values ('{1}A', 'UCS', 'T9 item A', 'u', 120), ('{1}B', 'UCS', 'T9 item B twelve', 'u', 50)", table, prefix))
     End Sub
 
-    <Fact>
-    Public Sub Sev12_FindsComputesAddsDeletes_AndHandsItsTableToTheClaim()
-        InsertItems("l_sev12", "T9S12")
-        EclaimModule.dtSev12 = Nothing
-        Dim f As New frmCalSev12
+    ''' <summary>
+    ''' The pop-ups the registration forms open with maininscl, gdate (dateAdmit.Text) and ReadonlyMode
+    ''' (frmRegis_OPD.16 cmdSev6/8/12/13/15, cmdFindIcu, cmdFindMedsup): on Close the items go to
+    ''' their EclaimModule table and the totals to the claim.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmCalSev6", "l_sev6", "dtSev6", "SEV06")>
+    <InlineData("frmCalSev8", "l_sev8", "dtSev8", "SEV08")>
+    <InlineData("frmCalSev12", "l_sev12", "dtSev12", "SEV12")>
+    <InlineData("frmSev13", "l_sev13", "dtSev13", "SEV13")>
+    <InlineData("frmSev15", "l_sev15", "dtSev15", "SEV15")>
+    <InlineData("frmCalculateICU", "l_intensive_care_units", "dtIcu", "SEV01")>
+    <InlineData("frmCalculateMedSupply", "l_medical_supplies", "dtMedSup", "SEV05")>
+    Public Sub ItemPopup_FindsComputesAddsDeletes_AndHandsItsTableToTheClaim(ByVal form As String, ByVal lookup As String, ByVal target As String, ByVal sev As String)
+        Dim prefix = "T9" & form.Substring(form.Length - 4)
+        InsertItems(lookup, prefix)
+        Dim field = GetType(frmCalSev12).Assembly.GetType("_eClaim.Framework.WinApp.EclaimModule").GetField(target)
+        field.SetValue(Nothing, Nothing)
+        Dim f As Object = Activator.CreateInstance(GetType(frmCalSev12).Assembly.GetType("_eClaim.Framework.WinApp." & form))
         f.maininscl = "UCS"
         f.gdate = AdmitText
+        f.ReadonlyMode = False
         f.Show()
-        FindComputeAddDelete(f, "T9S12A", "twelve", "T9S12B")
-        f.cmdClose.PerformClick()
-        Assert.Equal(1, EclaimModule.dtSev12.Rows.Count)
-        Assert.Equal("T9S12B", EclaimModule.dtSev12(0).CODE)
-        Assert.Equal(100D, CDec(EclaimModule.Reg.SEV12))
+        FindComputeAddDelete(CType(f, Form), prefix & "A", "T9 item B twelve", prefix & "B")
+        C(Of Button)(CType(f, Form), "cmdClose").PerformClick()
+        Dim dt = CType(field.GetValue(Nothing), DataTable)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(prefix & "B", dt.Rows(0)("CODE"))
+        Assert.Equal(100D, CDec(CallByName(EclaimModule.Reg, sev, CallType.Get)))
     End Sub
 
 End Class
