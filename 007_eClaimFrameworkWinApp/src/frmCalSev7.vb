@@ -715,7 +715,7 @@ Public Class frmCalSev7
             Dim row As DataGridViewRow = dgvItem.SelectedRows.Item(0)
             ' Removing the bound grid row deletes its DataRow. AcceptChanges then drops it from
             ' dt, so the sums and the copy made in update_serviceitem no longer see it.
-            dgvItem.Rows.Remove(row)
+            CType(row.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
             dt.AcceptChanges()
             CalculateCost()
         Catch ex As Exception
@@ -803,7 +803,7 @@ Public Class frmCalSev7
             ' again, and cancelling the dialog restores it because the shared table was never
             ' touched.
             row = dgvItem.SelectedRows.Item(0)
-            dgvItem.Rows.Remove(row)
+            CType(row.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
             dt.AcceptChanges()
             CalculateCost()
 

@@ -111,6 +111,7 @@ Public Class ClaimItemTests
     ''' </summary>
     <Theory>
     <InlineData("frmCalSev6", "l_sev6", "dtSev6", "SEV06")>
+    <InlineData("frmCalSev7", "l_sev7", "dtSev7", "SEV07")>
     <InlineData("frmCalSev8", "l_sev8", "dtSev8", "SEV08")>
     <InlineData("frmCalSev12", "l_sev12", "dtSev12", "SEV12")>
     <InlineData("frmSev13", "l_sev13", "dtSev13", "SEV13")>
