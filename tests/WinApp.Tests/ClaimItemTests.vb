@@ -42,6 +42,7 @@ Public Class ClaimItemTests
     End Sub
 
     Private Shared Sub Pick(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.Focus()
         Raise(grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row))
     End Sub
 
@@ -134,6 +135,55 @@ Public Class ClaimItemTests
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal(prefix & "B", dt.Rows(0)("CODE"))
         Assert.Equal(100D, CDec(CallByName(EclaimModule.Reg, sev, CallType.Get)))
+    End Sub
+
+    ''' <summary>frmRegis_OPD.9 cmdFindOth: transport and other services, kept as list items.</summary>
+    <Fact>
+    Public Sub ServiceOther_FindsComputesAddsDeletes_AndHandsItsItemsToTheClaim()
+        TestDatabase.Sql("insert into l_serviceother (code, maininscl, name, unit, cost, startdate, expdate) values ('T9SOA', 'UCS', 'T9 item A', 'u', 120, '2020-01-01', '2030-12-31'), ('T9SOB', 'UCS', 'T9 other B', 'u', 50, '2020-01-01', '2030-12-31')")
+        EclaimModule.lviServiceOth = Nothing
+        Dim f As New frmCalculateSeviceOth
+        f.maininscl = "UCS"
+        f.ReadonlyMode = False
+        f.gdate = _eClaim.Framework.Common.clsFunction.DateofStr(AdmitText)
+        f.Show()
+        Using d As New Dialogs
+            f.txtServiceCode.Text = "T9NONE"
+            Assert.False(f.dvgDisplayServiceOther.Visible)
+            f.cmdAdd_Service.PerformClick()
+            Assert.Equal(0, f.lsvServiceOtherList.Items.Count)
+
+            f.txtServiceCode.Text = "T9 other"
+            Assert.Equal("T9SOB", CStr(Assert.Single(f.dvgDisplayServiceOther.Rows.Cast(Of DataGridViewRow)).Cells(0).Value))
+
+            f.txtServiceCode.Text = "T9SOA"
+            Pick(f.dvgDisplayServiceOther, 0)
+            Assert.Equal("T9 item A", f.txtServiceName.Text)
+            f.txtService_QTY.Text = "3"
+            Assert.Equal("360.00", f.txtService_RATECOST.Text)
+            f.txtService_TOTPAY1.Text = "450"
+            Raise(f.txtService_TOTPAY1, "OnLeave", EventArgs.Empty)
+            Assert.Equal("360.00", f.txtService_TOTPAY1.Text)
+            Assert.Equal("90.00", f.txtService_TOTCOPAY.Text)
+            f.cmdAdd_Service.PerformClick()
+
+            f.txtServiceCode.Text = "T9SOB"
+            Pick(f.dvgDisplayServiceOther, 0)
+            f.txtService_QTY.Text = "2"
+            f.txtService_TOTPAY1.Text = "100"
+            Raise(f.txtService_TOTPAY1, "OnLeave", EventArgs.Empty)
+            f.cmdAdd_Service.PerformClick()
+            Assert.Equal(2, f.lsvServiceOtherList.Items.Count)
+            Assert.Equal("460.00", f.txtTotal_TOTPAY1.Text)
+
+            f.lsvServiceOtherList.Items(0).Selected = True
+            f.cmdDel_Service.PerformClick()
+            Assert.Equal("100.00", f.txtTotal_TOTPAY1.Text)
+            Assert.Contains("กรุณาเลือกรหัสรายการก่อน", Assert.Single(d.Seen))
+        End Using
+        f.cmdClose.PerformClick()
+        Assert.Equal("T9SOB", Assert.Single(EclaimModule.lviServiceOth).SubItems(0).Text)
+        Assert.Equal("100.00", EclaimModule.Reg.SEV19)
     End Sub
 
 End Class

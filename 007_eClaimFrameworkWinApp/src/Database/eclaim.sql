@@ -371,11 +371,11 @@ CREATE TABLE IF NOT EXISTS `l_relation` (
 CREATE TABLE IF NOT EXISTS `l_serviceother` (
   `code` VARCHAR(100),
   `name` VARCHAR(255),
+  `unit` VARCHAR(100),
+  `cost` DECIMAL(18,4),
   `startdate` DATETIME,
   `expdate` DATETIME,
   `maininscl` VARCHAR(100),
-  `unit` VARCHAR(100),
-  `cost` DECIMAL(18,4),
   `gyear` VARCHAR(100)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
