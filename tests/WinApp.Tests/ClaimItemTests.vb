@@ -186,4 +186,57 @@ Public Class ClaimItemTests
         Assert.Equal("100.00", EclaimModule.Reg.SEV19)
     End Sub
 
+    ''' <summary>
+    ''' frmRegis_OPD.13 (refer-out costs): special diagnostic items; each item's group decides which SEV
+    ''' total of the claim it adds to.
+    ''' </summary>
+    <Fact>
+    Public Sub SpecialDiag_FindsComputesAddsDeletes_AndTotalsEachGroup()
+        TestDatabase.Sql("insert into l_specialdiag (code, name, unit, cost, diaggroup, costtype) values ('T9SDA', 'T9 item A', 'u', 120, '7', '1'), ('T9SDB', 'T9 special B', 'u', 50, '8', '1')")
+        EclaimModule.lviServiceDetail = Nothing
+        Dim f As New frmCalculateSpecialDiag
+        f.gdate = New Date(2026, 12, 15)
+        f.ReadonlyMode = False
+        f.Show()
+        Using d As New Dialogs
+            f.txtServiceCode.Text = "T9NONE"
+            Assert.False(f.dvgDisplayServiceDetail.Visible)
+            f.cmdAdd_Service.PerformClick()
+            Assert.Equal(0, f.lsvServiceDetailList.Items.Count)
+
+            f.txtServiceCode.Text = "T9 special"
+            Assert.Equal("T9SDB", CStr(Assert.Single(f.dvgDisplayServiceDetail.Rows.Cast(Of DataGridViewRow)).Cells(0).Value))
+
+            f.txtServiceCode.Text = "T9SDA"
+            Pick(f.dvgDisplayServiceDetail, 0)
+            Assert.Equal("T9 item A", f.txtServiceName.Text)
+            f.txtService_QTY.Text = "3"
+            Assert.Equal("360.00", f.txtService_RATECOST.Text)
+            f.txtService_TOTPAY1.Text = "450"
+            Raise(f.txtService_TOTPAY1, "OnLeave", EventArgs.Empty)
+            Assert.Equal("360.00", f.txtService_TOTPAY1.Text)
+            Assert.Equal("90.00", f.txtService_TOTCOPAY.Text)
+            f.cmdAdd_Service.PerformClick()
+
+            f.txtServiceCode.Text = "T9SDB"
+            Pick(f.dvgDisplayServiceDetail, 0)
+            f.txtService_QTY.Text = "2"
+            f.txtService_TOTPAY1.Text = "100"
+            Raise(f.txtService_TOTPAY1, "OnLeave", EventArgs.Empty)
+            f.cmdAdd_Service.PerformClick()
+            Assert.Equal(2, f.lsvServiceDetailList.Items.Count)
+            Assert.Equal("460.00", f.txtTotal_TOTPAY1.Text)
+
+            f.lsvServiceDetailList.Items(1).Selected = True
+            f.cmdDel_Service.PerformClick()
+            Assert.Equal("360.00", f.txtTotal_TOTPAY1.Text)
+            Assert.Contains("กรุณาเลือกรหัสรายการก่อน", Assert.Single(d.Seen))
+        End Using
+        f.cmdClose.PerformClick()
+        Assert.Equal("T9SDA", Assert.Single(EclaimModule.lviServiceDetail).SubItems(0).Text)
+        Assert.Equal(360D, CDec(EclaimModule.Reg.SEV07))
+        Assert.Equal(90D, CDec(EclaimModule.Reg.SEV07U))
+        Assert.Equal(0D, CDec(EclaimModule.Reg.SEV08))
+    End Sub
+
 End Class
