@@ -239,4 +239,55 @@ Public Class ClaimItemTests
         Assert.Equal(0D, CDec(EclaimModule.Reg.SEV08))
     End Sub
 
+    ''' <summary>frmRegis_OPD.9 cmdFindInstrument: prostheses and instruments (no serial number here).</summary>
+    <Fact>
+    Public Sub Instrument_FindsComputesAddsDeletes_AndHandsItsItemsToTheClaim()
+        TestDatabase.Sql("insert into l_instrumentitem (code, name, unit, cost, choice, sn, flag1, maininscl, ptype) values ('T9INA', 'T9 item A', 'u', 120, '', 'N', '', 'UCS', 'B'), ('T9INB', 'T9 instrument B', 'u', 50, '', 'N', '', 'UCS', 'O')")
+        EclaimModule.lviInstrument = Nothing
+        Dim f As New frmCalculateInstrument
+        f.ptype = "OP"
+        f.ReadonlyMode = False
+        f.maininscl = "UCS"
+        f.gdate = AdmitText
+        f.Show()
+        Using d As New Dialogs
+            f.txtInstrumentID.Text = "T9NONE"
+            Assert.False(f.dvgDisplayInstrument.Visible)
+            f.cmdAdd_INSTRUMENT.PerformClick()
+            Assert.Equal(0, f.lsvInstrumentList.Items.Count)
+
+            f.txtInstrumentID.Text = "T9 instrument"
+            Assert.Equal("T9INB", CStr(Assert.Single(f.dvgDisplayInstrument.Rows.Cast(Of DataGridViewRow)).Cells(0).Value))
+
+            f.txtInstrumentID.Text = "T9INA"
+            Pick(f.dvgDisplayInstrument, 0)
+            Assert.Equal("T9 item A", f.txtInstrumentName.Text)
+            f.txtInstrument_QYT.Text = "3"
+            Assert.Equal("360.00", f.txtInstrument_RateCost.Text)
+            f.txtInstrument_TOTPay1.Text = "450"
+            Raise(f.txtInstrument_TOTPay1, "OnLeave", EventArgs.Empty)
+            Assert.Equal("360.00", f.txtInstrument_TOTPay1.Text)
+            Assert.Equal("90.00", f.txtInstrument_TOTCOPay.Text)
+            f.cmdAdd_INSTRUMENT.PerformClick()
+
+            f.txtInstrumentID.Text = "T9INB"
+            Pick(f.dvgDisplayInstrument, 0)
+            f.txtInstrument_QYT.Text = "2"
+            f.txtInstrument_TOTPay1.Text = "100"
+            Raise(f.txtInstrument_TOTPay1, "OnLeave", EventArgs.Empty)
+            f.cmdAdd_INSTRUMENT.PerformClick()
+            Assert.Equal(2, f.lsvInstrumentList.Items.Count)
+            Assert.Equal("460.00", f.txtTotal_TOTPAY1.Text)
+            Assert.Equal("90.00", f.txtTotal_TOTCOPAY.Text)
+
+            f.lsvInstrumentList.Items(0).Selected = True
+            f.cmdDel_INSTRUMENT.PerformClick()
+            Assert.Equal("100.00", f.txtTotal_TOTPAY1.Text)
+            Assert.Contains("กรุณาเลือกรหัสรายการ", Assert.Single(d.Seen))
+        End Using
+        f.cmdClose.PerformClick()
+        Assert.Equal("T9INB", Assert.Single(EclaimModule.lviInstrument).SubItems(0).Text)
+        Assert.Equal("100.00", EclaimModule.Reg.SEV02)
+    End Sub
+
 End Class
