@@ -290,4 +290,50 @@ Public Class ClaimItemTests
         Assert.Equal("100.00", EclaimModule.Reg.SEV02)
     End Sub
 
+    ''' <summary>
+    ''' frmRegis_IPD.5 (leave-day button): leaves between admission and discharge, the leave days of each
+    ''' and their sum, handed back in lviLeaveDay and WinApp_Los.
+    ''' </summary>
+    <Fact>
+    Public Sub LeaveDay_AddsCountsAndDeletesLeaves()
+        EclaimModule.lviLeaveDay = Nothing
+        Dim f As New frmCalculateLeaveDay
+        f.SetTimeAdm = "08:00"
+        f.SetTimeDsc = "10:00"
+        f.SetDateAdmit = New Date(2026, 12, 1)
+        f.SetDateDsc = New Date(2026, 12, 10)
+        f.Show()
+        Using d As New Dialogs
+            ' a leave ending after discharge is refused
+            f.ccBackHomeDate.Value = New Date(2026, 12, 9)
+            f.txtBackHomeTime.Text = "09:00"
+            f.ccBackHosDate.Value = New Date(2026, 12, 11)
+            f.txtBackHosTime.Text = "09:00"
+            f.btnAddLeaveDay.PerformClick()
+            Assert.Equal(0, f.lsvLeaveDetails.Items.Count)
+            Assert.Contains("มากกว่าวันที่จำหน่าย", Assert.Single(d.Seen))
+
+            f.ccBackHomeDate.Value = New Date(2026, 12, 3)
+            f.txtBackHomeTime.Text = "09:00"
+            f.ccBackHosDate.Value = New Date(2026, 12, 5)
+            f.txtBackHosTime.Text = "09:00"
+            f.btnAddLeaveDay.PerformClick()
+            f.ccBackHomeDate.Value = New Date(2026, 12, 6)
+            f.txtBackHomeTime.Text = "09:00"
+            f.ccBackHosDate.Value = New Date(2026, 12, 7)
+            f.txtBackHosTime.Text = "09:00"
+            f.btnAddLeaveDay.PerformClick()
+            Assert.Equal(2, f.lsvLeaveDetails.Items.Count)
+            Assert.Equal("3", f.txtLeaveDay.Text)
+
+            f.lsvLeaveDetails.Items(0).Selected = True
+            f.cmdDel.PerformClick()
+            Assert.Equal("1", f.txtLeaveDay.Text)
+            Assert.Equal(1, d.Seen.Count)
+        End Using
+        f.cmdClose.PerformClick()
+        Assert.Equal("1", Assert.Single(EclaimModule.lviLeaveDay).SubItems(4).Text)
+        Assert.Equal("1", ClsVariableShare.WinApp_Los)
+    End Sub
+
 End Class
