@@ -602,7 +602,7 @@ Public Class frmDrugCatalog
         Try
             If dgvDrug.SelectedRows.Count = 0 Then Exit Sub
             Dim dr As DataGridViewRow = dgvDrug.SelectedRows(0)
-            dgvDrug.Rows.Remove(dr)
+            CType(dr.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
             ' Clear rows left in the Deleted state. Reading their fields in CalculateCost or
             ' update_serviceItem would throw, and they would still count in dt.Rows.Count.
             dt.AcceptChanges()

@@ -26,6 +26,8 @@ Public Class ClaimItemTests
     End Sub
 
     Private Shared Sub Cleanup()
+        TestDatabase.Sql("delete from l_drug_catalog where hospdrugcode like 'T9%'")
+        TestDatabase.Sql("delete from l_drug_group where grpname like 'T9%'")
         For Each t In {"l_sev6", "l_sev7", "l_sev8", "l_sev12", "l_sev13", "l_sev15", "l_intensive_care_units", "l_medical_supplies", "l_serviceother", "l_specialdiag", "l_instrumentitem"}
             TestDatabase.Sql("delete from " & t & " where code like 'T9%'")
         Next
@@ -334,6 +336,61 @@ Public Class ClaimItemTests
         f.cmdClose.PerformClick()
         Assert.Equal("1", Assert.Single(EclaimModule.lviLeaveDay).SubItems(4).Text)
         Assert.Equal("1", ClsVariableShare.WinApp_Los)
+    End Sub
+
+    ''' <summary>
+    ''' frmRegis_OPD.16 cmdFindDrug: the drug catalogue; home drugs (category 3 for an OPD claim) total
+    ''' into SEV04, drugs used in hospital into SEV03.
+    ''' </summary>
+    <Fact>
+    Public Sub DrugCatalog_FindsComputesAddsDeletes_AndHandsItsDrugsToTheClaim()
+        TestDatabase.Sql("insert into l_drug_catalog (hospdrugcode, tmtid, genericname, tradename, content, dosageform, strength, unitprice, ised, ndc24, updateflag, dateeffective) values " &
+                         "('T9DRA', '1', 'T9 item A', 'T9 trade A', 'tab', 'TAB', '1 mg', 120, 'E', 'T9NDCA', 'A', '2020-01-01'), ('T9DRB', '2', 'T9 drug B', 'T9 trade B', 'tab', 'TAB', '1 mg', 50, 'E', 'T9NDCB', 'A', '2020-01-01')")
+        TestDatabase.Sql("insert into l_drug_group (grpcode, grpname) select 'dr01', 'T9 essential' from dual where not exists (select 1 from l_drug_group where grpcode = 'dr01')")
+        EclaimModule.dtDrug = Nothing
+        Dim f As New frmDrugCatalog
+        f.PersonType = "O"
+        f.ReadonlyMode = False
+        f.gdate = CStr(New Date(2026, 12, 15))
+        f.maininscl = "UCS"
+        f.Show()
+        Using d As New Dialogs
+            f.txtDrugID.Text = "T9NONE"
+            Assert.False(f.dvgDisplayDrug.Visible)
+            f.cmdAdd.PerformClick()
+            Assert.Equal(0, f.dgvDrug.Rows.Count)
+
+            f.txtDrugID.Text = "T9 drug"
+            Assert.Equal("T9DRB", CStr(Assert.Single(f.dvgDisplayDrug.Rows.Cast(Of DataGridViewRow)).Cells("COLHOSPDRUGCODE").Value))
+
+            f.txtDrugID.Text = "T9DRA"
+            Pick(f.dvgDisplayDrug, 0)
+            Assert.Equal("T9 item A", f.txtDrugName.Text)
+            f.txtDrug_QYT.Text = "3"
+            Raise(f.txtDrug_QYT, "OnLostFocus", EventArgs.Empty)
+            Assert.Equal(360D, CDec(f.txtDrug_TOTPay1.Text))
+            f.cmdAdd.PerformClick()
+
+            f.txtDrugID.Text = "T9DRB"
+            Pick(f.dvgDisplayDrug, 0)
+            f.txtDrug_QYT.Text = "2"
+            Raise(f.txtDrug_QYT, "OnLostFocus", EventArgs.Empty)
+            f.cmdAdd.PerformClick()
+            Assert.Equal(2, f.dgvDrug.Rows.Count)
+            Assert.Equal("460.00", f.txtTotal_TOTPAY1.Text)
+
+            f.dgvDrug.ClearSelection()
+            f.dgvDrug.Rows(0).Selected = True
+            f.cmdDel.PerformClick()
+            Assert.Equal("100.00", f.txtTotal_TOTPAY1.Text)
+            Assert.Contains("กรุณาเลือกรหัสรายการก่อน", Assert.Single(d.Seen))
+        End Using
+        f.cmdClose.PerformClick()
+        Dim drug = Assert.Single(EclaimModule.dtDrug.Rows.Cast(Of _eClaim.Framework.BusinessEntity.EclaimDS.M_DRUGRow))
+        Assert.Equal("T9DRB", drug.DID)
+        Assert.Equal("3", drug.CATEGORY)
+        Assert.Equal(100D, CDec(EclaimModule.Reg.SEV04))
+        Assert.Equal(0D, CDec(EclaimModule.Reg.SEV03))
     End Sub
 
 End Class
