@@ -28,6 +28,10 @@ Public Class ClaimItemTests
     Private Shared Sub Cleanup()
         TestDatabase.Sql("delete from l_drug_catalog where hospdrugcode like 'T9%'")
         TestDatabase.Sql("delete from l_drug_group where grpname like 'T9%'")
+        TestDatabase.Sql("delete from l_drug_dosageform where dosageform like 'T9%'")
+        TestDatabase.Sql("delete from l_caformula where caf_claimcode like 'T9%'")
+        TestDatabase.Sql("delete from l_caprotocol where capcode like 'T9%'")
+        TestDatabase.Sql("delete from l_cagroup where cagcode like 'T9%'")
         For Each t In {"l_sev6", "l_sev7", "l_sev8", "l_sev12", "l_sev13", "l_sev15", "l_intensive_care_units", "l_medical_supplies", "l_serviceother", "l_specialdiag", "l_instrumentitem"}
             TestDatabase.Sql("delete from " & t & " where code like 'T9%'")
         Next
@@ -345,7 +349,7 @@ Public Class ClaimItemTests
     <Fact>
     Public Sub DrugCatalog_FindsComputesAddsDeletes_AndHandsItsDrugsToTheClaim()
         TestDatabase.Sql("insert into l_drug_catalog (hospdrugcode, tmtid, genericname, tradename, content, dosageform, strength, unitprice, ised, ndc24, updateflag, dateeffective) values " &
-                         "('T9DRA', '1', 'T9 item A', 'T9 trade A', 'tab', 'TAB', '1 mg', 120, 'E', 'T9NDCA', 'A', '2020-01-01'), ('T9DRB', '2', 'T9 drug B', 'T9 trade B', 'tab', 'TAB', '1 mg', 50, 'E', 'T9NDCB', 'A', '2020-01-01')")
+                         "('T9DRA', '1', 'T9 item A', 'T9 trade A', 'tab', 'T9TAB', '1 mg', 120, 'E', 'T9NDCA', 'A', '2020-01-01'), ('T9DRB', '2', 'T9 drug B', 'T9 trade B', 'tab', 'T9CAP', '5 mg', 50, 'E', 'T9NDCB', 'A', '2020-01-01')")
         TestDatabase.Sql("insert into l_drug_group (grpcode, grpname) select 'dr01', 'T9 essential' from dual where not exists (select 1 from l_drug_group where grpcode = 'dr01')")
         EclaimModule.dtDrug = Nothing
         Dim f As New frmDrugCatalog
@@ -391,6 +395,79 @@ Public Class ClaimItemTests
         Assert.Equal("3", drug.CATEGORY)
         Assert.Equal(100D, CDec(EclaimModule.Reg.SEV04))
         Assert.Equal(0D, CDec(EclaimModule.Reg.SEV03))
+    End Sub
+
+    ''' <summary>
+    ''' frmDrugCatalog's search button opens frmDrugSearch: name, strength and dosage form filter the
+    ''' catalogue; the chosen drug fills the catalogue's item.
+    ''' </summary>
+    <Fact>
+    Public Sub DrugSearch_FiltersTheCatalogue_AndFillsTheChosenDrugIn()
+        TestDatabase.Sql("insert into l_drug_catalog (hospdrugcode, tmtid, genericname, tradename, content, dosageform, strength, unitprice, ised, ndc24, updateflag, dateeffective) values " &
+                         "('T9DRA', '1', 'T9 item A', 'T9 trade A', 'tab', 'T9TAB', '1 mg', 120, 'E', 'T9NDCA', 'A', '2020-01-01'), ('T9DRB', '2', 'T9 drug B', 'T9 trade B', 'cap', 'T9CAP', '5 mg', 50, 'E', 'T9NDCB', 'A', '2020-01-01')")
+        TestDatabase.Sql("insert into l_drug_dosageform (dosageform) values ('T9TAB'), ('T9CAP')")
+        TestDatabase.Sql("insert into l_drug_group (grpcode, grpname) select 'dr01', 'T9 essential' from dual where not exists (select 1 from l_drug_group where grpcode = 'dr01')")
+        EclaimModule.dtDrug = Nothing
+        Dim f As New frmDrugCatalog
+        f.PersonType = "O"
+        f.gdate = CStr(New Date(2026, 12, 15))
+        f.maininscl = "UCS"
+        f.Show()
+        Dim found As New List(Of Integer)
+        Using d As New Dialogs
+            d.OnDialog = Sub(dlg)
+                             Dim s = DirectCast(dlg, frmDrugSearch)
+                             s.tbxDrugName.Text = "T9NONE"
+                             s.btnDrugSearch.PerformClick()
+                             found.Add(s.dgvDruglist.Rows.Count)
+                             s.tbxDrugName.Text = "T9"
+                             s.cboDosegefm.SelectedValue = "T9CAP"
+                             s.btnDrugSearch.PerformClick()
+                             found.Add(s.dgvDruglist.Rows.Count)
+                             s.cboDosegefm.SelectedIndex = 0
+                             s.tbxStrength.Text = "1 mg"
+                             s.btnDrugSearch.PerformClick()
+                             found.Add(s.dgvDruglist.Rows.Count)
+                             s.dgvDruglist.Rows(0).Selected = True
+                             s.Button1.PerformClick()
+                         End Sub
+            ' the designer hides the button (Visible = False), so its click is raised directly
+            Raise(f.btnDrugSearch, "OnClick", EventArgs.Empty)
+        End Using
+        Assert.Equal({0, 1, 1}, found)
+        Assert.Equal("T9DRA", f.txtDrugID.Text)
+        Assert.Equal("T9 trade A", f.txtDrugName.Text)
+        Assert.Equal("T9TAB", f.txtDrug_Dosageform.Text)
+    End Sub
+
+    ''' <summary>frmRegis_OPD.6 btnCASearch: cancer formulas by group, protocol and formula.</summary>
+    <Fact>
+    Public Sub CASearch_ListsTheFormulasOfAGroupAndProtocol_AndReturnsTheChosenOne()
+        TestDatabase.Sql("insert into l_cagroup (cagcode, cagname) values ('T9G1', 'T9 group'), ('T9G2', 'T9 empty group')")
+        TestDatabase.Sql("insert into l_caprotocol (capcode, capname, cagcode) values ('T9P1', 'T9 protocol', 'T9G1')")
+        TestDatabase.Sql("insert into l_caformula (caf_claimcode, cafname, capcode, cagcode, ca_type, caf_rate) values ('T9F1', 'T9 formula one', 'T9P1', 'T9G1', 'C', 1000), ('T9F2', 'T9 formula two', 'T9P1', 'T9G1', 'C', 2000)")
+        Dim f As New frmCASearch
+        f.cyear = "2026"
+        f.checkdate = _eClaim.Framework.Common.clsFunction.DateofStr(AdmitText)
+        f.Show()
+        f.cboCaGroup.SelectedValue = "T9G2"
+        f.btnCASearch.PerformClick()
+        Assert.Equal(0, f.dgvCAlist.Rows.Count)
+
+        f.cboCaGroup.SelectedValue = "T9G1"
+        f.cboCaProtocol.SelectedValue = "T9P1"
+        f.btnCASearch.PerformClick()
+        Assert.Equal(2, f.dgvCAlist.Rows.Count)
+        f.cboCaFormula.SelectedValue = "T9F2"
+        Assert.Equal("T9F2 T9 formula two", f.cboCaFormula.Text)
+        f.btnCASearch.PerformClick()
+        Assert.Equal(1, f.dgvCAlist.Rows.Count)
+
+        Pick(f.dgvCAlist, 0)
+        Assert.False(f.Visible)
+        Assert.Equal("T9F2", f.selectRow("caf_claimcode"))
+        Assert.Equal("T9 protocol", f.selectRow("capname"))
+        Assert.Equal("T9 group", f.selectRow("cagname"))
     End Sub
 
 End Class
