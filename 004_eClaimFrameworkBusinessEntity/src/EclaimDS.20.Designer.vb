@@ -4199,11 +4199,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MCV() As String
             Get
-                Try 
+                If Me.IsMCVNull Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableM_SEV7.MCVColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'MCV' in table 'M_SEV7' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableM_SEV7.MCVColumn) = value

@@ -11,6 +11,7 @@ Public Class ClaimItemTests
     Implements IDisposable
 
     Const AdmitText As String = "15/12/2569"   ' dateAdmit.Text: dd/MM/yyyy, Buddhist year
+    Const ClaimNo As String = "T9000000001"
 
     Public Sub New()
         TestDatabase.Connect()
@@ -32,6 +33,9 @@ Public Class ClaimItemTests
         TestDatabase.Sql("delete from l_caformula where caf_claimcode like 'T9%'")
         TestDatabase.Sql("delete from l_caprotocol where capcode like 'T9%'")
         TestDatabase.Sql("delete from l_cagroup where cagcode like 'T9%'")
+        For Each t In {"m_sev6", "m_sev7", "m_sev8", "m_sev12", "m_sev13", "m_sev15", "m_intensive_care_units", "m_medical_supplies", "m_instrument", "m_serviceother", "m_specialdiag", "m_drug"}
+            TestDatabase.Sql("delete from " & t & " where eclaim_no = '" & ClaimNo & "'")
+        Next
         For Each t In {"l_sev6", "l_sev7", "l_sev8", "l_sev12", "l_sev13", "l_sev15", "l_intensive_care_units", "l_medical_supplies", "l_serviceother", "l_specialdiag", "l_instrumentitem"}
             TestDatabase.Sql("delete from " & t & " where code like 'T9%'")
         Next
@@ -50,6 +54,32 @@ Public Class ClaimItemTests
     Private Shared Sub Pick(ByVal grid As DataGridView, ByVal row As Integer)
         grid.Focus()
         Raise(grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row))
+    End Sub
+
+    ''' <summary>
+    ''' The claim's save and reload through the registration form's own members: the member that
+    ''' Save calls for this kind of item writes the pop-up's table for the claim, then the claim's
+    ''' module tables are emptied and LoadServiceItem (run when a claim is opened) reads them back.
+    ''' </summary>
+    Private Shared Sub SaveAndReload(ByVal regis As PatientForm, ByVal saveMember As String)
+        EclaimModule.Reg.ECLAIM_NO = ClaimNo
+        EclaimModule.Reg.HCODE = "10009"
+        Dim t As Type = regis.GetType()
+        Dim m As MethodInfo = Nothing
+        While m Is Nothing
+            m = t.GetMethod(saveMember, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly)
+            t = t.BaseType
+        End While
+        Using d As New Dialogs
+            Dim saved = CBool(m.Invoke(regis, If(m.GetParameters().Length = 0, Nothing, {EclaimModule.Reg})))
+            Assert.True(saved, String.Join(vbLf, d.Seen))
+            Assert.Empty(d.Seen)
+        End Using
+        For Each f In GetType(frmCalSev12).Assembly.GetType("_eClaim.Framework.WinApp.EclaimModule").GetFields()
+            If f.Name.StartsWith("dt") OrElse f.Name.StartsWith("lvi") Then f.SetValue(Nothing, Nothing)
+        Next
+        GetType(PatientForm).GetMethod("LoadServiceItem", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(regis, Nothing)
+        regis.Dispose()
     End Sub
 
     ''' <summary>
@@ -113,34 +143,47 @@ Public Class ClaimItemTests
 
     ''' <summary>
     ''' The pop-ups the registration forms open with maininscl, gdate (dateAdmit.Text) and ReadonlyMode
-    ''' (frmRegis_OPD.16 cmdSev6/8/12/13/15, cmdFindIcu, cmdFindMedsup): on Close the items go to
-    ''' their EclaimModule table and the totals to the claim.
+    ''' (frmRegis_OPD.16 / frmRegis_IPD.11 cmdSev6/7/8/12/13/15, cmdFindIcu, cmdFindMedsup): on Close
+    ''' the items go to their EclaimModule table and the totals to the claim; the claim (OPD or IPD)
+    ''' saves them and reloads them, and the pop-up opened again shows them.
     ''' </summary>
     <Theory>
-    <InlineData("frmCalSev6", "l_sev6", "dtSev6", "SEV06")>
-    <InlineData("frmCalSev7", "l_sev7", "dtSev7", "SEV07")>
-    <InlineData("frmCalSev8", "l_sev8", "dtSev8", "SEV08")>
-    <InlineData("frmCalSev12", "l_sev12", "dtSev12", "SEV12")>
-    <InlineData("frmSev13", "l_sev13", "dtSev13", "SEV13")>
-    <InlineData("frmSev15", "l_sev15", "dtSev15", "SEV15")>
-    <InlineData("frmCalculateICU", "l_intensive_care_units", "dtIcu", "SEV01")>
-    <InlineData("frmCalculateMedSupply", "l_medical_supplies", "dtMedSup", "SEV05")>
-    Public Sub ItemPopup_FindsComputesAddsDeletes_AndHandsItsTableToTheClaim(ByVal form As String, ByVal lookup As String, ByVal target As String, ByVal sev As String)
+    <InlineData("frmCalSev6", "l_sev6", "dtSev6", "SEV06", "IPD", "SaveSev6")>
+    <InlineData("frmCalSev7", "l_sev7", "dtSev7", "SEV07", "OPD", "SaveSev7")>
+    <InlineData("frmCalSev8", "l_sev8", "dtSev8", "SEV08", "IPD", "SaveSev8")>
+    <InlineData("frmCalSev12", "l_sev12", "dtSev12", "SEV12", "OPD", "SaveSev12")>
+    <InlineData("frmSev13", "l_sev13", "dtSev13", "SEV13", "IPD", "SaveSev13")>
+    <InlineData("frmSev15", "l_sev15", "dtSev15", "SEV15", "OPD", "SaveSev15")>
+    <InlineData("frmCalculateICU", "l_intensive_care_units", "dtIcu", "SEV01", "IPD", "SaveIcu")>
+    <InlineData("frmCalculateMedSupply", "l_medical_supplies", "dtMedSup", "SEV05", "OPD", "SaveMedicalSupplies")>
+    Public Sub ItemPopup_FindsComputesAddsDeletes_AndItsItemsAreSavedWithTheClaim(ByVal form As String, ByVal lookup As String, ByVal target As String, ByVal sev As String, ByVal claim As String, ByVal saveMember As String)
+        Dim regis As PatientForm = If(claim = "OPD", CType(New frmRegis_OPD, PatientForm), New frmRegis_IPD)
         Dim prefix = "T9" & form.Substring(form.Length - 4)
         InsertItems(lookup, prefix)
         Dim field = GetType(frmCalSev12).Assembly.GetType("_eClaim.Framework.WinApp.EclaimModule").GetField(target)
         field.SetValue(Nothing, Nothing)
-        Dim f As Object = Activator.CreateInstance(GetType(frmCalSev12).Assembly.GetType("_eClaim.Framework.WinApp." & form))
-        f.maininscl = "UCS"
-        f.gdate = AdmitText
-        f.ReadonlyMode = False
-        f.Show()
-        FindComputeAddDelete(CType(f, Form), prefix & "A", "T9 item B twelve", prefix & "B")
-        C(Of Button)(CType(f, Form), "cmdClose").PerformClick()
+        Dim popup = Function() As Form
+                        Dim p As Object = Activator.CreateInstance(GetType(frmCalSev12).Assembly.GetType("_eClaim.Framework.WinApp." & form))
+                        p.maininscl = "UCS"
+                        p.gdate = AdmitText
+                        p.ReadonlyMode = False
+                        p.Show()
+                        Return CType(p, Form)
+                    End Function
+        Dim f = popup()
+        FindComputeAddDelete(f, prefix & "A", "T9 item B twelve", prefix & "B")
+        C(Of Button)(f, "cmdClose").PerformClick()
         Dim dt = CType(field.GetValue(Nothing), DataTable)
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal(prefix & "B", dt.Rows(0)("CODE"))
         Assert.Equal(100D, CDec(CallByName(EclaimModule.Reg, sev, CallType.Get)))
+
+        SaveAndReload(regis, saveMember)
+        f = popup()
+        Dim items = C(Of DataGridView)(f, "dgvItem")
+        Assert.Equal(1, items.Rows.Count)
+        Assert.Equal(prefix & "B", CStr(items.Rows(0).Cells("CODEDataGridViewTextBoxColumn").Value))
+        Assert.Equal(100D, CDec(C(Of TextBox)(f, "txtTotal_TOTPAY1").Text))
     End Sub
 
     ''' <summary>frmRegis_OPD.9 cmdFindOth: transport and other services, kept as list items.</summary>
