@@ -5266,11 +5266,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property DRUG_REMARK_CODE() As String
             Get
-                Try 
+                If Me.IsDRUG_REMARK_CODENull Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableM_DRUG.DRUG_REMARK_CODEColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'DRUG_REMARK_CODE' in table 'M_DRUG' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableM_DRUG.DRUG_REMARK_CODEColumn) = value

@@ -66,12 +66,13 @@ Public Class ClaimItemTests
         EclaimModule.Reg.HCODE = "10009"
         Dim t As Type = regis.GetType()
         Dim m As MethodInfo = Nothing
-        While m Is Nothing
+        While m Is Nothing AndAlso t IsNot Nothing
             m = t.GetMethod(saveMember, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly)
             t = t.BaseType
         End While
+        If m Is Nothing Then m = GetType(Helper).GetMethod(saveMember) ' Save_mdrug, which OPD's Save reaches through Imports Helper
         Using d As New Dialogs
-            Dim saved = CBool(m.Invoke(regis, If(m.GetParameters().Length = 0, Nothing, {EclaimModule.Reg})))
+            Dim saved = CBool(m.Invoke(If(m.IsStatic, Nothing, regis), If(m.GetParameters().Length = 0, Nothing, {EclaimModule.Reg})))
             Assert.True(saved, String.Join(vbLf, d.Seen))
             Assert.Empty(d.Seen)
         End Using
@@ -191,6 +192,7 @@ Public Class ClaimItemTests
     Public Sub ServiceOther_FindsComputesAddsDeletes_AndHandsItsItemsToTheClaim()
         TestDatabase.Sql("insert into l_serviceother (code, maininscl, name, unit, cost, startdate, expdate) values ('T9SOA', 'UCS', 'T9 item A', 'u', 120, '2020-01-01', '2030-12-31'), ('T9SOB', 'UCS', 'T9 other B', 'u', 50, '2020-01-01', '2030-12-31')")
         EclaimModule.lviServiceOth = Nothing
+        Dim regis As New frmRegis_IPD
         Dim f As New frmCalculateSeviceOth
         f.maininscl = "UCS"
         f.ReadonlyMode = False
@@ -233,6 +235,12 @@ Public Class ClaimItemTests
         f.cmdClose.PerformClick()
         Assert.Equal("T9SOB", Assert.Single(EclaimModule.lviServiceOth).SubItems(0).Text)
         Assert.Equal("100.00", EclaimModule.Reg.SEV19)
+
+        SaveAndReload(regis, "SaveSeriveOther")
+        f = New frmCalculateSeviceOth
+        f.Show()
+        Assert.Equal("T9SOB", Assert.Single(f.lsvServiceOtherList.Items.Cast(Of ListViewItem)).SubItems(0).Text)
+        Assert.Equal("100.00", f.txtTotal_TOTPAY1.Text)
     End Sub
 
     ''' <summary>
@@ -243,6 +251,7 @@ Public Class ClaimItemTests
     Public Sub SpecialDiag_FindsComputesAddsDeletes_AndTotalsEachGroup()
         TestDatabase.Sql("insert into l_specialdiag (code, name, unit, cost, diaggroup, costtype) values ('T9SDA', 'T9 item A', 'u', 120, '7', '1'), ('T9SDB', 'T9 special B', 'u', 50, '8', '1')")
         EclaimModule.lviServiceDetail = Nothing
+        Dim regis As New frmRegis_OPD
         Dim f As New frmCalculateSpecialDiag
         f.gdate = New Date(2026, 12, 15)
         f.ReadonlyMode = False
@@ -286,6 +295,13 @@ Public Class ClaimItemTests
         Assert.Equal(360D, CDec(EclaimModule.Reg.SEV07))
         Assert.Equal(90D, CDec(EclaimModule.Reg.SEV07U))
         Assert.Equal(0D, CDec(EclaimModule.Reg.SEV08))
+
+        SaveAndReload(regis, "Save_SpecialDiag")
+        f = New frmCalculateSpecialDiag
+        f.Show()
+        Dim item = Assert.Single(f.lsvServiceDetailList.Items.Cast(Of ListViewItem))
+        Assert.Equal({"T9SDA", "T9 item A", "360.00", "7", "90.00"}, {item.SubItems(0).Text, item.SubItems(1).Text, CDec(item.SubItems(5).Text).ToString("0.00"), item.SubItems(6).Text, CDec(item.SubItems(7).Text).ToString("0.00")})
+        Assert.Equal("360.00", f.txtTotal_TOTPAY1.Text)
     End Sub
 
     ''' <summary>frmRegis_OPD.9 cmdFindInstrument: prostheses and instruments (no serial number here).</summary>
@@ -293,6 +309,7 @@ Public Class ClaimItemTests
     Public Sub Instrument_FindsComputesAddsDeletes_AndHandsItsItemsToTheClaim()
         TestDatabase.Sql("insert into l_instrumentitem (code, name, unit, cost, choice, sn, flag1, maininscl, ptype) values ('T9INA', 'T9 item A', 'u', 120, '', 'N', '', 'UCS', 'B'), ('T9INB', 'T9 instrument B', 'u', 50, '', 'N', '', 'UCS', 'O')")
         EclaimModule.lviInstrument = Nothing
+        Dim regis As New frmRegis_OPD
         Dim f As New frmCalculateInstrument
         f.ptype = "OP"
         f.ReadonlyMode = False
@@ -337,6 +354,12 @@ Public Class ClaimItemTests
         f.cmdClose.PerformClick()
         Assert.Equal("T9INB", Assert.Single(EclaimModule.lviInstrument).SubItems(0).Text)
         Assert.Equal("100.00", EclaimModule.Reg.SEV02)
+
+        SaveAndReload(regis, "SaveInstrument")
+        f = New frmCalculateInstrument
+        f.Show()
+        Assert.Equal("T9INB", Assert.Single(f.lsvInstrumentList.Items.Cast(Of ListViewItem)).SubItems(0).Text)
+        Assert.Equal("100.00", f.txtTotal_TOTPAY1.Text)
     End Sub
 
     ''' <summary>
@@ -395,6 +418,7 @@ Public Class ClaimItemTests
                          "('T9DRA', '1', 'T9 item A', 'T9 trade A', 'tab', 'T9TAB', '1 mg', 120, 'E', 'T9NDCA', 'A', '2020-01-01'), ('T9DRB', '2', 'T9 drug B', 'T9 trade B', 'tab', 'T9CAP', '5 mg', 50, 'E', 'T9NDCB', 'A', '2020-01-01')")
         TestDatabase.Sql("insert into l_drug_group (grpcode, grpname) select 'dr01', 'T9 essential' from dual where not exists (select 1 from l_drug_group where grpcode = 'dr01')")
         EclaimModule.dtDrug = Nothing
+        Dim regis As New frmRegis_IPD
         Dim f As New frmDrugCatalog
         f.PersonType = "O"
         f.ReadonlyMode = False
@@ -438,6 +462,12 @@ Public Class ClaimItemTests
         Assert.Equal("3", drug.CATEGORY)
         Assert.Equal(100D, CDec(EclaimModule.Reg.SEV04))
         Assert.Equal(0D, CDec(EclaimModule.Reg.SEV03))
+
+        SaveAndReload(regis, "Save_mdrug")
+        f = New frmDrugCatalog
+        f.Show()
+        Assert.Equal("T9DRB", CStr(Assert.Single(f.dgvDrug.Rows.Cast(Of DataGridViewRow)).Cells("DIDDataGridViewTextBoxColumn").Value))
+        Assert.Equal("100.00", f.txtTotal_TOTPAY1.Text)
     End Sub
 
     ''' <summary>
