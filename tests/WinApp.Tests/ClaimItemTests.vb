@@ -28,6 +28,7 @@ Public Class ClaimItemTests
 
     Private Shared Sub Cleanup()
         TestDatabase.Sql("delete from l_drug_catalog where hospdrugcode like 'T9%'")
+        TestDatabase.Sql("delete from l_hospitel where code like 'T9%'")
         TestDatabase.Sql("delete from l_drug_group where grpname like 'T9%'")
         TestDatabase.Sql("delete from l_drug_dosageform where dosageform like 'T9%'")
         TestDatabase.Sql("delete from l_caformula where caf_claimcode like 'T9%'")
@@ -541,6 +542,76 @@ Public Class ClaimItemTests
         Assert.Equal("T9F2", f.selectRow("caf_claimcode"))
         Assert.Equal("T9 protocol", f.selectRow("capname"))
         Assert.Equal("T9 group", f.selectRow("cagname"))
+    End Sub
+
+    ''' <summary>
+    ''' frmRegis_IPD.10 cmdFindIcu: an intensive-care item may name the hospitel it was given in, from
+    ''' the hospitels enabled for that item; the hospitel is saved with the item.
+    ''' </summary>
+    <Fact>
+    Public Sub Icu_FindsTheItemsHospitel_AndSavesItWithTheItem()
+        TestDatabase.Sql("insert into l_intensive_care_units (code, maininscl, name, unit, cost) values ('T9ICH1', 'UCS', 'T9 room', 'day', 120)")
+        TestDatabase.Sql("insert into l_hospitel (maininscl, enabled, code, name, hcode, hname) values ('UCS', 'Y', 'T9ICH1', 'T9 room', 'T9H01', 'T9 hospitel one'), ('UCS', 'Y', 'T9ICH2', 'T9 other room', 'T9H02', 'T9 hospitel two')")
+        EclaimModule.dtIcu = Nothing
+        Dim regis As New frmRegis_IPD
+        Dim f As New frmCalculateICU
+        f.maininscl = "UCS"
+        f.gdate = AdmitText
+        f.ReadonlyMode = False
+        f.Show()
+        f.txtCode.Text = "T9ICH1"
+        Pick(f.dgvDisplayItem, 0)
+        Assert.True(f.txtCodeHotel.Enabled)
+        f.txtCodeHotel.Text = "T9H02"
+        Assert.False(f.dgvDisplayItemHotel.Visible)
+        f.txtCodeHotel.Text = "hospitel"
+        Assert.Equal("T9H01", CStr(Assert.Single(f.dgvDisplayItemHotel.Rows.Cast(Of DataGridViewRow)).Cells(0).Value))
+        Pick(f.dgvDisplayItemHotel, 0)
+        Assert.Equal("T9 hospitel one", f.txtNameHotel.Text)
+        f.txtQty.Text = "1"
+        f.txtTOTPay1.Text = "120"
+        Raise(f.txtTOTPay1, "OnLeave", EventArgs.Empty)
+        f.cmdAddItem.PerformClick()
+        f.cmdClose.PerformClick()
+        Assert.Equal("T9H01", EclaimModule.dtIcu(0).HOSPITEL)
+
+        SaveAndReload(regis, "SaveIcu")
+        Assert.Equal("T9H01", EclaimModule.dtIcu(0).HOSPITEL)
+    End Sub
+
+    ''' <summary>
+    ''' frmRegis_OPD.16 cmdSev7: a lab item found by its TMLT code or name brings its lab code, TMLT
+    ''' and LOINC codes, which are saved with the item.
+    ''' </summary>
+    <Fact>
+    Public Sub Sev7_FindsALabItemByTmlt_AndSavesItsCodes()
+        TestDatabase.Sql("insert into l_sev7 (code, maininscl, name, unit, cost, labcode, tmltcode, tmltname, hcode_price, loinc) values ('T9LAB1', 'UCS', 'T9 lab', 'test', 80, 'T9LC1', 'T9TMLT1', 'T9 tmlt glucose', 75, 'T9-LOINC')")
+        EclaimModule.dtSev7 = Nothing
+        Dim regis As New frmRegis_OPD
+        Dim f As New frmCalSev7
+        f.anc = ""
+        f.proj = ""
+        f.maininscl = "UCS"
+        f.gdate = AdmitText
+        f.ReadonlyMode = False
+        f.Show()
+        Assert.True(f.txtTMLTCode.Enabled)
+        f.txtTMLTCode.Text = "T9NONE"
+        Assert.False(f.dgvDisplayItemTMLT.Visible)
+        f.txtTMLTCode.Text = "tmlt glucose"
+        Assert.Equal(1, f.dgvDisplayItemTMLT.Rows.Count)
+        f.txtTMLTCode.Text = "T9TMLT1"
+        Pick(f.dgvDisplayItemTMLT, 0)
+        Assert.Equal({"T9LAB1", "T9 lab", "T9LC1", "T9-LOINC"}, {f.txtCode.Text, f.txtName.Text, f.txtCodeLab.Text, f.txtLOINC.Text})
+        f.txtQty.Text = "1"
+        f.txtTOTPay1.Text = "80"
+        Raise(f.txtTOTPay1, "OnLeave", EventArgs.Empty)
+        f.cmdAddItem.PerformClick()
+        f.cmdClose.PerformClick()
+
+        SaveAndReload(regis, "SaveSev7")
+        Dim item = EclaimModule.dtSev7(0)
+        Assert.Equal({"T9LAB1", "T9LC1", "T9TMLT1", "T9-LOINC"}, {item.CODE, item.LABCODE, item.TMLTCODE, item.LOINC})
     End Sub
 
 End Class
