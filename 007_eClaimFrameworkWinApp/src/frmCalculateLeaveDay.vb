@@ -200,7 +200,8 @@ Public Class frmCalculateLeaveDay
                 leaveDay = DateDiff(DateInterval.DayOfYear, backHomeDate.Date, backHosDate.Date)
             End If
         End If
-        Dim listArr() As String = {backHomeDate.ToShortDateString, txtBackHomeTime.Text, backHosDate.ToShortDateString, txtBackHosTime.Text, leaveDay.ToString}
+        ' Dates as dd/MM/yyyy, the form DateofStr reads when the claim saves them (a short date may be d/M/yyyy).
+        Dim listArr() As String = {backHomeDate.ToString("dd/MM/yyyy"), txtBackHomeTime.Text, backHosDate.ToString("dd/MM/yyyy"), txtBackHosTime.Text, leaveDay.ToString}
         Dim listAdd As New ListViewItem(listArr)
 
         lsvLeaveDetails.Items.Add(listAdd)

@@ -405,8 +405,11 @@ Public Class ClaimItemTests
             Assert.Equal(1, d.Seen.Count)
         End Using
         f.cmdClose.PerformClick()
-        Assert.Equal("1", Assert.Single(EclaimModule.lviLeaveDay).SubItems(4).Text)
+        Dim leave = Assert.Single(EclaimModule.lviLeaveDay)
+        Assert.Equal("1", leave.SubItems(4).Text)
         Assert.Equal("1", ClsVariableShare.WinApp_Los)
+        ' frmRegis_IPD.3 Save stores the dates through DateofStr (yyyyMMdd, Buddhist year)
+        Assert.Equal({"25691206", "25691207"}, {_eClaim.Framework.Common.clsFunction.DateofStr(leave.SubItems(0).Text), _eClaim.Framework.Common.clsFunction.DateofStr(leave.SubItems(2).Text)})
     End Sub
 
     ''' <summary>
