@@ -26,7 +26,25 @@ Public Class ClaimItemTests
         Next
     End Sub
 
+    ' Lookup rows the registration screen reads, made here and removed afterwards (hospital 10009).
+    Private Shared ReadOnly RegistrationLookups As String() = {
+        "l_hospital (province_id, hmain, subtype, hname) values ('97', '10009', '1', 'T9 hospital')",
+        "l_province (province_name, province_id) values ('T9 province', '97')",
+        "l_titles (titlecode, titlename) values ('9', 'T9')",
+        "l_occupation (occ_code, occ_name) values ('997', 'T9 occupation')",
+        "l_nation (nat_code, name_th) values ('097', 'T9 nation')",
+        "l_marital_status (mar_code, mar_name) values ('9', 'T9 marital')",
+        "l_demand_ipd (seq, name, maininscl, svctype) values (9, 'T9 IP', 'UCS', 'I')"}
+
     Private Shared Sub Cleanup()
+        For Each t In {"m_sev12", "m_leaveday", "m_diagnosis", "m_procedures", "m_serviceitem", "m_drug", "m_hc", "m_hc_ll", "l_accessing_data"}
+            TestDatabase.Sql("delete from " & t & " where eclaim_no in (select eclaim_no from m_registerdata where hn like 'H9%')")
+        Next
+        TestDatabase.Sql("delete from m_registerdata where hn like 'H9%'")
+        TestDatabase.Sql("delete from l_confighcode where hcode = '10009'")
+        For Each row In RegistrationLookups
+            TestDatabase.Sql("delete from " & row.Substring(0, row.IndexOf(" ")) & " where " & row.Substring(row.IndexOf("(") + 1).Split(","c)(0) & " = " & row.Substring(row.IndexOf("values (") + 8).Split(","c)(0))
+        Next
         TestDatabase.Sql("delete from l_drug_catalog where hospdrugcode like 'T9%'")
         TestDatabase.Sql("delete from l_hospitel where code like 'T9%'")
         TestDatabase.Sql("delete from l_drug_group where grpname like 'T9%'")
@@ -615,6 +633,99 @@ Public Class ClaimItemTests
         SaveAndReload(regis, "SaveSev7")
         Dim item = EclaimModule.dtSev7(0)
         Assert.Equal({"T9LAB1", "T9LC1", "T9TMLT1", "T9-LOINC"}, {item.CODE, item.LABCODE, item.TMLTCODE, item.LOINC})
+    End Sub
+
+    ''' <summary>A control of the registration screen by its name (PatientForm's controls are Protected).</summary>
+    Private Shared Function Find(Of T As Control)(ByVal f As Form, ByVal name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>
+    ''' An IPD claim entered on frmRegis_IPD: the leave-day and SEV12 pop-ups are opened from its
+    ''' buttons and fill their items; the claim's Save stores them; the claim opened again
+    ''' (SearchReg, which the search screen calls) hands them back to the same pop-ups.
+    ''' </summary>
+    <Fact>
+    Public Sub IpdClaim_SavesThePopupsItems_AndShowsThemAgainWhenReopened()
+        For Each row In RegistrationLookups
+            TestDatabase.Sql("insert into " & row)
+        Next
+        TestDatabase.Sql("insert into l_confighcode (hcode, province_id) select '10009', '97' from dual where not exists (select 1 from l_confighcode)")
+        InsertItems("l_sev12", "T9S12")
+        ClsVariableShare.WinApp_UserName = "b9user"
+        IO.Directory.CreateDirectory(Application.StartupPath & "\Datas\Attach\")
+        Dim leaves As New List(Of String), sev12 As New List(Of String)
+        Using d As New Dialogs
+            d.OnDialog = Sub(dlg)
+                             If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
+                             If dlg.Text = "ตรวจสอบ?" Then dlg.DialogResult = DialogResult.No   ' closing while editing: leave the claim as saved
+                             Dim l = TryCast(dlg, frmCalculateLeaveDay)
+                             If l IsNot Nothing AndAlso l.lsvLeaveDetails.Items.Count = 0 Then
+                                 l.ccBackHomeDate.Value = New Date(2024, 3, 3)
+                                 l.txtBackHomeTime.Text = "09:00"
+                                 l.ccBackHosDate.Value = New Date(2024, 3, 5)
+                                 l.txtBackHosTime.Text = "09:00"
+                                 l.btnAddLeaveDay.PerformClick()
+                             End If
+                             If l IsNot Nothing Then
+                                 leaves.AddRange(l.lsvLeaveDetails.Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(0).Text & "-" & x.SubItems(2).Text & ":" & x.SubItems(4).Text))
+                                 l.cmdClose.PerformClick()
+                             End If
+                             Dim s = TryCast(dlg, frmCalSev12)
+                             If s IsNot Nothing AndAlso s.dgvItem.Rows.Count = 0 Then
+                                 s.txtCode.Text = "T9S12A"
+                                 Pick(s.dgvDisplayItem, 0)
+                                 s.txtQty.Text = "3"
+                                 s.txtTOTPay1.Text = "360"
+                                 Raise(s.txtTOTPay1, "OnLeave", EventArgs.Empty)
+                                 s.cmdAddItem.PerformClick()
+                             End If
+                             If s IsNot Nothing Then
+                                 sev12.AddRange(s.dgvItem.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells("CODEDataGridViewTextBoxColumn").Value) & ":" & s.txtTotal_TOTPAY1.Text))
+                                 s.cmdClose.PerformClick()
+                             End If
+                         End Sub
+            Dim f As New frmRegis_IPD
+            f.Show()
+            Find(Of Button)(f, "cmdAdd").PerformClick()
+            Find(Of TextBox)(f, "txtHN").Text = "H9000001"
+            Find(Of TextBox)(f, "txtAN").Text = "T9AN0001"
+            Find(Of MaskedTextBox)(f, "txtID_Card").Text = "3100600123468"
+            Find(Of TextBox)(f, "txtFname").Text = "สมชาย"
+            Find(Of TextBox)(f, "txtLname").Text = "ทดสอบเก้า"
+            Find(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateBirth").Value = New Date(1980, 5, 1)
+            Find(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Value = New Date(2024, 3, 1)
+            Find(Of MaskedTextBox)(f, "txtTimeAdmit").Text = "0800"
+            Find(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateDsc").Value = New Date(2024, 3, 10)
+            Find(Of MaskedTextBox)(f, "txtTimeDsc").Text = "1000"
+            For Each name In {"cboDISCHS", "cboDISCHT"}   ' their lists are made when they take the focus
+                Dim cbo = Find(Of ComboBox)(f, name)
+                Raise(cbo, "OnGotFocus", EventArgs.Empty)
+                cbo.SelectedIndex = 0
+            Next
+            Find(Of Button)(f, "cmdCalLos").PerformClick()
+            Raise(Find(Of Button)(f, "cmdSev12"), "OnClick", EventArgs.Empty)
+            Assert.Equal("2", Find(Of TextBox)(f, "txtLeaveDay").Text)
+            Assert.Equal(360D, CDec(Find(Of TextBox)(f, "txtCost_SEV12").Text))
+            Find(Of Button)(f, "cmdSave").PerformClick()
+            Assert.Contains(d.Seen, Function(x) x.Contains("เสร็จเรียบร้อยแล้ว"))
+            f.Close()
+
+            Dim cmd = _eClaim.Framework.DataAccess.clsDataAccess.Lc_DataAcc.getCommand()
+            cmd.CommandText = "select eclaim_no from m_registerdata where hn = 'H9000001'"
+            Dim claimNo = CStr(cmd.ExecuteScalar())
+            EclaimModule.lviLeaveDay = Nothing
+            EclaimModule.dtSev12 = Nothing
+            f = New frmRegis_IPD
+            f.Show()
+            f.SearchReg(claimNo)   ' its result is never set; the search screen ignores it
+            Raise(Find(Of Button)(f, "cmdSev12"), "OnClick", EventArgs.Empty)   ' read-only while the claim is only shown
+            Find(Of Button)(f, "cmdEdit").PerformClick()
+            Find(Of Button)(f, "cmdCalLos").PerformClick()
+            f.Close()
+        End Using
+        Assert.Equal({"03/03/2567-05/03/2567:2", "03/03/2567-05/03/2567:2"}, leaves)
+        Assert.Equal({"T9S12A:360.00", "T9S12A:360.00"}, sev12)
     End Sub
 
 End Class
