@@ -21,9 +21,12 @@ Public Class ClaimItemTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Cleanup()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Close()
-        Next
+        Using d As New Dialogs   ' a registration screen left editing asks before it closes
+            d.OnDialog = Sub(dlg) dlg.DialogResult = DialogResult.No
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                f.Close()
+            Next
+        End Using
     End Sub
 
     ' Lookup rows the registration screen reads, made here and removed afterwards (hospital 10009).
@@ -37,11 +40,12 @@ Public Class ClaimItemTests
         "l_demand_ipd (seq, name, maininscl, svctype) values (9, 'T9 IP', 'UCS', 'I')"}
 
     Private Shared Sub Cleanup()
-        For Each t In {"m_sev12", "m_leaveday", "m_diagnosis", "m_procedures", "m_serviceitem", "m_drug", "m_hc", "m_hc_ll", "l_accessing_data"}
+        For Each t In EclaimModule.GetMTableExceptRegister().Concat({"l_accessing_data"})
             TestDatabase.Sql("delete from " & t & " where eclaim_no in (select eclaim_no from m_registerdata where hn like 'H9%')")
         Next
         TestDatabase.Sql("delete from m_registerdata where hn like 'H9%'")
         TestDatabase.Sql("delete from l_confighcode where hcode = '10009'")
+        TestDatabase.Sql("delete from l_demand where name = 'T9 OP'")
         For Each row In RegistrationLookups
             TestDatabase.Sql("delete from " & row.Substring(0, row.IndexOf(" ")) & " where " & row.Substring(row.IndexOf("(") + 1).Split(","c)(0) & " = " & row.Substring(row.IndexOf("values (") + 8).Split(","c)(0))
         Next
@@ -640,92 +644,160 @@ Public Class ClaimItemTests
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
+    ''' <summary>Clicks a registration screen's button as a user does: its tab brought to the front, then a click if it can be clicked.</summary>
+    Private Shared Sub ClickAsUser(ByVal f As Form, ByVal name As String)
+        Dim b = Find(Of Button)(f, name)
+        Dim p As Control = b.Parent
+        While p IsNot Nothing
+            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+            p = p.Parent
+        End While
+        Assert.True(b.Visible AndAlso b.Enabled, name)
+        b.PerformClick()
+    End Sub
+
     ''' <summary>
-    ''' An IPD claim entered on frmRegis_IPD: the leave-day and SEV12 pop-ups are opened from its
-    ''' buttons and fill their items; the claim's Save stores them; the claim opened again
-    ''' (SearchReg, which the search screen calls) hands them back to the same pop-ups.
+    ''' Answers the dialogs of a claim entered on a registration screen: confirms its save, keeps it as
+    ''' saved when the screen closes, and in each claim-item pop-up adds one item when the pop-up is
+    ''' empty, notes what the pop-up lists and closes it with its Close button.
     ''' </summary>
-    <Fact>
-    Public Sub IpdClaim_SavesThePopupsItems_AndShowsThemAgainWhenReopened()
+    Private Shared Sub DriveClaimDialogs(ByVal dlg As Form, ByVal seen As List(Of String))
+        If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
+        If dlg.Text = "ตรวจสอบ?" Then dlg.DialogResult = DialogResult.No
+        Select Case dlg.GetType().Name
+            Case "frmCalculateLeaveDay"
+                Dim l = DirectCast(dlg, frmCalculateLeaveDay)
+                If l.lsvLeaveDetails.Items.Count = 0 Then
+                    l.ccBackHomeDate.Value = New Date(2024, 3, 3)
+                    l.txtBackHomeTime.Text = "09:00"
+                    l.ccBackHosDate.Value = New Date(2024, 3, 5)
+                    l.txtBackHosTime.Text = "09:00"
+                    l.btnAddLeaveDay.PerformClick()
+                End If
+                seen.AddRange(l.lsvLeaveDetails.Items.Cast(Of ListViewItem).Select(Function(x) "leave " & x.SubItems(0).Text & "-" & x.SubItems(2).Text & ":" & x.SubItems(4).Text))
+                l.cmdClose.PerformClick()
+            Case "frmCalculateInstrument"
+                Dim i = DirectCast(dlg, frmCalculateInstrument)
+                If i.lsvInstrumentList.Items.Count = 0 Then
+                    i.txtInstrumentID.Text = "T9INA"
+                    Pick(i.dvgDisplayInstrument, 0)
+                    i.txtInstrument_QYT.Text = "3"
+                    i.txtInstrument_TOTPay1.Text = "360"
+                    Raise(i.txtInstrument_TOTPay1, "OnLeave", EventArgs.Empty)
+                    i.cmdAdd_INSTRUMENT.PerformClick()
+                End If
+                seen.AddRange(i.lsvInstrumentList.Items.Cast(Of ListViewItem).Select(Function(x) "instrument " & x.SubItems(0).Text & ":" & i.txtTotal_TOTPAY1.Text))
+                i.cmdClose.PerformClick()
+            Case "frmCalSev7", "frmCalculateICU"
+                Dim items = C(Of DataGridView)(dlg, "dgvItem")
+                If items.Rows.Count = 0 Then
+                    C(Of TextBox)(dlg, "txtCode").Text = If(TypeOf dlg Is frmCalSev7, "T9Sev7A", "T9eICUA")
+                    Pick(C(Of DataGridView)(dlg, "dgvDisplayItem"), 0)
+                    C(Of TextBox)(dlg, "txtQty").Text = "3"
+                    C(Of TextBox)(dlg, "txtTOTPay1").Text = "360"
+                    Raise(C(Of TextBox)(dlg, "txtTOTPay1"), "OnLeave", EventArgs.Empty)
+                    C(Of Button)(dlg, "cmdAddItem").PerformClick()
+                End If
+                seen.AddRange(items.Rows.Cast(Of DataGridViewRow).Select(Function(x) dlg.GetType().Name & " " & CStr(x.Cells("CODEDataGridViewTextBoxColumn").Value) & ":" & C(Of TextBox)(dlg, "txtTotal_TOTPAY1").Text))
+                C(Of Button)(dlg, "cmdClose").PerformClick()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Enters a claim on a registration screen, opens the given pop-ups from its buttons (each adds one
+    ''' item), saves it, opens the claim again (SearchReg, as the search screen does), switches to Edit
+    ''' and opens the pop-ups again. Returns what the pop-ups listed, in that order.
+    ''' </summary>
+    Private Shared Function EnterSaveAndReopenClaim(ByVal newForm As Func(Of PatientForm), ByVal hn As String, ByVal fill As Action(Of PatientForm), ByVal buttons As String()) As List(Of String)
         For Each row In RegistrationLookups
             TestDatabase.Sql("insert into " & row)
         Next
         TestDatabase.Sql("insert into l_confighcode (hcode, province_id) select '10009', '97' from dual where not exists (select 1 from l_confighcode)")
-        InsertItems("l_sev12", "T9S12")
         ClsVariableShare.WinApp_UserName = "b9user"
         IO.Directory.CreateDirectory(Application.StartupPath & "\Datas\Attach\")
-        Dim leaves As New List(Of String), sev12 As New List(Of String)
+        Dim seen As New List(Of String)
         Using d As New Dialogs
-            d.OnDialog = Sub(dlg)
-                             If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
-                             If dlg.Text = "ตรวจสอบ?" Then dlg.DialogResult = DialogResult.No   ' closing while editing: leave the claim as saved
-                             Dim l = TryCast(dlg, frmCalculateLeaveDay)
-                             If l IsNot Nothing AndAlso l.lsvLeaveDetails.Items.Count = 0 Then
-                                 l.ccBackHomeDate.Value = New Date(2024, 3, 3)
-                                 l.txtBackHomeTime.Text = "09:00"
-                                 l.ccBackHosDate.Value = New Date(2024, 3, 5)
-                                 l.txtBackHosTime.Text = "09:00"
-                                 l.btnAddLeaveDay.PerformClick()
-                             End If
-                             If l IsNot Nothing Then
-                                 leaves.AddRange(l.lsvLeaveDetails.Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(0).Text & "-" & x.SubItems(2).Text & ":" & x.SubItems(4).Text))
-                                 l.cmdClose.PerformClick()
-                             End If
-                             Dim s = TryCast(dlg, frmCalSev12)
-                             If s IsNot Nothing AndAlso s.dgvItem.Rows.Count = 0 Then
-                                 s.txtCode.Text = "T9S12A"
-                                 Pick(s.dgvDisplayItem, 0)
-                                 s.txtQty.Text = "3"
-                                 s.txtTOTPay1.Text = "360"
-                                 Raise(s.txtTOTPay1, "OnLeave", EventArgs.Empty)
-                                 s.cmdAddItem.PerformClick()
-                             End If
-                             If s IsNot Nothing Then
-                                 sev12.AddRange(s.dgvItem.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells("CODEDataGridViewTextBoxColumn").Value) & ":" & s.txtTotal_TOTPAY1.Text))
-                                 s.cmdClose.PerformClick()
-                             End If
-                         End Sub
-            Dim f As New frmRegis_IPD
+            d.OnDialog = Sub(dlg) DriveClaimDialogs(dlg, seen)
+            Dim f = newForm()
             f.Show()
             Find(Of Button)(f, "cmdAdd").PerformClick()
-            Find(Of TextBox)(f, "txtHN").Text = "H9000001"
-            Find(Of TextBox)(f, "txtAN").Text = "T9AN0001"
+            Find(Of TextBox)(f, "txtHN").Text = hn
             Find(Of MaskedTextBox)(f, "txtID_Card").Text = "3100600123468"
             Find(Of TextBox)(f, "txtFname").Text = "สมชาย"
             Find(Of TextBox)(f, "txtLname").Text = "ทดสอบเก้า"
             Find(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateBirth").Value = New Date(1980, 5, 1)
             Find(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Value = New Date(2024, 3, 1)
             Find(Of MaskedTextBox)(f, "txtTimeAdmit").Text = "0800"
-            Find(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateDsc").Value = New Date(2024, 3, 10)
-            Find(Of MaskedTextBox)(f, "txtTimeDsc").Text = "1000"
-            For Each name In {"cboDISCHS", "cboDISCHT"}   ' their lists are made when they take the focus
-                Dim cbo = Find(Of ComboBox)(f, name)
-                Raise(cbo, "OnGotFocus", EventArgs.Empty)
-                cbo.SelectedIndex = 0
+            fill(f)
+            For Each b In buttons
+                ClickAsUser(f, b)
             Next
-            Find(Of Button)(f, "cmdCalLos").PerformClick()
-            Raise(Find(Of Button)(f, "cmdSev12"), "OnClick", EventArgs.Empty)
-            Assert.Equal("2", Find(Of TextBox)(f, "txtLeaveDay").Text)
-            Assert.Equal(360D, CDec(Find(Of TextBox)(f, "txtCost_SEV12").Text))
-            Find(Of Button)(f, "cmdSave").PerformClick()
+            seen.Add("--")
+            ClickAsUser(f, "cmdSave")
             Assert.Contains(d.Seen, Function(x) x.Contains("เสร็จเรียบร้อยแล้ว"))
             f.Close()
 
             Dim cmd = _eClaim.Framework.DataAccess.clsDataAccess.Lc_DataAcc.getCommand()
-            cmd.CommandText = "select eclaim_no from m_registerdata where hn = 'H9000001'"
+            cmd.CommandText = "select eclaim_no from m_registerdata where hn = '" & hn & "'"
             Dim claimNo = CStr(cmd.ExecuteScalar())
-            EclaimModule.lviLeaveDay = Nothing
-            EclaimModule.dtSev12 = Nothing
-            f = New frmRegis_IPD
+            For Each m In GetType(frmCalSev12).Assembly.GetType("_eClaim.Framework.WinApp.EclaimModule").GetFields()
+                If m.Name.StartsWith("dt") OrElse m.Name.StartsWith("lvi") Then m.SetValue(Nothing, Nothing)
+            Next
+            f = newForm()
             f.Show()
             f.SearchReg(claimNo)   ' its result is never set; the search screen ignores it
-            Raise(Find(Of Button)(f, "cmdSev12"), "OnClick", EventArgs.Empty)   ' read-only while the claim is only shown
-            Find(Of Button)(f, "cmdEdit").PerformClick()
-            Find(Of Button)(f, "cmdCalLos").PerformClick()
+            ClickAsUser(f, "cmdEdit")
+            For Each b In buttons
+                ClickAsUser(f, b)
+            Next
             f.Close()
         End Using
-        Assert.Equal({"03/03/2567-05/03/2567:2", "03/03/2567-05/03/2567:2"}, leaves)
-        Assert.Equal({"T9S12A:360.00", "T9S12A:360.00"}, sev12)
+        Return seen
+    End Function
+
+    ''' <summary>
+    ''' An IPD claim entered on frmRegis_IPD keeps the items of its leave-day and intensive-care
+    ''' pop-ups through its Save and shows them again when it is opened again.
+    ''' </summary>
+    <Fact>
+    Public Sub IpdClaim_SavesThePopupsItems_AndShowsThemAgainWhenReopened()
+        InsertItems("l_intensive_care_units", "T9eICU")
+        Dim seen = EnterSaveAndReopenClaim(Function() New frmRegis_IPD, "H9000001",
+            Sub(f)
+                Find(Of TextBox)(f, "txtAN").Text = "T9AN0001"
+                Find(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateDsc").Value = New Date(2024, 3, 10)
+                Find(Of MaskedTextBox)(f, "txtTimeDsc").Text = "1000"
+                For Each name In {"cboDISCHS", "cboDISCHT"}   ' their lists are made when they take the focus
+                    Dim cbo = Find(Of ComboBox)(f, name)
+                    Raise(cbo, "OnGotFocus", EventArgs.Empty)
+                    cbo.SelectedIndex = 0
+                Next
+            End Sub, {"cmdCalLos", "cmdFindIcu"})
+        Dim saved = {"leave 03/03/2567-05/03/2567:2", "frmCalculateICU T9eICUA:360.00"}
+        Assert.Equal(saved.Concat({"--"}).Concat(saved), seen)
+    End Sub
+
+    ''' <summary>
+    ''' An OPD claim entered on frmRegis_OPD (a claim type whose cost page is open) keeps the items of
+    ''' its lab and instrument pop-ups through its Save and shows them again when it is opened again.
+    ''' </summary>
+    <Fact>
+    Public Sub OpdClaim_SavesThePopupsItems_AndShowsThemAgainWhenReopened()
+        InsertItems("l_sev7", "T9Sev7")
+        TestDatabase.Sql("insert into l_instrumentitem (code, name, unit, cost, choice, sn, flag1, maininscl, ptype) values ('T9INA', 'T9 item A', 'u', 120, '', 'N', '', 'UCS', 'B')")
+        ' A claim type with the cost page (PAGE7); its seq is its place in the claim-type box, which the
+        ' reopened claim selects by seq.
+        TestDatabase.Sql("insert into l_demand (seq, name, maininscl, demand_claim, svctype, page7, page8) select count(*), 'T9 OP', 'UCS', 'T9OP', 'O', 'Y', 'N' from l_demand where maininscl = 'UCS'")
+        Dim seen = EnterSaveAndReopenClaim(Function() New frmRegis_OPD, "H9000002",
+            Sub(f)
+                Dim ae = Find(Of ComboBox)(f, "cboAE")
+                For k = 0 To ae.Items.Count - 1
+                    If ae.GetItemText(ae.Items(k)) = "T9 OP" Then ae.SelectedIndex = k
+                Next
+                Raise(ae, "OnSelectionChangeCommitted", EventArgs.Empty)
+            End Sub, {"cmdSev7", "cmdFindInstrument"})
+        Dim saved = {"frmCalSev7 T9Sev7A:360.00", "instrument T9INA:360.00"}
+        Assert.Equal(saved.Concat({"--"}).Concat(saved), seen)
     End Sub
 
 End Class
