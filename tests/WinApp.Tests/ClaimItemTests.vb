@@ -4,8 +4,8 @@ Imports _eClaim.Framework.WinApp
 
 ''' <summary>
 ''' The claim-item pop-ups the registration screens open: each is opened as its opener opens it,
-''' finds lookup rows this class inserts (codes T9...), computes, adds and deletes items, and
-''' hands its table to the claim.
+''' finds lookup rows this class inserts (codes T9...), computes, adds and deletes items, hands
+''' its items to the claim, and gets them back when the claim is saved and opened again.
 ''' </summary>
 Public Class ClaimItemTests
     Implements IDisposable
@@ -109,9 +109,9 @@ Public Class ClaimItemTests
     ''' <summary>
     ''' The SEV pop-ups' common job: typing a code or a name lists the lookup rows, a pick fills
     ''' the item, the quantity gives the rate, the request is capped at the rate, add and delete
-    ''' edit the list, the totals follow. Returns the form with one item left (code2).
+    ''' edit the list, the totals follow. The pop-up is left holding one item, code2.
     ''' </summary>
-    Private Shared Sub FindComputeAddDelete(ByVal f As Form, ByVal code As String, ByVal namePart As String, ByVal code2 As String)
+    Private Shared Sub FindComputeAddDelete(ByVal f As Form, ByVal code As String, ByVal name2 As String, ByVal code2 As String)
         Dim txtCode = C(Of TextBox)(f, "txtCode")
         Dim grid = C(Of DataGridView)(f, "dgvDisplayItem")
         Dim items = C(Of DataGridView)(f, "dgvItem")
@@ -125,9 +125,8 @@ Public Class ClaimItemTests
             Assert.Contains("กรุณาเลือกรหัสรายการ", Assert.Single(d.Seen))
 
             ' by name
-            txtCode.Text = namePart
-            Assert.True(grid.Rows.Count >= 1)
-            Assert.Equal(code2, CStr(grid.Rows(grid.Rows.Count - 1).Cells(0).Value))
+            txtCode.Text = name2
+            Assert.Equal(code2, CStr(Assert.Single(grid.Rows.Cast(Of DataGridViewRow)).Cells(0).Value))
 
             ' by code: pick, 3 x 120 = 360, a request of 450 is capped at 360 with 90 excess
             txtCode.Text = code
@@ -212,7 +211,7 @@ Public Class ClaimItemTests
 
     ''' <summary>frmRegis_OPD.9 cmdFindOth: transport and other services, kept as list items.</summary>
     <Fact>
-    Public Sub ServiceOther_FindsComputesAddsDeletes_AndHandsItsItemsToTheClaim()
+    Public Sub ServiceOther_FindsComputesAddsDeletes_AndItsItemsAreSavedWithTheClaim()
         TestDatabase.Sql("insert into l_serviceother (code, maininscl, name, unit, cost, startdate, expdate) values ('T9SOA', 'UCS', 'T9 item A', 'u', 120, '2020-01-01', '2030-12-31'), ('T9SOB', 'UCS', 'T9 other B', 'u', 50, '2020-01-01', '2030-12-31')")
         EclaimModule.lviServiceOth = Nothing
         Dim regis As New frmRegis_IPD
@@ -271,7 +270,7 @@ Public Class ClaimItemTests
     ''' total of the claim it adds to.
     ''' </summary>
     <Fact>
-    Public Sub SpecialDiag_FindsComputesAddsDeletes_AndTotalsEachGroup()
+    Public Sub SpecialDiag_FindsComputesAddsDeletes_TotalsEachGroup_AndIsSavedWithTheClaim()
         TestDatabase.Sql("insert into l_specialdiag (code, name, unit, cost, diaggroup, costtype) values ('T9SDA', 'T9 item A', 'u', 120, '7', '1'), ('T9SDB', 'T9 special B', 'u', 50, '8', '1')")
         EclaimModule.lviServiceDetail = Nothing
         Dim regis As New frmRegis_OPD
@@ -329,7 +328,7 @@ Public Class ClaimItemTests
 
     ''' <summary>frmRegis_OPD.9 cmdFindInstrument: prostheses and instruments (no serial number here).</summary>
     <Fact>
-    Public Sub Instrument_FindsComputesAddsDeletes_AndHandsItsItemsToTheClaim()
+    Public Sub Instrument_FindsComputesAddsDeletes_AndItsItemsAreSavedWithTheClaim()
         TestDatabase.Sql("insert into l_instrumentitem (code, name, unit, cost, choice, sn, flag1, maininscl, ptype) values ('T9INA', 'T9 item A', 'u', 120, '', 'N', '', 'UCS', 'B'), ('T9INB', 'T9 instrument B', 'u', 50, '', 'N', '', 'UCS', 'O')")
         EclaimModule.lviInstrument = Nothing
         Dim regis As New frmRegis_OPD
@@ -439,7 +438,7 @@ Public Class ClaimItemTests
     ''' into SEV04, drugs used in hospital into SEV03.
     ''' </summary>
     <Fact>
-    Public Sub DrugCatalog_FindsComputesAddsDeletes_AndHandsItsDrugsToTheClaim()
+    Public Sub DrugCatalog_FindsComputesAddsDeletes_AndItsDrugsAreSavedWithTheClaim()
         TestDatabase.Sql("insert into l_drug_catalog (hospdrugcode, tmtid, genericname, tradename, content, dosageform, strength, unitprice, ised, ndc24, updateflag, dateeffective) values " &
                          "('T9DRA', '1', 'T9 item A', 'T9 trade A', 'tab', 'T9TAB', '1 mg', 120, 'E', 'T9NDCA', 'A', '2020-01-01'), ('T9DRB', '2', 'T9 drug B', 'T9 trade B', 'tab', 'T9CAP', '5 mg', 50, 'E', 'T9NDCB', 'A', '2020-01-01')")
         TestDatabase.Sql("insert into l_drug_group (grpcode, grpname) select 'dr01', 'T9 essential' from dual where not exists (select 1 from l_drug_group where grpcode = 'dr01')")
