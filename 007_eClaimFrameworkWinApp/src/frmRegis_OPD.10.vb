@@ -419,7 +419,7 @@ Partial Public Class frmRegis_OPD
                 Next
                 dtHC_CA = New EclaimDS.M_HC_CABREASTDataTable
                 ds = ClsBusiness.Lc_Business.GetCabreast(strClaimNo)
-                dtHC_CA.Merge(ds.Tables(0))
+                dtHC_CA.Merge(ds.Tables(0), False, MissingSchemaAction.Ignore)
                 Dim dv1 As DataView = New DataView(dtHC_CA)
                 ' Rows with a null capcode go to the CA list, because a null never equals '-'.
                 ' Only rows whose capcode is exactly '-' go to the radio list. Both views

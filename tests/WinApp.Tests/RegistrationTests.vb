@@ -11,8 +11,8 @@ Public Class RegistrationTests
         "l_occupation(occ_code,occ_name) values('998','อาชีพทดสอบแปด')",
         "l_nation(nat_code,name_th) values('099','ไทย')",
         "l_marital_status(mar_code,mar_name) values('1','โสด')",
-        "l_demand(seq,name,maininscl,demand_claim,svctype,page8) values(1,'ทดสอบแปด OP ทั่วไป','UCS','OP','O','N')",
-        "l_demand_ipd(seq,name,maininscl,svctype) values(1,'ทดสอบแปด IP ทั่วไป','UCS','I')",
+        "l_demand(seq,name,maininscl,demand_claim,svctype,page8) values(0,'ทดสอบแปด OP ทั่วไป','UCS','OP','O','N')",
+        "l_demand_ipd(seq,name,maininscl,svctype) values(0,'ทดสอบแปด IP ทั่วไป','UCS','I')",
         "l_projectcode(code,name,maininscl) values('PRJ008','โครงการทดสอบแปด','UCS')",
         "l_icd101(code,desc_r,valid) values('J008','Test eight nasopharyngitis','T')",
         "l_icd101(code,desc_r,valid) values('J018','Test eight sinusitis','T')",
@@ -28,6 +28,8 @@ Public Class RegistrationTests
         EclaimModule.icd10DS = Nothing ' the screens cache ICD-10 once; an earlier screen's copy lacks these rows
         TestDatabase.Sql("delete from l_confighcode")
         TestDatabase.Sql("insert into l_confighcode(hcode,province_id) values('10008','98')")
+        ' The attachment folder the program has beside its exe (the build makes it).
+        IO.Directory.CreateDirectory(Application.StartupPath & "\Datas\Attach\")
     End Sub
 
     Private Sub Cleanup()
@@ -50,8 +52,15 @@ Public Class RegistrationTests
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
+    ''' <summary>A button, with the tab pages that hold it brought to the front as a user does before clicking.</summary>
     Private Shared Function Btn(ByVal f As Form, ByVal name As String) As Button
-        Return C(Of Button)(f, name)
+        Dim b = C(Of Button)(f, name)
+        Dim p As Control = b.Parent
+        While p IsNot Nothing
+            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+            p = p.Parent
+        End While
+        Return b
     End Function
 
     ''' <summary>Runs a form's own event handler (Private in PatientForm) as the control's event does.</summary>
@@ -71,12 +80,34 @@ Public Class RegistrationTests
         Raise(f, box & "_KeyDown", t, New KeyEventArgs(Keys.Enter))
     End Sub
 
+    '' <summary>Clicks an item of the form's ExplorerBar by its text, as the link in the bar does.</summary>
+    Private Shared Sub ClickBar(ByVal f As Form, ByVal text As String)
+        Dim bar = C(Of Janus.Windows.ExplorerBar.ExplorerBar)(f, "ExplorerBar1")
+        For Each link As Control In bar.Controls
+            If link.Text = text Then
+                bar.GetType().GetMethod("Link_LinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, {link, Nothing})
+                Return
+            End If
+        Next
+        Throw New ArgumentException(text)
+    End Sub
+
     <Fact>
     Public Sub Explore()
         Setup()
         TestDatabase.Sql("delete from m_registerdata where hn like 'H8%'")
         Using d As New Dialogs
-            d.OnDialog = Sub(dlg) If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
+            d.OnDialog = Sub(dlg)
+                             If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
+                             If TypeOf dlg Is frmSearchDataOPDandIPD Then
+                                 C(Of TextBox)(dlg, "txtHN").Text = "H8000001"
+                                 Btn(dlg, "cmdSearchData").PerformClick()
+                                 Dim lv = C(Of ListView)(dlg, "lsvResult")
+                                 IO.File.AppendAllText("/tmp/b8/seen.txt", "found " & lv.Items.Count & vbLf)
+                                 lv.Items(0).Selected = True
+                                 Raise(dlg, "lsvResult_Click", lv, EventArgs.Empty)
+                             End If
+                         End Sub
             Dim f As New frmRegis_OPD
             f.Show()
             Application.DoEvents()
@@ -90,11 +121,28 @@ Public Class RegistrationTests
             C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Value = New Date(2024, 3, 15)
             C(Of MaskedTextBox)(f, "txtTimeAdmit").Text = "0930"
             TypeCode(f, "txtICD10_1", "J008")
+            TypeCode(f, "txtICD10_2", "J018")
+            C(Of ComboBox)(f, "cboTypeICD").SelectedIndex = 0
+            Dump(d, "dx2 [" & C(Of TextBox)(f, "txtICD10_2").Text & "][" & C(Of TextBox)(f, "txtNameICD10_2").Text & "][" & C(Of DataGridView)(f, "dvgDisplayICD10_2").Rows.Count & "]")
+            Btn(f, "cmdAdd_ICD101").PerformClick()
+            TypeCode(f, "txtICDCM", "8808")
+            Btn(f, "cmdAdd_ICDCM").PerformClick()
+            C(Of TextBox)(f, "txtCost_SEV01").Text = "150.00"
             Application.DoEvents()
-            Dump(d, "filled " & C(Of TextBox)(f, "txtNameICD10_1").Text & "|" & C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Text & "|" & C(Of MaskedTextBox)(f, "txtTimeAdmit").Text)
+            Dump(d, "filled " & C(Of ListView)(f, "lsvICD101List").Items.Count & "|" & C(Of ListView)(f, "lsvICDCMList").Items.Count & "|" & C(Of TextBox)(f, "txtCost_SUMSALL").Text)
             Btn(f, "cmdSave").PerformClick()
             Application.DoEvents()
             Dump(d, "save")
+            f.Close()
+            f = New frmRegis_OPD
+            f.Show()
+            ClickBar(f, "ค้นหาข้อมูลผู้ป่วยนอก")
+            Dump(d, "search " & C(Of TextBox)(f, "txtFname").Text & "|" & C(Of TextBox)(f, "txtNameICD10_1").Text & "|" & C(Of ListView)(f, "lsvICD101List").Items.Count & "|" & C(Of ListView)(f, "lsvICDCMList").Items.Count & "|" & C(Of TextBox)(f, "txtCost_SEV01").Text & "|" & C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Text)
+            Btn(f, "cmdEdit").PerformClick()
+            C(Of TextBox)(f, "txtFname").Text = "สมศักดิ์"
+            Btn(f, "cmdSave").PerformClick()
+            Dump(d, "edit")
+            f.Close()
         End Using
     End Sub
 
