@@ -326,9 +326,9 @@ Partial Public Class clsBusinessEntity
         If value Is Nothing OrElse value.Trim.Length = 0 Then Return value
         Dim number As Double
         ' Invariant culture means "1.5" passes and "1,5" is rejected, whatever the machine's
-        ' regional settings are. NumberStyles.Float has no thousands separator, so "1,000" is
-        ' rejected too.
-        If Double.TryParse(value, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, number) Then Return value
+        ' regional settings are. The screens' totals carry thousands separators ("2,500.00"),
+        ' so those pass as well.
+        If Double.TryParse(value, Globalization.NumberStyles.Float Or Globalization.NumberStyles.AllowThousands, Globalization.CultureInfo.InvariantCulture, number) Then Return value
         If String.Equals(value.Trim, "NULL", StringComparison.OrdinalIgnoreCase) Then Return value
         ' This exception is caught inside UpdateTables_M_SERVICEITEM. One bad amount makes the
         ' whole update return False, and no statement runs.

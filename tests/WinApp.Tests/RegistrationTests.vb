@@ -41,6 +41,11 @@ Public Class RegistrationTests
             TestDatabase.Sql("delete from " & table & " where " & where)
         Next
         TestDatabase.Sql("delete from l_confighcode where hcode='10008'")
+        ' The claims of hospital 10008 and every row under them.
+        For Each table In EclaimModule.GetMTableExceptRegister().Where(Function(t) t <> "M_SUM_SUBFUND") ' no claim column
+            TestDatabase.Sql("delete from " & table & " where eclaim_no in (select eclaim_no from m_registerdata where hcode like '10008%')")
+        Next
+        TestDatabase.Sql("delete from m_registerdata where hcode like '10008%'")
     End Sub
 
     Private Shared Sub Dump(ByVal d As Dialogs, ByVal tag As String)
@@ -95,7 +100,6 @@ Public Class RegistrationTests
     <Fact>
     Public Sub Explore()
         Setup()
-        TestDatabase.Sql("delete from m_registerdata where hn like 'H8%'")
         Using d As New Dialogs
             d.OnDialog = Sub(dlg)
                              If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
@@ -140,6 +144,65 @@ Public Class RegistrationTests
             Dump(d, "search " & C(Of TextBox)(f, "txtFname").Text & "|" & C(Of TextBox)(f, "txtNameICD10_1").Text & "|" & C(Of ListView)(f, "lsvICD101List").Items.Count & "|" & C(Of ListView)(f, "lsvICDCMList").Items.Count & "|" & C(Of TextBox)(f, "txtCost_SEV01").Text & "|" & C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Text)
             Btn(f, "cmdEdit").PerformClick()
             C(Of TextBox)(f, "txtFname").Text = "สมศักดิ์"
+            Btn(f, "cmdSave").PerformClick()
+            Dump(d, "edit")
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExploreIPD()
+        Setup()
+        Using d As New Dialogs
+            d.OnDialog = Sub(dlg)
+                             If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
+                             If TypeOf dlg Is frmSearchDataOPDandIPD Then
+                                 C(Of TextBox)(dlg, "txtHN").Text = "H8000002"
+                                 Btn(dlg, "cmdSearchData").PerformClick()
+                                 Dim lv = C(Of ListView)(dlg, "lsvResult")
+                                 IO.File.AppendAllText("/tmp/b8/seen.txt", "found " & lv.Items.Count & vbLf)
+                                 lv.Items(0).Selected = True
+                                 Raise(dlg, "lsvResult_Click", lv, EventArgs.Empty)
+                             End If
+                         End Sub
+            Dim f As New frmRegis_IPD
+            f.Show()
+            Application.DoEvents()
+            Dump(d, "load")
+            Btn(f, "cmdAdd").PerformClick()
+            C(Of TextBox)(f, "txtHN").Text = "H8000002"
+            C(Of TextBox)(f, "txtAN").Text = "A8000002"
+            C(Of MaskedTextBox)(f, "txtID_Card").Text = "3100600123468"
+            C(Of TextBox)(f, "txtFname").Text = "สมหญิง"
+            C(Of TextBox)(f, "txtLname").Text = "ทดสอบแปด"
+            C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateBirth").Value = New Date(1975, 1, 2)
+            C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Value = New Date(2024, 3, 10)
+            C(Of MaskedTextBox)(f, "txtTimeAdmit").Text = "0800"
+            C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateDsc").Value = New Date(2024, 3, 14)
+            C(Of MaskedTextBox)(f, "txtTimeDsc").Text = "1000"
+            Raise(f, "cboDISCHS_GotFocus", Nothing, EventArgs.Empty)
+            C(Of ComboBox)(f, "cboDISCHS").SelectedIndex = 0
+            Raise(f, "cboDISCHT_GotFocus", Nothing, EventArgs.Empty)
+            C(Of ComboBox)(f, "cboDISCHT").SelectedIndex = 0
+            TypeCode(f, "txtICD10_1", "J008")
+            TypeCode(f, "txtICD10_2", "J018")
+            C(Of ComboBox)(f, "cboTypeICD").SelectedIndex = 0
+            Btn(f, "cmdAdd_ICD101").PerformClick()
+            TypeCode(f, "txtICDCM", "8808")
+            Btn(f, "cmdAdd_ICDCM").PerformClick()
+            C(Of TextBox)(f, "txtCost_SEV01").Text = "2500.00"
+            Application.DoEvents()
+            Dump(d, "filled " & C(Of ListView)(f, "lsvICD101List").Items.Count & "|" & C(Of ListView)(f, "lsvICDCMList").Items.Count & "|" & C(Of ComboBox)(f, "cboDISCHS").Text & "|" & C(Of ComboBox)(f, "cboDISCHT").Text)
+            Btn(f, "cmdSave").PerformClick()
+            Application.DoEvents()
+            Dump(d, "save")
+            f.Close()
+            f = New frmRegis_IPD
+            f.Show()
+            ClickBar(f, "ค้นหาข้อมูลผู้ป่วยใน")
+            Dump(d, "search " & C(Of TextBox)(f, "txtFname").Text & "|" & C(Of TextBox)(f, "txtNameICD10_1").Text & "|" & C(Of ListView)(f, "lsvICD101List").Items.Count & "|" & C(Of ListView)(f, "lsvICDCMList").Items.Count & "|" & C(Of TextBox)(f, "txtCost_SEV01").Text & "|" & C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateDsc").Text & "|" & C(Of TextBox)(f, "txtAN").Text)
+            Btn(f, "cmdEdit").PerformClick()
+            C(Of TextBox)(f, "txtFname").Text = "สมศรี"
             Btn(f, "cmdSave").PerformClick()
             Dump(d, "edit")
             f.Close()
