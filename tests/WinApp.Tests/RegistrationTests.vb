@@ -1,7 +1,12 @@
 Imports Xunit
 Imports _eClaim.Framework.WinApp
 
+''' <summary>
+''' Claim entry (frmRegis_OPD, frmRegis_IPD on PatientForm) with the search and attachment screens
+''' they open, driven as a user does. Hospital 10008, HNs H8....
+''' </summary>
 Public Class RegistrationTests
+    Implements IDisposable
 
     ' Lookup rows the screens read, made for these tests and removed afterwards (hospital 10008).
     Private Shared ReadOnly Lookups As String() = {
@@ -14,22 +19,33 @@ Public Class RegistrationTests
         "l_demand(seq,name,maininscl,demand_claim,svctype,page8) values(0,'ทดสอบแปด OP ทั่วไป','UCS','OP','O','N')",
         "l_demand_ipd(seq,name,maininscl,svctype) values(0,'ทดสอบแปด IP ทั่วไป','UCS','I')",
         "l_projectcode(code,name,maininscl) values('PRJ008','โครงการทดสอบแปด','UCS')",
+        "l_config(configkey,configval) values('ATTACHSIZE','1024')",
         "l_icd101(code,desc_r,valid) values('J008','Test eight nasopharyngitis','T')",
         "l_icd101(code,desc_r,valid) values('J018','Test eight sinusitis','T')",
         "l_icdcm(code,desc_r,valid) values('8808','Test eight procedure','T')"}
 
-    Private Sub Setup()
+    Public Sub New()
         TestDatabase.Connect()
+        ' What the login and an earlier screen leave in the shared fields.
         ClsVariableShare.WinApp_UserName = "b8user"
+        ClsVariableShare.WinApp_HCode = ""
+        ClsVariableShare.WinApp_ClaimNo = ""
+        ClsVariableShare.WinApp_ParentClaimNo = ""
+        ClsVariableShare.WinApp_12FID = ""
+        ClsVariableShare.WinApp_ModeSave = ""
+        EclaimModule.Reg = Nothing
+        EclaimModule.attachment = Nothing
         Cleanup()
         For Each row In Lookups
-            TestDatabase.Sql("insert into " & row)
+            TestDatabase.Sql("insert ignore into " & row)
         Next
         EclaimModule.icd10DS = Nothing ' the screens cache ICD-10 once; an earlier screen's copy lacks these rows
         TestDatabase.Sql("delete from l_confighcode")
         TestDatabase.Sql("insert into l_confighcode(hcode,province_id) values('10008','98')")
-        ' The attachment folder the program has beside its exe (the build makes it).
-        IO.Directory.CreateDirectory(Application.StartupPath & "\Datas\Attach\")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Cleanup()
     End Sub
 
     Private Sub Cleanup()
@@ -46,10 +62,11 @@ Public Class RegistrationTests
             TestDatabase.Sql("delete from " & table & " where eclaim_no in (select eclaim_no from m_registerdata where hcode like '10008%')")
         Next
         TestDatabase.Sql("delete from m_registerdata where hcode like '10008%'")
-    End Sub
-
-    Private Shared Sub Dump(ByVal d As Dialogs, ByVal tag As String)
-        IO.File.AppendAllText("/tmp/b8/seen.txt", tag & vbLf & String.Join(vbLf, d.Seen) & vbLf)
+        ' The attachment folder the program has beside its exe (the build makes it).
+        IO.Directory.CreateDirectory(Application.StartupPath & "\Datas\Attach\")
+        For Each file In IO.Directory.GetFiles(Application.StartupPath & "\Datas\Attach\", "10008_*")
+            IO.File.Delete(file)
+        Next
     End Sub
 
     ''' <summary>A control by its Name (PatientForm's controls are Protected).</summary>
@@ -85,7 +102,7 @@ Public Class RegistrationTests
         Raise(f, box & "_KeyDown", t, New KeyEventArgs(Keys.Enter))
     End Sub
 
-    '' <summary>Clicks an item of the form's ExplorerBar by its text, as the link in the bar does.</summary>
+    ''' <summary>Clicks an item of the form's ExplorerBar by its text, as the link in the bar does.</summary>
     Private Shared Sub ClickBar(ByVal f As Form, ByVal text As String)
         Dim bar = C(Of Janus.Windows.ExplorerBar.ExplorerBar)(f, "ExplorerBar1")
         For Each link As Control In bar.Controls
@@ -97,116 +114,197 @@ Public Class RegistrationTests
         Throw New ArgumentException(text)
     End Sub
 
+    Private Shared Function Cal(ByVal f As Form, ByVal name As String) As Janus.Windows.CalendarCombo.CalendarCombo
+        Return C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, name)
+    End Function
+
+    Private Shared Function Txt(ByVal f As Form, ByVal name As String) As TextBox
+        Return C(Of TextBox)(f, name)
+    End Function
+
+    Private Shared Function Value(ByVal sql As String) As String
+        Dim cmd = _eClaim.Framework.DataAccess.clsDataAccess.Lc_DataAcc.getCommand()
+        cmd.CommandText = sql
+        Return Convert.ToString(cmd.ExecuteScalar())
+    End Function
+
+    ''' <summary>Answers Yes to the save question and picks the first claim of an HN in the search screen.</summary>
+    Private Shared Function Answering(ByVal hn As String) As Dialogs
+        Dim d As New Dialogs
+        d.OnDialog = Sub(dlg)
+                         If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
+                         If TypeOf dlg Is frmSearchDataOPDandIPD Then
+                             Txt(dlg, "txtHN").Text = hn
+                             Btn(dlg, "cmdSearchData").PerformClick()
+                             Dim lv = C(Of ListView)(dlg, "lsvResult")
+                             lv.Items(0).Selected = True
+                             Raise(dlg, "lsvResult_Click", lv, EventArgs.Empty)
+                         End If
+                     End Sub
+        Return d
+    End Function
+
+    ''' <summary>A new claim: patient, admit date and time, principal and secondary diagnosis, a procedure, a cost.</summary>
+    Private Shared Sub EnterClaim(ByVal f As PatientForm, ByVal hn As String, ByVal pid As String, ByVal fname As String)
+        Btn(f, "cmdAdd").PerformClick()
+        Txt(f, "txtHN").Text = hn
+        C(Of MaskedTextBox)(f, "txtID_Card").Text = pid
+        Txt(f, "txtFname").Text = fname
+        Txt(f, "txtLname").Text = "ทดสอบแปด"
+        Cal(f, "dateBirth").Value = New Date(1980, 5, 1)
+        Cal(f, "dateAdmit").Value = New Date(2024, 3, 10)
+        C(Of MaskedTextBox)(f, "txtTimeAdmit").Text = "0930"
+        TypeCode(f, "txtICD10_1", "J008")
+        TypeCode(f, "txtICD10_2", "J018")
+        C(Of ComboBox)(f, "cboTypeICD").SelectedIndex = 0
+        Btn(f, "cmdAdd_ICD101").PerformClick()
+        TypeCode(f, "txtICDCM", "8808")
+        Btn(f, "cmdAdd_ICDCM").PerformClick()
+        Txt(f, "txtCost_SEV01").Text = "2500.00"
+    End Sub
+
+    ''' <summary>The claim as saved: count, name, principal diagnosis, type, admit date, secondary diagnosis, procedure, cost.</summary>
+    Private Shared Function Saved(ByVal hn As String) As String
+        Dim claim = "(select eclaim_no from m_registerdata where hn='" & hn & "')"
+        Return String.Join("|", Value("select count(*) from m_registerdata where hn='" & hn & "'"),
+                           Value("select concat(fname,' ',pdx,' ',person_type,' ',dateadm) from m_registerdata where hn='" & hn & "'"),
+                           Value("select group_concat(sdx1) from m_diagnosis where eclaim_no=" & claim),
+                           Value("select group_concat(proc1) from m_procedures where eclaim_no=" & claim),
+                           Value("select sev01 from m_serviceitem where servicetype='0' and eclaim_no=" & claim))
+    End Function
+
+    ''' <summary>The claim as the form shows it.</summary>
+    Private Shared Function Shown(ByVal f As PatientForm) As String
+        Return String.Join("|", Txt(f, "txtFname").Text, Txt(f, "txtICD10_1").Text, Txt(f, "txtNameICD10_1").Text,
+                           C(Of ListView)(f, "lsvICD101List").Items(0).Text, C(Of ListView)(f, "lsvICDCMList").Items(0).Text,
+                           Txt(f, "txtCost_SEV01").Text, Cal(f, "dateAdmit").Value.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture))
+    End Function
+
     <Fact>
-    Public Sub Explore()
-        Setup()
-        Using d As New Dialogs
-            d.OnDialog = Sub(dlg)
-                             If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
-                             If TypeOf dlg Is frmSearchDataOPDandIPD Then
-                                 C(Of TextBox)(dlg, "txtHN").Text = "H8000001"
-                                 Btn(dlg, "cmdSearchData").PerformClick()
-                                 Dim lv = C(Of ListView)(dlg, "lsvResult")
-                                 IO.File.AppendAllText("/tmp/b8/seen.txt", "found " & lv.Items.Count & vbLf)
-                                 lv.Items(0).Selected = True
-                                 Raise(dlg, "lsvResult_Click", lv, EventArgs.Empty)
-                             End If
-                         End Sub
+    Public Sub OpdClaimIsSavedFoundReloadedAndEditedAgain()
+        Using d = Answering("H8000001")
             Dim f As New frmRegis_OPD
             f.Show()
-            Application.DoEvents()
-            Dump(d, "load")
-            Btn(f, "cmdAdd").PerformClick()
-            C(Of TextBox)(f, "txtHN").Text = "H8000001"
-            C(Of MaskedTextBox)(f, "txtID_Card").Text = "3100600123468"
-            C(Of TextBox)(f, "txtFname").Text = "สมชาย"
-            C(Of TextBox)(f, "txtLname").Text = "ทดสอบแปด"
-            C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateBirth").Value = New Date(1980, 5, 1)
-            C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Value = New Date(2024, 3, 15)
-            C(Of MaskedTextBox)(f, "txtTimeAdmit").Text = "0930"
-            TypeCode(f, "txtICD10_1", "J008")
-            TypeCode(f, "txtICD10_2", "J018")
-            C(Of ComboBox)(f, "cboTypeICD").SelectedIndex = 0
-            Dump(d, "dx2 [" & C(Of TextBox)(f, "txtICD10_2").Text & "][" & C(Of TextBox)(f, "txtNameICD10_2").Text & "][" & C(Of DataGridView)(f, "dvgDisplayICD10_2").Rows.Count & "]")
-            Btn(f, "cmdAdd_ICD101").PerformClick()
-            TypeCode(f, "txtICDCM", "8808")
-            Btn(f, "cmdAdd_ICDCM").PerformClick()
-            C(Of TextBox)(f, "txtCost_SEV01").Text = "150.00"
-            Application.DoEvents()
-            Dump(d, "filled " & C(Of ListView)(f, "lsvICD101List").Items.Count & "|" & C(Of ListView)(f, "lsvICDCMList").Items.Count & "|" & C(Of TextBox)(f, "txtCost_SUMSALL").Text)
+            EnterClaim(f, "H8000001", "3100600123468", "สมชาย")
             Btn(f, "cmdSave").PerformClick()
-            Application.DoEvents()
-            Dump(d, "save")
+            Assert.Equal("1|สมชาย J008 1 25670310|J018|8808|2500.00", Saved("H8000001"))
             f.Close()
+
             f = New frmRegis_OPD
             f.Show()
             ClickBar(f, "ค้นหาข้อมูลผู้ป่วยนอก")
-            Dump(d, "search " & C(Of TextBox)(f, "txtFname").Text & "|" & C(Of TextBox)(f, "txtNameICD10_1").Text & "|" & C(Of ListView)(f, "lsvICD101List").Items.Count & "|" & C(Of ListView)(f, "lsvICDCMList").Items.Count & "|" & C(Of TextBox)(f, "txtCost_SEV01").Text & "|" & C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Text)
+            Assert.Equal("สมชาย|J008|Test eight nasopharyngitis|J018|8808|2500.00|2024-03-10", Shown(f))
+
             Btn(f, "cmdEdit").PerformClick()
-            C(Of TextBox)(f, "txtFname").Text = "สมศักดิ์"
+            Txt(f, "txtFname").Text = "สมศักดิ์"
             Btn(f, "cmdSave").PerformClick()
-            Dump(d, "edit")
+            Assert.Equal("1|สมศักดิ์ J008 1 25670310|J018|8808|2500.00", Saved("H8000001"))
+            Assert.Equal(2, d.Seen.Where(Function(s) s.Contains("เสร็จเรียบร้อยแล้ว")).Count())
             f.Close()
         End Using
     End Sub
 
     <Fact>
-    Public Sub ExploreIPD()
-        Setup()
-        Using d As New Dialogs
-            d.OnDialog = Sub(dlg)
-                             If dlg.Text = "คำยืนยัน" Then dlg.DialogResult = DialogResult.Yes
-                             If TypeOf dlg Is frmSearchDataOPDandIPD Then
-                                 C(Of TextBox)(dlg, "txtHN").Text = "H8000002"
-                                 Btn(dlg, "cmdSearchData").PerformClick()
-                                 Dim lv = C(Of ListView)(dlg, "lsvResult")
-                                 IO.File.AppendAllText("/tmp/b8/seen.txt", "found " & lv.Items.Count & vbLf)
-                                 lv.Items(0).Selected = True
-                                 Raise(dlg, "lsvResult_Click", lv, EventArgs.Empty)
-                             End If
-                         End Sub
+    Public Sub IpdClaimIsSavedFoundReloadedAndEditedAgain()
+        Using d = Answering("H8000002")
             Dim f As New frmRegis_IPD
             f.Show()
-            Application.DoEvents()
-            Dump(d, "load")
-            Btn(f, "cmdAdd").PerformClick()
-            C(Of TextBox)(f, "txtHN").Text = "H8000002"
-            C(Of TextBox)(f, "txtAN").Text = "A8000002"
-            C(Of MaskedTextBox)(f, "txtID_Card").Text = "3100600123468"
-            C(Of TextBox)(f, "txtFname").Text = "สมหญิง"
-            C(Of TextBox)(f, "txtLname").Text = "ทดสอบแปด"
-            C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateBirth").Value = New Date(1975, 1, 2)
-            C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Value = New Date(2024, 3, 10)
-            C(Of MaskedTextBox)(f, "txtTimeAdmit").Text = "0800"
-            C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateDsc").Value = New Date(2024, 3, 14)
+            EnterClaim(f, "H8000002", "3100600123468", "สมหญิง")
+            Txt(f, "txtAN").Text = "A8000002"
+            Cal(f, "dateDsc").Value = New Date(2024, 3, 14)
             C(Of MaskedTextBox)(f, "txtTimeDsc").Text = "1000"
-            Raise(f, "cboDISCHS_GotFocus", Nothing, EventArgs.Empty)
+            Raise(f, "cboDISCHS_GotFocus", Nothing, EventArgs.Empty) ' the lists are filled when the box is entered
             C(Of ComboBox)(f, "cboDISCHS").SelectedIndex = 0
             Raise(f, "cboDISCHT_GotFocus", Nothing, EventArgs.Empty)
             C(Of ComboBox)(f, "cboDISCHT").SelectedIndex = 0
-            TypeCode(f, "txtICD10_1", "J008")
-            TypeCode(f, "txtICD10_2", "J018")
-            C(Of ComboBox)(f, "cboTypeICD").SelectedIndex = 0
-            Btn(f, "cmdAdd_ICD101").PerformClick()
-            TypeCode(f, "txtICDCM", "8808")
-            Btn(f, "cmdAdd_ICDCM").PerformClick()
-            C(Of TextBox)(f, "txtCost_SEV01").Text = "2500.00"
-            Application.DoEvents()
-            Dump(d, "filled " & C(Of ListView)(f, "lsvICD101List").Items.Count & "|" & C(Of ListView)(f, "lsvICDCMList").Items.Count & "|" & C(Of ComboBox)(f, "cboDISCHS").Text & "|" & C(Of ComboBox)(f, "cboDISCHT").Text)
             Btn(f, "cmdSave").PerformClick()
-            Application.DoEvents()
-            Dump(d, "save")
+            Assert.Equal("1|สมหญิง J008 2 25670310|J018|8808|2500.00", Saved("H8000002"))
+            Assert.Equal("A8000002 25670314 1000", Value("select concat(an,' ',datedsc,' ',timedsc) from m_registerdata where hn='H8000002'"))
             f.Close()
+
             f = New frmRegis_IPD
             f.Show()
             ClickBar(f, "ค้นหาข้อมูลผู้ป่วยใน")
-            Dump(d, "search " & C(Of TextBox)(f, "txtFname").Text & "|" & C(Of TextBox)(f, "txtNameICD10_1").Text & "|" & C(Of ListView)(f, "lsvICD101List").Items.Count & "|" & C(Of ListView)(f, "lsvICDCMList").Items.Count & "|" & C(Of TextBox)(f, "txtCost_SEV01").Text & "|" & C(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateDsc").Text & "|" & C(Of TextBox)(f, "txtAN").Text)
+            Assert.Equal("สมหญิง|J008|Test eight nasopharyngitis|J018|8808|2500.00|2024-03-10", Shown(f))
+            Assert.Equal("A8000002 2024-03-14", Txt(f, "txtAN").Text & " " & Cal(f, "dateDsc").Value.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture))
+
             Btn(f, "cmdEdit").PerformClick()
-            C(Of TextBox)(f, "txtFname").Text = "สมศรี"
+            Txt(f, "txtFname").Text = "สมศรี"
             Btn(f, "cmdSave").PerformClick()
-            Dump(d, "edit")
+            Assert.Equal("1|สมศรี J008 2 25670310|J018|8808|2500.00", Saved("H8000002"))
+            Assert.Equal(2, d.Seen.Where(Function(s) s.Contains("เสร็จเรียบร้อยแล้ว")).Count())
             f.Close()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AttachmentIsAddedListedAndKeptWithTheClaim()
+        Dim scan = IO.Path.Combine(IO.Path.GetTempPath(), "b8scan.png")
+        IO.File.WriteAllBytes(scan, New Byte() {137, 80, 78, 71, 13, 10, 26, 10})
+        Dim listed As New List(Of Integer)
+        Using d = Answering("H8000003")
+            Dim answer = d.OnDialog
+            d.OnDialog = Sub(dlg)
+                             answer(dlg)
+                             If TypeOf dlg Is frmAttachment Then
+                                 If listed.Count = 0 Then
+                                     ' The file dialog opens inside this one: a second timer picks the file.
+                                     Dim t As New Timer With {.Interval = 50}
+                                     AddHandler t.Tick, Sub()
+                                                            For Each fd In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot dlg AndAlso o.Modal AndAlso o.Visible).ToList()
+                                                                t.Stop()
+                                                                fd.Controls.OfType(Of ComboBox)().First(Function(cb) cb.GetType() Is GetType(ComboBox) AndAlso cb.Text = "").Text = scan
+                                                                fd.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                                            Next
+                                                        End Sub
+                                     t.Start()
+                                     Btn(dlg, "btnAttach").PerformClick()
+                                     t.Dispose()
+                                 End If
+                                 listed.Add(C(Of ListView)(dlg, "ListView1").Items.Count)
+                             End If
+                         End Sub
+            Dim f As New frmRegis_OPD
+            f.Show()
+            EnterClaim(f, "H8000003", "3100600123468", "สมปอง")
+            C(Of CheckBox)(f, "chkRefer").Checked = True ' the refer part holds the attach button
+            TypeCode(f, "txtHmainRef", "10008")
+            Btn(f, "btnAttachOprefer").PerformClick()
+            Assert.Equal("1 ไฟล์แนบ", C(Of Label)(f, "lblAttachOprefer").Text)
+            Btn(f, "cmdSave").PerformClick()
+            Dim claim = Value("select eclaim_no from m_registerdata where hn='H8000003'")
+            Assert.Single(IO.Directory.GetFiles(Application.StartupPath & "\Datas\Attach\", "10008_" & claim & "_*.png"))
+            f.Close()
+
+            f = New frmRegis_OPD
+            f.Show()
+            ClickBar(f, "ค้นหาข้อมูลผู้ป่วยนอก")
+            Btn(f, "cmdEdit").PerformClick()
+            Btn(f, "btnAttachOprefer").PerformClick()
+            Assert.Equal({1, 1}, listed)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveShowsTheMessageAndSavesNothingForAnEmptyIdCardOrAnEmptyName()
+        Using d = Answering("")
+            Dim opd As New frmRegis_OPD
+            opd.Show()
+            EnterClaim(opd, "H8000004", "0000000000000", "สมใจ")
+            Btn(opd, "cmdSave").PerformClick()
+            Assert.Contains("| กรุณากรอกเลขที่บัตรประจำตัวประชาชน |", d.Seen.Last())
+            opd.Close()
+
+            Dim ipd As New frmRegis_IPD
+            ipd.Show()
+            EnterClaim(ipd, "H8000005", "3100600123468", "")
+            Txt(ipd, "txtAN").Text = "A8000005"
+            Btn(ipd, "cmdSave").PerformClick()
+            Assert.Contains("กรุณากรอก ชื่อผู้ป่วย", d.Seen.Last())
+            ipd.Close()
+        End Using
+        Assert.Equal("0", Value("select count(*) from m_registerdata where hn in ('H8000004','H8000005')"))
     End Sub
 
 End Class
