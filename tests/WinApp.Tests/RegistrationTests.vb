@@ -248,14 +248,23 @@ Public Class RegistrationTests
                              answer(dlg)
                              If TypeOf dlg Is frmAttachment Then
                                  If listed.Count = 0 Then
-                                     ' The file dialog opens inside this one: a second timer picks the file.
+                                     ' The file dialog opens inside this one: a second timer picks the file (and
+                                     ' closes the note the dialog may show about the last folder it remembers).
+                                     ' Mono's file dialog opens in the last folder it remembers, else in the desktop folder.
+                                     IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
                                      Dim t As New Timer With {.Interval = 50}
+                                     Dim ticks As Integer = 0
                                      AddHandler t.Tick, Sub()
-                                                            For Each fd In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot dlg AndAlso o.Modal AndAlso o.Visible).ToList()
-                                                                t.Stop()
-                                                                fd.Controls.OfType(Of ComboBox)().First(Function(cb) cb.GetType() Is GetType(ComboBox) AndAlso cb.Text = "").Text = scan
-                                                                fd.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                                                            Next
+                                                            Dim open = Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot dlg AndAlso o.Modal AndAlso o.Visible).ToList()
+                                                            ticks += 1
+                                                            If ticks > 100 Then open.ForEach(Sub(o) o.Close()) : Return ' fail rather than hang
+                                                            Dim note = open.FirstOrDefault(Function(o) Not o.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Open"))
+                                                            If note IsNot Nothing Then note.Close() : Return
+                                                            If open.Count = 0 Then Return
+                                                            Dim fd = open(0)
+                                                            fd.Controls.OfType(Of ComboBox)().Where(Function(cb) cb.GetType() Is GetType(ComboBox)).Last().Text = scan
+                                                            Dim openButton = fd.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open")
+                                                            fd.BeginInvoke(New MethodInvoker(AddressOf openButton.PerformClick))
                                                         End Sub
                                      t.Start()
                                      Btn(dlg, "btnAttach").PerformClick()
