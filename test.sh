@@ -16,17 +16,27 @@ runner_dir="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: 
 passed=0; failed=0; status=0
 for dll in tests/*/bin/Debug/*.Tests.dll; do
   # The runner runs from the tests' folder, so the screens' Application.StartupPath is that folder.
-  cp -n "$runner_dir"/* "$(dirname "$dll")"/
-  out=$(cd "$(dirname "$dll")" && mono xunit.console.exe "$(basename "$dll")" -noshadow 2>&1) || status=1
-  echo "$out"
-  line=$(echo "$out" | grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" | tail -n 1)
-  if [ -z "$line" ] && echo "$out" | grep -qE "Total: 0$"; then continue; fi
-  if [ -z "$line" ]; then failed=$((failed + 1)); status=1; continue; fi
-  total=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/')
-  errors=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
-  fails=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
-  skipped=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
-  passed=$((passed + total - fails - skipped)); failed=$((failed + fails + errors))
+  cp -n "$runner_dir"/xunit.* "$(dirname "$dll")"/
+  # Each test class runs in a process of its own: the screens keep state in shared fields.
+  src="${dll%%/bin/*}"
+  for cls in $(for f in $(grep -lE "<Fact|<Theory|\[Fact|\[Theory" "$src"/*.vb "$src"/*.cs 2>/dev/null); do
+                 case "$f" in
+                   *.vb) ns=$(grep -oP '<RootNamespace>\K[^<]+' "$src"/*.vbproj) ;;
+                   *) ns=$(grep -oP '^\s*namespace \K[\w.]+' "$f" | head -n 1) ;;
+                 esac
+                 grep -hoP '^\s*(Public|public) (sealed )?[Cc]lass \K\w+' "$f" | sed "s/^/$ns./"
+               done | sort -u); do
+    out=$(cd "$(dirname "$dll")" && mono xunit.console.exe "$(basename "$dll")" -noshadow -class "$cls" 2>&1) || status=1
+    echo "$out"
+    line=$(echo "$out" | grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" | tail -n 1)
+    if [ -z "$line" ] && echo "$out" | grep -qE "Total: 0$"; then continue; fi
+    if [ -z "$line" ]; then failed=$((failed + 1)); status=1; continue; fi
+    total=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/')
+    errors=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
+    fails=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
+    skipped=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
+    passed=$((passed + total - fails - skipped)); failed=$((failed + fails + errors))
+  done
 done
 echo "$passed passed, $failed failed"
 [ $failed -eq 0 ] && exit $status || exit 1

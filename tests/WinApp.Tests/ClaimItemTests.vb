@@ -37,7 +37,8 @@ Public Class ClaimItemTests
         "l_occupation (occ_code, occ_name) values ('997', 'T9 occupation')",
         "l_nation (nat_code, name_th) values ('097', 'T9 nation')",
         "l_marital_status (mar_code, mar_name) values ('9', 'T9 marital')",
-        "l_demand_ipd (seq, name, maininscl, svctype) values (9, 'T9 IP', 'UCS', 'I')"}
+        "l_demand_ipd (seq, name, maininscl, svctype) values (9, 'T9 IP', 'UCS', 'I')",
+        "l_projectcode (code, name, maininscl) values ('T9PRJ', 'T9 project', 'UCS')"}
 
     Private Shared Sub Cleanup()
         For Each t In EclaimModule.GetMTableExceptRegister().Concat({"l_accessing_data"})

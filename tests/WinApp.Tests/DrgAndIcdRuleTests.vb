@@ -25,7 +25,8 @@ Public Class DrgScreenRows
         "INSERT INTO l_c40drg (drg,drgname) VALUES ('20510','B12 grouped')",
         "INSERT INTO l_warning_error (type,code,`explain`) VALUES ('e','2','B12 PDx not in I10')",
         "INSERT INTO l_confighcode (hcode,province_id) SELECT '10012','10' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM l_confighcode)",
-        "INSERT INTO l_demand_ipd (seq,name,maininscl,svctype) VALUES (0,'B12 IP','NHS','I')"}
+        "INSERT INTO l_demand_ipd (seq,name,maininscl,svctype) VALUES (0,'B12 IP','NHS','I')",
+        "INSERT INTO l_occupation (occ_code,occ_name) VALUES ('912','B12 occupation')"}
 
     Private Shared ReadOnly Cleanup As String() = {
         "DELETE FROM drg4.drg_c51i10 WHERE code IN ('F115','Z736')",
@@ -34,7 +35,8 @@ Public Class DrgScreenRows
         "DELETE FROM l_c40drg WHERE drg = '20510' AND drgname = 'B12 grouped'",
         "DELETE FROM l_warning_error WHERE type = 'e' AND code = '2' AND `explain` = 'B12 PDx not in I10'",
         "DELETE FROM l_confighcode WHERE hcode = '10012'",
-        "DELETE FROM l_demand_ipd WHERE name = 'B12 IP'"}
+        "DELETE FROM l_demand_ipd WHERE name = 'B12 IP'",
+        "DELETE FROM l_occupation WHERE occ_code = '912'"}
 
     Public Sub New()
         TestDatabase.Connect()

@@ -33,7 +33,8 @@ Public Class ExportAndReportTests
         Directory.CreateDirectory(startup & "/Datas/Attach")
         Directory.CreateDirectory(startup & "/Reports")
         For Each template In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(ExportAndReportTests).Assembly.Location), "Reports"))
-            File.Copy(template, startup & "/Reports/" & Path.GetFileName(template), True)
+            Dim target As String = Path.GetFullPath(startup & "/Reports/" & Path.GetFileName(template))
+            If target <> Path.GetFullPath(template) Then File.Copy(template, target, True)
         Next
     End Sub
 
@@ -297,6 +298,8 @@ Public Class ExportAndReportTests
         Dim a = SaveClaim("H11D1", scheme:="UCS"), b = SaveClaim("H11D2", scheme:="UCS")
         Dim book = Path.Combine(Path.GetTempPath(), "Report.xls")
         files.Add(book)
+        ' The default scheme, as the program's start reads it from its settings.
+        EclaimModule.DefaultMaininscl = "UCS"
         Using d As New Dialogs
             Dim f As New frmReportFund
             f.Show()

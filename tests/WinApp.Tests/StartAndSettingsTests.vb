@@ -182,9 +182,11 @@ Public Class StartAndSettingsTests
         TestDatabase.Sql("insert into l_hospital (province_id, hmain, hname) values ('T7', '10007', 'โรงพยาบาลทดสอบเจ็ด')")
         TestDatabase.Sql("insert into l_province (province_name, province_id) values ('จังหวัดทดสอบเจ็ด', 'T7')")
         Try
-            ' The program's start (frmLogin) adds the default-scheme nodes the screen writes to.
-            Using login As New frmLogin
+            ' The program's start (frmLogin) adds the default-scheme nodes the screen writes to
+            ' (with an empty user table it also offers the first login, closed here).
+            Using login As New frmLogin, d As New Dialogs
                 login.Show()
+                Application.DoEvents()
             End Using
             Using frm As New frmConfigHmain, d As New Dialogs
                 frm.Show()
