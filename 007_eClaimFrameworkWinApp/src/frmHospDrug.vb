@@ -66,14 +66,14 @@ Public Class frmHospDrug
                 If e.KeyCode = Keys.Enter Then
                     Lc_checkClear = False
                     ' Setting the code fires TextChanged, which clears txtDrugName. That is why
-                    ' the name is set after the code. Popup columns are 0 code, 1 name, 4
-                    ' strength, 5 form, 6 unit and 7 price.
+                    ' the name is set after the code. Popup columns are 0 code, 1 name, 5
+                    ' strength, 6 form, 7 unit and 8 price.
                     txtDrugID.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(0).Value.ToString
                     txtDrugName.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(1).Value.ToString
-                    txtDrug_Unit.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(6).Value.ToString
-                    txtDrug_Dosageform.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(5).Value.ToString
-                    txtDrug_Strength.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(4).Value.ToString
-                    Dim str As String = dvgDisplayDrug.Rows(Lc_row_index).Cells(7).Value.ToString
+                    txtDrug_Unit.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(7).Value.ToString
+                    txtDrug_Dosageform.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(6).Value.ToString
+                    txtDrug_Strength.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(5).Value.ToString
+                    Dim str As String = dvgDisplayDrug.Rows(Lc_row_index).Cells(8).Value.ToString
                     ' An empty price shows as 0.00. Otherwise it is formatted with grouping, so
                     ' 1234.5 becomes "1,234.50".
                     str = IIf(str = "", "0.00", str)
@@ -137,7 +137,7 @@ Public Class frmHospDrug
                     .ReadOnly = True
                     .Columns(0).Width = 140
                     .Columns(1).Width = 150
-                    ' Column 7, the price, is hidden but is still read when a row is picked.
+                    ' Column 7, the unit, is hidden but is still read when a row is picked.
                     .Columns(2).Visible = False
                     .Columns(3).Width = 180
                     .Columns(4).Width = 80
@@ -160,10 +160,10 @@ Public Class frmHospDrug
         Try
             txtDrugID.Text = dvgDisplayDrug.Rows(e.RowIndex).Cells(0).Value.ToString
             txtDrugName.Text = dvgDisplayDrug.Rows(e.RowIndex).Cells(1).Value.ToString
-            txtDrug_Unit.Text = dvgDisplayDrug.Rows(e.RowIndex).Cells(6).Value.ToString
-            txtDrug_Dosageform.Text = dvgDisplayDrug.Rows(e.RowIndex).Cells(5).Value.ToString
-            txtDrug_Strength.Text = dvgDisplayDrug.Rows(e.RowIndex).Cells(4).Value.ToString
-            Dim str As String = dvgDisplayDrug.Rows(e.RowIndex).Cells(7).Value.ToString
+            txtDrug_Unit.Text = dvgDisplayDrug.Rows(e.RowIndex).Cells(7).Value.ToString
+            txtDrug_Dosageform.Text = dvgDisplayDrug.Rows(e.RowIndex).Cells(6).Value.ToString
+            txtDrug_Strength.Text = dvgDisplayDrug.Rows(e.RowIndex).Cells(5).Value.ToString
+            Dim str As String = dvgDisplayDrug.Rows(e.RowIndex).Cells(8).Value.ToString
             str = IIf(str = "", "0.00", str)
             txtDrug_RateCost.Text = Convert.ToDouble(str).ToString("#,#0.00")
             ' The cells are read before DataSource is cleared, because afterwards the rows are
@@ -183,10 +183,10 @@ Public Class frmHospDrug
             If e.KeyCode = Keys.Enter Then
                 txtDrugID.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(0).Value.ToString
                 txtDrugName.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(1).Value.ToString.Replace("บริษัท", "")
-                txtDrug_Unit.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(6).Value.ToString
-                txtDrug_Dosageform.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(5).Value.ToString
-                txtDrug_Strength.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(4).Value.ToString
-                Dim str As String = dvgDisplayDrug.Rows(Lc_row_index).Cells(7).Value.ToString
+                txtDrug_Unit.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(7).Value.ToString
+                txtDrug_Dosageform.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(6).Value.ToString
+                txtDrug_Strength.Text = dvgDisplayDrug.Rows(Lc_row_index).Cells(5).Value.ToString
+                Dim str As String = dvgDisplayDrug.Rows(Lc_row_index).Cells(8).Value.ToString
                 str = IIf(str = "", "0.00", str)
                 txtDrug_RateCost.Text = Convert.ToDouble(str).ToString("#,#0.00")
                 dvgDisplayDrug.DataSource = Nothing

@@ -463,4 +463,24 @@ Public Class ImportTests
         Assert.Equal(0, Rows("select * from l_drug_hosp where didstd = '" & code & "'").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub HospDrug_PickedDrugFillsItsDetailBoxes()
+        Const code = "100109000000000000000004"
+        TestDatabase.Sql("insert into l_drug (didstd, tradename, genericname, companyname, strength, dosageform, unit, cost) values ('" & code & "', 'B10DRUG', 'B10 GENERIC', 'B10 COMPANY', '500 MG', 'TABLET', 'TAB', 1234.5)")
+        Using frm As New frmHospDrug, d As New Dialogs
+            frm.Show()
+            ' Enter in the code box, Enter in the list, and a double-click on the drug's row.
+            For Each way In {"txtDrugID_KeyDown", "dvgDisplayDrug_KeyDown", "dvgDisplayDrug_CellDoubleClick"}
+                Dim boxes = {frm.txtDrug_Strength, frm.txtDrug_Dosageform, frm.txtDrug_Unit, frm.txtDrug_RateCost}
+                For Each box In boxes : box.Text = "" : Next
+                frm.txtDrugID.Text = ""
+                frm.txtDrugID.Text = code
+                Dim sender As Control = If(way.StartsWith("txt"), frm.txtDrugID, frm.dvgDisplayDrug)
+                Dim args As EventArgs = If(way.EndsWith("KeyDown"), New KeyEventArgs(Keys.Enter), New DataGridViewCellEventArgs(0, 0))
+                frm.GetType.GetMethod(way, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {sender, args})
+                Assert.Equal({"500 MG", "TABLET", "TAB", "1,234.50"}, boxes.Select(Function(b) b.Text))
+            Next
+        End Using
+    End Sub
+
 End Class
