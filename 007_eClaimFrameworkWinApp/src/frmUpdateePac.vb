@@ -217,9 +217,9 @@ Public Class frmUpdateePac
                             Next
 
                             'copy แฟ้ม attach
-                            Dim Filelist() = IO.Directory.GetFiles(attachPath, (Win_HCODE.Substring(0, 5) + "_" + dtEclaim.Rows(0)("ECLAIM_NO") + "*"))
+                            Dim Filelist() = IO.Directory.GetFiles(attachPath, (Win_HCODE.Substring(0, 5) + "_" + dr("ECLAIM_NO") + "*"))
                             For Each strFileName As String In Filelist
-                                IO.File.Copy(strFileName, strFileName.Replace(dtEclaim.Rows(0)("ECLAIM_NO"), strNewClaimNo))
+                                IO.File.Copy(strFileName, strFileName.Replace(dr("ECLAIM_NO"), strNewClaimNo))
                             Next
                         ElseIf dtEclaim.Rows(0)("STATUS") = "6" AndAlso strReqType = "A" Then
 
