@@ -4,6 +4,23 @@
 ''' </summary>
 Public Class frmMain
 
+    ''' <summary>
+    ''' Applies the user's rights, the T/F flags frmUserManagement saves and frmLogin puts in
+    ''' WinApp_Auth: outpatient, inpatient, services, settings, help (the sixth, outpatient refer,
+    ''' has no menu here). A menu whose flag is "F" is disabled; a missing flag counts as T.
+    ''' </summary>
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim auth As String() = Split(ClsVariableShare.WinApp_Auth & "|||||", "|")
+        mnuRegis_OPD.Enabled = (auth(0) <> "F")
+        mnuRegis_IPD.Enabled = (auth(1) <> "F")
+        mnuImport.Enabled = (auth(2) <> "F")
+        mnuExport.Enabled = (auth(2) <> "F")
+        mnuReports.Enabled = (auth(2) <> "F")
+        mnuCheck.Enabled = (auth(2) <> "F")
+        mnuSetting.Enabled = (auth(3) <> "F")
+        mnuAboutBox.Enabled = (auth(4) <> "F")
+    End Sub
+
     Private Sub mnuUserManagement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUserManagement.Click
         Dim frm As New frmUserManagement
         frm.ShowDialog()

@@ -336,6 +336,58 @@ Public Class StartAndSettingsTests
     End Sub
 
     <Fact>
+    Public Sub EPacCorrectionCopiesTheClaimsAttachmentUnderTheNewNumber()
+        UseConfigCopy()
+        ClsVariableShare.WinApp_HCode = "10007"
+        Dim attach As String = Path.Combine(Application.StartupPath, "Datas", "Attach")
+        Directory.CreateDirectory(attach)
+        IO.File.WriteAllText(Path.Combine(attach, "10007_00000007027_t7.pdf"), "t7")
+        TestDatabase.Sql("insert into m_registerdata (eclaim_no, hcode, hn, dateadm, timeadm, status) values ('00000007027', '10007', 't7hn03', '25691203', '1100', '4')")
+        Dim file As String = EncryptedZip("ePac_v2.xml", "<NewDataSet><Table><ECLAIM_NO>00000007027</ECLAIM_NO><HN>t7hn03</HN>" &
+            "<DATEADM>25691203</DATEADM><TIMEADM>1100</TIMEADM><epac_id>T7EP3</epac_id></Table></NewDataSet>")
+        Try
+            Using frm As New frmUpdateePac, d As New Dialogs
+                frm.Show()
+                frm.txtFileName.Text = file
+                frm.btnImportXml.PerformClick()
+                Assert.Empty(d.Seen)
+            End Using
+            Dim newNo As String = Value("select eclaim_no from m_registerdata where parent_eclaim_no = '00000007027'")
+            Assert.Equal("t7", IO.File.ReadAllText(Path.Combine(attach, "10007_" & newNo & "_t7.pdf")))
+        Finally
+            TestDatabase.Sql("delete from m_registerdata where eclaim_no = '00000007027' or parent_eclaim_no = '00000007027'")
+            ClsVariableShare.WinApp_HCode = ""
+            IO.File.Delete(file)
+            For Each f In Directory.GetFiles(attach, "10007_*_t7.pdf")
+                IO.File.Delete(f)
+            Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UserWithoutTheSettingsRightFindsOnlyTheSettingsMenuDisabledAfterLogin()
+        UseConfigCopy()
+        TestDatabase.Sql("delete from l_username where username = 't7noset'")
+        TestDatabase.Sql("insert into l_username (ontimes, username, aid, auth, passwords, isnormal) values (null, 't7noset', 'A700000007', 'T|T|T|F|T|T', 't7pass1', '1')")
+        Dim login As New frmLogin
+        Try
+            Using d As New Dialogs
+                login.Show()
+                login.txtUserName.Text = "t7noset"
+                login.txtPWD.Text = "t7pass1"
+                login.cmdLogin.PerformClick()
+            End Using
+            Using main As frmMain = Application.OpenForms.OfType(Of frmMain)().Single()
+                Assert.False(main.mnuSetting.Enabled)
+                Assert.All({main.mnuRegis_OPD, main.mnuRegis_IPD, main.mnuImport, main.mnuExport, main.mnuReports, main.mnuCheck}, Sub(m) Assert.True(m.Enabled, m.Name))
+            End Using
+        Finally
+            login.Dispose()
+            TestDatabase.Sql("delete from l_username where username = 't7noset'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TextAppealCopiesTheClaimAsAnAppeal()
         UseConfigCopy()
         TestDatabase.Sql("insert into m_registerdata (eclaim_no, hcode, hn, dateadm, timeadm, status) values ('00000007017', '10007', 't7hn02', '25691202', '1000', '4')")
