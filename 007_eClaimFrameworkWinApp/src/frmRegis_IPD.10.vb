@@ -148,9 +148,9 @@ Partial Public Class frmRegis_IPD
             frmdrug.PersonType = "I"
             ' Dialogs open read-only whenever saving is disabled.
             frmdrug.ReadonlyMode = Not cmdSave.Enabled
-            ' Each dialog takes the date in a different form: the drug dialog gets the control's
-            ' Value, the ICU dialog its raw Text, and the supply dialog the DateofStr string.
-            frmdrug.gdate = dateDsc.Value
+            ' The drug dialog and the ICU dialog get the control's Text (dd/MM/yyyy); the supply
+            ' dialog gets the DateofStr string.
+            frmdrug.gdate = dateDsc.Text
             frmdrug.ShowDialog()
             UpdateDrugCost()
 

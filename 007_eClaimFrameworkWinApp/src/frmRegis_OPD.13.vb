@@ -237,7 +237,7 @@ Partial Public Class frmRegis_OPD
             Dim frmDctlg As New frmDrugCatalog
             frmDctlg.PersonType = "O"
             frmDctlg.ReadonlyMode = Not cmdSave.Enabled
-            frmDctlg.gdate = dateAdmit.Value
+            frmDctlg.gdate = dateAdmit.Text
             frmDctlg.maininscl = cboMainInscl.Right_id
             frmDctlg.ShowDialog()
             Me.txtCost_SEV03orf.Text = Reg.SEV03

@@ -24,9 +24,9 @@ Partial Public Class frmRegis_OPD
             ' Calculator dialogs open read-only whenever saving is disabled on this form. Every
             ' cost dialog below follows the same rule.
             patFrm.ReadonlyMode = Not cmdSave.Enabled
-            ' This dialog gets the date from dateAdmit.Value. The ICU and SEV dialogs get
-            ' dateAdmit.Text, and the medical-supply dialog gets DateofStr of the text.
-            patFrm.gdate = CStr(dateAdmit.Value)
+            ' This dialog gets dateAdmit.Text (dd/MM/yyyy), as the ICU and SEV dialogs do; the
+            ' medical-supply dialog gets DateofStr of the text.
+            patFrm.gdate = dateAdmit.Text
             patFrm.maininscl = cboMainInscl.Right_id
             ' Reg carries values both ways: the fields are copied into it first so the dialog
             ' opens with the current costs. After the dialog closes, UpdateDrugCost picks up the

@@ -800,4 +800,44 @@ Public Class ClaimItemTests
         Assert.Equal(saved.Concat({"--"}).Concat(saved), seen)
     End Sub
 
+    ''' <summary>A new claim begun on frmRegis_OPD (cmdAdd) with a claim type whose cost page (PAGE7) is open.</summary>
+    Private Shared Function NewOpdClaim() As frmRegis_OPD
+        For Each row In RegistrationLookups
+            TestDatabase.Sql("insert into " & row)
+        Next
+        TestDatabase.Sql("insert into l_confighcode (hcode, province_id) select '10009', '97' from dual where not exists (select 1 from l_confighcode)")
+        TestDatabase.Sql("insert into l_demand (seq, name, maininscl, demand_claim, svctype, page7, page8) select count(*), 'T9 OP', 'UCS', 'T9OP', 'O', 'Y', 'N' from l_demand where maininscl = 'UCS'")
+        Dim f As New frmRegis_OPD
+        f.Show()
+        Find(Of Button)(f, "cmdAdd").PerformClick()
+        Dim ae = Find(Of ComboBox)(f, "cboAE")
+        ae.SelectedIndex = ae.FindStringExact("T9 OP")
+        Raise(ae, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' frmRegis_OPD.16 cmdFindDrug: the catalogue a claim opens lists the drugs valid on its admit
+    ''' date, also on a one-digit day (05/11/2567) as on a two-digit one (15/11/2567).
+    ''' </summary>
+    <Fact>
+    Public Sub DrugCatalog_OpenedFromAClaim_ListsTheDrugsValidOnAOneDigitDayToo()
+        TestDatabase.Sql("insert into l_drug_catalog (hospdrugcode, tmtid, genericname, tradename, content, dosageform, strength, unitprice, ised, ndc24, updateflag, dateeffective) values ('T9DRA', '1', 'T9 item A', 'T9 trade A', 'tab', 'T9TAB', '1 mg', 120, 'E', 'T9NDCA', 'A', '2020-01-01')")
+        Dim listed As New List(Of Integer)
+        Using d As New Dialogs
+            d.OnDialog = Sub(dlg)
+                             Dim cat = TryCast(dlg, frmDrugCatalog)
+                             If cat Is Nothing Then Return
+                             cat.txtDrugID.Text = "T9DRA"
+                             listed.Add(cat.dvgDisplayDrug.Rows.Count)
+                         End Sub
+            Dim f = NewOpdClaim()
+            For Each day In {5, 15}
+                Find(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dateAdmit").Value = New Date(2024, 11, day)
+                ClickAsUser(f, "cmdFindDrug")
+            Next
+        End Using
+        Assert.Equal({1, 1}, listed)
+    End Sub
+
 End Class
