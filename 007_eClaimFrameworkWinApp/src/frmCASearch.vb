@@ -4,8 +4,8 @@ Imports _eClaim.Framework.BusinessEntity
 Imports _eClaim.Framework.Components
 
 ''' <summary>
-''' The form is only hidden, never closed, so the caller can still read selectRow after it goes
-''' away.
+''' The form ends with Close, which ends ShowDialog and gives the opener back; selectRow is a
+''' field, so the caller still reads it after ShowDialog returns.
 ''' </summary>
 Public Class frmCASearch
 
@@ -64,11 +64,11 @@ Public Class frmCASearch
         If e.RowIndex < 0 Then Exit Sub
         Me.selectRow = TryCast(dgvCAlist.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdClose_Click(sender As System.Object, e As System.EventArgs) Handles cmdClose.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cboCaProtocol_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCaProtocol.SelectedIndexChanged
@@ -99,6 +99,6 @@ Public Class frmCASearch
             ' MultiSelect is off, so SelectedRows(0) is the one chosen row.
             Me.selectRow = TryCast(dgvCAlist.SelectedRows(0).DataBoundItem, DataRowView).Row
         End If
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

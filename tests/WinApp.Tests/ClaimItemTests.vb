@@ -840,4 +840,29 @@ Public Class ClaimItemTests
         Assert.Equal({1, 1}, listed)
     End Sub
 
+    ''' <summary>
+    ''' frmRegis_OPD.6 btnCASearch (scheme SSS): the formula picked with OK in frmCASearch fills the
+    ''' claim's formula boxes, and the claim's screen answers again afterwards.
+    ''' </summary>
+    <Fact>
+    Public Sub CASearch_OpenedFromAClaim_FillsTheFormula_AndTheClaimAnswersAgain()
+        TestDatabase.Sql("insert into l_cagroup (cagcode, cagname) values ('T9G1', 'T9 group')")
+        TestDatabase.Sql("insert into l_caprotocol (capcode, capname, cagcode) values ('T9P1', 'T9 protocol', 'T9G1')")
+        TestDatabase.Sql("insert into l_caformula (caf_claimcode, cafname, capcode, cagcode, ca_type, caf_rate) values ('T9F1', 'T9 formula one', 'T9P1', 'T9G1', 'C', 1000)")
+        Using d As New Dialogs
+            d.OnDialog = Sub(dlg)
+                             Dim s = TryCast(dlg, frmCASearch)
+                             If s Is Nothing Then Return
+                             s.cboCaGroup.SelectedValue = "T9G1"
+                             s.btnCASearch.PerformClick()
+                             s.btnSubmit.PerformClick()
+                         End Sub
+            Dim f = NewOpdClaim()
+            Find(Of ComboInscl)(f, "cboMainInscl").Right_id = "SSS"
+            ClickAsUser(f, "btnCASearch")
+            Assert.Equal("T9F1 T9 formula one", Find(Of TextBox)(f, "txtCaFormula").Text & " " & Find(Of TextBox)(f, "txtCAFNAME").Text)
+            Assert.True(f.Enabled) ' disabled while frmCASearch is shown; under Mono a hidden (not ended) dialog left it so
+        End Using
+    End Sub
+
 End Class
