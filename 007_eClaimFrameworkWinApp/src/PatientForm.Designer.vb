@@ -383,6 +383,7 @@ Partial Class PatientForm
         '
         Me.txtHmain.Location = New System.Drawing.Point(0, 0)
         Me.txtHmain.Name = "txtHmain"
+        Me.txtHmain.Tag = "สถานพยาบาลหลัก"
         Me.txtHmain.Size = New System.Drawing.Size(100, 20)
         Me.txtHmain.TabIndex = 0
         '

@@ -617,6 +617,7 @@ Partial Class frmRegis_IPD
         '
         Me.txtHN.Location = New System.Drawing.Point(66, 4)
         Me.txtHN.Name = "txtHN"
+        Me.txtHN.Tag = "เลขที่ HN"
         Me.txtHN.Size = New System.Drawing.Size(130, 22)
         Me.txtHN.TabIndex = 0
         '
@@ -631,6 +632,7 @@ Partial Class frmRegis_IPD
         '
         Me.txtAN.Location = New System.Drawing.Point(268, 4)
         Me.txtAN.Name = "txtAN"
+        Me.txtAN.Tag = "เลขที่ AN"
         Me.txtAN.Size = New System.Drawing.Size(130, 22)
         Me.txtAN.TabIndex = 1
         '
@@ -744,6 +746,7 @@ Partial Class frmRegis_IPD
         '
         Me.dateBirth.Location = New System.Drawing.Point(234, 92)
         Me.dateBirth.Name = "dateBirth"
+        Me.dateBirth.Tag = "วันเกิด"
         Me.dateBirth.Size = New System.Drawing.Size(110, 22)
         Me.dateBirth.TabIndex = 9
         Me.dateBirth.DropDownCalendar.Location = New System.Drawing.Point(15, 35)
@@ -1185,6 +1188,7 @@ Partial Class frmRegis_IPD
         '
         Me.dateDsc.Location = New System.Drawing.Point(554, 4)
         Me.dateDsc.Name = "dateDsc"
+        Me.dateDsc.Tag = "วันที่จำหน่าย"
         Me.dateDsc.Size = New System.Drawing.Size(110, 22)
         Me.dateDsc.TabIndex = 2
         Me.dateDsc.DropDownCalendar.Location = New System.Drawing.Point(15, 35)
@@ -1259,6 +1263,7 @@ Partial Class frmRegis_IPD
         '
         Me.cboDISCHS.Location = New System.Drawing.Point(136, 64)
         Me.cboDISCHS.Name = "cboDISCHS"
+        Me.cboDISCHS.Tag = "สถานะการจำหน่าย"
         Me.cboDISCHS.Size = New System.Drawing.Size(220, 24)
         Me.cboDISCHS.TabIndex = 7
         '
@@ -1273,6 +1278,7 @@ Partial Class frmRegis_IPD
         '
         Me.cboDISCHT.Location = New System.Drawing.Point(490, 64)
         Me.cboDISCHT.Name = "cboDISCHT"
+        Me.cboDISCHT.Tag = "วิธีการจำหน่าย"
         Me.cboDISCHT.Size = New System.Drawing.Size(220, 24)
         Me.cboDISCHT.TabIndex = 8
         '

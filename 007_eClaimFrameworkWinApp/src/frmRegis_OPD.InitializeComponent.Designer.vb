@@ -920,6 +920,7 @@ Partial Class frmRegis_OPD
         '
         Me.txtHN.Location = New System.Drawing.Point(66, 4)
         Me.txtHN.Name = "txtHN"
+        Me.txtHN.Tag = "เลขที่ HN"
         Me.txtHN.Size = New System.Drawing.Size(130, 22)
         Me.txtHN.TabIndex = 0
         '
