@@ -64,6 +64,7 @@ namespace com.icdauto06
 					}
 				}
 			}
+			this.closeLucene(indexSearcher);
 			// listICD is never reset between passes, so it still holds the previous pass's result.
 			// A pass with no hits can therefore skip its own fallback to the input list.
 			if (this.listICD.isEmpty())
@@ -122,6 +123,7 @@ namespace com.icdauto06
 					}
 				}
 			}
+			this.closeLucene(indexSearcher);
 			if (this.listICD.isEmpty())
 			{
 				this.listICD = this.inputlist;
@@ -175,6 +177,7 @@ namespace com.icdauto06
 					}
 				}
 			}
+			this.closeLucene(indexSearcher);
 			if (this.listICD.isEmpty())
 			{
 				this.listICD = this.inputlist;
@@ -203,6 +206,13 @@ namespace com.icdauto06
 			IndexSearcher indexSearcher = new IndexSearcher(directory);
 			new PhraseQuery();
 			return indexSearcher;
+		}
+
+		private void closeLucene(IndexSearcher indexSearcher)
+		{
+			Directory directory = indexSearcher.getIndexReader().directory();
+			indexSearcher.close();
+			directory.close();
 		}
  
 		private ArrayList mergeCode(ArrayList list, string input, int position1, int position2)
@@ -233,6 +243,7 @@ namespace com.icdauto06
 				// 9.
 				newCode = java.lang.String.instancehelper_substring(this.todo, num + 10);
 			}
+			this.closeLucene(indexSearcher);
 			if (!java.lang.String.instancehelper_isEmpty(newCode))
 			{
 				arrayList.set(position1, newCode);
@@ -287,6 +298,7 @@ namespace com.icdauto06
 				this.marker = "stop";
 			}
 			this.marker = "here";
+			this.closeLucene(indexSearcher);
 			if (!java.lang.String.instancehelper_isEmpty(item))
 			{
 				if (java.lang.String.instancehelper_equals((string)arrayList.get(position1), oldCode))
@@ -327,6 +339,7 @@ namespace com.icdauto06
 				text = java.lang.String.instancehelper_substring(this.todo, num + 10);
 				this.marker = "stop";
 			}
+			this.closeLucene(indexSearcher);
 			// Swap only when the second code is the one that must come first and the first code is
 			// not. A pair already in order is left as it is.
 			if (!java.lang.String.instancehelper_isEmpty(text) 
@@ -368,8 +381,8 @@ namespace com.icdauto06
 			this.listParam.clear();
 			string text = java.lang.String.instancehelper_toLowerCase(sInput);
 			// Dots are removed so that codes match the dot-free index terms. Spaces around the
-			// commas are kept, and the query parser's analyzer handles them.
-			string[] array = java.lang.String.instancehelper_split(text.Replace(".", ""), ",");
+			// commas are removed so that codes compare equal to the codes in the rules.
+			string[] array = java.lang.String.instancehelper_split(java.lang.String.instancehelper_trim(text.Replace(".", "")), "\\s*,\\s*");
 			// split always returns at least one element, so the else branch never runs.
 			if (array.Length > 0)
 			{

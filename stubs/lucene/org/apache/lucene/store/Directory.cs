@@ -10,5 +10,10 @@ namespace org.apache.lucene.store
 		{
 			this.net = net;
 		}
+
+		public virtual void close()
+		{
+			this.net.Dispose();
+		}
 	}
 }
