@@ -104,7 +104,7 @@ namespace com.drg5.model
         /// </summary>
         public virtual void setErr(int err)
         {
-            if ((this.err == 0 && err != 0) || this.err > err)
+            if (err != 0 && (this.err == 0 || this.err > err))
             {
                 this.err = err;
             }
