@@ -466,9 +466,9 @@ namespace com.drg5.model.util
 						years = admCal.get(1) - dobCal.get(1) - 1;
 					}
 				}
-				// Example: born 15 May 2000, admitted 10 Aug 2003 gives (3*12 + 7 - 4) % 12 = 3.
+				// Example: born 15 May 2000, admitted 10 Aug 2003 gives (3*12 + 12 + 7 - 4) % 12 = 3.
 				// The day of month is not considered here.
-				months = (years * 12 + admCal.get(2) - dobCal.get(2)) % 12;
+				months = (years * 12 + 12 + admCal.get(2) - dobCal.get(2)) % 12;
 				// Days are only set for a whole-year age with 0 months, and can be negative.
 				if (years > 0 && months == 0)
 				{
@@ -575,11 +575,9 @@ namespace com.drg5.model.util
 				}
 			}
 			int monthDelta = cal2.get(2) - cal1.get(2);
-			// The division is 1 only when the denominator is 1, otherwise 0. It throws when the
-			// second month is exactly one before the first.
-			int monthAdjust = 1 / java.lang.Math.abs(cal2.get(2) - cal1.get(2) + 1);
-			int monthProduct = (monthDelta + monthAdjust) * (yearDiff * 12 + cal2.get(2) - cal1.get(2));
-			int monthDiff = monthProduct % 12;
+			// Whole months past the last whole year; a month whose day is not yet reached does not
+			// count. For example 15 Apr to 20 Mar gives 11.
+			int monthDiff = (monthDelta + 12 - (cal2.get(5) < cal1.get(5) ? 1 : 0)) % 12;
 			java.lang.System.@out.println();
 			java.lang.System.@out.println(new StringBuilder().append("DateTime 1: ").append(sdate1).toString());
 			java.lang.System.@out.println(new StringBuilder().append("DateTime 2: ").append(sdate2).toString());
