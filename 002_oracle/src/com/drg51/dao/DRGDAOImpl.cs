@@ -33,7 +33,7 @@ namespace com.drg51.dao {
 
         /// <summary>
         /// Loads DRG_C51PCOM into c51pcom, replacing the field each time it reaches this point;
-        /// errors are logged, not thrown, so callers cannot tell a failed load from an empty table.
+        /// errors are logged and then rethrown to the caller.
         /// </summary>
         public virtual void initialC51PCOM()
         {
@@ -110,6 +110,7 @@ namespace com.drg51.dao {
                 f6.printStackTrace();
                 // This is the only method that also prints the stack trace besides logging it.
                 log.error("Exception : ", f6);
+                throw;
             }
             finally
             {
@@ -186,6 +187,7 @@ namespace com.drg51.dao {
             catch (java.lang.Exception f6)
             {
                 log.error("Exception : ", f6);
+                throw;
             }
             finally
             {
@@ -202,7 +204,7 @@ namespace com.drg51.dao {
         }
 
     /// <summary>
-    /// Loads DRG_C51DC into c51dc, keyed by MDC and DC; errors are logged rather than thrown.
+    /// Loads DRG_C51DC into c51dc, keyed by MDC and DC; errors are logged and then rethrown.
     /// </summary>
     public virtual void initialC51DC()
     {
@@ -266,6 +268,7 @@ namespace com.drg51.dao {
         catch (java.lang.Exception f6)
         {
             log.error("Exception : ", f6);
+            throw;
         }
         finally
         {
@@ -282,8 +285,8 @@ namespace com.drg51.dao {
     }
 
     /// <summary>
-    /// Loads DRG_C51I10 into c51i10, keyed by CODE, MDC and PDC; errors are logged rather than
-    /// thrown.
+    /// Loads DRG_C51I10 into c51i10, keyed by CODE, MDC and PDC; errors are logged and then
+    /// rethrown.
     /// </summary>
     public virtual void initialC51I10()
     {
@@ -355,6 +358,7 @@ namespace com.drg51.dao {
         catch (java.lang.Exception f6)
         {
             log.error("Exception : ", f6);
+            throw;
         }
         finally
         {
