@@ -303,12 +303,12 @@ namespace com.drg51.module{
                 hierarchy = 0;
                 for (sbyte i = 0; i < drgM.getManProc().Length; i = (sbyte)(i + 1))
                 {
-                    if (drgM.getManSdx() != null && drgM.getManSdx().Length > 0)
+                    if (i == 0 && drgM.getManSdx() != null && drgM.getManSdx().Length > 0)
                     {
 
-                        // Replaces the used-flags array with a fresh all-false array on every
-                        // procedure iteration. As a result, a mark made for an earlier procedure
-                        // is dropped before the next one is checked.
+                        // Replaces the used-flags array with a fresh all-false array once, before
+                        // the first procedure is checked. The mark for 0521 is made after the
+                        // loop, once the group the procedures leave is known.
                         drgM.setManSdxUsed(new bool[drgM.getManSdx().Length]);
                     }
                     // A 5PE procedure has the top rank, 1, and ends the loop at once. The guard
@@ -525,16 +525,12 @@ namespace com.drg51.module{
                     else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[i].getPdc(), "5PT"))
                     {
                         // The match can come from the principal diagnosis or from a secondary one.
-                        // A secondary diagnosis is marked as used only when the principal does not
-                        // carry 5DX on its own.
+                        // A secondary diagnosis is marked as used after the loop, only when the
+                        // principal does not carry 5DX on its own.
                         if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "5DX") || mdc5D.isSdxAx5DX())
                         {
                             if (hierarchy >= 26 || hierarchy == 0)
                             {
-                                if (!com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "5DX"))
-                                {
-                                    drgM.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgM.getManSdx(), mdc5D.getNumSdxAx5DX()));
-                                }
                                 drgM.setDc("0521");
                                 hierarchy = 26;
                             }
@@ -575,6 +571,12 @@ namespace com.drg51.module{
                         drgM.setDc(result.getCurDC());
                         hierarchy = (sbyte)result.getCurHierar();
                     }
+                }
+                // Marked only when 0521 is still the group after every procedure, so a later
+                // procedure with a smaller rank leaves no mark behind.
+                if (hierarchy == 26 && !com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "5DX"))
+                {
+                    drgM.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgM.getManSdx(), mdc5D.getNumSdxAx5DX()));
                 }
             }
 
