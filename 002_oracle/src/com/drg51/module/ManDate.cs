@@ -96,8 +96,8 @@ namespace com.drg51.module
                     ? 1 : 0));
             drgM.setLosHrs((global::System.Int32)movesec - drgM.getLeaveDay() * 24 * 60);
             drgM.setLos(drgM.getLos() - drgM.getLeaveDay());
-            // This tests the callos already stored on the case, not the value just computed.
-            if (drgM.getCallos() >= 0 && (int)drgM.getCallos() - drgM.getLeaveDay() >= 0)
+            // This tests the callos just computed.
+            if (callos >= 0 && (int)callos - drgM.getLeaveDay() >= 0)
             {
                 drgM.setCallos(callos - drgM.getLeaveDay());
             }
