@@ -197,6 +197,14 @@ namespace com.drg51.module
 			}
 			else
 			{
+				if (Condition.isEquals("Z510", drgM.getPdx()) || Condition.isEquals("Z511", drgM.getPdx()))
+				{
+					drgM.setErr(3);
+					drgM.setDc("2651");
+					drgM.setDrg("26519");
+					drgM.setNextRecord(true);
+					drgM.setDetails("\tNo U2 pair:PDX is Z510 or Z511 and SDX is null\n");
+				}
 				drgM.setDetails("\tNo U2 pair\n");
 			}
 			return drgM;
