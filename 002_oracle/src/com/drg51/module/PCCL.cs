@@ -197,10 +197,11 @@ namespace com.drg51.module
                         string[] entries = String.instancehelper_split(cclList.toString(), ",");
                         if (entries != null && entries.Length > 0)
                         {
-                            // Sorts as strings, so CCL 0–4 entries come out ascending, with ties
+                            // Sorts as strings, so CCL 0–4 entries come out descending, with ties
                             // settled by code. The recursive exclusion rounds below depend on this
                             // order.
                             entries = PCCL.sortArray(entries);
+                            global::System.Array.Reverse(entries);
                             cclValues = new string[entries.Length];
                             sortedSdx = new Vector();
                             for (int j = 0; j < entries.Length; j++)
@@ -210,12 +211,12 @@ namespace com.drg51.module
                                 cclValues[j] = String.instancehelper_substring(entries[j], 0, String.instancehelper_indexOf(entries[j], ":"));
                                 for (int k = 0; k < manSdx.Length; k++)
                                 {
-                                    // Every secondary diagnosis with this code is added. A code
-                                    // listed twice is added twice here, so sortedSdx can grow
-                                    // longer than cclValues.
+                                    // The first secondary diagnosis with this code is added, so
+                                    // sortedSdx keeps one element per entry of cclValues.
                                     if (manSdx[k].getCode() != null && Condition.isEquals(manSdx[k].getCode(), String.instancehelper_substring(entries[j], String.instancehelper_indexOf(entries[j], ":") + 1, String.instancehelper_length(entries[j]))))
                                     {
                                         sortedSdx.addElement(manSdx[k]);
+                                        break;
                                     }
                                 }
                             }
@@ -257,7 +258,7 @@ namespace com.drg51.module
                             int round = 0;
                             for (int anchor = 0; anchor < sdxArray.Length; anchor++)
                             {
-                                // The entries are in ascending string order, so anything outside
+                                // The entries are in descending string order, so anything outside
                                 // "0".."4" ends the anchoring. Entries after it are never reduced
                                 // here, but they still do not count in the sum.
                                 if (!String.instancehelper_equalsIgnoreCase(cclArray[anchor], "0") && !String.instancehelper_equalsIgnoreCase(cclArray[anchor], "1") && !String.instancehelper_equalsIgnoreCase(cclArray[anchor], "2") && !String.instancehelper_equalsIgnoreCase(cclArray[anchor], "3") && !String.instancehelper_equalsIgnoreCase(cclArray[anchor], "4"))
