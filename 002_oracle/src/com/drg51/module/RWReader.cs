@@ -23,7 +23,10 @@ namespace com.drg51.module
 				BusinessDelegate businessDelegate = BusinessDelegate.getInstance();
 				drgM = businessDelegate.readRw(drgM);
 			}
-			drgM.setDetails("\t==> Actual DRG " + String.valueOf(drgM.getDrg()) + "\n");
+			if (drgM != null)
+			{
+				drgM.setDetails("\t==> Actual DRG " + String.valueOf(drgM.getDrg()) + "\n");
+			}
 			return drgM;
 		}
 
