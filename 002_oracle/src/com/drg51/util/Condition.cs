@@ -503,14 +503,26 @@ namespace com.drg51.util
 					}
 				}
 				// The months left after whole years. Example: born 10 May 2000 and admitted 15 Mar
-				// 2010 gives 9 years, 9·12+2−4 = 106 months, so 10 months.
-				int ageN = ageYYYY * 12 + now.get(Calendar.MONTH) - bd.get(Calendar.MONTH);
+				// 2010 gives 9 years, 10·12+2−4 = 118 months, so 10 months.
+				int ageN = (now.get(Calendar.YEAR) - bd.get(Calendar.YEAR)) * 12 + now.get(Calendar.MONTH) - bd.get(Calendar.MONTH);
+				if (now.get(Calendar.DAY_OF_MONTH) < bd.get(Calendar.DAY_OF_MONTH))
+				{
+					ageN--;
+				}
 				int ageM = ageN % 12;
 				// Days are filled only when the age is whole years plus zero months. Otherwise
 				// ageDay stays 0.
 				if (ageYYYY > 0 && ageM == 0)
 				{
 					ageDay = now.get(Calendar.DAY_OF_MONTH) - bd.get(Calendar.DAY_OF_MONTH);
+					// Admitted in the month after the birthday month, before the birth day: the
+					// days left in that month count too, so born 20 May, admitted 10 Jun gives 21.
+					if (ageDay < 0)
+					{
+						Calendar prev = (Calendar)now.clone();
+						prev.add(Calendar.MONTH, -1);
+						ageDay += prev.getActualMaximum(Calendar.DAY_OF_MONTH);
+					}
 				}
 				age.setAgeDay(ageDay);
 				age.setAgeMM(ageM);
@@ -645,7 +657,7 @@ namespace com.drg51.util
 			}
 
 			int monthDiff = cal2.get(Calendar.MONTH) - cal1.get(Calendar.MONTH);
-			int Month = (monthDiff + 1 / Math.abs(monthDiff + 1)) * (Year * 12 + monthDiff) % 12;
+			int Month = (monthDiff + 12 - (cal2.get(Calendar.DAY_OF_MONTH) < cal1.get(Calendar.DAY_OF_MONTH) ? 1 : 0)) % 12;
 
 			java.lang.System.@out.println();
 			java.lang.System.@out.println("DateTime 1: " + sdate1);
