@@ -102,6 +102,14 @@ namespace com.drg51.util
             return this.empty;
         }
 
+        // Same key that insert builds: text before any "+" plus the last character, or '0'.
+        private static string sortKey(IComparable v)
+        {
+            string s = v.ToString();
+            int plus = s.IndexOf("+");
+            return plus >= 0 ? s.Substring(0, plus) + s[s.Length - 1] : s + '0';
+        }
+
         [LineNumberTable(new byte[] { 159, 190, 104, 103, 107, 139, 103 })]
         [MethodImpl(MethodImplOptions.NoInlining)]
         [Signature("(TT;)V")]
@@ -128,11 +136,11 @@ namespace com.drg51.util
             {
                 result = false;
             }
-            else if (findValue == this.value)
+            else if (object.Equals(findValue, this.value))
             {
                 result = true;
             }
-            else if (java.lang.Comparable.__Helper.compareTo((object)findValue, (object)this.value) == -1)
+            else if (string.CompareOrdinal(sortKey(this.value), sortKey(findValue)) > 0)
             {
                 result = this.left.find(findValue);
             }
