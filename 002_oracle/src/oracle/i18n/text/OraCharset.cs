@@ -1,6 +1,7 @@
 using java.lang;
 using java.nio.charset;
 using java.util;
+using System.Runtime.CompilerServices;
 using oracle.i18n.text.converter;
 
 namespace oracle.i18n.text
@@ -26,8 +27,9 @@ namespace oracle.i18n.text
 		/// <summary>
 		/// Only names with the X-ORACLE- prefix are handled, and any case is accepted. The cache
 		/// key is the upper-cased rest of the name, so names that differ only in case share one
-		/// instance. The cache has no locking.
+		/// instance. Access to the cache is serialized.
 		/// </summary>
+		[MethodImpl(MethodImplOptions.Synchronized)]
 		internal static OraCharset getInstance(string charsetName)
 		{
 			if (!String.instancehelper_startsWith(String.instancehelper_toUpperCase(charsetName, Locale.US), "X-ORACLE-"))
@@ -665,13 +667,17 @@ namespace oracle.i18n.text
 				{
 					if (UTFUtility.isHiSurrogate((char)ch))
 					{
-						// A high surrogate counts 4 bytes when any char follows, and that char is
-						// skipped without checking that it is a low surrogate. A trailing lone
-						// high surrogate counts 0.
-						if (i + 1 < count)
+						// A high surrogate followed by a low surrogate counts 4 bytes and the low
+						// surrogate is skipped. A lone high surrogate counts 3 bytes for the
+						// replacement character.
+						if (i + 1 < count && UTFUtility.isLoSurrogate(array[i + 1]))
 						{
 							length += 4;
 							i++;
+						}
+						else
+						{
+							length += 3;
 						}
 					}
 					else
