@@ -682,7 +682,7 @@ namespace oracle.i18n.text
 		{
 			try
 			{
-				return JavaCharsToISO2022JP(str, CharacterConverterBehavior.REPORT_ERROR);
+				return JavaCharsToISO2022JP(str, CharacterConverterBehavior.REPLACEMENT);
 			}
 			catch (global::System.Exception ex)
 			{
