@@ -276,7 +276,7 @@ namespace oracle.i18n.text
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		public override CharsetEncoder newEncoder()
 		{
-			return new OraCharsetEncoder(this, 1f, 3f);
+			return new OraCharsetEncoder(this, 1f, 4f);
 		}
 
 		[LineNumberTable(new byte[]
