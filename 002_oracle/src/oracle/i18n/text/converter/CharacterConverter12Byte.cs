@@ -319,7 +319,7 @@ namespace oracle.i18n.text.converter
 					}
 					else
 					{
-						num3 = toOracleCharacterWithReplacement(array[i], array[i + 1]);
+						num3 = toOracleCharacter(array[i], array[i + 1]);
 						i++;
 					}
 				}
