@@ -127,7 +127,7 @@ namespace oracle.i18n.text.converter
 						int errorcode = 17155;
 						throw new global::java.sql.SQLException(oRAMessage, null, errorcode);
 					}
-					oracleCharacter = this.toOracleCharacterWithReplacement(array[i], array[i + 1]);
+					oracleCharacter = this.toOracleCharacter(array[i], array[i + 1]);
 					i++;
 				}
 				else
