@@ -602,21 +602,22 @@ namespace oracle.i18n.text.converter
 			int escPosition = start;
 			bool finished = false;
 			string text = "";
+			// end is the byte count, so the range stops before start + end.
+			int limit = start + end;
 			int nextEscPosition = this.getNextEscpSeq(sourceBytes, escPosition);
-			bool noEscape = nextEscPosition == -1;
+			bool noEscape = nextEscPosition == -1 || nextEscPosition >= limit;
 			if (noEscape)
 			{
-				// With no escape found, the whole array is decoded from index 0, ignoring start
-				// and end.
-				text += this.toUnicodeChars(sourceBytes, 0, sourceBytes.Length - 1, 0, ccmsolisojpbccb);
+				// With no escape found in the range, the range is decoded as raw bytes.
+				text += this.toUnicodeChars(sourceBytes, start, limit - 1, 0, ccmsolisojpbccb);
 				finished = true;
 			}
 			else
 			{
-				bool hasLeadingText = nextEscPosition != 0;
+				bool hasLeadingText = nextEscPosition != start;
 				if (hasLeadingText)
 				{
-					text += this.toUnicodeChars(sourceBytes, 0, nextEscPosition - 1, 0, ccmsolisojpbccb);
+					text += this.toUnicodeChars(sourceBytes, start, nextEscPosition - 1, 0, ccmsolisojpbccb);
 				}
 			}
 			while (!finished)
@@ -625,10 +626,10 @@ namespace oracle.i18n.text.converter
 				// The next search starts one byte past the current ESC, so the escape bytes
 				// themselves are never taken as a run boundary.
 				nextEscPosition = this.getNextEscpSeq(sourceBytes, nextEscPosition + 1);
-				bool isLastSegment = nextEscPosition == -1;
+				bool isLastSegment = nextEscPosition == -1 || nextEscPosition >= limit;
 				if (isLastSegment)
 				{
-					nextEscPosition = sourceBytes.Length;
+					nextEscPosition = limit;
 					finished = true;
 				}
 				// Unknown sequences go to onFailConversion; with REPLACEMENT that run is skipped
