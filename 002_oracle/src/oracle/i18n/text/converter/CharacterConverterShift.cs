@@ -221,6 +221,11 @@ namespace oracle.i18n.text.converter
 					bytes[count++] = (byte)code;
 				}
 			}
+			// Ends in single-byte mode so the next piece of data starts from the default state.
+			if (shiftState == 14)
+			{
+				bytes[count++] = 15;
+			}
 			// The buffer is sized for the worst case, so it is trimmed to the bytes actually
 			// written.
 			if (count < bytes.Length)
@@ -257,8 +262,7 @@ namespace oracle.i18n.text.converter
 					}
 					else
 					{
-						bytes[count++] = (byte)(m_2ByteOraCharReplacement >> 8);
-						bytes[count++] = (byte)m_2ByteOraCharReplacement;
+						code = m_2ByteOraCharReplacement;
 					}
 				}
 				else
