@@ -863,7 +863,7 @@ namespace oracle.jdbc.driver
 		public override short getShort(int i)
 		{
 			long @long = getLong(i);
-			if (@long > 65537L || @long < -65538L)
+			if (@long > 32767L || @long < -32768L)
 			{
 				DatabaseError.throwSqlException(26, "getShort");
 			}
