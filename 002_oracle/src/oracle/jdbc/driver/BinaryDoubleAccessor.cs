@@ -269,7 +269,7 @@ namespace oracle.jdbc.driver
 			if (this.rowSpaceIndicator[this.indicatorIndex + paramInt] != -1)
 			{
 				// The value passes through its decimal text form.
-				return new java.math.BigInteger(this.getString(paramInt));
+				return new java.math.BigDecimal(this.getString(paramInt)).toBigInteger();
 			}
 			return null;
 		}
