@@ -118,9 +118,9 @@ namespace oracle.jdbc.driver
 		}
 	}
 	/// <summary>
-	/// This binder sets type 100 and length 4 again without taking a copying binder of its own.
+	/// Type 100 with 4 bytes, copied from the previous row through ByteCopyingBinder.
 	/// </summary>
-	internal sealed class BinaryFloatCopyingBinder : BinaryFloatBinder
+	internal sealed class BinaryFloatCopyingBinder : ByteCopyingBinder
 	{
 		internal BinaryFloatCopyingBinder()
 		{
