@@ -153,17 +153,21 @@ j.util.TimeZone tz = this.statement.getDefaultTimeZone()
 						   ;
 // The check compares references, so an equal but distinct TimeZone instance still triggers a
 // recount.
+long epochOffset;
+lock (typeof(oracle.jdbc.driver.DateTimeCommonAccessor))
+{
 if ((object)tz != (object)oracle.jdbc.driver.DateTimeCommonAccessor.epochTimeZone)
 {
 oracle.jdbc.driver.DateTimeCommonAccessor.epochTimeZoneOffset =
   oracle.jdbc.driver.DateTimeCommonAccessor.calculateEpochOffset(tz);
 oracle.jdbc.driver.DateTimeCommonAccessor.epochTimeZone = tz;
 }
+epochOffset = oracle.jdbc.driver.DateTimeCommonAccessor.epochTimeZoneOffset;
+}
 // The time of day is taken as milliseconds past the local epoch, so subtracting the zone offset
 // yields UTC milliseconds for 1970-01-01 at that time.
 tm =
-  new j.sql.Time(this.oracleTime(offset) -
-				 oracle.jdbc.driver.DateTimeCommonAccessor.epochTimeZoneOffset);
+  new j.sql.Time(this.oracleTime(offset) - epochOffset);
 							  
 }
 return tm;
