@@ -1318,10 +1318,10 @@ namespace oracle.jdbc.driver {
       }
     }
     internal virtual void registerReturnParameterInternal(int index, int internalType, int externalType, int maxLength, short formOfUse, string typeName) {
-      if (this.returnParamAccessors == null) {
+      if (this.returnParamAccessors == null || this.returnParamAccessors.Length < this.numberOfBindPositions) {
         this.returnParamAccessors = new global::oracle.jdbc.driver.Accessor[this.numberOfBindPositions];
       }
-      if (this.returnParamMeta == null) {
+      if (this.returnParamMeta == null || this.returnParamMeta.Length < 3 + this.numberOfBindPositions * 3) {
         this.returnParamMeta = new int[3 + this.numberOfBindPositions * 3];
       }
       global::oracle.jdbc.driver.Accessor accessor = this.allocateAccessor(internalType, externalType, index + 1, maxLength, formOfUse, typeName, true);
