@@ -311,7 +311,7 @@ namespace oracle.jdbc.driver {
                 }
 
                 // A leftover carry adds a new most significant limb.
-                if (chunk != 0)this.digs[--firstDigit] = chunk;;
+                if ((chunk >> 16) != 0)this.digs[--firstDigit] = chunk >> 16;;
 
                 remaining -= 2;
             }
