@@ -2118,11 +2118,11 @@ namespace oracle.jdbc.driver
 		public virtual void setStringForClob(string str1, string str2)
 		{
 			int index = addNamedPara(str1);
-			// A null or empty value goes straight to setNull with the position resolved from the
-			// name.
+			// A null or empty value goes straight to setNullInternal with the position resolved
+			// from the name.
 			if (str2 == null || str2.Length == 0)
 			{
-				setNull(index, 2005);
+				setNullInternal(index, 2005);
 				return;
 			}
 			// Non-empty values reach the ordinal overload, which neither sets
