@@ -345,24 +345,23 @@ namespace oracle.jdbc.driver
 					int remaining = length;
 					try
 					{
-						// The length is copied in whole buffers and then one partial buffer. For
-						// example, length 10000 with buffer 4096 gives two full writes and one
-						// write of 1808 chars.
-						while (remaining >= bufferSize)
+						// The length is copied at most one buffer at a time, and only the chars
+						// each read actually returns are written.
+						while (remaining > 0)
 						{
-							reader.read(buffer);
-							writer.write(buffer);
-							remaining -= bufferSize;
-						}
-						if (remaining > 0)
-						{
-							reader.read(buffer, 0, remaining);
-							writer.write(buffer, 0, remaining);
+							int charsRead = reader.read(buffer, 0, Math.min(bufferSize, remaining));
+							if (charsRead == -1)
+							{
+								break;
+							}
+							writer.write(buffer, 0, charsRead);
+							remaining -= charsRead;
 						}
 						writer.flush();
 					}
-					catch (global::java.io.IOException)
+					catch (global::java.io.IOException ex)
 					{
+						oracle.jdbc.driver.DatabaseError.throwSqlException(ex);
 					}
 					// The temporary CLOB is registered for freeing before it is bound, so it is
 					// released with the statement's other temporary LOBs.
