@@ -348,7 +348,7 @@ namespace oracle.jdbc.driver
 
 						// The indicator slot number is also stored as two halves, at offsets 5 and
 						// 6 of the block.
-						int indicatorSlot = (this.bindIndicators[j + 5] << 16) + this.bindIndicators[j + 6];
+						int indicatorSlot = (this.bindIndicators[j + 5] << 16) + (this.bindIndicators[j + 6] & 0xffff);
 						bool indEql0 = (this.bindIndicators[indicatorSlot] == ((short)(-1)));
 
 						// A null indicator together with a char length above 1 forces the char
