@@ -595,7 +595,7 @@ namespace oracle.jdbc.driver
 					// The large binary value is copied into a new temporary BLOB, which is then
 					// bound in its place. The BLOB is registered in the temporary-LOB list before
 					// it is bound, so the statement keeps a handle for releasing it.
-					oracle.sql.BLOB blob = oracle.sql.BLOB.createTemporary(this.connection, true, BIND_METADATA_PER_POSITION_SIZE);
+					oracle.sql.BLOB blob = oracle.sql.BLOB.createTemporary(this.connection, true, oracle.sql.BLOB.DURATION_SESSION);
 					blob.putBytes(1L, value);
 					this.addToTempLobsToFree(blob);
 					this.setBLOBInternal(parameterIndex, blob);
