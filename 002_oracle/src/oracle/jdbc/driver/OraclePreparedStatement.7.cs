@@ -461,10 +461,13 @@ namespace oracle.jdbc.driver
       }
       if (length == 0)
         basicBindNullString(a);
-      // The char buffer has length c, and the string is built from the whole buffer.
-      var chArray = new char[c];
-      DBConversion.asciiBytesToJavaChars(numArray, length, chArray);
-      basicBindString(a, java.lang.String.newhelper(chArray));
+      else
+      {
+        // The char buffer has the length actually read, and the string is built from the whole buffer.
+        var chArray = new char[length];
+        DBConversion.asciiBytesToJavaChars(numArray, length, chArray);
+        basicBindString(a, java.lang.String.newhelper(chArray));
+      }
     }
 
     [Throws(new string[] { "java.sql.SQLException" })]
@@ -494,16 +497,21 @@ namespace oracle.jdbc.driver
             // chunks, then a tail of 1808.
             while (num2 >= num1)
             {
-              b.read(buf);
-              DBConversion.asciiBytesToJavaChars(buf, num1, buf1);
-              oracleClobWriter.write(buf1);
-              num2 -= num1;
+              var num3 = b.read(buf, 0, num1);
+              if (num3 == -1)
+                break;
+              DBConversion.asciiBytesToJavaChars(buf, num3, buf1);
+              oracleClobWriter.write(buf1, 0, num3);
+              num2 -= num3;
             }
-            if (num2 > 0)
+            while (num2 > 0 && num2 < num1)
             {
-              b.read(buf, 0, num2);
-              DBConversion.asciiBytesToJavaChars(buf, num2, buf1);
-              oracleClobWriter.write(buf1, 0, num2);
+              var num3 = b.read(buf, 0, num2);
+              if (num3 == -1)
+                break;
+              DBConversion.asciiBytesToJavaChars(buf, num3, buf1);
+              oracleClobWriter.write(buf1, 0, num3);
+              num2 -= num3;
             }
             oracleClobWriter.flush();
           }
