@@ -171,22 +171,32 @@ namespace oracle.jdbc.driver
 							{
 								break;
 							}
-							// The count returned by read is ignored, so a short read still writes
-							// a full buffer to the BLOB.
-							b.read(array);
-							oracleBlobOutputStream.write(array);
-							i -= bufferSize;
+							// Only the bytes actually returned by read are written to the BLOB.
+							int num = b.read(array);
+							if (num == -1)
+							{
+								i = 0;
+								break;
+							}
+							oracleBlobOutputStream.write(array, 0, num);
+							i -= num;
 						}
-						bool flag2 = i > 0;
-						if (flag2)
+						while (i > 0)
 						{
-							b.read(array, 0, i);
-							oracleBlobOutputStream.write(array, 0, i);
+							int num2 = b.read(array, 0, i);
+							if (num2 == -1)
+							{
+								break;
+							}
+							oracleBlobOutputStream.write(array, 0, num2);
+							i -= num2;
 						}
 						oracleBlobOutputStream.flush();
 					}
-					catch (IOException)
+					catch (IOException ex)
 					{
+						this.addToTempLobsToFree(blob);
+						DatabaseError.throwSqlException(ex);
 					}
 					// The temporary BLOB is registered for freeing before it is bound, so the
 					// statement owns its release.
