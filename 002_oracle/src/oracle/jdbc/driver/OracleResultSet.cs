@@ -370,7 +370,7 @@ namespace oracle.jdbc.driver {
 		public abstract global::java.math.BigDecimal getBigDecimal(int i);
 		
 		public virtual global::java.math.BigDecimal getBigDecimal(string str, int i) {
-			return getBigDecimal(findColumn(str));
+			return getBigDecimal(findColumn(str), i);
 		}
 		
 		public abstract byte[] getBytes(int i);
