@@ -773,7 +773,7 @@ namespace oracle.jdbc.driver
 			{
 				removeCachedRowAt(i);
 				numRowsCached--;
-				if (i >= currentRow)
+				if (i <= currentRow)
 					currentRow--;
 				return 1;
 			}
@@ -800,7 +800,7 @@ namespace oracle.jdbc.driver
 		public override short getShort(int i)
 		{
 			long l = getLong(i);
-			if (l > 65537 || l < - 65538)
+			if (l > short.MaxValue || l < short.MinValue)
 				DatabaseError.throwSqlException(26, "getShort");
 			return (short) l;
 		}
