@@ -71,11 +71,11 @@ internal void initDefinesDefinition() {
 internal bool initBindsDefinition(oracle.jdbc.driver.T4CTTIoac[] oacdef) {
     bool needToResend = false;
     // A previous descriptor array of the wrong length cannot be reused, so a fresh one is made and
-    // the whole bind definition is sent again. The fresh array exists only in this method; the
-    // caller's field keeps the old array.
+    // the whole bind definition is sent again. The fresh array also replaces the stored field.
     if (oacdef.Length != this.numberOfBindPositions) {
         needToResend = true;
         oacdef = new oracle.jdbc.driver.T4CTTIoac[this.numberOfBindPositions];
+        this.oacdefBindsSent = oacdef;
     }
     short[] tmpBindIndicators = bindIndicators;
     int count = 0;
