@@ -71,10 +71,11 @@ namespace oracle.jdbc.driver
 			else
 			{
 				image = new byte[0];
+				this.meta[0] = 0;
 			}
 			this.dxq[this.lastRowProcessed] = image;
-			// When the length is zero, meta[0] was not set here and still holds whatever it held
-			// before this row.
+			// When the length is zero, meta[0] is set to zero here rather than keeping the value
+			// from before this row.
 			this.processIndicator(this.meta[0]);
 			int indicatorOffset = this.indicatorIndex + this.lastRowProcessed;
 			int lengthOffset = this.lengthIndex + this.lastRowProcessed;
