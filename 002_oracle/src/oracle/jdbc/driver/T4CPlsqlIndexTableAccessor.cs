@@ -246,7 +246,7 @@ namespace oracle.jdbc.driver
 								}
 								else
 								{
-									ibtBindIndicators[this.ibtLengthIndex + i] = (short)(this.meta[0] * 2);
+									ibtBindIndicators[this.ibtLengthIndex + i] = (short)(num7 * 2);
 									ibtBindIndicators[this.ibtIndicatorIndex + i] = 0;
 								}
 							}
