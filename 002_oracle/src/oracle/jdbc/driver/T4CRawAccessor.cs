@@ -185,7 +185,7 @@ namespace oracle.jdbc.driver
 									byte[] src = buffer;
 									int srcPos = 0;
 									byte[] dest = rowSpaceByte;
-									int destPos = offset;
+									int destPos = dataPos + 2 + totalRead;
 									int length = remaining;
 									ByteCodeHelper.arraycopy_primitive_1(src, srcPos, dest, destPos, length);
 									totalRead += remaining;
