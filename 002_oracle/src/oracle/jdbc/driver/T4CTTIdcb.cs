@@ -143,8 +143,9 @@ namespace oracle.jdbc.driver
 			}
 			if (statement.needToPrepareDefineBuffer)
 			{
-				// Accessors are rebuilt only when the array length differs from numuds +
-				// colOffset; an array of the right length is returned unchanged.
+				// A new array is allocated only when the length differs from numuds +
+				// colOffset; an array of the right length is reused, and its described slots are
+				// refilled.
 				if (accessors == null || accessors.Length != numuds + colOffset)
 				{
 					Accessor[] newAccessors = new Accessor[numuds + colOffset];
@@ -156,8 +157,8 @@ namespace oracle.jdbc.driver
 						ByteCodeHelper.arraycopy( accessors, 0, newAccessors, 0, colOffset );
 					}
 					accessors = newAccessors;
-					fillupAccessors( accessors, colOffset );
 				}
+				fillupAccessors( accessors, colOffset );
 				// Only the long-count form updates the statement's describe state and installs the
 				// new accessors on it.
 				if (!shortCount)
@@ -366,7 +367,7 @@ namespace oracle.jdbc.driver
 						accessors[offset + index] = new T4CRowidAccessor( statement, maxLength, t4C8TTIuds.udsnull, (int)t4C8TTIuds.udsoac.oacflg, (int)t4C8TTIuds.udsoac.oacpre, (int)t4C8TTIuds.udsoac.oacscl, t4C8TTIuds.udsoac.oacfl2, t4C8TTIuds.udsoac.oacmal, t4C8TTIuds.udsoac.formOfUse, definedType, definedSize, meg );
 						if (t4C8TTIuds.udsoac.oacdty == 208)
 						{
-							accessors[index].describeType = t4C8TTIuds.udsoac.oacdty;
+							accessors[offset + index].describeType = t4C8TTIuds.udsoac.oacdty;
 						}
 						break;
 					case 102:
@@ -475,10 +476,10 @@ namespace oracle.jdbc.driver
 				}
 				accessors[offset + index].columnName = colnames[index];
 				// A described maximum length of 0 marks the column as null by describe; this
-				// indexes by index without the offset.
+				// indexes by offset + index.
 				if (uds[index].udsoac.oacmxl == 0)
 				{
-					accessors[index].isNullByDescribe = true;
+					accessors[offset + index].isNullByDescribe = true;
 				}
 				index++;
 			}
