@@ -217,6 +217,7 @@ namespace oracle.jdbc.driver
 			this.oacfl2 = 0;
 			this.dvz = false;
 			this.oactoid = typeAdt.getTOID();
+			this.oactoidl = ((this.oactoid == null) ? 0 : this.oactoid.Length);
 			this.oacvsn = (int)typeAdt.getTypeVersion();
 			this.ncs = 2;
 			this.formOfUse = (short)typeAdt.getCharSetForm();
@@ -350,6 +351,7 @@ namespace oracle.jdbc.driver
 			if (oracleTypeADT != null)
 			{
 				this.oactoid = oracleTypeADT.getTOID();
+				this.oactoidl = ((this.oactoid == null) ? 0 : this.oactoid.Length);
 				this.oacvsn = oracleTypeADT.getTypeVersion();
 				this.ncs = oracleTypeADT.getCharSet();
 				this.formOfUse = (short)oracleTypeADT.getCharSetForm();
