@@ -229,7 +229,7 @@ namespace oracle.jdbc.driver
 							}
 							else if (array.Length - num5 > 0)
 							{
-								int num7 = array.Length - num5;
+								int num7 = Math.Min(array.Length - num5, num4);
 								Array.Copy(array2, 0, array, num5, num7);
 								num5 += num7;
 							}
