@@ -184,12 +184,12 @@ namespace oracle.jdbc.driver
 			catch (java.sql.SQLException sqle)
 			{
 				errorNumber[0] = sqle.getErrorCode();
-			}
-			// An error number of 0, whether from receive or from an exception, means no usable
-			// status and becomes XAException(-6).
-			if (errorNumber[0] == 0)
-			{
-				throw new XAException(-6);
+				// An error number of 0 from an exception means no usable status and becomes
+				// XAException(-6).
+				if (errorNumber[0] == 0)
+				{
+					throw new XAException(-6);
+				}
 			}
 			// -1 means receive gave no result, so the server error number is returned in its
 			// place.
