@@ -12,8 +12,8 @@ namespace oracle.jdbc.driver {
     internal class TimestamptzAccessor : oracle.jdbc.driver.DateTimeCommonAccessor {
         
         /// <summary>
-        /// Full size of one stored value in bytes. getTIMESTAMPTZ always copies this many bytes,
-        /// even when byteLength was clamped lower.
+        /// Full size of one stored value in bytes. getTIMESTAMPTZ always returns this many bytes,
+        /// copying only byteLength of them when byteLength was clamped lower.
         /// </summary>
         internal const int maxLength = 13;
         
@@ -147,7 +147,7 @@ namespace oracle.jdbc.driver {
                 // The bytes are copied into a new array, so the returned object does not share
                 // storage with the row buffer, which is reused for later fetches.
                 byte[] bytes = new byte[maxLength];
-                Array.Copy(this.rowSpaceByte, offset, bytes, 0, maxLength);
+                Array.Copy(this.rowSpaceByte, offset, bytes, 0, this.byteLength);
                 result = new oracle.sql.TIMESTAMPTZ(bytes);
             }
             return result;
