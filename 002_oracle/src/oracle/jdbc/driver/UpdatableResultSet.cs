@@ -1065,13 +1065,19 @@ namespace oracle.jdbc.driver
 			resultSet.clearWarnings();
 		}
 
-		[ThrowsAttribute(typeof(java.sql.SQLException)), LineNumberTable(new byte[]{160, 148, 134}), MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
+		[ThrowsAttribute(typeof(java.sql.SQLException)), LineNumberTable(new byte[]{160, 148, 134}), MethodImpl(MethodImplOptions.NoInlining)]
 		public override bool next()
 		{
 			// Every cursor movement first discards pending insert and update edits, so buffered
 			// values never carry over to another row.
-			cancelRowChanges();
-			return resultSet.next();
+			lock (connection)
+			{
+				lock (this)
+				{
+					cancelRowChanges();
+					return resultSet.next();
+				}
+			}
 		}
 
 		[LineNumberTable(279), ThrowsAttribute(typeof(java.sql.SQLException)), MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
@@ -1198,7 +1204,7 @@ namespace oracle.jdbc.driver
 				// Goes through getLong, which also sets the null state. The range test is applied
 				// before narrowing to short.
 				longVal = getLong(idx);
-				if (longVal > 65537L || longVal < -65538L)
+				if (longVal > 32767L || longVal < -32768L)
 				{
 					DatabaseError.throwSqlException(26, "getShort");
 				}
