@@ -336,7 +336,7 @@ namespace oracle.jdbc.oracore
 			idx = 1;
 		}
 
-		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
+		[MethodImpl(MethodImplOptions.NoInlining)]
 		[LineNumberTable(new byte[]
 		{
 			160,
@@ -349,8 +349,14 @@ namespace oracle.jdbc.oracore
 		})]
 		public virtual void init(oracle.jdbc.@internal.OracleConnection oracleConnection)
 		{
-			byte[] tds = initMetadata(oracleConnection);
-			init(tds, oracleConnection);
+			lock (oracleConnection)
+			{
+				lock (this)
+				{
+					byte[] tds = initMetadata(oracleConnection);
+					init(tds, oracleConnection);
+				}
+			}
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
@@ -943,10 +949,10 @@ namespace oracle.jdbc.oracore
 								{
 									java.sql.Blob blob = callableStatement.getBlob(6);
 									java.io.InputStream inputStream = blob.getBinaryStream();
-									// The whole BLOB is read with one read call into a buffer of
-									// its full length; the length is cast to int.
+									// The whole BLOB is read fully into a buffer of its full
+									// length; the length is cast to int.
 									result = new byte[(int)blob.length()];
-									inputStream.read(result);
+									new java.io.DataInputStream(inputStream).readFully(result);
 									inputStream.close();
 									((oracle.sql.BLOB)blob).freeTemporary();
 								}
@@ -2256,7 +2262,7 @@ namespace oracle.jdbc.oracore
 			return nulls;
 		}
 
-		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
+		[MethodImpl(MethodImplOptions.NoInlining)]
 		[Throws(new[]{
 			"java.sql.SQLException"
 		})]
@@ -2269,11 +2275,17 @@ namespace oracle.jdbc.oracore
 		})]
 		internal virtual long[] getLdsOffsetArray()
 		{
-			if (null == ldsOffsetArray && null != connection)
+			lock (null != connection ? (object)connection : this)
 			{
-				generateLDS();
+				lock (this)
+				{
+					if (null == ldsOffsetArray && null != connection)
+					{
+						generateLDS();
+					}
+					return ldsOffsetArray;
+				}
 			}
-			return ldsOffsetArray;
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
