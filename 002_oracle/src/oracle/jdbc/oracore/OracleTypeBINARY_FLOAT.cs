@@ -98,7 +98,7 @@ namespace oracle.jdbc.oracore
 				if (obj is Object[])
 				{
 					Object[] ao = (Object[])obj;
-					int j = (i == -1) ? ao.Length : (int)java.lang.Math.min((ao.Length - l) + 1, i);
+					int j = (i == -1) ? (int)((ao.Length - l) + 1) : (int)java.lang.Math.min((ao.Length - l) + 1, i);
 					ad = new Datum[j];
 					for (int k = 0; k < j; k++)
 					{
