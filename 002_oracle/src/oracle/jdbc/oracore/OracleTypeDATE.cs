@@ -179,7 +179,7 @@ namespace oracle.jdbc.oracore
 			int offset = uc.absoluteOffset();
 
 			// endianness of pickle format happens to match the server's
-			int first = uc.bigEndian ? ((image[offset] << 8) + image[offset + 1]) : ((image[offset + 1] << 8) + image[offset]);
+			int first = uc.bigEndian ? ((((sbyte)image[offset]) << 8) + image[offset + 1]) : ((((sbyte)image[offset + 1]) << 8) + image[offset]);
 
 			byte[] barr = new byte[7];
 
@@ -239,7 +239,7 @@ namespace oracle.jdbc.oracore
 				{
 
 					char[][] ac = (char[][])obj;
-					int j = (i == -1) ? ac.Length : (int)java.lang.Math.min((ac.Length - l) + 1, i);
+					int j = (i == -1) ? (int)((ac.Length - l) + 1) : (int)java.lang.Math.min((ac.Length - l) + 1, i);
 					ad = new Datum[j];
 					for (int k = 0; k < j; k++)
 						ad[k] = toDatum(java.lang.String.newhelper(ac[(int)l + k - 1]), oc);
