@@ -353,18 +353,18 @@ namespace oracle.jdbc.pool
 						{
 							properties.setProperty("LoginTimeout", new StringBuffer().append("").append(loginTimeout).ToString());
 						}
+						// A cache built without a pool data source gets one here from its own url,
+						// user and password. It throws error 79 if either credential is missing.
+						if (cpds == null)
+						{
+							initializeConnectionPoolDataSource();
+						}
 						// This reserves the slot before the connection exists, so a concurrent
 						// caller sees the reduced headroom. It is undone in the catch below if
 						// opening fails.
 						lock (CACHE_SIZE_LOCK)
 						{
 							cacheSize++;
-						}
-						// A cache built without a pool data source gets one here from its own url,
-						// user and password. It throws error 79 if either credential is missing.
-						if (cpds == null)
-						{
-							initializeConnectionPoolDataSource();
 						}
 					}
 					else if (cacheScheme != 3)
@@ -432,6 +432,9 @@ namespace oracle.jdbc.pool
 							catch (InterruptedException)
 							{
 							}
+						}
+						lock (this)
+						{
 							if (!cache.empty())
 							{
 								pooledConnection = removeConnectionFromCache();
