@@ -1542,6 +1542,7 @@ namespace oracle.jdbc.pool
 			int weightMatchCount = 0;
 			int attrWeightMatchCount = 0;
 			int attrMatchCount = 0;
+			global::java.util.Vector closestConnectionList = null;
 			if (cacheAttributeWeights != null)
 			{
 				// Weighted scoring is used only when the requested attributes carry some
@@ -1574,6 +1575,7 @@ namespace oracle.jdbc.pool
 								if (matchCount > attrWeightMatchCount)
 								{
 									closestConnection = tempConnection;
+									closestConnectionList = connectionList;
 									attrWeightMatchCount = matchCount;
 								}
 							}
@@ -1583,6 +1585,7 @@ namespace oracle.jdbc.pool
 								if (matchCount > attrMatchCount)
 								{
 									closestConnection = tempConnection;
+									closestConnectionList = connectionList;
 									attrMatchCount = matchCount;
 								}
 							}
@@ -1590,6 +1593,8 @@ namespace oracle.jdbc.pool
 					}
 				}
 			}
+			if (closestConnection != null)
+				closestConnectionList.removeElement(closestConnection);
 			return closestConnection;
 		}
 
