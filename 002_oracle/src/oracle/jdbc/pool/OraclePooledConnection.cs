@@ -691,7 +691,7 @@ namespace oracle.jdbc.pool
 			}
 			catch (global::java.sql.SQLException ex)
 			{
-				global::java.lang.Throwable.instancehelper_printStackTrace(ex);
+				throw new global::java.io.IOException(ex);
 			}
 		}
 
