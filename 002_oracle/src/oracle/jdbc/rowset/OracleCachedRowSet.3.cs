@@ -25,16 +25,21 @@ namespace oracle.jdbc.rowset
 				try
 				{
 					// Exactly i2 characters are read into a buffer, and the reader is consumed now
-					// rather than when the row is written. If the stream ends early, read returns
-					// -1 and the loop never ends.
+					// rather than when the row is written. If the stream ends early, only the
+					// characters read before the end are kept.
 					char[] array = new char[i2];
 					int num = 0;
 					do
 					{
-						num += r.read(array, num, i2 - num);
+						int num2 = r.read(array, num, i2 - num);
+						if (num2 < 0)
+						{
+							break;
+						}
+						num += num2;
 					}
 					while (num < i2);
-					updateObject(i1, new CharArrayReader(array));
+					updateObject(i1, new CharArrayReader(array, 0, num));
 				}
 				catch (IOException ex)
 				{
@@ -49,7 +54,7 @@ namespace oracle.jdbc.rowset
 		}
 
 		/// <summary>
-		/// This has the same read-exactly-i2 rule as updateCharacterStream, but bytes are stored,
+		/// This has the same read-up-to-i2 rule as updateCharacterStream, but bytes are stored,
 		/// and the column index is not checked before the stream is read.
 		/// </summary>
 		public virtual void updateBinaryStream(int i1, InputStream @is, int i2)
@@ -62,10 +67,15 @@ namespace oracle.jdbc.rowset
 					int num = 0;
 					do
 					{
-						num += @is.read(array, num, i2 - num);
+						int num2 = @is.read(array, num, i2 - num);
+						if (num2 < 0)
+						{
+							break;
+						}
+						num += num2;
 					}
 					while (num < i2);
-					updateObject(i1, new ByteArrayInputStream(array));
+					updateObject(i1, new ByteArrayInputStream(array, 0, num));
 				}
 				catch (IOException ex)
 				{
@@ -92,10 +102,15 @@ namespace oracle.jdbc.rowset
 					int num = 0;
 					do
 					{
-						num += inputStreamReader.read(array, num, i2 - num);
+						int num2 = inputStreamReader.read(array, num, i2 - num);
+						if (num2 < 0)
+						{
+							break;
+						}
+						num += num2;
 					}
 					while (num < i2);
-					updateObject(i1, new CharArrayReader(array));
+					updateObject(i1, new CharArrayReader(array, 0, num));
 				}
 				catch (IOException ex)
 				{
