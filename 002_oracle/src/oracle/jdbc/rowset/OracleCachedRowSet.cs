@@ -136,9 +136,9 @@ namespace oracle.jdbc.rowset
 					
 					string url = getUrl();
 					
-					// Empty strings are rejected, but a null username or password reaches Equals
-					// and throws NullReferenceException, not SQLException.
-					if (url.Equals("") || username.Equals("") || password.Equals(""))
+					// Empty strings are rejected, and a null username or password is rejected
+					// with the same SQLException.
+					if (url.Equals("") || username == null || username.Equals("") || password == null || password.Equals(""))
 					{
 						throw new java.sql.SQLException("One or more of the authenticating parameter not set");
 					}
