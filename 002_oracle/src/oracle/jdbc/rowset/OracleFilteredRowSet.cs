@@ -45,9 +45,9 @@ namespace oracle.jdbc.rowset
 					break;
 				}
 			}
-			while (presentRow <= rowCount);
+			while (presentRow < rowCount);
 			// The listeners are told only when a matching row was found. When none matches, the
-			// method returns false, and presentRow is left past the last row it checked.
+			// method returns false, and presentRow is left on the last row it checked.
 			if (iflag != 0)
 			{
 				notifyCursorMoved();
@@ -113,7 +113,7 @@ namespace oracle.jdbc.rowset
 					break;
 				}
 			}
-			while (presentRow >= 1);
+			while (presentRow > 1);
 			if (iflag != 0)
 			{
 				notifyCursorMoved();
