@@ -208,9 +208,9 @@ namespace oracle.jdbc.rowset
 		}
 
 		/// <summary>
-		/// Character text is stored according to the section. Properties and metadata keep only the
-		/// latest chunk, to be applied at the end tag. In the data section, text is routed by the
-		/// current tag.
+		/// Character text is stored according to the section. Properties and metadata collect all
+		/// chunks of the element's text, to be applied at the end tag. In the data section, text is
+		/// routed by the current tag.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[Throws(new string[] { "org.xml.sax.SAXException" })]
@@ -221,10 +221,10 @@ namespace oracle.jdbc.rowset
 				switch (getState())
 				{
 				case 1:
-					propertyValue = data;
+					propertyValue += data;
 					break;
 				case 2:
-					metadataValue = data;
+					metadataValue += data;
 					break;
 				case 3:
 					setDataValue(data);
@@ -725,7 +725,7 @@ namespace oracle.jdbc.rowset
 			{
 			case 4:
 			{
-				columnValue = data;
+				columnValue += data;
 				break;
 			}
 			// An updateValue is queued together with the index of the column most recently
@@ -871,8 +871,8 @@ namespace oracle.jdbc.rowset
 		}
 
 		/// <summary>
-		/// SAX may deliver one element's text in several calls. Each call replaces the stored
-		/// value, so only the last chunk of a split value is kept.
+		/// SAX may deliver one element's text in several calls. Each call adds to the stored
+		/// value, so a split value is kept whole.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[Throws(new string[] { "org.xml.sax.SAXException" })]
@@ -1129,6 +1129,7 @@ namespace oracle.jdbc.rowset
 				else
 				{
 					setTag(propertyTag);
+					propertyValue = "";
 				}
 				break;
 			}
@@ -1143,6 +1144,7 @@ namespace oracle.jdbc.rowset
 				else
 				{
 					setTag(metadataTag);
+					metadataValue = "";
 				}
 				break;
 			}
