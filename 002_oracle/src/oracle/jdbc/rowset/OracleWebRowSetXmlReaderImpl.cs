@@ -67,6 +67,15 @@ internal sealed class OracleWebRowSetXmlReaderImpl : global::java.lang.Object, g
 				}
 				catch (global::java.lang.Exception)
 				{
+					// A parser without these features still reads the document.
+					try
+					{
+						sAXParserFactory.setFeature("http://xml.org/sax/features/external-general-entities", false);
+						sAXParserFactory.setFeature("http://xml.org/sax/features/external-parameter-entities", false);
+					}
+					catch (global::java.lang.Exception)
+					{
+					}
 				}
 				sAXParser = sAXParserFactory.newSAXParser();
 				sAXParser.setProperty("http://java.sun.com/xml/jaxp/properties/schemaLanguage", "http://www.w3.org/2001/XMLSchema");
@@ -140,6 +149,15 @@ internal sealed class OracleWebRowSetXmlReaderImpl : global::java.lang.Object, g
 				}
 				catch (global::java.lang.Exception)
 				{
+					// A parser without these features still reads the document.
+					try
+					{
+						documentBuilderFactory.setFeature("http://xml.org/sax/features/external-general-entities", false);
+						documentBuilderFactory.setFeature("http://xml.org/sax/features/external-parameter-entities", false);
+					}
+					catch (global::java.lang.Exception)
+					{
+					}
 				}
 				documentBuilderFactory.setAttribute("http://java.sun.com/xml/jaxp/properties/schemaLanguage", "http://www.w3.org/2001/XMLSchema");
 				documentBuilderFactory.setAttribute("http://java.sun.com/xml/jaxp/properties/schemaSource", "http://java.sun.com/xml/ns/jdbc/webrowset.xsd");
