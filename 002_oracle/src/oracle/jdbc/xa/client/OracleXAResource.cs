@@ -200,7 +200,7 @@ namespace oracle.jdbc.xa.client
 					
 					this.createOrUpdateXid(x, true, cur_join_indicator);
 				}
-				else if (stackedXid != null)
+				else
 				{
 					
 					xidListSizeBeforeRemoval = (this.updateXidList(x, cur_join_indicator))?1:0;
