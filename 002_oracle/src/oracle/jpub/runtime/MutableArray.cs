@@ -851,8 +851,8 @@ namespace oracle.jpub.runtime
 		{
 			OracleLog.print(this, 2048, 2, 64, "MutableArray.setObjectElement( element = " + obj + ",  n = " + num + ")");
 			// A null value looks the same as a slot that was never converted. Unpacking first
-			// means the packed value cannot later refill this slot and hide the null.
-			if (obj == null)
+			// means the packed value cannot later refill this slot and hide the new value.
+			if (obj == null || this.datums == null)
 			{
 				this.getLazyOracleArray();
 			}
