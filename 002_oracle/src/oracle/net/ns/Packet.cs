@@ -217,9 +217,15 @@ namespace oracle.net.ns
 				return ;
 			}
 			byte[] rtemp = new byte[dataLen];
-			if (sAtts.nsInputStream.read(rtemp) < 0)
+			int r = 0;
+			while (r < dataLen)
 			{
-				throw new NetException(0);
+				int n = sAtts.nsInputStream.read(rtemp, r, dataLen - r);
+				if (n <= 0)
+				{
+					throw new NetException(0);
+				}
+				r += n;
 			}
 			data = global::System.Text.Encoding.GetEncoding("ISO-8859-1").GetString(rtemp);
 		}
