@@ -49,7 +49,7 @@ namespace oracle.net.nt
 				if (string.Equals(text, "TCP.NODELAY", StringComparison.OrdinalIgnoreCase))
 				{
 					num = 1;
-					text2 = p.getProperty("TCP.NODELAY").ToUpper();
+					text2 = p.getProperty(text).ToUpper();
 					// Any value other than NO, in any case, turns nodelay on.
 					if (text2 == "NO")
 					{
@@ -62,67 +62,67 @@ namespace oracle.net.nt
 				}
 				else if (string.Equals(text, "oracle.net.READ_TIMEOUT", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("oracle.net.READ_TIMEOUT");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(3), text2);
 				}
 				else if (string.Equals(text, "oracle.net.CONNECT_TIMEOUT", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("oracle.net.CONNECT_TIMEOUT");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(2), text2);
 				}
 				else if (string.Equals(text, "oracle.net.ssl_server_dn_match", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("oracle.net.ssl_server_dn_match");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(4), text2);
 				}
 				else if (string.Equals(text, "oracle.net.wallet_location", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("oracle.net.wallet_location");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(5), text2);
 				}
 				else if (string.Equals(text, "oracle.net.ssl_version", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("oracle.net.ssl_version");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(6), text2);
 				}
 				else if (string.Equals(text, "oracle.net.ssl_cipher_suites", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("oracle.net.ssl_cipher_suites");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(7), text2);
 				}
 				else if (string.Equals(text, "javax.net.ssl.keyStore", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("javax.net.ssl.keyStore");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(8), text2);
 				}
 				else if (string.Equals(text, "javax.net.ssl.keyStoreType", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("javax.net.ssl.keyStoreType");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(9), text2);
 				}
 				else if (string.Equals(text, "javax.net.ssl.keyStorePassword", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("javax.net.ssl.keyStorePassword");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(10), text2);
 				}
 				else if (string.Equals(text, "javax.net.ssl.trustStore", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("javax.net.ssl.trustStore");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(11), text2);
 				}
 				else if (string.Equals(text, "javax.net.ssl.trustStoreType", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("javax.net.ssl.trustStoreType");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(12), text2);
 				}
 				else if (string.Equals(text, "javax.net.ssl.trustStorePassword", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("javax.net.ssl.trustStorePassword");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(13), text2);
 				}
 				else if (string.Equals(text, "ssl.keyManagerFactory.algorithm", StringComparison.OrdinalIgnoreCase))
 				{
-					text2 = p.getProperty("ssl.keyManagerFactory.algorithm");
+					text2 = p.getProperty(text);
 					((Hashtable)socketOptions).put(new Integer(14), text2);
 				}
 			}
