@@ -232,6 +232,11 @@ namespace oracle.net.nt {
 					{
 						throw new global::oracle.net.ns.NetException(503);
 					}
+					if (ex.getTargetException() is global::java.io.IOException)
+					{
+						throw (global::java.io.IOException)ex.getTargetException();
+					}
+					throw new global::java.io.IOException(ex.getMessage());
 				}
 				catch (global::java.lang.NumberFormatException)
 				{
