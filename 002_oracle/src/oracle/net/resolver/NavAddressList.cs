@@ -47,7 +47,7 @@ namespace oracle.net.resolver
 				activeChildren = oracle.net.resolver.NavDescriptionList.setActiveChildren(children, failover, loadBalance);
                 for (int i = 0; i < activeChildren.size(); i++)
 				{
-                    if (getChildrenType(i) == 1)
+                    if (((NavSchemaObject)activeChildren.elementAt(i)).isA() == 1)
 					{
 						childrenType = 1;
                         ((NavAddressList)activeChildren.elementAt(i)).navigate2(cs, sb, level);
