@@ -55,12 +55,12 @@ public class NavDescription : Description, SchemaObject, NavSchemaObject
 			d.navigate(a, b);
 			
 			// The other addresses only append through addToString; the closing parenthesis goes to
-			// the first connection option, not to b.
+			// the newest connection option, not to b.
 			for (int f = 1; f < e; f++)
 			{
 				c.getChild(f).addToString(a);
 			}
-			((ConnOption) a.cOpts.elementAt(0)).conn_data.append(")");
+			((ConnOption) a.cOpts.elementAt(a.cOpts.size() - 1)).conn_data.append(")");
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
