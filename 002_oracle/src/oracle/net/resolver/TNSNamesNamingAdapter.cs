@@ -89,6 +89,13 @@ namespace oracle.net.resolver
 				}
 				catch (oracle.net.nl.NLException)
 				{
+					// A file that never parsed leaves nothing to resolve from, so this is reported as
+					// a NetException and the next adapter in the read path gets its turn.
+					if (this.tnsEntriesHdl == null)
+					{
+						int vErrType = 501;
+						throw new oracle.net.ns.NetException(vErrType);
+					}
 				}
 			}
 		}
