@@ -307,11 +307,14 @@ namespace oracle.sql
                 ByteCodeHelper.arraycopy(array.datumArray, (int) l - 1, sourceArray, 0, length);
             }
             Datum[] destinationArray;
-            // With retain, the array keeps the sub-range and the caller gets a clone, so changes
-            // by the caller do not reach the cache.
+            // With retain, the array keeps the datums if it holds none yet and the caller gets a
+            // clone, so changes by the caller do not reach the cache.
             if (num != 0)
             {
-                array.datumArray = sourceArray;
+                if (array.datumArray == null)
+                {
+                    array.datumArray = sourceArray;
+                }
                 destinationArray = (Datum[]) sourceArray.Clone();
             }
             else
@@ -1052,6 +1055,7 @@ namespace oracle.sql
                 case 5:
                 case 6:
                 case 7:
+                case 8:
                     destinationArray = new java.math.BigDecimal[i1];
                     break;
 
