@@ -623,10 +623,9 @@ namespace oracle.sql
 				// read past the walker's range when more array follows it.
 				if (walker.bytes.Length > walker.next)
 				{
-					// The trail byte is cast through sbyte, so a trail of 0x80 or more
-					// sign-extends to a negative int and the OR sets every upper bit; lead 0x81
-					// with trail 0x40 gives 0x8140, but with trail 0xA1 the result is negative.
-					ch = (ch << 8 | (int)((sbyte)walker.bytes[walker.next]));
+					// The trail byte is read as unsigned, so lead 0x81 with trail 0x40 gives
+					// 0x8140 and with trail 0xA1 gives 0x81A1.
+					ch = (ch << 8 | (int)walker.bytes[walker.next]);
 					walker.next++;
 				}
 				else
@@ -660,9 +659,9 @@ namespace oracle.sql
 		{
 			int shift = 0;
 			int count = 1;
-			// Counts how many bytes the value needs: ch 0x8140 stops at shift 16 with count 3, so
-			// the write loop below emits one leading zero byte before 0x81 and 0x40.
-			while (ch >> shift != 0)
+			// Counts how many bytes the value needs: ch 0x8140 stops at shift 8 with count 2, so
+			// the write loop below emits 0x81 and 0x40.
+			while (ch >> (shift + 8) != 0)
 			{
 				shift = (short)(shift + 8);
 				count = (short)(count + 1);
@@ -826,9 +825,8 @@ namespace oracle.sql
 			{
 				if (walker.bytes.Length > walker.next)
 				{
-					// As in CharacterSet12Byte, the sbyte cast sign-extends trail bytes of 0x80
-					// and above.
-					ch = (ch << 8 | (int)((sbyte)walker.bytes[walker.next]));
+					// As in CharacterSet12Byte, the trail byte is read as unsigned.
+					ch = (ch << 8 | (int)walker.bytes[walker.next]);
 					walker.next++;
 				}
 				else
@@ -862,9 +860,8 @@ namespace oracle.sql
 		{
 			int shift = 0;
 			int count = 1;
-			// A negative ch never reaches zero under the arithmetic shift, so this loop only ends
-			// for values of zero or more.
-			while (ch >> shift != 0)
+			// The loop stops after at most four bytes, so it also ends for a negative ch.
+			while (shift < 24 && ch >> (shift + 8) != 0)
 			{
 				shift = (short)(shift + 8);
 				count = (short)(count + 1);
