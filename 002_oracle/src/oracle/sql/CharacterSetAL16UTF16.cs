@@ -92,9 +92,9 @@ namespace oracle.sql
 			byte[] bytes = walker.bytes;
 			int next = walker.next;
 			int end = walker.end;
-			// Checks for two bytes left before reading; the test is >=, so the final pair before
-			// end also fails.
-			if (next + 2 >= end)
+			// Checks for two bytes left before reading; the test is >, so the final pair before
+			// end still decodes.
+			if (next + 2 > end)
 			{
 				failUTFConversion();
 			}
