@@ -87,6 +87,10 @@ namespace oracle.sql
 					throw new global::java.sql.SQLException(message);
 				}
 			}
+			else
+			{
+				src.next++;
+			}
 			return num;
 		}
 
