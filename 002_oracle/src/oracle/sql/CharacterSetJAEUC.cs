@@ -58,7 +58,7 @@ namespace oracle.sql
 					// without an error.
 					if (src.bytes.Length > src.next)
 					{
-						num = (num << 8 | (int)((sbyte)src.bytes[src.next]));
+						num = (num << 8 | ((int)((sbyte)src.bytes[src.next]) & 255));
 						src.next++;
 					}
 				}
@@ -68,7 +68,7 @@ namespace oracle.sql
 					{
 						if (src.bytes.Length > src.next)
 						{
-							num = (num << 8 | (int)((sbyte)src.bytes[src.next]));
+							num = (num << 8 | ((int)((sbyte)src.bytes[src.next]) & 255));
 							src.next++;
 						}
 					}
