@@ -57,7 +57,7 @@ namespace oracle.sql
 				throw new global::java.sql.SQLException(message);
 			}
 			// The first two bytes must match a leading code, or decoding fails.
-			int num = (int)src.bytes[src.next] << 8 | (int)((sbyte)src.bytes[src.next + 1]);
+			int num = ((int)src.bytes[src.next] & 255) << 8 | ((int)src.bytes[src.next + 1] & 255);
 			for (int i = 0; i < this.m_leadingCodes.Length; i++)
 			{
 				if (num == (int)this.m_leadingCodes[i])
@@ -65,7 +65,7 @@ namespace oracle.sql
 					int num2 = 0;
 					for (int j = 0; j < 4; j++)
 					{
-						num2 = (num2 << 8 | (int)((sbyte)src.bytes[src.next]));
+						num2 = (num2 << 8 | ((int)src.bytes[src.next] & 255));
 						src.next++;
 					}
 					return num2;
