@@ -65,7 +65,7 @@ namespace oracle.sql
 					string message = "destination too small";
 					throw new global::java.sql.SQLException(message);
 				}
-				num = (num << 8 | (int)((sbyte)src.bytes[src.next]));
+				num = (num << 8 | ((int)src.bytes[src.next] & 255));
 				src.next++;
 			}
 			return num;
