@@ -88,7 +88,7 @@ namespace oracle.sql
 			{
 				if (src.bytes.Length > src.next)
 				{
-					num = (num << 8 | (int)((sbyte)src.bytes[src.next]));
+					num = (num << 8 | (int)src.bytes[src.next]);
 					src.next++;
 				}
 				else
