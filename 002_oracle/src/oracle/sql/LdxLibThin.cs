@@ -744,7 +744,6 @@ namespace oracle.sql
                             {
                                 continue;
                             }
-                            pos += spaces + 1;
                             literalPos = index;
                         }
                         else
@@ -757,7 +756,7 @@ namespace oracle.sql
                         }
                         buffer[outLength++] = (byte)(45 + literalLength);
                         buffer[outLength++] = (byte)literalFlag;
-                        byte[] literalBytes = String.instancehelper_getBytes(String.newhelper(literal, 0, literalLength));
+                        byte[] literalBytes = String.instancehelper_getBytes(String.newhelper(literal, literalPos, literalLength));
                         ByteCodeHelper.arraycopy_primitive_1(literalBytes, 0, buffer, outLength, literalBytes.Length);
                         outLength += literalBytes.Length;
                     }
@@ -873,7 +872,7 @@ namespace oracle.sql
                     // loop, so the element that follows starts with the toggled flags.
                     if (code == 39)
                     {
-                        if ((flags & 16) != 1)
+                        if ((flags & 16) == 0)
                         {
                             flags = 16;
                         }
