@@ -462,11 +462,11 @@ namespace oracle.sql
 			// Uses readLong, so the attribute is consumed before the range check. A value outside
 			// the range raises an error but the slot is still used up.
 			long num = this.readLong();
-			if (num > 65537L || num < -65538L)
+			if (num > 32767L || num < -32768L)
 			{
 				oracle.jdbc.driver.DatabaseError.throwSqlException(26, "readShort");
 			}
-			// Values inside the accepted range are truncated to 16 bits by the casts.
+			// Values inside the accepted range fit in 16 bits, so the casts keep them intact.
 			int num2 = (int)num;
 			return (short)num2;
 		}
