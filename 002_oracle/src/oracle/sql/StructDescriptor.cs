@@ -534,8 +534,8 @@ public static StructDescriptor createDescriptor(string str, java.sql.Connection 
 
 
 /// <summary>
-/// Both flags are read crossed: forceLight takes bAlternate and alternate takes bForceLight, so
-/// callers' arguments act on the opposite branches below.
+/// As in ArrayDescriptor.createDescriptor, the third argument resolves nested names at once and
+/// the fourth skips the cache: alternate takes bForceLight and forceLight takes bAlternate.
 /// </summary>
 public static StructDescriptor createDescriptor(SQLName sqln, java.sql.Connection c, bool bForceLight, bool bAlternate)
   {
@@ -543,22 +543,21 @@ public static StructDescriptor createDescriptor(SQLName sqln, java.sql.Connectio
     Integer alternate = bForceLight ? 1 : 0;
     string sqlName = sqln.getName();
     StructDescriptor retVal = null;
-    // When forceLight is nonzero nothing is looked up or created and the method returns null;
-    // callers must handle a null descriptor.
+    // When forceLight is nonzero the cache is not consulted and a new descriptor is always created.
     if (forceLight == 0)
     {
         // Descriptors are cached per connection under the full name from SQLName, so the same type
         // name yields the same instance on one connection.
         retVal = (StructDescriptor)((oracle.jdbc.OracleConnection)c).getDescriptor(sqlName);
-        if (retVal == null)
+    }
+    if (retVal == null)
+    {
+        retVal = new StructDescriptor(sqln, c);
+        if (alternate != 0)
         {
-            retVal = new StructDescriptor(sqln, c);
-            if (alternate != 0)
-            {
-                retVal.initNamesRecursively();
-            }
-            ((oracle.jdbc.OracleConnection)c).putDescriptor(sqlName, retVal);
+            retVal.initNamesRecursively();
         }
+        ((oracle.jdbc.OracleConnection)c).putDescriptor(sqlName, retVal);
     }
     return(StructDescriptor)retVal;
 }
