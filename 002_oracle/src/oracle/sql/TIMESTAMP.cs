@@ -31,6 +31,7 @@ namespace oracle.sql
 		private const int MAXSECONDS = 60;
 		[global::IKVM.Attributes.Modifiers(global::IKVM.Attributes.Modifiers.Private | global::IKVM.Attributes.Modifiers.Static | global::IKVM.Attributes.Modifiers.Final)]
 		private static readonly int[] daysInMonth;
+		private static readonly global::System.Object timeZoneLock = new global::System.Object();
 		internal const global::System.Int64 serialVersionUID = -7964732752952728545L;
 		[global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		[global::System.Runtime.CompilerServices.SpecialName]
@@ -573,26 +574,36 @@ namespace oracle.sql
 			{
 				intarr[i] = (int.Parse((barr[i]).ToString()));
 			}
-			global::java.util.TimeZone tz = global::java.util.TimeZone.getDefault();
 			int sYear = (intarr[0] - 100) * 100 + (intarr[1] - 100);
 			global::java.util.Calendar ccurrenttimezone = global::java.util.Calendar.getInstance(tz1);
 			global::java.util.Calendar cnewtimezone = global::java.util.Calendar.getInstance(tz2);
 			// The process-wide default time zone is switched to tz1 while the fields are set, and
-			// put back afterwards. Other threads reading the default meanwhile see tz1, and an
-			// exception thrown before the restore leaves it changed.
-			global::java.util.TimeZone.setDefault(ccurrenttimezone.getTimeZone());
-			ccurrenttimezone.set(global::java.util.Calendar.YEAR, sYear);
-			ccurrenttimezone.set(global::java.util.Calendar.MONTH, intarr[2] - 1);
-			ccurrenttimezone.set(global::java.util.Calendar.DATE, intarr[3]);
-			ccurrenttimezone.set(global::java.util.Calendar.HOUR_OF_DAY, intarr[4] - 1);
-			ccurrenttimezone.set(global::java.util.Calendar.MINUTE, intarr[5] - 1);
-			ccurrenttimezone.set(global::java.util.Calendar.SECOND, intarr[6] - 1);
-			ccurrenttimezone.set(global::java.util.Calendar.MILLISECOND, 0);
-			// This adjusts cnewtimezone from the fields of ccurrenttimezone. The instant read next
-			// is taken from cnewtimezone.
-			global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, ccurrenttimezone, cnewtimezone);
-			global::System.Int64 time = cnewtimezone.getTime().getTime();
-			global::java.util.TimeZone.setDefault(tz);
+			// put back afterwards, even when an exception is thrown. Calls here run one at a
+			// time; other threads reading the default meanwhile still see tz1.
+			global::System.Int64 time;
+			lock (timeZoneLock)
+			{
+				global::java.util.TimeZone tz = global::java.util.TimeZone.getDefault();
+				global::java.util.TimeZone.setDefault(ccurrenttimezone.getTimeZone());
+				try
+				{
+					ccurrenttimezone.set(global::java.util.Calendar.YEAR, sYear);
+					ccurrenttimezone.set(global::java.util.Calendar.MONTH, intarr[2] - 1);
+					ccurrenttimezone.set(global::java.util.Calendar.DATE, intarr[3]);
+					ccurrenttimezone.set(global::java.util.Calendar.HOUR_OF_DAY, intarr[4] - 1);
+					ccurrenttimezone.set(global::java.util.Calendar.MINUTE, intarr[5] - 1);
+					ccurrenttimezone.set(global::java.util.Calendar.SECOND, intarr[6] - 1);
+					ccurrenttimezone.set(global::java.util.Calendar.MILLISECOND, 0);
+					// This adjusts cnewtimezone from the fields of ccurrenttimezone. The instant read next
+					// is taken from cnewtimezone.
+					global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, ccurrenttimezone, cnewtimezone);
+					time = cnewtimezone.getTime().getTime();
+				}
+				finally
+				{
+					global::java.util.TimeZone.setDefault(tz);
+				}
+			}
 			global::java.sql.Timestamp t = new global::java.sql.Timestamp(time);
 			if (length == 11)
 			{
