@@ -756,8 +756,11 @@ namespace oracle.sql
 			}
 			instance.setTime(t);
 			TimeZone timeZone = instance.getTimeZone();
-			// This dereferences c2, so a null c2 throws here even though the line above accepts
-			// it.
+			// A null c2 falls back to the default-zone calendar built above.
+			if (c2 == null)
+			{
+				c2 = instance;
+			}
 			bool inDaylight = c2.getTimeZone().inDaylightTime(t);
 			int offset;
 			if (c2.getTimeZone().getID() == "Custom")
