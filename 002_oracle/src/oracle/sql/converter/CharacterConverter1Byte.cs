@@ -225,6 +225,11 @@ namespace oracle.sql.converter
 					// Unmapped bytes append m_ucsReplacement as a single char.
 					stringBuffer.append((char)this.m_ucsReplacement);
 				}
+				else if ((uint)ucs > 65535U)
+				{
+					stringBuffer.append((char)(ucs >> 16));
+					stringBuffer.append((char)(ucs & 65535));
+				}
 				else
 				{
 					stringBuffer.append((char)ucs);
