@@ -88,6 +88,8 @@ namespace _eClaim.Framework.Components
             // The gradient rectangle spans the whole panel from its own origin, so the fill covers
             // the full client area; Size is converted through Point only to build a Size from the
             // panel's width and height.
+            if (_pReceiver.Width <= 0 || _pReceiver.Height <= 0)
+                return;
             System.Drawing.Brush brush = new System.Drawing.Drawing2D.LinearGradientBrush(new System.Drawing.Rectangle(new System.Drawing.Point(0, 0), new System.Drawing.Size((System.Drawing.Point)_pReceiver.Size)), color1, color2, mode);
             // The brush is created on every paint and fills the entire panel, painting over the
             // panel's background colour.
@@ -239,14 +241,23 @@ namespace _eClaim.Framework.Components
 
         /// <summary>
         /// Parsing uses the VB conversions, so text that will not convert throws here; callers run
-        /// it only after value has replaced non-numeric text with "0".
+        /// it only after value has replaced non-numeric text with "0". A whole number too large for
+        /// an Integer becomes 0 in the same way.
         /// </summary>
         private void FormatData()
         {
             switch (this.m_DataType)
             {
                 case MISDataType.Integer:
-                    int intValue = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Text);
+                    int intValue;
+                    try
+                    {
+                        intValue = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Text);
+                    }
+                    catch (System.OverflowException)
+                    {
+                        intValue = 0;
+                    }
                     Text = intValue.ToString(this.m_DataFormat);
                     break;
 
