@@ -57,7 +57,7 @@ namespace _eClaim.Framework.WinApp.Test
 		private void Form1_Shown(object sender, EventArgs e)
 		{
 			dgvMain.DataSource = dt;
-			// Process adds rows to dt on the worker thread while dt is already bound to the grid.
+			// Process adds rows to dt through the UI thread while dt is already bound to the grid.
 			// The grid is bound first so that each result row shows up as it is added.
 			bgwProcess.RunWorkerAsync();
 		}
@@ -98,7 +98,7 @@ namespace _eClaim.Framework.WinApp.Test
 			S1 = "ยกเลิกรหัสโครงการพิเศษ ('DMISOH','SPV001','Q35670','Z46300')";
 			// Passes only when none of the four retired codes is still present in l_projectcode.
 			flag = _eClaim.Framework.Business.ClsBusiness.Lc_Business.ExecuteQuery("select * from l_projectcode where code in ('DMISOH','SPV001','Q35670','Z46300')").Rows.Count == 0;
-			dt.Rows.Add(new object[] {"30/07/2012", S1, flag});
+			AddRow(new object[] {"30/07/2012", S1, flag});
 			
 			// ################## TEST 2
 			flag = true;
@@ -139,9 +139,19 @@ namespace _eClaim.Framework.WinApp.Test
 				}
 			}
 			
-			dt.Rows.Add(new object[] {"test1", S1, flag});
+			AddRow(new object[] {"test1", S1, flag});
 			
 			
+		}
+		/// <summary>
+		/// Adds a result row to dt on the UI thread, which owns the grid dt is bound to.
+		/// </summary>
+		private void AddRow(object[] row)
+		{
+			if (InvokeRequired)
+				Invoke(new Action<object[]>(AddRow), new object[] {row});
+			else
+				dt.Rows.Add(row);
 		}
 		private void Button1_Click(object sender, EventArgs e)
 		{
