@@ -91,5 +91,22 @@ namespace com.icdauto06.Tests
 			Assert.Equal(new[] { "NO Rule Result" }, api.ruleResult);
 			Assert.Equal("x01,y02", Codes(api));
 		}
+
+		[Fact]
+		public void CodesWithASpaceAfterTheCommaStillMeetTheirRule()
+		{
+			var api = new APIRule();
+			api.AssignRule("G01, H02");
+			Assert.Equal(new[] { "when_g01 AND comewith AND h02 first dx: h02" }, api.ruleResult);
+			Assert.Equal("h02,g01", Codes(api));
+		}
+
+		[Fact]
+		public void ARuleCheckLeavesNoPartOfTheIndexOpen()
+		{
+			var api = new APIRule();
+			api.AssignRule("A01,B02,C03");
+			Assert.DoesNotContain(System.IO.File.ReadAllLines("/proc/self/maps"), line => line.Contains(RuleIndex.Path));
+		}
 	}
 }
