@@ -466,13 +466,21 @@ namespace com.drg5.model.util
 						years = admCal.get(1) - dobCal.get(1) - 1;
 					}
 				}
-				// Example: born 15 May 2000, admitted 10 Aug 2003 gives (3*12 + 12 + 7 - 4) % 12 = 3.
-				// The day of month is not considered here.
-				months = (years * 12 + 12 + admCal.get(2) - dobCal.get(2)) % 12;
-				// Days are only set for a whole-year age with 0 months, and can be negative.
+				// Example: born 15 May 2000, admitted 10 Aug 2003 gives (3*12 + 12 + 7 - 4 - 1) % 12 = 2.
+				// A month whose day of month is not yet reached does not count.
+				months = (years * 12 + 12 + admCal.get(2) - dobCal.get(2) - (admCal.get(5) < dobCal.get(5) ? 1 : 0)) % 12;
+				// Days are only set for a whole-year age with 0 months.
 				if (years > 0 && months == 0)
 				{
 					days = admCal.get(5) - dobCal.get(5);
+					// Admitted in the month after the birthday month, before the birth day: the
+					// days left in that month count too, so born 20 May, admitted 10 Jun gives 21.
+					if (days < 0)
+					{
+						Calendar prev = (Calendar)admCal.clone();
+						prev.add(2, -1);
+						days += prev.getActualMaximum(5);
+					}
 				}
 				age.setAgeDay(days);
 				age.setAgeMM(months);
