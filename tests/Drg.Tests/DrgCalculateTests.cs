@@ -21,14 +21,23 @@ namespace Drg.Tests
 			"INSERT INTO drg_c51dc (mdc,dc,dccol,drgx,cname) VALUES ('20','2050',1,0,'test DC')",
 			"INSERT INTO drg_c51cclm (ccrow,ccl) VALUES (1,'2')",
 			"INSERT INTO drg_c51drg (mdc,dc,drg,rw,wtlos,ot,mdf,drgname) VALUES ('20','2050','20502',1.5,6,12,0,'test DRG')",
+			// Secondaries E872 and E873 with CCL 1 (row 2) and E874 with CCL 4 (row 3); Z510 as a
+			// principal in MDC 17.
+			"INSERT INTO drg_c51i10 (code,mdc,pdc,cc,maincc,ccrow,hiv_ax,trauma,sex,accpdx,ageduse,agemin,agemax,agedmin) VALUES ('E872','10','10C',1,'E872',2,'','','B','Y','N',0,124,0)",
+			"INSERT INTO drg_c51i10 (code,mdc,pdc,cc,maincc,ccrow,hiv_ax,trauma,sex,accpdx,ageduse,agemin,agemax,agedmin) VALUES ('E873','10','10C',1,'E873',2,'','','B','Y','N',0,124,0)",
+			"INSERT INTO drg_c51i10 (code,mdc,pdc,cc,maincc,ccrow,hiv_ax,trauma,sex,accpdx,ageduse,agemin,agemax,agedmin) VALUES ('E874','10','10C',1,'E874',3,'','','B','Y','N',0,124,0)",
+			"INSERT INTO drg_c51i10 (code,mdc,pdc,cc,maincc,ccrow,hiv_ax,trauma,sex,accpdx,ageduse,agemin,agemax,agedmin) VALUES ('Z510','17','17A',0,'',0,'','','B','Y','N',0,124,0)",
+			"INSERT INTO drg_c51cclm (ccrow,ccl) VALUES (2,'1')",
+			"INSERT INTO drg_c51cclm (ccrow,ccl) VALUES (3,'4')",
+			"INSERT INTO drg_c51drg (mdc,dc,drg,rw,wtlos,ot,mdf,drgname) VALUES ('20','2050','20504',3,8,16,0,'test DRG 4')",
 		};
 
 		private static readonly string[] Cleanup =
 		{
-			"DELETE FROM drg_c51i10 WHERE code IN ('F101','E871')",
+			"DELETE FROM drg_c51i10 WHERE code IN ('F101','E871','E872','E873','E874','Z510')",
 			"DELETE FROM drg_c51dc WHERE dc = '2050'",
-			"DELETE FROM drg_c51cclm WHERE ccrow = 1",
-			"DELETE FROM drg_c51drg WHERE drg = '20502'",
+			"DELETE FROM drg_c51cclm WHERE ccrow IN (1,2,3)",
+			"DELETE FROM drg_c51drg WHERE drg IN ('20502','20504')",
 		};
 
 		public DrgRows()
@@ -97,6 +106,24 @@ namespace Drg.Tests
 
 			Assert.Equal(2, result.getErr());
 			Assert.Equal("26509", result.getDrg());
+		}
+
+		[Fact]
+		public void HighestCclWeighsMostInThePccl()
+		{
+			// CCLs 4, 1, 1 in that order: 4 + e^-0.4 + e^-0.8 = 5.12 gives level 4.
+			com.drg5.model.DRGM result = Group("F101", "E872", "E873", "E874");
+
+			Assert.Equal("20504", result.getDrg());
+		}
+
+		[Fact]
+		public void ChemotherapySessionWithoutSecondariesGivesError3()
+		{
+			com.drg5.model.DRGM result = Group("Z510");
+
+			Assert.Equal(3, result.getErr());
+			Assert.Equal("26519", result.getDrg());
 		}
 	}
 }
