@@ -186,7 +186,7 @@ namespace oracle.i18n.text.converter
 				{
 					if (i + 1 < length && chars[i + 1] >= 56320 && chars[i + 1] <= 57343)
 					{
-						code = toOracleCharacterWithReplacement(chars[i], chars[i + 1]);
+						code = toOracleCharacter(chars[i], chars[i + 1]);
 						i++;
 					}
 					else
