@@ -91,8 +91,8 @@ namespace oracle.sql
 			byte[] bytes = walker.bytes;
 			int next = walker.next;
 			int end = walker.end;
-			// Needs two bytes left before end, with the same >= test as the big-endian set.
-			if (next + 2 >= end)
+			// Needs two bytes left before end, with the same > test as the big-endian set.
+			if (next + 2 > end)
 			{
 				failUTFConversion();
 			}
