@@ -58,7 +58,7 @@ namespace oracle.sql
 			// The leading-code check needs two bytes, so it is skipped at the last byte.
 			if (src.next + 1 < src.bytes.Length)
 			{
-				num = ((int)src.bytes[src.next] << 8 | (int)((sbyte)src.bytes[src.next + 1]));
+				num = ((int)src.bytes[src.next] << 8 | (int)src.bytes[src.next + 1]);
 				for (int i = 0; i < this.m_leadingCodes.Length; i++)
 				{
 					if (num == (int)this.m_leadingCodes[i])
@@ -73,7 +73,7 @@ namespace oracle.sql
 						int num2 = 0;
 						for (int j = 0; j < 4; j++)
 						{
-							num2 = (num2 << 8 | (int)((sbyte)src.bytes[src.next]));
+							num2 = (num2 << 8 | (int)src.bytes[src.next]);
 							src.next++;
 						}
 						return num2;
