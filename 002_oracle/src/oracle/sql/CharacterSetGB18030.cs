@@ -108,7 +108,8 @@ namespace oracle.sql
 			{
 				int num3 = ch;
 				int num4 = (int)num;
-				if (num3 >> num4 == 0)
+				// Stops after four bytes, so a four-byte code from decode, which is negative, ends too.
+				if (num4 > 24 || num3 >> num4 == 0)
 				{
 					break;
 				}
