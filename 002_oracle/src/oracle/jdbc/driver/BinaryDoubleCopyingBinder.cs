@@ -5,7 +5,7 @@ namespace oracle.jdbc.driver
 	using IKVM.Attributes;
 
 	[SourceFile("OraclePreparedStatement.java"), ModifiersAttribute((IKVM.Attributes.Modifiers)32)]
-	sealed internal class BinaryDoubleCopyingBinder : BinaryDoubleBinder
+	sealed internal class BinaryDoubleCopyingBinder : ByteCopyingBinder
 	{
 		[LineNumberTable(new byte[] {
 			208, 58, 165, 104, 102
@@ -13,9 +13,8 @@ namespace oracle.jdbc.driver
 		internal BinaryDoubleCopyingBinder()
 			: base()
 		{
-			// Type and length are set again on this instance, giving the same values as the base
-			// constructor.
-			init(this);
+			// Type 101 and length 8 come from BinaryDoubleBinder.
+			BinaryDoubleBinder.init(this);
 		}
 	}
 
