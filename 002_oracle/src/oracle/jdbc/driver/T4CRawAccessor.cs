@@ -181,7 +181,7 @@ namespace oracle.jdbc.driver
 							{
 								if (byteLength - 2 - totalRead > 0)
 								{
-									int remaining = byteLength - 2 - totalRead;
+									int remaining = Math.Min(byteLength - 2 - totalRead, bytesRead);
 									byte[] src = buffer;
 									int srcPos = 0;
 									byte[] dest = rowSpaceByte;
