@@ -151,10 +151,10 @@ namespace oracle.jdbc.oracore {
             if (obj != null) {
                 if (obj is object[]) {
                     object[] a = ((object[])(obj));
-                    // With i == -1 every element is converted; otherwise l is a 1-based start
-                    // index and at most i elements are taken. Example: 10 elements, l = 3, i = 5
-                    // gives min(8, 5) = 5 elements, a[2] to a[6].
-                    int b = ((int)(((i != -1) ? java.lang.Math.min(((long)(a.Length - l + 1)), ((long)(i))) : a.Length)));
+                    // l is a 1-based start index. With i == -1 every element from l on is
+                    // converted; otherwise at most i elements are taken. Example: 10 elements, l = 3,
+                    // i = 5 gives min(8, 5) = 5 elements, a[2] to a[6].
+                    int b = ((int)(((i != -1) ? java.lang.Math.min(((long)(a.Length - l + 1)), ((long)(i))) : a.Length - l + 1)));
                     _d = new global::oracle.sql.Datum[b];
                     for (int j = 0; j < b; j++) {
                         // The 1-based start l is shifted to a 0-based index; an l of 0, or a count
