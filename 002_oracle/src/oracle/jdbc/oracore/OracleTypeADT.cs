@@ -3147,7 +3147,7 @@ namespace oracle.jdbc.oracore
 					}
 					else
 					{
-						length = array.Length;
+						length = (int)(array.Length - beginIndex + 1L);
 					}
 					result = new oracle.sql.Datum[length];
 					for (int i = 0; i < length; i++)
