@@ -272,7 +272,7 @@ namespace oracle.jdbc.oracore
 				if (obj is char[][])
 				{
 					char[][] arr = (char[][])obj;
-					int size = (int)((arrLen == -1) ? arr.Length : global::System.Math.Min(arr.Length - start + 1, arrLen));
+					int size = (int)((arrLen == -1) ? arr.Length - start + 1 : global::System.Math.Min(arr.Length - start + 1, arrLen));
 					arrDat = new oracle.sql.Datum[size];
 					for (int i = 0; i < size; i++)
 					{
@@ -282,7 +282,7 @@ namespace oracle.jdbc.oracore
 				else if (obj is bool[])
 				{
 					bool[] arr2 = (bool[])obj;
-					int size2 = (int)((arrLen == -1) ? arr2.Length : global::System.Math.Min(arr2.Length - start + 1, arrLen));
+					int size2 = (int)((arrLen == -1) ? arr2.Length - start + 1 : global::System.Math.Min(arr2.Length - start + 1, arrLen));
 					arrDat = new oracle.sql.Datum[size2];
 					for (int j = 0; j < size2; j++)
 					{
@@ -292,7 +292,7 @@ namespace oracle.jdbc.oracore
 				else if (obj is short[])
 				{
 					short[] arr3 = (short[])obj;
-					int size3 = (int)((arrLen == -1) ? arr3.Length : global::System.Math.Min(arr3.Length - start + 1, arrLen));
+					int size3 = (int)((arrLen == -1) ? arr3.Length - start + 1 : global::System.Math.Min(arr3.Length - start + 1, arrLen));
 					arrDat = new oracle.sql.Datum[size3];
 					for (int k = 0; k < size3; k++)
 					{
@@ -302,7 +302,7 @@ namespace oracle.jdbc.oracore
 				else if (obj is int[])
 				{
 					int[] arr4 = (int[])obj;
-					int size4 = (int)((arrLen == -1) ? arr4.Length : global::System.Math.Min(arr4.Length - start + 1, arrLen));
+					int size4 = (int)((arrLen == -1) ? arr4.Length - start + 1 : global::System.Math.Min(arr4.Length - start + 1, arrLen));
 					arrDat = new oracle.sql.Datum[size4];
 					for (int l = 0; l < size4; l++)
 					{
@@ -312,7 +312,7 @@ namespace oracle.jdbc.oracore
 				else if (obj is long[])
 				{
 					long[] arr5 = (long[])obj;
-					int size5 = (int)((arrLen == -1) ? arr5.Length : global::System.Math.Min(arr5.Length - start + 1, arrLen));
+					int size5 = (int)((arrLen == -1) ? arr5.Length - start + 1 : global::System.Math.Min(arr5.Length - start + 1, arrLen));
 					arrDat = new oracle.sql.Datum[size5];
 					for (int m = 0; m < size5; m++)
 					{
@@ -325,7 +325,7 @@ namespace oracle.jdbc.oracore
 					int size6;
 					if (arrLen == -1)
 					{
-						size6 = arr6.Length;
+						size6 = (int)(arr6.Length - start + 1);
 					}
 					else
 					{
@@ -341,7 +341,7 @@ namespace oracle.jdbc.oracore
 				else if (obj is double[])
 				{
 					double[] arr7 = (double[])obj;
-					int size8 = (int)((arrLen == -1) ? arr7.Length : global::System.Math.Min(arr7.Length - start + 1, arrLen));
+					int size8 = (int)((arrLen == -1) ? arr7.Length - start + 1 : global::System.Math.Min(arr7.Length - start + 1, arrLen));
 					arrDat = new oracle.sql.Datum[size8];
 					for (int p = 0; p < size8; p++)
 					{
