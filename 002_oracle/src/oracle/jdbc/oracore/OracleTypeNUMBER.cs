@@ -241,7 +241,7 @@ namespace oracle.jdbc.oracore
 			// Indexes are 1-based. With count -1 the copy runs to the array end. Otherwise it
 			// takes at most what is left from beginIdx. For example, length 10, beginIdx 4 and
 			// count 20 gives min(7, 20) = 7.
-			return (int)(count == -1 ? arrayLength : Math.Min(arrayLength - beginIdx + 1L, (long)count));
+			return (int)(count == -1 ? arrayLength - beginIdx + 1L : Math.Min(arrayLength - beginIdx + 1L, (long)count));
 		}
 
 		[Throws(new string[]{"java.sql.SQLException"})]
