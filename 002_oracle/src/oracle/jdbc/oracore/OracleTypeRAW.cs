@@ -168,7 +168,7 @@ namespace oracle.jdbc.oracore
 				if (obj is char[][])
 				{
 					char[][] arr = (char[][])obj;
-					int size = (int)((arrLen == -1) ? arr.Length : global::System.Math.Min(arr.Length - start + 1, arrLen));
+					int size = (int)((arrLen == -1) ? arr.Length - start + 1 : global::System.Math.Min(arr.Length - start + 1, arrLen));
 					arrDat = new oracle.sql.Datum[size];
 					for (int i = 0; i < size; i++)
 					{
