@@ -733,6 +733,14 @@ namespace oracle.jdbc.rowset
 			// holds the original values and the update lands on top of them.
 			case 5:
 			{
+				// A later chunk of the same updateValue carries the same column index and is
+				// joined to the queued text.
+				object[] last = updatesToRowSet.isEmpty() ? null : (object[])updatesToRowSet.lastElement();
+				if (last != null && ((global::java.lang.Integer)last[0]).intValue() == columnIndex)
+				{
+					last[1] = (string)last[1] + data;
+					break;
+				}
 				object[] update = new object[2];
 				update[0] = new global::java.lang.Integer(columnIndex);
 				update[1] = data;
