@@ -87,6 +87,10 @@ namespace oracle.sql
 					throw new global::java.sql.SQLException(message);
 				}
 			}
+			else
+			{
+				src.next++;
+			}
 			return num;
 		}
 
@@ -104,7 +108,8 @@ namespace oracle.sql
 			{
 				int num3 = ch;
 				int num4 = (int)num;
-				if (num3 >> num4 == 0)
+				// Stops after four bytes, so a four-byte code from decode, which is negative, ends too.
+				if (num4 > 24 || num3 >> num4 == 0)
 				{
 					break;
 				}

@@ -181,11 +181,11 @@ namespace oracle.jdbc.driver
 							{
 								if (byteLength - 2 - totalRead > 0)
 								{
-									int remaining = byteLength - 2 - totalRead;
+									int remaining = Math.Min(byteLength - 2 - totalRead, bytesRead);
 									byte[] src = buffer;
 									int srcPos = 0;
 									byte[] dest = rowSpaceByte;
-									int destPos = offset;
+									int destPos = dataPos + 2 + totalRead;
 									int length = remaining;
 									ByteCodeHelper.arraycopy_primitive_1(src, srcPos, dest, destPos, length);
 									totalRead += remaining;

@@ -208,9 +208,9 @@ namespace oracle.jdbc.rowset
 		}
 
 		/// <summary>
-		/// Character text is stored according to the section. Properties and metadata keep only the
-		/// latest chunk, to be applied at the end tag. In the data section, text is routed by the
-		/// current tag.
+		/// Character text is stored according to the section. Properties and metadata collect all
+		/// chunks of the element's text, to be applied at the end tag. In the data section, text is
+		/// routed by the current tag.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[Throws(new string[] { "org.xml.sax.SAXException" })]
@@ -221,10 +221,10 @@ namespace oracle.jdbc.rowset
 				switch (getState())
 				{
 				case 1:
-					propertyValue = data;
+					propertyValue += data;
 					break;
 				case 2:
-					metadataValue = data;
+					metadataValue += data;
 					break;
 				case 3:
 					setDataValue(data);
@@ -725,7 +725,7 @@ namespace oracle.jdbc.rowset
 			{
 			case 4:
 			{
-				columnValue = data;
+				columnValue += data;
 				break;
 			}
 			// An updateValue is queued together with the index of the column most recently
@@ -733,6 +733,14 @@ namespace oracle.jdbc.rowset
 			// holds the original values and the update lands on top of them.
 			case 5:
 			{
+				// A later chunk of the same updateValue carries the same column index and is
+				// joined to the queued text.
+				object[] last = updatesToRowSet.isEmpty() ? null : (object[])updatesToRowSet.lastElement();
+				if (last != null && ((global::java.lang.Integer)last[0]).intValue() == columnIndex)
+				{
+					last[1] = (string)last[1] + data;
+					break;
+				}
 				object[] update = new object[2];
 				update[0] = new global::java.lang.Integer(columnIndex);
 				update[1] = data;
@@ -871,8 +879,8 @@ namespace oracle.jdbc.rowset
 		}
 
 		/// <summary>
-		/// SAX may deliver one element's text in several calls. Each call replaces the stored
-		/// value, so only the last chunk of a split value is kept.
+		/// SAX may deliver one element's text in several calls. Each call adds to the stored
+		/// value, so a split value is kept whole.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[Throws(new string[] { "org.xml.sax.SAXException" })]
@@ -1129,6 +1137,7 @@ namespace oracle.jdbc.rowset
 				else
 				{
 					setTag(propertyTag);
+					propertyValue = "";
 				}
 				break;
 			}
@@ -1143,6 +1152,7 @@ namespace oracle.jdbc.rowset
 				else
 				{
 					setTag(metadataTag);
+					metadataValue = "";
 				}
 				break;
 			}
