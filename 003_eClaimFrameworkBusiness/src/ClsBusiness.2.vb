@@ -29,7 +29,7 @@ Partial Public Class ClsBusiness
             cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@code", UCase(strServiceCode.Trim)))
             cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@name", UCase(strServiceCode.Trim)))
             If TypeOf gdate Is String Then
-                If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+                If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                     _sqlBuilder.Append(" and @dummydate between DATE_FORMAT(s.startdate,'%Y%m%d') and DATE_FORMAT(s.expdate,'%Y%m%d') ")
                     cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@dummydate", dummyDate))
                 Else
@@ -76,7 +76,7 @@ Partial Public Class ClsBusiness
             cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@code", UCase(strServiceCode.Trim)))
             cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@name", UCase(strServiceCode.Trim)))
             If TypeOf gdate Is String Then
-                If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+                If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                     _sqlBuilder.Append(" and @dummydate between DATE_FORMAT(s.startdate,'%Y%m%d') and DATE_FORMAT(s.expdate,'%Y%m%d') ")
                     cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@dummydate", dummyDate))
                 Else
@@ -133,7 +133,7 @@ Partial Public Class ClsBusiness
 
         Try
             Dim cmd As System.Data.Common.DbCommand = clsDataAccess.Lc_DataAcc.getCommand
-            If clsDataAccess.Lc_DataAcc.TypeDBValue <> 4 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue <> eClaimDBType.MySQL Then
                 cmd.CommandText = "select Trim(COMPANY_NAME) AS COMPANY_NAME, Trim(MODEL_NAME) AS MODEL_NAME, COMPANY_ID, MODEL_ID from 
                                l_company_insttype where (COMPANY_NAME & MODEL_NAME like @COMPANY_NAME)
                                and INSTCODE=@INSTCODE and ENABLED = 'Y'
@@ -260,7 +260,7 @@ Partial Public Class ClsBusiness
             Dim cmd As System.Data.Common.DbCommand = clsDataAccess.Lc_DataAcc.getCommand
             _sqlBuilder = New StringBuilder
             _sqlBuilder.Append("select hospdrugcode,tmtid,tradename,genericname,manufacturer as companyname,strength,content as unit,dosageform,unitprice as cost,ised as grpcode,ndc24 as didstd,updateflag,DATEEFFECTIVE ")
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 _sqlBuilder.Append(",hospdrugcode & tmtid as keycode")
             Else
                 _sqlBuilder.Append(",concat(hospdrugcode,ifnull(tmtid,'')) as KEYCODE")
@@ -305,7 +305,7 @@ Partial Public Class ClsBusiness
         Dim cmd As System.Data.Common.DbCommand = clsDataAccess.Lc_DataAcc.getCommand
         _sqlBuilder = New StringBuilder
         _sqlBuilder.Append("select hospdrugcode,ndc24 as didstd,tradename,genericname,distributor as companyname,strength,content as unit,dosageform,unitprice as cost,ised as grpcode,tmtid,updateflag,dateeffective ")
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
             _sqlBuilder.Append(",hospdrugcode & tmtid as keycode")
         Else
             _sqlBuilder.Append(",concat(hospdrugcode,ifnull(tmtid,'')) as keycode")
@@ -441,7 +441,7 @@ Partial Public Class ClsBusiness
         Try
             _sqlBuilder.Remove(0, _sqlBuilder.Length)
             _sqlBuilder.Append("SELECT ")
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 _sqlBuilder.Append(" top 50")
             End If
 
@@ -452,7 +452,7 @@ Partial Public Class ClsBusiness
                 _sqlBuilder.Append(" Where tradename like @q1")
                 _sqlBuilder.Append(" Or genericname like @q2")
             End If
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                 _sqlBuilder.Insert(0, "(")
                 _sqlBuilder.Append(" limit 50)")
             End If

@@ -15,7 +15,7 @@ Partial Public Class ClsBusiness
     ''' </summary>
     Private Shared Function SqlValue(ByVal value As String) As String
         If value Is Nothing Then Return value
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then value = value.Replace("\", "\\")
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then value = value.Replace("\", "\\")
         Return value.Replace("'", "''")
     End Function
 
@@ -182,7 +182,7 @@ Partial Public Class ClsBusiness
             Lc_SQL = _sqlBuilder.ToString()
             ' When TypeDBValue is 4, the brackets around COST are removed so the column name is
             ' used bare.
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then Lc_SQL = Lc_SQL.Replace("[", "").Replace("]", "")
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then Lc_SQL = Lc_SQL.Replace("[", "").Replace("]", "")
         End If
         Dim dt = GetDataAdp(Lc_SQL, "subfund").Tables(0)
         formatSumfundReport(dt)
@@ -203,7 +203,7 @@ Partial Public Class ClsBusiness
         _sqlBuilder.Append(" REP,r.TRAN_ID,HN,PID,PERSON_TYPE,SVCTYPE,DEMAND_CLAIM_OPD,TITLES,FNAME,LNAME,DATEADM,TIMEADM,REFERCODE,HCODE_TYPE,PROV1,HMAIN2_TYPE,PROV2,HMAIN2,HMAIN_REFER_IN,DMIS_AF,HMAIN3,DA,SUMS_SERVICEITEM,HC_ID,COST,SELF_COST,d.CHARGE_RULE,OPREF,SUMS_ITEM,MODI_COST,SUMS_CASE,LT16,GT16,CLAIM_NET,CLAIM_FROM,PS_AF,SUMS_OPHC_01,SUMS_OPHC_02,SUMS_OPHC_03,SUMS_OPHC_04,SUMS_OPHC_05,SUMS_OPHC_06,SUMS_OPHC_07,SUMS_OPHC_08,SUMS_CAREF,SUMS_OPINST,SUMS_DMISRC,SUMS_RCUHOSC,SUMS_RCUHOSR,SUMS_LLOP,SUMS_LP,SUMS_STROKE_DRUG,PAY_NET,PAY_BY,CODE_ID,DENY_HC,DENY_AE,DENY_INST,DENY_DMIS,r.FILENAME_SEND ")
         _sqlBuilder.Append(String.Format("FROM ((m_registerdata r inner join m_serviceitem s on (r.eclaim_no=s.eclaim_no and s.servicetype='0')) left join {0} d on (r.eclaim_no = d.eclaim_no)) left join m_serviceitem ns on (r.eclaim_no=ns.eclaim_no and ns.servicetype='1') Where r.filename_send='{1}' ", t, SqlValue(filename_send)))
         Lc_SQL = _sqlBuilder.ToString()
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then Lc_SQL = Lc_SQL.Replace("[", "").Replace("]", "")
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then Lc_SQL = Lc_SQL.Replace("[", "").Replace("]", "")
         Dim dt = GetDataAdp(Lc_SQL, "subfund").Tables(0)
         formatSumfundReport(dt)
         fillDx_Proc(dt)
@@ -346,7 +346,7 @@ Partial Public Class ClsBusiness
         End Try
     End Function
     Private Function MapDBpath(ByVal SqlStr As String) As String
-        If Lc_DataAcc.TypeDBValue = 4 Then Return SqlStr
+        If Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then Return SqlStr
         Dim fullpath As String = G_DBPathName
         ' Keeps the directory including its last backslash. A path with no backslash gives an
         ' empty directory.

@@ -9,7 +9,7 @@ Partial Public Class ClsBusiness
         Dim text As String = value.Replace("'", "''")
         ' Backslashes are doubled only when TypeDBValue is 4. For other values only single
         ' quotes are doubled.
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then text = text.Replace("\", "\\")
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then text = text.Replace("\", "\\")
         Return text
     End Function
 
@@ -188,13 +188,13 @@ Partial Public Class ClsBusiness
             If strAE = "1" Then _sqlBuilder.Append(" AND (DEMAND_CLAIM_IPD LIKE '%A%' OR DEMAND_CLAIM_IPD LIKE '%E%' OR DEMAND_CLAIM_OPD LIKE '%A%' OR DEMAND_CLAIM_OPD LIKE '%E%') ")
             ' An empty PID or the all-zero 13-digit PID means no PID filter.
             If strPid <> "" And strPid <> "0000000000000" Then _sqlBuilder.Append(" and pid = '" & EscapeSqlText(strPid) & "' ")
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 ' Only TypeDBValue 1 and 4 get an RW filter. A null RW_LORNETRO counts as 0, and
                 ' an strRW other than Less, More or Equal adds nothing.
                 If strRW = "Less" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) < " & strRW_Num)
                 If strRW = "More" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) > " & strRW_Num)
                 If strRW = "Equal" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) = " & strRW_Num)
-            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                 If strRW = "Less" Then _sqlBuilder.Append(" AND If(IsNull(r.RW_LORNETRO), 0, r.RW_LORNETRO + 0) < " & strRW_Num)
                 If strRW = "More" Then _sqlBuilder.Append(" AND If(IsNull(r.RW_LORNETRO), 0, r.RW_LORNETRO + 0) > " & strRW_Num)
                 If strRW = "Equal" Then _sqlBuilder.Append(" AND If(IsNull(r.RW_LORNETRO), 0, r.RW_LORNETRO + 0) = " & strRW_Num)
@@ -358,11 +358,11 @@ Partial Public Class ClsBusiness
             End If
             If strPid <> "" And strPid <> "0000000000000" Then _sqlBuilder.Append(" and pid = '" & EscapeSqlText(strPid) & "' ")
             If strRW <> "" Then
-                If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+                If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                     If strRW = "Less" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) < " & strRW_Num)
                     If strRW = "More" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) > " & strRW_Num)
                     If strRW = "Equal" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) = " & strRW_Num)
-                ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+                ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                     If strRW = "Less" Then _sqlBuilder.Append(" AND convert(r.RW_LORNETRO,decimal) < " & strRW_Num)
                     If strRW = "More" Then _sqlBuilder.Append(" AND convert(r.RW_LORNETRO,decimal) > " & strRW_Num)
                     If strRW = "Equal" Then _sqlBuilder.Append(" AND convert(r.RW_LORNETRO,decimal) = " & strRW_Num)

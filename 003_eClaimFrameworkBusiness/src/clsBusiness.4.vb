@@ -13,9 +13,9 @@ Partial Public Class ClsBusiness
         _sqlBuilder = New StringBuilder
         Try
             _sqlBuilder.Append("select a.lab_id,a.lab_name,b.lab_status,a.code,e.name, ")
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 _sqlBuilder.Append("a.code & ' ' & e.name as code_name")
-            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                 _sqlBuilder.Append("concat(a.code,' ',e.name) as code_name")
             End If
 
@@ -333,7 +333,7 @@ Partial Public Class ClsBusiness
     ''' Has no Try, so errors reach the caller. Any type other than 1 or 4 returns Nothing.
     ''' </summary>
     Public Function FnTable12ADP(ByVal strID As String) As System.Data.DataTable
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
             ' QTY is summed but also grouped on, so only rows equal in every listed column
             ' collapse. For example, two rows with QTY 2 and all other fields equal become one row
             ' with QTY 4.
@@ -349,7 +349,7 @@ Partial Public Class ClsBusiness
             ' than added.
             dt.Merge(dt2, True, MissingSchemaAction.Ignore)
             Return dt
-        ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+        ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
             Dim dt As DataTable = GetDataAdp("select ID,CODE,TYPE,sum(QTY) as QTY,rate ,CAGCODE,DOSE,CA_TYPE,SERIALNO,TOTCOPAY,USE_STATUS,TOTPAY,QTYDAY,TMLTCODE from m_12_adp" & _
                                              String.Format(" where id='{0}' and (code is null OR code <> 'XXXXXX') group by ID,TYPE,CODE,TMLTCODE,", SqlValue(strID)) & _
                                              "QTY,RATE,CAGCODE,DOSE,CA_TYPE,SERIALNO,TOTCOPAY,USE_STATUS,TOTPAY,QTYDAY ")
@@ -405,11 +405,11 @@ Partial Public Class ClsBusiness
             ' For type 1 only 18FPID is filtered; PID, HN and admit date are ignored. Type 4 adds
             ' each of those filters only when its value is non-empty. A Nothing string compares
             ' equal to "" here.
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 ' Brackets are needed in Access because the column name starts with a digit.
                 _sqlBuilder.Append("SELECT * FROM M_18_SERVICE LEFT JOIN M_18_PERSON ON M_18_SERVICE.[18FPID] = M_18_PERSON.[18FPID]")
                 _sqlBuilder.Append(" Where M_18_SERVICE.[18FPID] = '" & SqlValue(str18FID) & "' ")
-            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                 _sqlBuilder.Append("SELECT * FROM M_18_SERVICE LEFT JOIN M_18_PERSON ON M_18_SERVICE.18FPID = M_18_PERSON.18FPID")
                 _sqlBuilder.Append(" Where M_18_SERVICE.18FPID = '" & SqlValue(str18FID) & "' ")
                 If strPID <> "0000000000000" And strPID <> "" Then
@@ -435,14 +435,14 @@ Partial Public Class ClsBusiness
         Dim Ds As System.Data.DataSet = Nothing
         _sqlBuilder = New StringBuilder
         Try
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 _sqlBuilder.Append("SELECT * ")
                 _sqlBuilder.Append(" FROM m_18_diag ")
                 ' SEQ and DATEADM are compared as quoted strings, so they must match the stored
                 ' text exactly.
                 _sqlBuilder.Append(" Where [18FPID] = '" & SqlValue(str18FID) & "' and SEQ = '" & SqlValue(strSEQ) & "' ")
                 _sqlBuilder.Append(" and DATEADM = '" & SqlValue(strDATEADM) & "'")
-            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                 _sqlBuilder.Append("SELECT * ")
                 _sqlBuilder.Append(" FROM m_18_diag ")
                 _sqlBuilder.Append(" Where 18FPID = '" & SqlValue(str18FID) & "' and SEQ = '" & SqlValue(strSEQ) & "' ")
@@ -488,12 +488,12 @@ Partial Public Class ClsBusiness
         Dim Ds As System.Data.DataSet = Nothing
         _sqlBuilder = New StringBuilder
         Try
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 _sqlBuilder.Append("SELECT * ")
                 _sqlBuilder.Append(" FROM m_18_proc ")
                 _sqlBuilder.Append(" Where [18FPID] = '" & SqlValue(str18FID) & "' and SEQ = '" & SqlValue(strSEQ) & "' ")
                 _sqlBuilder.Append(" and DATEADM = '" & SqlValue(strDATEADM) & "'")
-            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                 _sqlBuilder.Append("SELECT * ")
                 _sqlBuilder.Append(" FROM m_18_proc ")
                 _sqlBuilder.Append(" Where 18FPID = '" & SqlValue(str18FID) & "' and SEQ = '" & SqlValue(strSEQ) & "' ")
@@ -512,7 +512,7 @@ Partial Public Class ClsBusiness
         Dim Ds As System.Data.DataSet = Nothing
         _sqlBuilder = New StringBuilder
         Try
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 _sqlBuilder.Append("SELECT code_id, code_id & ' ' & code_name as name1 ,code_name,REMARKDATA ")
                 _sqlBuilder.Append(" FROM L_VALIDATEDATA ")
                 ' Type 3 rows appear for both "1" and "2". Any other value applies no filter and
@@ -522,7 +522,7 @@ Partial Public Class ClsBusiness
                 ElseIf strTypeData = "2" Then
                     _sqlBuilder.Append(" Where TYPE_DATA in ('1','3') ")
                 End If
-            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+            ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                 _sqlBuilder.Append("SELECT code_id, concat(code_id , ' ' , code_name) as name1 ,code_name,REMARKDATA ")
                 _sqlBuilder.Append(" FROM l_validatedata ")
                 If strTypeData = "1" Then

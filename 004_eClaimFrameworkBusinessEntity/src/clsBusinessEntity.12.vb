@@ -131,7 +131,7 @@ Partial Public Class clsBusinessEntity
         Try
             ' A TypeDBValue of 4 takes the MySQL path. Any other value queries Access through
             ' OLE DB.
-            If Not clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+            If Not clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                 ' Access queries need lookup table names qualified with the lookup file path.
                 ' MapDBpath makes the same check on the type itself.
                 SqlStr = MapDBpath(SqlStr)
@@ -140,7 +140,7 @@ Partial Public Class clsBusinessEntity
                 Lc_DataSet = Nothing
                 Lc_Errmsg = "not connected"
             Else
-                If Not clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+                If Not clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                     Dim DataAdp As New OleDbDataAdapter(SqlStr, clsDataAccess.G_ConnMDB)
                     Lc_DataAdp = DataAdp
                     ' Get Record From Database
@@ -193,7 +193,7 @@ Partial Public Class clsBusinessEntity
     ''' prov" becomes "SELECT * FROM [C:\app\lookup.mdb].prov ".
     ''' </summary>
     Private Function MapDBpath(ByVal SqlStr As String) As String
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then Return SqlStr
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then Return SqlStr
         ' Keeps the folder and its trailing backslash. If there is no backslash, LastIndexOf
         ' gives -1 and the folder part is empty.
         Dim Lc_filepath As String = clsDataAccess.G_DBPathName

@@ -12,7 +12,7 @@ Partial Public Class clsBusinessEntity
             ' reusing the old builder would append this statement to SQL left over from an earlier
             ' insert.
             _sqlBuilder = New System.Text.StringBuilder
-            If (clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Or True) Then
+            If (clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Or True) Then
                 ' The column list and the VALUES placeholder list pair up by position, so both
                 ' must keep the same count and order. To add a column, change three places: the
                 ' column name here, its @ placeholder below, and one Parameters.Add call.

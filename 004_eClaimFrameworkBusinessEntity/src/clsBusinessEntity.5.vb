@@ -73,7 +73,7 @@ Partial Public Class clsBusinessEntity
             ' instead of becoming a False result. For type 4, strDate must have at least eight
             ' digits, yyyyMMdd with a Buddhist-era year. A shorter string throws
             ' ArgumentOutOfRangeException, and a non-numeric year throws InvalidCastException.
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
 
                 Dim YYYY As String = strDate.Substring(0, 4)
                 Dim MMDD As String = strDate.Substring(4, 4)
@@ -86,7 +86,7 @@ Partial Public Class clsBusinessEntity
 
             ' For any database type other than 4 or 1, str_TstartDate stays empty, as it does when
             ' strDate is empty.
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 str_TstartDate = clsFunction.StrofDate(strDate)
             End If
 

@@ -209,7 +209,7 @@ Partial Public Class clsBusinessEntity
         Try
             ' Table prefixing applies only to the file database. MySQL statements run
             ' unchanged.
-            If clsDataAccess.Lc_DataAcc.TypeDBValue <> 4 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue <> eClaimDBType.MySQL Then
                 Dim DBPathName As String = clsDataAccess.G_DBPathName
                 ' Keeps the folder up to and including the last backslash. With no backslash
                 ' the folder is empty and the lookup file name is used alone.
@@ -235,7 +235,7 @@ Partial Public Class clsBusinessEntity
             Else
 
 
-                If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+                If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                     _oleDbTransaction = clsDataAccess.G_ConnMDB.BeginTransaction()
                     Lc_myComm = New OleDbCommand
                     Lc_myComm.Transaction = _oleDbTransaction
@@ -255,7 +255,7 @@ Partial Public Class clsBusinessEntity
 
                     _oleDbTransaction.Commit()
 
-                ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+                ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
 
                     Lc_myTr_MySql = clsDataAccess.G_ConnMySql.BeginTransaction
                     Lc_myComm_MySql = New MySqlCommand
@@ -280,7 +280,7 @@ Partial Public Class clsBusinessEntity
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & SqlStr)
             Try
-                If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+                If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                     _oleDbTransaction.Rollback()
                 Else
                     Lc_myTr_MySql.Rollback()
@@ -292,7 +292,7 @@ Partial Public Class clsBusinessEntity
         Finally
             ' Disposes only the command of the active database type and clears the field, so
             ' CommitTrans or RollbackTrans find no stale command.
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 If Not Lc_myComm Is Nothing Then
                     Lc_myComm.Dispose()
                 End If
@@ -316,7 +316,7 @@ Partial Public Class clsBusinessEntity
     Public Function ExecutePatch(ByVal SqlStr As String, ByVal version As String) As Boolean
         Dim Lc_Result As Boolean = False
         Try
-            If clsDataAccess.Lc_DataAcc.TypeDBValue <> 4 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue <> eClaimDBType.MySQL Then
                 Dim DBPathName As String = clsDataAccess.G_DBPathName
                 DBPathName = DBPathName.Substring(0, DBPathName.LastIndexOf("\") + 1)
                 ' Rewrites the shared database path to the main database file in the same
@@ -344,7 +344,7 @@ Partial Public Class clsBusinessEntity
             If clsDataAccess.Lc_DataAcc.getDB_Conn() = False Then
                 Lc_Result = False
             Else
-                If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+                If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                     Lc_myComm = New OleDbCommand
                     With Lc_myComm
                         .CommandText = SqlStr
@@ -352,7 +352,7 @@ Partial Public Class clsBusinessEntity
                         .Connection = clsDataAccess.G_ConnMDB
                         .ExecuteNonQuery()
                     End With
-                ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+                ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
 
                     Lc_myComm_MySql = New MySqlCommand
 
@@ -370,7 +370,7 @@ Partial Public Class clsBusinessEntity
             MsgBox(ex.Message & vbCrLf & SqlStr)
 
         Finally
-            If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                 If Not Lc_myComm Is Nothing Then
                     Lc_myComm.Dispose()
                 End If
@@ -394,7 +394,7 @@ Partial Public Class clsBusinessEntity
     Public Function ExecutePatchTrans(ByVal SqlStr As String, ByVal version As String) As Boolean
         Dim Lc_Result As Boolean = False
         Try
-            If clsDataAccess.Lc_DataAcc.TypeDBValue <> 4 Then
+            If clsDataAccess.Lc_DataAcc.TypeDBValue <> eClaimDBType.MySQL Then
                 Dim DBPathName As String = clsDataAccess.G_DBPathName
                 DBPathName = DBPathName.Substring(0, DBPathName.LastIndexOf("\") + 1)
                 clsDataAccess.G_DBPathName = DBPathName & clsDataAccess.DB_EclaimName
@@ -415,7 +415,7 @@ Partial Public Class clsBusinessEntity
             If clsDataAccess.Lc_DataAcc.getDB_Conn() = False Then
                 Lc_Result = False
             Else
-                If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+                If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
                     Lc_myComm = New OleDbCommand
                     Lc_myComm.Transaction = _oleDbTransaction
                     With Lc_myComm
@@ -424,7 +424,7 @@ Partial Public Class clsBusinessEntity
                         .Connection = clsDataAccess.G_ConnMDB
                         .ExecuteNonQuery()
                     End With
-                ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+                ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
 
                     Lc_myComm_MySql = New MySqlCommand
                     Lc_myComm_MySql.Transaction = Lc_myTr_MySql
@@ -452,7 +452,7 @@ Partial Public Class clsBusinessEntity
     ''' uses the MySQL connection.
     ''' </summary>
     Public Function BeginTrans() As Boolean
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
             _oleDbTransaction = clsDataAccess.G_ConnMDB.BeginTransaction()
         Else
             Lc_myTr_MySql = clsDataAccess.G_ConnMySql.BeginTransaction
@@ -463,7 +463,7 @@ Partial Public Class clsBusinessEntity
     ''' Commits the shared transaction and disposes the command left by ExecutePatchTrans.
     ''' </summary>
     Public Function CommitTrans() As Boolean
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
             _oleDbTransaction.Commit()
             If Not Lc_myComm Is Nothing Then
                 Lc_myComm.Dispose()
@@ -482,7 +482,7 @@ Partial Public Class clsBusinessEntity
     ''' Rolls back the shared transaction and disposes the command left by ExecutePatchTrans.
     ''' </summary>
     Public Function RollbackTrans() As Boolean
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
             _oleDbTransaction.Rollback()
             If Not Lc_myComm Is Nothing Then
                 Lc_myComm.Dispose()
@@ -537,9 +537,9 @@ Partial Public Class clsBusinessEntity
 
         ' Access takes dates as #yyyy-MM-dd#, for example #2020-03-15#. MySQL gets the same
         ' text in single quotes.
-        If clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+        If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
             Return "#" & var.Year & var.ToString("-MM-dd") & "#"
-        ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+        ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
             Return "'" & var.Year & var.ToString("-MM-dd") & "'"
         End If
     End Function

@@ -79,9 +79,9 @@ Public Class frmFirstLogin
         Finally
             ' Application.Exit returns to this handler, so the open connection is still closed
             ' here. Only types 1 and 4 have a connection closed.
-            If DataAccess.clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+            If DataAccess.clsDataAccess.Lc_DataAcc.TypeDBValue = DataAccess.eClaimDBType.Access Then
                 DataAccess.clsDataAccess.G_ConnMDB.Close()
-            ElseIf DataAccess.clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then 'mysql
+            ElseIf DataAccess.clsDataAccess.Lc_DataAcc.TypeDBValue = DataAccess.eClaimDBType.MySQL Then 'mysql
                 DataAccess.clsDataAccess.G_ConnMySql.Close()
             End If
         End Try

@@ -394,7 +394,7 @@ Partial Public Class frmRegis_OPD
                             ' Type 4 builds the date comparison with DATE_FORMAT and matches only
                             ' the converted date. The other branch uses FORMAT and accepts a match
                             ' on either the raw or the converted date.
-                            If clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+                            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
                                 dt_ca = ClsBusiness.Lc_Business.SelectAll("L_CARadio where car_claimcode = '" & Instrument_code.Replace("'", "''") & "' and '" & cag & "' between DATE_FORMAT(startdate, '%Y%m%d') and DATE_FORMAT(expdate,'%Y%m%d') ").Tables(0)
                                 ' With no radiotherapy rate in force on that date, the row is not
                                 ' added at all.

@@ -53,9 +53,9 @@ Public Class frmSearchData18Files
                 Call lsvResult.Items.Clear()
                 For i As Integer = 0 To dtSearchData18Files.Tables(0).Rows.Count - 1
                     ' The PID column is named differently for database types 1 and 4.
-                    If DataAccess.clsDataAccess.Lc_DataAcc.TypeDBValue = 1 Then
+                    If DataAccess.clsDataAccess.Lc_DataAcc.TypeDBValue = DataAccess.eClaimDBType.Access Then
                         strPID = dtSearchData18Files.Tables(0).Rows(i)("s.18FPID").ToString
-                    ElseIf DataAccess.clsDataAccess.Lc_DataAcc.TypeDBValue = 4 Then
+                    ElseIf DataAccess.clsDataAccess.Lc_DataAcc.TypeDBValue = DataAccess.eClaimDBType.MySQL Then
                         strPID = dtSearchData18Files.Tables(0).Rows(i)("18FPID").ToString
                     End If
                     ClsVariableShare.WinApp_18FSEQ = dtSearchData18Files.Tables("Table1").Rows(i)("SEQ").ToString
