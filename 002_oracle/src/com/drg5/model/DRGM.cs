@@ -477,7 +477,7 @@ namespace com.drg5.model
         {
 		    if (!Condition.isValidDischT(dischT)) 
             {
-			    setErr(8);
+			    setErr(com.drg5.model.constant.Constant.E_UNGROUP_DISCHT);
 			    setDrg("26509");
 			    setNextRecord(true);
 		    }

@@ -356,7 +356,7 @@ namespace com.drg51.dao {
 				                    manPdx.setTrauma(trauma);
 				                }else{
 				                    //OPTION ERROR
-				                    drgM.setErr(7);
+				                    drgM.setErr(Constant.E_UNGROUP_SEX);
 				                    drgM.setDrg("26509");
 				                    drgM.setNextRecord(true);
 				                }

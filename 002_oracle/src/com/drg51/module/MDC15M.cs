@@ -210,7 +210,7 @@ public virtual DRGM process(DRGM drgM)
 				{
 					drgM.setDc("2650");
 					drgM.setDrg("26509");
-					drgM.setErr(8);
+					drgM.setErr(com.drg51.constant.Constant.E_UNGROUP_DISCHT);
 					drgM.setNextRecord(true);
 					return drgM;
 				}

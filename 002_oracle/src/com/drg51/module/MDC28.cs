@@ -116,7 +116,7 @@ namespace com.drg51.module
 			{
 				drgM.setDc("2650");
 				drgM.setDrg("26509");
-				drgM.setErr(8);
+				drgM.setErr(com.drg51.constant.Constant.E_UNGROUP_DISCHT);
 				drgM.setNextRecord(true);
 			}
 			else if (Condition.isEquals(drgM.getDischT(), "1"))

@@ -24,7 +24,7 @@ namespace com.drg51.module
                     ((global::System.Double)drgM.getAge() < 0f || (double)drgM.getAge() > 124f))
                 && (object.ReferenceEquals(drgM.getDob(), null) || object.ReferenceEquals(drgM.getDateAdm(), null)))
             {
-                drgM.setErr(6);
+                drgM.setErr(global::com.drg51.constant.Constant.E_ERROR_AGE);
                 drgM.setDrg("26539");
                 drgM.setNextRecord(true);
             }

@@ -45,7 +45,7 @@ namespace com.drg51.module
                 {
                     if (drgM.getDateAdm().getTime() > drgM.getDateDsc().getTime())
                     {
-                        drgM.setWarn(256);
+                        drgM.setWarn(global::com.drg51.constant.Constant.W_INVALID_ADM_DATE);
                     }
                     else
                     {
@@ -54,12 +54,12 @@ namespace com.drg51.module
                 }
                 else
                 {
-                    drgM.setWarn(512);
+                    drgM.setWarn(global::com.drg51.constant.Constant.W_INVALID_DSC_DATE);
                 }
             }
             else
             {
-                drgM.setWarn(256);
+                drgM.setWarn(global::com.drg51.constant.Constant.W_INVALID_ADM_DATE);
             }
             if (drgM.getLeaveDay() >= 0)
             {
@@ -80,7 +80,7 @@ namespace com.drg51.module
                                                           global::IKVM.Runtime.ByteCodeHelper.MapFlags.Unused) != null)
             {
                 drgM.setDrg("26509");
-                drgM.setErr(9);
+                drgM.setErr(global::com.drg51.constant.Constant.E_ERROR_LOS);
                 drgM.setNextRecord(true);
             }
 
@@ -110,7 +110,7 @@ namespace com.drg51.module
             if (isChkValue < 10)
             {
                 drgM.setDrg("26509");
-                drgM.setErr(9);
+                drgM.setErr(global::com.drg51.constant.Constant.E_ERROR_LOS);
                 if (drgM.getLosHrs() < 0)
                 {
                     drgM.setNextRecord(true);

@@ -9,7 +9,7 @@ namespace com.drg51.module
 			// An invalid discharge type only raises warning flag 128 and never stops the record.
 			if (!com.drg5.model.util.Condition.isValidDischT(drgM.getDischTNC()))
 			{
-				drgM.setWarn(128);
+				drgM.setWarn(com.drg51.constant.Constant.W_INVALID_DSCT);
 			}
 			return drgM;
 		}

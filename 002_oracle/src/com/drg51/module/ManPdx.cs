@@ -10,7 +10,7 @@ namespace com.drg51.module
 			if (com.drg5.model.util.Condition.isEmpty(drgM.getPdx()))
 			{
 				drgM.setDrg("26509");
-				drgM.setErr(1);
+				drgM.setErr(com.drg51.constant.Constant.E_NO_PDX);
 				drgM.setNextRecord(true);
 			}
 			else
@@ -22,7 +22,7 @@ namespace com.drg51.module
 				if (manPdxM == null || !businessDelegate.isC50I10(manPdxM.getCode()))
 				{
 					drgM.setDrg("26509");
-					drgM.setErr(2);
+					drgM.setErr(com.drg51.constant.Constant.E_INVALID_PDX);
 					drgM.setNextRecord(true);
 				}
 				else
@@ -43,7 +43,7 @@ namespace com.drg51.module
 					if (forbiddenChar != 0)
 					{
 						drgM.setDrg("26509");
-						drgM.setErr(2);
+						drgM.setErr(com.drg51.constant.Constant.E_INVALID_PDX);
 						drgM.setNextRecord(true);
 					}
 					// A code marked as not acceptable as principal gets its own group, 26519, with
@@ -51,7 +51,7 @@ namespace com.drg51.module
 					if (manPdxM.getAccPdx() == 'N')
 					{
 						drgM.setDrg("26519");
-						drgM.setErr(3);
+						drgM.setErr(com.drg51.constant.Constant.E_UNACCEPT_PDX);
 						drgM.setNextRecord(true);
 					}
 					else if (manPdxM.getAccPdx() == 'Y')
@@ -62,7 +62,7 @@ namespace com.drg51.module
 							if (drgM.getAge() < 1f && drgM.getAgeDay() < manPdxM.getAgedMin())
 							{
 								drgM.setDrg("26509");
-								drgM.setErr(4);
+								drgM.setErr(com.drg51.constant.Constant.E_INVALID_PDX_AGE);
 								drgM.setNextRecord(true);
 							}
 						}
@@ -73,7 +73,7 @@ namespace com.drg51.module
 								if (drgM.getAge() < manPdxM.getAgeMin() || drgM.getAge() > manPdxM.getAgeMax())
 								{
 									drgM.setDrg("26509");
-									drgM.setErr(4);
+									drgM.setErr(com.drg51.constant.Constant.E_INVALID_PDX_AGE);
 									drgM.setNextRecord(true);
 								}
 							}
@@ -83,25 +83,25 @@ namespace com.drg51.module
 								if (drgM.getDob().getTime() > drgM.getDateAdm().getTime())
 								{
 									drgM.setDrg("26509");
-									drgM.setErr(4);
+									drgM.setErr(com.drg51.constant.Constant.E_INVALID_PDX_AGE);
 									drgM.setNextRecord(true);
 								}
 								else if (drgM.getAge() < manPdxM.getAgeMin() || drgM.getAge() > manPdxM.getAgeMax())
 								{
 									drgM.setDrg("26509");
-									drgM.setErr(4);
+									drgM.setErr(com.drg51.constant.Constant.E_INVALID_PDX_AGE);
 									drgM.setNextRecord(true);
 								}
 								else if ('B' == manPdxM.getSex() && !com.drg5.model.util.Condition.isValidSex2(manPdxM.getSex(), (sbyte)drgM.getSex()))
 								{
 									drgM.setDrg("26509");
-									drgM.setErr(7);
+									drgM.setErr(com.drg51.constant.Constant.E_UNGROUP_SEX);
 									drgM.setNextRecord(true);
 								}
 								else if (!com.drg5.model.util.Condition.isValidSex2(manPdxM.getSex(), (sbyte)drgM.getSex()))
 								{
 									drgM.setDrg("26509");
-									drgM.setErr(5);
+									drgM.setErr(com.drg51.constant.Constant.E_INVALID_PDX_SEX);
 									drgM.setNextRecord(true);
 								}
 							}

@@ -184,11 +184,11 @@ namespace com.drg51.module
 					// dropped.
 					if (procMDC == null || "".Equals(procMDC.getCode()) || !procMDC.getDrgUse())
 					{
-						drgM.setWarn(8);
+						drgM.setWarn(com.drg51.constant.Constant.W_INVALID_PROC);
 					}
 					else if (!Condition.isValidSex2(procMDC.getSex(), (sbyte)drgM.getSex()))
 					{
-						drgM.setWarn(16);
+						drgM.setWarn(com.drg51.constant.Constant.W_CONFLICT_PROC_SEX);
 					}
 					else if (validProcs.size() <= 20)
 					{

@@ -94,7 +94,7 @@ namespace com.drg51.module
 							// The sex check runs even on an entry already removed for age.
 							if (!com.drg5.model.util.Condition.isValidSex2(manSdxM.getSex(), (sbyte)drgM.getSex()))
 							{
-								drgM.setWarn(4);
+								drgM.setWarn(com.drg51.constant.Constant.W_INVALID_SDX_SEX);
 								drgM.setSdxArrayNullByIndex((short)index);
 							}
 						}
@@ -107,7 +107,7 @@ namespace com.drg51.module
 				// Invalid and duplicate entries together raise warning flag 1.
 				if (invalidCount > 0 || duplicateCount > 0)
 				{
-					drgM.setWarn(1);
+					drgM.setWarn(com.drg51.constant.Constant.W_INVALID_SDX);
 				}
 				int emptyCount = 0;
 				for (int j = 0; j < drgM.getSdxArray().Length; j++)

@@ -10,7 +10,7 @@ namespace com.drg51.module
 			// to later steps.
 			if (!com.drg5.model.util.Condition.isValidSex((int)((sbyte)drgM.getSexNC())))
 			{
-				drgM.setWarn(32);
+				drgM.setWarn(com.drg51.constant.Constant.W_INVALID_SEX);
 			}
 			return drgM;
 		}

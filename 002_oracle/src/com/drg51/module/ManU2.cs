@@ -184,7 +184,7 @@ namespace com.drg51.module
 				// record.
 				if (Condition.isEquals("Z510", drgM.getPdx()) || Condition.isEquals("Z511", drgM.getPdx()))
 				{
-					drgM.setErr(3);
+					drgM.setErr(com.drg51.constant.Constant.E_UNACCEPT_PDX);
 					drgM.setDc("2651");
 					drgM.setDrg("26519");
 					drgM.setNextRecord(true);
@@ -199,7 +199,7 @@ namespace com.drg51.module
 			{
 				if (Condition.isEquals("Z510", drgM.getPdx()) || Condition.isEquals("Z511", drgM.getPdx()))
 				{
-					drgM.setErr(3);
+					drgM.setErr(com.drg51.constant.Constant.E_UNACCEPT_PDX);
 					drgM.setDc("2651");
 					drgM.setDrg("26519");
 					drgM.setNextRecord(true);
