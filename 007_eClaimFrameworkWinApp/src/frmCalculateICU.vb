@@ -171,7 +171,7 @@ Public Class frmCalculateICU
                 End If
             End If
 
-            If e.KeyCode = 40 Then '40 = ลูกศรลง
+            If e.KeyCode = Keys.Down Then
                 If txtCodeHotel.Text = "" Then
                     ' An empty code with Down arrow lists every lodging entry for the current item
                     ' code.
@@ -206,7 +206,7 @@ Public Class frmCalculateICU
                 End If
             End If
 
-            If e.KeyCode = 40 Then '40 = ลูกศรลง
+            If e.KeyCode = Keys.Down Then
                 If txtCode.Text = "" Then
                     ' An empty code with Down arrow lists every item.
                     dtTMP = ClsBusiness.Lc_Business.FnTableIcu("", maininscl, _gdate)
