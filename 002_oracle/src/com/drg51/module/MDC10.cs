@@ -292,8 +292,7 @@ namespace com.drg51.module
 
 		public void setProcAx10PBX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx10PBX = flag2;
+			this.procAx10PBX = flag;
 		}
 
 		public bool isProcAx99PBX()
@@ -303,8 +302,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PBX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PBX = flag2;
+			this.procAx99PBX = flag;
 		}
 
 		public bool isProcAx99PCX()
@@ -314,8 +312,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PCX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PCX = flag2;
+			this.procAx99PCX = flag;
 		}
 
 		public bool isProcAx99PDX()
@@ -325,8 +322,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PDX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PDX = flag2;
+			this.procAx99PDX = flag;
 		}
 
 		public bool isProcAx99PEX()
@@ -336,8 +332,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PEX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PEX = flag2;
+			this.procAx99PEX = flag;
 		}
 
 		public bool isProcAx99PFX()
@@ -347,8 +342,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PFX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PFX = flag2;
+			this.procAx99PFX = flag;
 		}
 
 		[LineNumberTable(new byte[] { 159, 154, 104, 103, 103, 103, 103, 103, 231, 58 }), MethodImpl(MethodImplOptions.NoInlining)]

@@ -59,10 +59,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14BX(bool value)
 		{
-			// The bool to int and back round trip leaves the value unchanged; it stores exactly
-			// what was passed.
-			int flag = value?1:0;
-			this.sdxAx14BX = flag!=0;
+			this.sdxAx14BX = value;
 		}
 		
 		/// <summary>
@@ -87,8 +84,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14CX_2(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx14CX_2 = flag!=0;
+			this.sdxAx14CX_2 = value;
 		}
 		
 		internal  void  setNumSdxAx14CX_2(sbyte value)
@@ -99,8 +95,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14CX_1(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx14CX_1 = flag!=0;
+			this.sdxAx14CX_1 = value;
 		}
 		
 		internal  void  setNumSdxAx14CX_1(sbyte value)
@@ -116,8 +111,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14DX(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx14DX = flag!=0;
+			this.sdxAx14DX = value;
 		}
 		
 		internal  void  setNumSdxAx14DX(sbyte value)
@@ -133,8 +127,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14EX(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx14EX = flag!=0;
+			this.sdxAx14EX = value;
 		}
 		
 		internal  void  setNumSdxAx14EX(sbyte value)
@@ -150,8 +143,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14FX(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx14FX = flag!=0;
+			this.sdxAx14FX = value;
 		}
 		
 		internal  void  setNumSdxAx14FX(sbyte value)
@@ -167,8 +159,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14KX(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx14KX = flag!=0;
+			this.sdxAx14KX = value;
 		}
 		
 		internal  void  setNumSdxAx14KX(sbyte value)
@@ -184,8 +175,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14GX(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx14GX = flag!=0;
+			this.sdxAx14GX = value;
 		}
 		
 		internal bool isSdxAx14JX()
@@ -195,8 +185,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14JX(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx14JX = flag!=0;
+			this.sdxAx14JX = value;
 		}
 		
 		internal bool isSdxAx14HX()
@@ -206,8 +195,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx14HX(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx14HX = flag!=0;
+			this.sdxAx14HX = value;
 		}
 		
 		internal bool isSdxMdc14()
@@ -217,8 +205,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxMdc14(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxMdc14 = flag!=0;
+			this.sdxMdc14 = value;
 		}
 		
 		internal bool isProcOrp()
@@ -228,8 +215,7 @@ namespace com.drg51.module
 		
 		internal  void setProcOrp(bool value)
 		{
-			int flag = value?1:0;
-			this.procOrp = flag!=0;
+			this.procOrp = value;
 		}
 		
 		internal bool isProcAx14PBX()
@@ -239,8 +225,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx14PBX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx14PBX = flag!=0;
+			this.procAx14PBX = value;
 		}
 		
 		internal bool isProcAx14PCX()
@@ -250,8 +235,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx14PCX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx14PCX = flag!=0;
+			this.procAx14PCX = value;
 		}
 		
 		internal bool isProcAx14PDX()
@@ -261,8 +245,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx14PDX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx14PDX = flag!=0;
+			this.procAx14PDX = value;
 		}
 		
 		internal bool isProcAx14PEX()
@@ -272,8 +255,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx14PEX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx14PEX = flag!=0;
+			this.procAx14PEX = value;
 		}
 		
 		internal bool isProcAx14PFX()
@@ -283,8 +265,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx14PFX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx14PFX = flag!=0;
+			this.procAx14PFX = value;
 		}
 		
 		internal bool isProcAx14PGX()
@@ -294,8 +275,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx14PGX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx14PGX = flag!=0;
+			this.procAx14PGX = value;
 		}
 		
 		internal bool isProcAx14PHX()
@@ -305,8 +285,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx14PHX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx14PHX = flag!=0;
+			this.procAx14PHX = value;
 		}
 		
 		internal bool isProcAx14PJX()
@@ -316,8 +295,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx14PJX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx14PJX = flag!=0;
+			this.procAx14PJX = value;
 		}
 		
 		internal bool isProcAx99PCX()
@@ -327,8 +305,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx99PCX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx99PCX = flag!=0;
+			this.procAx99PCX = value;
 		}
 		
 		internal bool isProcAx99PDX()
@@ -338,8 +315,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx99PDX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx99PDX = flag!=0;
+			this.procAx99PDX = value;
 		}
 		
 		internal sbyte getNumSdxAx14BX()

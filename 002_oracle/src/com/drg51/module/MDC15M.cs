@@ -37,8 +37,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx15BX(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx15BX = flag!=0;
+			this.sdxAx15BX = value;
 		}
 		
 		internal  void  setNumSdxAx15BX(sbyte value)
@@ -80,8 +79,7 @@ namespace com.drg51.module
 		
 		internal  void setSdxAx15CX(bool value)
 		{
-			int flag = value?1:0;
-			this.sdxAx15CX = flag!=0;
+			this.sdxAx15CX = value;
 		}
 		
 		internal  void  setNumSdxAx15CX(sbyte value)
@@ -119,8 +117,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx15PBX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx15PBX = flag!=0;
+			this.procAx15PBX = value;
 		}
 		
 		internal bool isProcAx15PCX()
@@ -130,8 +127,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx15PCX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx15PCX = flag!=0;
+			this.procAx15PCX = value;
 		}
 		
 		internal bool isProcAx15PDX()
@@ -141,8 +137,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx15PDX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx15PDX = flag!=0;
+			this.procAx15PDX = value;
 		}
 		
 		internal bool isProcAx15PEX()
@@ -152,8 +147,7 @@ namespace com.drg51.module
 		
 		internal  void setProcAx15PEX(bool value)
 		{
-			int flag = value?1:0;
-			this.procAx15PEX = flag!=0;
+			this.procAx15PEX = value;
 		}
 		
 		internal sbyte getNumSdxAx15BX()

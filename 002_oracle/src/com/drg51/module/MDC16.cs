@@ -222,8 +222,7 @@ namespace com.drg51.module
 
         public void setProcPdc16PA(bool value)
         {
-            var flag = value ? 1 : 0;
-            procPdc16PA = flag != 0;
+            procPdc16PA = value;
         }
 
         public bool isProcPdc16PB()
@@ -233,8 +232,7 @@ namespace com.drg51.module
 
         public void setProcPdc16PB(bool value)
         {
-            var flag = value ? 1 : 0;
-            procPdc16PB = flag != 0;
+            procPdc16PB = value;
         }
 
         public bool isProcPdc16PC()
@@ -244,8 +242,7 @@ namespace com.drg51.module
 
         public void setProcPdc16PC(bool value)
         {
-            var flag = value ? 1 : 0;
-            procPdc16PC = flag != 0;
+            procPdc16PC = value;
         }
 
         public bool isProcAx16PBX()
@@ -255,8 +252,7 @@ namespace com.drg51.module
 
         public void setProcAx16PBX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx16PBX = flag != 0;
+            procAx16PBX = value;
         }
 
         public bool isProcAx99PBX()
@@ -266,8 +262,7 @@ namespace com.drg51.module
 
         public void setProcAx99PBX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx99PBX = flag != 0;
+            procAx99PBX = value;
         }
 
         public bool isProcAx99PCX()
@@ -277,8 +272,7 @@ namespace com.drg51.module
 
         public void setProcAx99PCX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx99PCX = flag != 0;
+            procAx99PCX = value;
         }
 
         public bool isProcAx99PDX()
@@ -288,8 +282,7 @@ namespace com.drg51.module
 
         public void setProcAx99PDX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx99PDX = flag != 0;
+            procAx99PDX = value;
         }
 
         internal MDC16D()

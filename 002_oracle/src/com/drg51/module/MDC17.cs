@@ -370,8 +370,7 @@ namespace com.drg51.module
 
         public void setSdxAx99BX(bool value)
         {
-            var flag = value ? 1 : 0;
-            sdxAx99BX = flag != 0;
+            sdxAx99BX = value;
         }
 
         public void setNumSdxAx99BX(byte value)
@@ -386,8 +385,7 @@ namespace com.drg51.module
 
         public void setSdxAx99CX(bool value)
         {
-            var flag = value ? 1 : 0;
-            sdxAx99CX = flag != 0;
+            sdxAx99CX = value;
         }
 
         public void setNumSdxAx99CX(byte value)
@@ -402,8 +400,7 @@ namespace com.drg51.module
 
         public void setProcAx17PBX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx17PBX = flag != 0;
+            procAx17PBX = value;
         }
 
         public bool isProcAx99PBX()
@@ -413,8 +410,7 @@ namespace com.drg51.module
 
         public void setProcAx99PBX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx99PBX = flag != 0;
+            procAx99PBX = value;
         }
 
         public bool isProcAx99PCX()
@@ -424,8 +420,7 @@ namespace com.drg51.module
 
         public void setProcAx99PCX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx99PCX = flag != 0;
+            procAx99PCX = value;
         }
 
         public bool isProcAx99PDX()
@@ -435,8 +430,7 @@ namespace com.drg51.module
 
         public void setProcAx99PDX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx99PDX = flag != 0;
+            procAx99PDX = value;
         }
 
         public bool isProcAx99PEX()
@@ -446,8 +440,7 @@ namespace com.drg51.module
 
         public void setProcAx99PEX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx99PEX = flag != 0;
+            procAx99PEX = value;
         }
 
         public bool isProcAx99PFX()
@@ -457,8 +450,7 @@ namespace com.drg51.module
 
         public void setProcAx99PFX(bool value)
         {
-            var flag = value ? 1 : 0;
-            procAx99PFX = flag != 0;
+            procAx99PFX = value;
         }
 
         internal MDC17D()

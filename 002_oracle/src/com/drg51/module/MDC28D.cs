@@ -27,8 +27,7 @@ namespace com.drg51.module
 
 		public void setSdxAx99CX(bool value)
 		{
-			int num = value ? 1 : 0;
-			this.sdxAx99CX = (num != 0);
+			this.sdxAx99CX = value;
 		}
 
 		public void setNumSdxAx99CX(byte value)
@@ -44,8 +43,7 @@ namespace com.drg51.module
 
 		public void setProcAx28PBX(bool value)
 		{
-			int num = value ? 1 : 0;
-			this.procAx28PBX = (num != 0);
+			this.procAx28PBX = value;
 		}
 
 		public bool isProcAx99PFX()
@@ -55,8 +53,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PFX(bool value)
 		{
-			int num = value ? 1 : 0;
-			this.procAx99PFX = (num != 0);
+			this.procAx99PFX = value;
 		}
 
 		[LineNumberTable(new byte[] { 159, 151, 104, 103, 135, 103, 231, 59 })]

@@ -36,8 +36,7 @@ namespace com.drg51.module
 
 		public void setSdxAx4BX(bool value)
 		{
-			int num = value ? 1 : 0;
-			sdxAx4BX = num != 0;
+			sdxAx4BX = value;
 		}
 
 		public void setNumSdxAx4BX(byte value)
@@ -62,8 +61,7 @@ namespace com.drg51.module
 
 		public void setSdxAx99BX(bool value)
 		{
-			int num = value ? 1 : 0;
-			sdxAx99BX = num != 0;
+			sdxAx99BX = value;
 		}
 
 		public void setNumSdxAx99BX(byte value)
@@ -84,8 +82,7 @@ namespace com.drg51.module
 
 		public void setSdxAx99CX(bool value)
 		{
-			int num = value ? 1 : 0;
-			sdxAx99CX = num != 0;
+			sdxAx99CX = value;
 		}
 
 		public void setNumSdxAx99CX(byte value)
@@ -106,8 +103,7 @@ namespace com.drg51.module
 
 		public void setProcAx4PBX(bool value)
 		{
-			int num = value ? 1 : 0;
-			procAx4PBX = num != 0;
+			procAx4PBX = value;
 		}
 
 		public bool isProcAx4PCX()
@@ -117,8 +113,7 @@ namespace com.drg51.module
 
 		public void setProcAx4PCX(bool value)
 		{
-			int num = value ? 1 : 0;
-			procAx4PCX = num != 0;
+			procAx4PCX = value;
 		}
 
 		public bool isProcAx4PDX()
@@ -128,8 +123,7 @@ namespace com.drg51.module
 
 		public void setProcAx4PDX(bool value)
 		{
-			int num = value ? 1 : 0;
-			procAx4PDX = num != 0;
+			procAx4PDX = value;
 		}
 
 		public bool isProcAx4PEX()
@@ -139,8 +133,7 @@ namespace com.drg51.module
 
 		public void setProcAx4PEX(bool value)
 		{
-			int num = value ? 1 : 0;
-			procAx4PEX = num != 0;
+			procAx4PEX = value;
 		}
 
 		public bool isProcAx99PBX()
@@ -150,8 +143,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PBX(bool value)
 		{
-			int num = value ? 1 : 0;
-			procAx99PBX = num != 0;
+			procAx99PBX = value;
 		}
 
 		public bool isProcAx99PCX()
@@ -161,8 +153,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PCX(bool value)
 		{
-			int num = value ? 1 : 0;
-			procAx99PCX = num != 0;
+			procAx99PCX = value;
 		}
 
 		public bool isProcAx99PDX()
@@ -172,8 +163,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PDX(bool value)
 		{
-			int num = value ? 1 : 0;
-			procAx99PDX = num != 0;
+			procAx99PDX = value;
 		}
 
 		public bool isProcAx99PEX()
@@ -183,8 +173,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PEX(bool value)
 		{
-			int num = value ? 1 : 0;
-			procAx99PEX = num != 0;
+			procAx99PEX = value;
 		}
 
 		public bool isProcAx99PFX()
@@ -194,8 +183,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PFX(bool value)
 		{
-			int num = value ? 1 : 0;
-			procAx99PFX = num != 0;
+			procAx99PFX = value;
 		}
 
 		internal MDC4D()

@@ -13,13 +13,9 @@ namespace com.drg51.module
             return numSdxCc5CX;
         }
         
-        /// <summary>
-        /// Converting through int has no effect; the stored value equals the argument.
-        /// </summary>
         public void setSdxAx5CX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            sdxAx5CX = flag != 0;
+            sdxAx5CX = value;
         }
         
         /// <summary>
@@ -44,8 +40,7 @@ namespace com.drg51.module
         
         public void setSdxAx5DX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            sdxAx5DX = flag != 0;
+            sdxAx5DX = value;
         }
         
         public void setNumSdxAx5DX(byte value)
@@ -66,8 +61,7 @@ namespace com.drg51.module
         
         public void setProcPdc5PK(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procPdc5PK = flag != 0;
+            procPdc5PK = value;
         }
         
         public bool isProcPdc5PT()
@@ -77,8 +71,7 @@ namespace com.drg51.module
         
         public void setProcPdc5PT(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procPdc5PT = flag != 0;
+            procPdc5PT = value;
         }
         
         public bool isProcAx5PBX()
@@ -88,8 +81,7 @@ namespace com.drg51.module
         
         public void setProcAx5PBX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx5PBX = flag != 0;
+            procAx5PBX = value;
         }
         
         public bool isProcAx5PCX()
@@ -99,8 +91,7 @@ namespace com.drg51.module
         
         public void setProcAx5PCX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx5PCX = flag != 0;
+            procAx5PCX = value;
         }
         
         public bool isProcAx5PDX()
@@ -110,8 +101,7 @@ namespace com.drg51.module
         
         public void setProcAx5PDX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx5PDX = flag != 0;
+            procAx5PDX = value;
         }
         
         public bool isProcAx5PEX()
@@ -121,8 +111,7 @@ namespace com.drg51.module
         
         public void setProcAx5PEX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx5PEX = flag != 0;
+            procAx5PEX = value;
         }
         
         public bool isProcAx5PFX()
@@ -132,8 +121,7 @@ namespace com.drg51.module
         
         public void setProcAx5PFX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx5PFX = flag != 0;
+            procAx5PFX = value;
         }
         
         public bool isProcAx5PGX()
@@ -143,8 +131,7 @@ namespace com.drg51.module
         
         public void setProcAx5PGX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx5PGX = flag != 0;
+            procAx5PGX = value;
         }
         
         public bool isProcAx5PHX()
@@ -154,8 +141,7 @@ namespace com.drg51.module
         
         public void setProcAx5PHX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx5PHX = flag != 0;
+            procAx5PHX = value;
         }
         
         public bool isProcAx5PJX()
@@ -165,8 +151,7 @@ namespace com.drg51.module
         
         public void setProcAx5PJX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx5PJX = flag != 0;
+            procAx5PJX = value;
         }
         
         public bool isProcAx99PBX()
@@ -176,8 +161,7 @@ namespace com.drg51.module
         
         public void setProcAx99PBX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx99PBX = flag != 0;
+            procAx99PBX = value;
         }
         
         public bool isProcAx99PCX()
@@ -187,8 +171,7 @@ namespace com.drg51.module
         
         public void setProcAx99PCX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx99PCX = flag != 0;
+            procAx99PCX = value;
         }
         
         public bool isProcAx99PDX()
@@ -198,8 +181,7 @@ namespace com.drg51.module
         
         public void setProcAx99PDX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx99PDX = flag != 0;
+            procAx99PDX = value;
         }
         
         public bool isProcAx99PEX()
@@ -209,8 +191,7 @@ namespace com.drg51.module
         
         public void setProcAx99PEX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx99PEX = flag != 0;
+            procAx99PEX = value;
         }
         
         public bool isProcAx99PFX()
@@ -220,8 +201,7 @@ namespace com.drg51.module
         
         public void setProcAx99PFX(bool value)
         {
-            int flag = (value ? 1 : 0);
-            procAx99PFX = flag != 0;
+            procAx99PFX = value;
         }
         
         /// <summary>

@@ -48,8 +48,7 @@ namespace com.drg51.module
 		}
 		public void setSdxAx99BX(bool flag)
 		{
-			bool flag2 = flag;
-			this.sdxAx99BX = flag2;
+			this.sdxAx99BX = flag;
 		}
 		public void setNumSdxAx99BX(byte i)
 		{
@@ -68,8 +67,7 @@ namespace com.drg51.module
 		}
 		public void setSdxAx99CX(bool flag)
 		{
-			bool flag2 = flag;
-			this.sdxAx99CX = flag2;
+			this.sdxAx99CX = flag;
 		}
 		public void setNumSdxAx99CX(byte i)
 		{
@@ -86,8 +84,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx6PBX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx6PBX = flag2;
+			this.procAx6PBX = flag;
 		}
 		public bool isProcAx99PBX()
 		{
@@ -95,8 +92,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PBX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PBX = flag2;
+			this.procAx99PBX = flag;
 		}
 		public bool isProcAx99PCX()
 		{
@@ -104,8 +100,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PCX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PCX = flag2;
+			this.procAx99PCX = flag;
 		}
 		public bool isProcAx99PDX()
 		{
@@ -113,8 +108,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PDX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PDX = flag2;
+			this.procAx99PDX = flag;
 		}
 		public bool isProcAx99PEX()
 		{
@@ -122,8 +116,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PEX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PEX = flag2;
+			this.procAx99PEX = flag;
 		}
 		public bool isProcAx99PFX()
 		{
@@ -131,8 +124,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PFX(bool flag)
 		{
-			bool flag2 = flag;
-			this.procAx99PFX = flag2;
+			this.procAx99PFX = flag;
 		}
 		private bool procAx6PBX;
 		private bool procAx99PBX;

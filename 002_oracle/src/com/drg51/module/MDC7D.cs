@@ -32,9 +32,7 @@ namespace com.drg51.module
 		}
 		public void setSdxAx99BX(bool value)
 		{
-			// The round trip through int gives the same value that was passed in.
-			int flag = value ? 1 : 0;
-			sdxAx99BX = flag != 0;
+			sdxAx99BX = value;
 		}
 		public void setNumSdxAx99BX(byte value)
 		{
@@ -47,8 +45,7 @@ namespace com.drg51.module
 		}
 		public void setSdxAx99CX(bool value)
 		{
-			int flag = value ? 1 : 0;
-			sdxAx99CX = flag != 0;
+			sdxAx99CX = value;
 		}
 		public void setNumSdxAx99CX(byte value)
 		{
@@ -61,8 +58,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx7PBX(bool value)
 		{
-			int flag = value ? 1 : 0;
-			procAx7PBX = flag != 0;
+			procAx7PBX = value;
 		}
 		public bool isProcAx7PDX()
 		{
@@ -70,8 +66,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx7PDX(bool value)
 		{
-			int flag = value ? 1 : 0;
-			procAx7PDX = flag != 0;
+			procAx7PDX = value;
 		}
 		public bool isProcAx99PBX()
 		{
@@ -79,8 +74,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PBX(bool value)
 		{
-			int flag = value ? 1 : 0;
-			procAx99PBX = flag != 0;
+			procAx99PBX = value;
 		}
 		public bool isProcAx99PCX()
 		{
@@ -88,8 +82,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PCX(bool value)
 		{
-			int flag = value ? 1 : 0;
-			procAx99PCX = flag != 0;
+			procAx99PCX = value;
 		}
 		public bool isProcAx99PDX()
 		{
@@ -97,8 +90,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PDX(bool value)
 		{
-			int flag = value ? 1 : 0;
-			procAx99PDX = flag != 0;
+			procAx99PDX = value;
 		}
 		public bool isProcAx99PEX()
 		{
@@ -106,8 +98,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PEX(bool value)
 		{
-			int flag = value ? 1 : 0;
-			procAx99PEX = flag != 0;
+			procAx99PEX = value;
 		}
 		public bool isProcAx99PFX()
 		{
@@ -115,8 +106,7 @@ namespace com.drg51.module
 		}
 		public void setProcAx99PFX(bool value)
 		{
-			int flag = value ? 1 : 0;
-			procAx99PFX = flag != 0;
+			procAx99PFX = value;
 		}
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		[LineNumberTable(new byte[]

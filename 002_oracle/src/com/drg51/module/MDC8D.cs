@@ -60,13 +60,12 @@ namespace com.drg51.module
 
 		public void setSdxAx99BX(bool flag)
 		{
-			bool flag2 = flag;
-			sdxAx99BX = flag2;
+			sdxAx99BX = flag;
 		}
 
 		public void setNumSdxAx99BX(byte b)
 		{
-			byte b2 = (numSdxAx99BX = b);
+			numSdxAx99BX = b;
 		}
 
 		public bool isSdxAx99CX()
@@ -76,13 +75,12 @@ namespace com.drg51.module
 
 		public void setSdxAx99CX(bool flag)
 		{
-			bool flag2 = flag;
-			sdxAx99CX = flag2;
+			sdxAx99CX = flag;
 		}
 
 		public void setNumSdxAx99CX(byte b)
 		{
-			byte b2 = (numSdxAx99CX = b);
+			numSdxAx99CX = b;
 		}
 
 		public bool isProcPdc8PH()
@@ -92,8 +90,7 @@ namespace com.drg51.module
 
 		public void setProcPdc8PH(bool flag)
 		{
-			bool flag2 = flag;
-			procPdc8PH = flag2;
+			procPdc8PH = flag;
 		}
 
 		public bool isProcPdc8QA()
@@ -103,8 +100,7 @@ namespace com.drg51.module
 
 		public void setProcPdc8QA(bool flag)
 		{
-			bool flag2 = flag;
-			procPdc8QA = flag2;
+			procPdc8QA = flag;
 		}
 
 		public bool isProcAx8PCX()
@@ -114,8 +110,7 @@ namespace com.drg51.module
 
 		public void setProcAx8PCX(bool flag)
 		{
-			bool flag2 = flag;
-			procAx8PCX = flag2;
+			procAx8PCX = flag;
 		}
 
 		public byte getNumProcAx8PCX()
@@ -137,8 +132,7 @@ namespace com.drg51.module
 
 		public void setProcAx8PDX(bool flag)
 		{
-			bool flag2 = flag;
-			procAx8PDX = flag2;
+			procAx8PDX = flag;
 		}
 
 		public byte getNumProcAx8PDX()
@@ -158,8 +152,7 @@ namespace com.drg51.module
 
 		public void setProcAx8PEX(bool flag)
 		{
-			bool flag2 = flag;
-			procAx8PEX = flag2;
+			procAx8PEX = flag;
 		}
 
 		public bool isProcAx8PFX()
@@ -169,8 +162,7 @@ namespace com.drg51.module
 
 		public void setProcAx8PFX(bool flag)
 		{
-			bool flag2 = flag;
-			procAx8PFX = flag2;
+			procAx8PFX = flag;
 		}
 
 		public bool isProcAx99PBX()
@@ -180,8 +172,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PBX(bool flag)
 		{
-			bool flag2 = flag;
-			procAx99PBX = flag2;
+			procAx99PBX = flag;
 		}
 
 		public bool isProcAx99PCX()
@@ -191,8 +182,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PCX(bool flag)
 		{
-			bool flag2 = flag;
-			procAx99PCX = flag2;
+			procAx99PCX = flag;
 		}
 
 		public bool isProcAx99PDX()
@@ -202,8 +192,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PDX(bool flag)
 		{
-			bool flag2 = flag;
-			procAx99PDX = flag2;
+			procAx99PDX = flag;
 		}
 
 		public bool isProcAx99PEX()
@@ -213,8 +202,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PEX(bool flag)
 		{
-			bool flag2 = flag;
-			procAx99PEX = flag2;
+			procAx99PEX = flag;
 		}
 
 		public bool isProcAx99PFX()
@@ -224,8 +212,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PFX(bool flag)
 		{
-			bool flag2 = flag;
-			procAx99PFX = flag2;
+			procAx99PFX = flag;
 		}
 
 		[LineNumberTable(new byte[]

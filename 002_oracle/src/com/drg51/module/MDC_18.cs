@@ -403,14 +403,12 @@ namespace com.drg51.module
 
 		public void setSdxAx18BX(bool sdxAx18BX)
 		{
-			int tmpsdxAx18BX = sdxAx18BX ? 1 : 0;
-			this.sdxAx18BX = tmpsdxAx18BX != 0;
+			this.sdxAx18BX = sdxAx18BX;
 		}
 
 		public void setNumSdxAx18BX(byte numSdxAx18BX)
 		{
-			byte tmpnumSdxAx18BX = numSdxAx18BX;
-			this.numSdxAx18BX = tmpnumSdxAx18BX;
+			this.numSdxAx18BX = numSdxAx18BX;
 		}
 
 		public bool isProcAx99PCX()
@@ -420,8 +418,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PCX(bool procAx99PCX)
 		{
-			int tmpprocAx99PCX = procAx99PCX ? 1 : 0;
-			this.procAx99PCX = tmpprocAx99PCX != 0;
+			this.procAx99PCX = procAx99PCX;
 		}
 
 		public bool isProcAx99PDX()
@@ -431,8 +428,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PDX(bool procAx99PDX)
 		{
-			int tmpprocAx99PDX = procAx99PDX ? 1 : 0;
-			this.procAx99PDX = tmpprocAx99PDX != 0;
+			this.procAx99PDX = procAx99PDX;
 		}
 
 		internal MDC18D()

@@ -151,8 +151,7 @@ namespace com.drg51.module
 
 		public void setProcAx19PBX(bool procAx19PBX)
 		{
-			int tmpprocAx19PBX = procAx19PBX ? 1 : 0;
-			this.procAx19PBX = tmpprocAx19PBX != 0;
+			this.procAx19PBX = procAx19PBX;
 		}
 
 		internal MDC19D()

@@ -326,8 +326,7 @@ namespace com.drg51.module
 
 		public void set0203(bool pd0203)
 		{
-			int tmppd0203 = pd0203 ? 1 : 0;
-			this.pd0203 = tmppd0203 != 0;
+			this.pd0203 = pd0203;
 		}
 
 		public bool is0206()
@@ -337,8 +336,7 @@ namespace com.drg51.module
 
 		public void set0206(bool pd0206)
 		{
-			int tmppd0206 = pd0206 ? 1 : 0;
-			this.pd0206 = tmppd0206 != 0;
+			this.pd0206 = pd0206;
 		}
 
 		public bool isProcAx99PCX()
@@ -348,8 +346,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PCX(bool procAx99PCX)
 		{
-			int tmpprocAx99PCX = procAx99PCX ? 1 : 0;
-			this.procAx99PCX = tmpprocAx99PCX != 0;
+			this.procAx99PCX = procAx99PCX;
 		}
 
 		public bool isProcAx99PDX()
@@ -359,8 +356,7 @@ namespace com.drg51.module
 
 		public void setProcAx99PDX(bool procAx99PDX)
 		{
-			int tmpprocAx99PDX = procAx99PDX ? 1 : 0;
-			this.procAx99PDX = tmpprocAx99PDX != 0;
+			this.procAx99PDX = procAx99PDX;
 		}
 
 		internal MDC2D()
