@@ -66,7 +66,7 @@ namespace com.drg51.dao{
                                 // that name must exist in the result. With SELECT *, extra columns
                                 // are ignored, but a missing column throws and leaves the table
                                 // empty. Null values are stored as they are.
-                                c51dcvrec.setValueForKey((object)rs.getObject(((DataAttribute)c51dcvAttribute.get(i)).name()),((DataAttribute)c51dcvAttribute.get(i)).name());
+                                c51dcvrec.setValueForKey(rs.getObject(((DataAttribute)c51dcvAttribute.get(i)).name()),((DataAttribute)c51dcvAttribute.get(i)).name());
 
 
                             }
@@ -79,7 +79,7 @@ namespace com.drg51.dao{
                         // either fully filled or left empty, never holding part of the rows.
                         for(global::System.Int32 inc=0;inc<c51dcvValues.Count;inc+=1)
                         {
-                            c51dcv.add(c51dcvValues[(int)(inc)]);
+                            c51dcv.add(c51dcvValues[inc]);
                         }
                     }
 
@@ -98,7 +98,7 @@ namespace com.drg51.dao{
                         throw;
                     }
                     java.lang.Exception e = mapped;
-                    log.error((object)"Exception : ",e);
+                    log.error("Exception : ",e);
                 }finally
                 {
                     // The connection is closed whether the load succeeded or not. A failure while
@@ -113,7 +113,7 @@ namespace com.drg51.dao{
                             con.close();
                         }catch(SQLException dbe)
                         {
-                            log.error((object)"Exception : ",dbe);
+                            log.error("Exception : ",dbe);
                         }
                     }
                 }
@@ -198,7 +198,7 @@ namespace com.drg51.dao{
                                 {
                                     // RW, WTLOS and the text columns keep nulls as null. Only OT
                                     // and MDF are defaulted.
-                                    c51drgrec.setValueForKey((object)rs.getObject(((DataAttribute)c51drgAttribute.get(i)).name()),((DataAttribute)c51drgAttribute.get(i)).name());
+                                    c51drgrec.setValueForKey(rs.getObject(((DataAttribute)c51drgAttribute.get(i)).name()),((DataAttribute)c51drgAttribute.get(i)).name());
 
                                 }
 
@@ -211,7 +211,7 @@ namespace com.drg51.dao{
 
                         for(global::System.Int32 inc=0;inc<c51drgValues.Count;inc+=1)
                         {
-                            c51drg.add(c51drgValues[(int)(inc)]);
+                            c51drg.add(c51drgValues[inc]);
                         }
                     }
 
@@ -230,7 +230,7 @@ namespace com.drg51.dao{
                         throw;
                     }
                     java.lang.Exception e = mapped;
-                    log.error((object)"Exception : ",e);
+                    log.error("Exception : ",e);
                 }finally
                 {
                     if (con != null)
@@ -240,7 +240,7 @@ namespace com.drg51.dao{
                             con.close();
                         }catch(SQLException dbe)
                         {
-                            log.error((object)"Exception : ",dbe);
+                            log.error("Exception : ",dbe);
                         }
                     }
                 }
@@ -299,7 +299,7 @@ namespace com.drg51.dao{
                                 // Every attribute is read by name from SELECT *, so all six
                                 // columns must exist in DRG_C51ADJRW, or the whole load is logged
                                 // and skipped.
-                                c51adjrwrec.setValueForKey((object)rs.getObject(((DataAttribute)c51adjrwAttribute.get(i)).name()),((DataAttribute)c51adjrwAttribute.get(i)).name());
+                                c51adjrwrec.setValueForKey(rs.getObject(((DataAttribute)c51adjrwAttribute.get(i)).name()),((DataAttribute)c51adjrwAttribute.get(i)).name());
 
 
                             }
@@ -310,7 +310,7 @@ namespace com.drg51.dao{
 
                         for(global::System.Int32 inc=0;inc<c51adjrwValues.Count;inc+=1)
                         {
-                            c51adjrw.add(c51adjrwValues[(int)(inc)]);
+                            c51adjrw.add(c51adjrwValues[inc]);
                         }
                     }
 
@@ -327,7 +327,7 @@ namespace com.drg51.dao{
                         throw;
                     }
                     java.lang.Exception e = mapped;
-                    log.error((object)"Exception : ",e);
+                    log.error("Exception : ",e);
                 }finally
                 {
                     if (con != null)
@@ -337,7 +337,7 @@ namespace com.drg51.dao{
                             con.close();
                         }catch(SQLException dbe)
                         {
-                            log.error((object)"Exception : ",dbe);
+                            log.error("Exception : ",dbe);
                         }
                     }
                 }
@@ -390,7 +390,7 @@ namespace com.drg51.dao{
 
                                 // The values are copied as returned, so null codes stay null in
                                 // the table.
-                                c51prpdcrec.setValueForKey((object)rs.getObject(((DataAttribute)c51prpdcAttribute.get(i)).name()),((DataAttribute)c51prpdcAttribute.get(i)).name());
+                                c51prpdcrec.setValueForKey(rs.getObject(((DataAttribute)c51prpdcAttribute.get(i)).name()),((DataAttribute)c51prpdcAttribute.get(i)).name());
 
 
                             }
@@ -401,7 +401,7 @@ namespace com.drg51.dao{
 
                         for(global::System.Int32 inc=0;inc<c51prpdcValues.Count;inc+=1)
                         {
-                            c51prpdc.add(c51prpdcValues[(int)(inc)]);
+                            c51prpdc.add(c51prpdcValues[inc]);
                         }
                     }
 
@@ -418,7 +418,7 @@ namespace com.drg51.dao{
                         throw;
                     }
                     java.lang.Exception e = mapped;
-                    log.error((object)"Exception : ",e);
+                    log.error("Exception : ",e);
                 }finally
                 {
                     if (con != null)
@@ -428,7 +428,7 @@ namespace com.drg51.dao{
                             con.close();
                         }catch(SQLException dbe)
                         {
-                            log.error((object)"Exception : ",dbe);
+                            log.error("Exception : ",dbe);
                         }
                     }
                 }

@@ -26,16 +26,16 @@ namespace com.drg51.dao
                 for (int i = 0; i < sdx.Length; i++)
                 {
                     array[i] = new ManSdxM();
-                    array[i].setCode((string)String.instancehelper_trim((string)sdx[i]));
+                    array[i].setCode(String.instancehelper_trim(sdx[i]));
                     HashMap nameArguments = new HashMap();
-                    nameArguments.put((object)"CODE", (object)(string) String.instancehelper_trim((string)sdx[i]));
-                    List records = c51ax.getRecords((Map)nameArguments, new SortOrdering("CODE"));
+                    nameArguments.put("CODE", String.instancehelper_trim(sdx[i]));
+                    List records = c51ax.getRecords(nameArguments, new SortOrdering("CODE"));
                     for (int i2 = 0; i2 < records.size(); i2++)
                     {
                         GenericRecord genericRecord = (GenericRecord)records.get(i2);
                         // A missing or blank AX becomes "", so the joined list keeps one slot per
                         // record.
-                        string text2 = (string) String.instancehelper_trim((string) (Condition.isEmpty(genericRecord.stringValueForKey("AX")) ? "" : genericRecord.stringValueForKey("AX")));
+                        string text2 = String.instancehelper_trim(Condition.isEmpty(genericRecord.stringValueForKey("AX")) ? "" : genericRecord.stringValueForKey("AX"));
                         if (array[i].getAx() == null)
                         {
                             array[i].setAx(text2);
@@ -44,12 +44,12 @@ namespace com.drg51.dao
                         {
                             // Several AX records are joined with ":" in CODE order, e.g. "A", "B"
                             // and "C" become "A:B:C".
-                            array[i].setAx(new StringBuilder().append(array[i].getAx()).append(":").append((string)text2).toString());
+                            array[i].setAx(new StringBuilder().append(array[i].getAx()).append(":").append(text2).toString());
                         }
                     }
                     // The same trimmed CODE key is used to read the attribute table after the AX
                     // table.
-                    List records2 = c51i10.getRecords((Map) nameArguments, new SortOrdering("CODE"));
+                    List records2 = c51i10.getRecords(nameArguments, new SortOrdering("CODE"));
                     for (int j = 0; j < records2.size(); j++)
                     {
                         GenericRecord record2 = (GenericRecord)records2.get(j);
@@ -58,9 +58,9 @@ namespace com.drg51.dao
                         array[i].setCode(record2.stringValueForKey("CODE"));
                         // A null SEX, ACCPDX or AGEDUSE becomes a single space, so charAt(0)
                         // always has a character to read.
-                        array[i].setSex((char) String.instancehelper_charAt((string) FormatUtil.replaceNull(record2.stringValueForKey("SEX"), " "), 0));
-                        array[i].setAccPdx((char) String.instancehelper_charAt((string) FormatUtil.replaceNull(record2.stringValueForKey("ACCPDX"), " "), 0));
-                        array[i].setAgedUse((char) String.instancehelper_charAt((string) FormatUtil.replaceNull(record2.stringValueForKey("AGEDUSE"), " "), 0));
+                        array[i].setSex(String.instancehelper_charAt(FormatUtil.replaceNull(record2.stringValueForKey("SEX"), " "), 0));
+                        array[i].setAccPdx(String.instancehelper_charAt(FormatUtil.replaceNull(record2.stringValueForKey("ACCPDX"), " "), 0));
+                        array[i].setAgedUse(String.instancehelper_charAt(FormatUtil.replaceNull(record2.stringValueForKey("AGEDUSE"), " "), 0));
                         array[i].setAgedMin(record2.intValueForKey("AGEDMIN"));
                         array[i].setAgeMin(record2.intValueForKey("AGEMIN"));
                         array[i].setAgeMax(record2.intValueForKey("AGEMAX"));
@@ -89,7 +89,7 @@ namespace com.drg51.dao
                 // that failed.
                 Exception e = ByteCodeHelper.MapException<Exception>(ex, ByteCodeHelper.MapFlags.None);
                 if (e == null) throw;
-                log.error("Exception : ", (System.Exception)e);
+                log.error("Exception : ", e);
             }
             return array;
         }
@@ -104,9 +104,9 @@ namespace com.drg51.dao
             try
             {
                 HashMap nameArguments = new HashMap();
-                nameArguments.put((object)"DAGGER", (object)pdx);
-                nameArguments.put((object)"ASTERISK", (object)sdx);
-                List records = c51da.getRecords((Map)nameArguments, new SortOrdering("DAGGER"));
+                nameArguments.put("DAGGER", pdx);
+                nameArguments.put("ASTERISK", sdx);
+                List records = c51da.getRecords(nameArguments, new SortOrdering("DAGGER"));
                 if (records != null)
                 {
                     for (int i = 0; i < records.size(); i++)
@@ -120,7 +120,7 @@ namespace com.drg51.dao
             {
                 Exception e = ByteCodeHelper.MapException<Exception>(ex, ByteCodeHelper.MapFlags.None);
                 if (e == null) throw;
-                log.error("Exception : ", (System.Exception)e);
+                log.error("Exception : ", e);
             }
             return result;
         }
@@ -135,8 +135,8 @@ namespace com.drg51.dao
             try
             {
                 HashMap nameArguments = new HashMap();
-                nameArguments.put((object)"DC", (object)dc);
-                List records = c51dc.getRecords((Map)nameArguments, new SortOrdering("DC"));
+                nameArguments.put("DC", dc);
+                List records = c51dc.getRecords(nameArguments, new SortOrdering("DC"));
                 if (records != null)
                 {
                     for (int i = 0; i < records.size(); i++)
@@ -144,13 +144,13 @@ namespace com.drg51.dao
                         GenericRecord genericRecord = (GenericRecord)records.get(i);
                         // DCCOL is read as an int, so the text is a whole number such as "12".
                         string text = new StringBuilder().append(genericRecord.intValueForKey("DCCOL")).toString();
-                        if (!Condition.isEmpty(text) && String.instancehelper_indexOf((string)text, (string)".") > -1)
+                        if (!Condition.isEmpty(text) && String.instancehelper_indexOf(text, ".") > -1)
                         {
                             // Anything from the first "." onward is dropped, e.g. "12.0" becomes
                             // "12".
-                            result = String.instancehelper_substring((string)text, (int)0, (int)String.instancehelper_indexOf((string)text, (string)"."));
+                            result = String.instancehelper_substring(text, 0, String.instancehelper_indexOf(text, "."));
                         }
-                        else if (!Condition.isEmpty(text) && String.instancehelper_indexOf((string)text, (string)".") == -1)
+                        else if (!Condition.isEmpty(text) && String.instancehelper_indexOf(text, ".") == -1)
                         {
                             result = text;
                         }
@@ -161,7 +161,7 @@ namespace com.drg51.dao
             {
                 Exception e = ByteCodeHelper.MapException<Exception>(ex, ByteCodeHelper.MapFlags.None);
                 if (e == null) throw;
-                log.error("Exception : ", (System.Exception)e);
+                log.error("Exception : ", e);
             }
             return result;
         }
@@ -176,9 +176,9 @@ namespace com.drg51.dao
             try
             {
                 HashMap nameArguments = new HashMap();
-                nameArguments.put((object)"CC10", (object)mainCC);
-                nameArguments.put((object)"NOTFOR10", (object)pdx);
-                List records = c51ccex.getRecords((Map)nameArguments, new SortOrdering("NOTFOR10"));
+                nameArguments.put("CC10", mainCC);
+                nameArguments.put("NOTFOR10", pdx);
+                List records = c51ccex.getRecords(nameArguments, new SortOrdering("NOTFOR10"));
                 if (records != null)
                 {
                     for (int i = 0; i < records.size(); i++)
@@ -195,7 +195,7 @@ namespace com.drg51.dao
             {
                 Exception e = ByteCodeHelper.MapException<Exception>(ex, ByteCodeHelper.MapFlags.None);
                 if (e == null) throw;
-                log.error("Exception : ", (System.Exception)e);
+                log.error("Exception : ", e);
             }
             return num != 0;
         }
@@ -209,8 +209,8 @@ namespace com.drg51.dao
             try
             {
                 HashMap nameArguments = new HashMap();
-                nameArguments.put((object)"PDRG", (object)drgM.getDrg());
-                List records = c51dcv.getRecords((Map)nameArguments, new SortOrdering("PDRG"));
+                nameArguments.put("PDRG", drgM.getDrg());
+                List records = c51dcv.getRecords(nameArguments, new SortOrdering("PDRG"));
                 // When a PDRG mapping exists, the case takes the final DRG (FDRG) from the mapping
                 // instead of its own DRG.
                 if (records != null && records.size() > 0)
@@ -219,10 +219,10 @@ namespace com.drg51.dao
                     {
                         GenericRecord genericRecord = (GenericRecord)records.get(i);
                         // Only FDRG is trimmed. The PDRG and DRG keys are used as given.
-                        string text = (string) String.instancehelper_trim((string)genericRecord.stringValueForKey("FDRG"));
+                        string text = String.instancehelper_trim(genericRecord.stringValueForKey("FDRG"));
                         HashMap nameArguments2 = new HashMap();
-                        nameArguments2.put((object)"DRG", (object)text);
-                        List records2 = c51drg.getRecords((Map)nameArguments2, new SortOrdering("DRG"));
+                        nameArguments2.put("DRG", text);
+                        List records2 = c51drg.getRecords(nameArguments2, new SortOrdering("DRG"));
                         if (records2 != null)
                         {
                             for (int j = 0; j < records2.size(); j++)
@@ -245,8 +245,8 @@ namespace com.drg51.dao
                 {
                     // With no mapping, the values come from the record of the case's own DRG.
                     HashMap nameArguments3 = new HashMap();
-                    nameArguments3.put((object)"DRG", (object)drgM.getDrg());
-                    List records3 = c51drg.getRecords((Map)nameArguments3, new SortOrdering("DRG"));
+                    nameArguments3.put("DRG", drgM.getDrg());
+                    List records3 = c51drg.getRecords(nameArguments3, new SortOrdering("DRG"));
                     if (records3 != null)
                     {
                         for (int k = 0; k < records3.size(); k++)
@@ -265,7 +265,7 @@ namespace com.drg51.dao
             {
                 Exception e = ByteCodeHelper.MapException<Exception>(ex, ByteCodeHelper.MapFlags.None);
                 if (e == null) throw;
-                log.error("Exception : ", (System.Exception)e);
+                log.error("Exception : ", e);
             }
             return drgM;
         }
@@ -280,9 +280,9 @@ namespace com.drg51.dao
             try
             {
                 HashMap nameArguments = new HashMap();
-                nameArguments.put((object)"CASEADJ", (object)caseAdj);
-                nameArguments.put((object)"DCTYPE", (object)dcType);
-                List records = c51adjrw.getRecords((Map)nameArguments, new SortOrdering("PRW"));
+                nameArguments.put("CASEADJ", caseAdj);
+                nameArguments.put("DCTYPE", dcType);
+                List records = c51adjrw.getRecords(nameArguments, new SortOrdering("PRW"));
                 if (records != null)
                 {
                     for (int i = 0; i < records.size(); i++)
@@ -302,7 +302,7 @@ namespace com.drg51.dao
             {
                 Exception e = ByteCodeHelper.MapException<Exception>(ex, ByteCodeHelper.MapFlags.None);
                 if (e == null) throw;
-                log.error("Exception : ", (System.Exception)e);
+                log.error("Exception : ", e);
             }
             return num;
         }
@@ -317,8 +317,8 @@ namespace com.drg51.dao
             try
             {
                 HashMap nameArguments = new HashMap();
-                nameArguments.put((object)"CODE", (object)(Condition.isEmpty(code) ? "" : (string) String.instancehelper_trim((string) code)));
-                List records = c51i10.getRecords((Map)nameArguments, new SortOrdering("CODE"));
+                nameArguments.put("CODE", Condition.isEmpty(code) ? "" : String.instancehelper_trim(code));
+                List records = c51i10.getRecords(nameArguments, new SortOrdering("CODE"));
                 // The records list must be non-null here. A null list throws, and that exception
                 // is logged, so the method returns false.
                 if (records.size() > 0) num = 1;
@@ -329,7 +329,7 @@ namespace com.drg51.dao
             {
                 Exception e = ByteCodeHelper.MapException<Exception>(ex, ByteCodeHelper.MapFlags.None);
                 if (e == null) throw;
-                log.error("Exception : ", (System.Exception)e);
+                log.error("Exception : ", e);
             }
             return num != 0;
         }
@@ -344,8 +344,8 @@ namespace com.drg51.dao
             try
             {
                 HashMap nameArguments = new HashMap();
-                nameArguments.put((object)"CODE", (object)(Condition.isEmpty(code) ? "" : (string) String.instancehelper_trim((string) code)));
-                List records = c51proc.getRecords((Map)nameArguments, new SortOrdering("CODE"));
+                nameArguments.put("CODE", Condition.isEmpty(code) ? "" : String.instancehelper_trim(code));
+                List records = c51proc.getRecords(nameArguments, new SortOrdering("CODE"));
                 if (records.size() > 0) num = 1;
                 nameArguments.clear();
                 records.clear();
@@ -354,7 +354,7 @@ namespace com.drg51.dao
             {
                 Exception e = ByteCodeHelper.MapException<Exception>(ex, ByteCodeHelper.MapFlags.None);
                 if (e == null) throw;
-                log.error("Exception : ", (System.Exception)e);
+                log.error("Exception : ", e);
             }
             return num != 0;
         }

@@ -8,9 +8,9 @@ namespace com.drg51.util
         {
             // Returns the trimmed value when present; only a null input is replaced by newValue,
             // so an all-space string comes back as "" and not as newValue.
-            return (global::System.String)(((object)x == null)
+            return ((object)x == null)
                 ? newValue
-                : global::java.lang.String.instancehelper_trim(x));
+                : global::java.lang.String.instancehelper_trim(x);
         }
 
         public static void printLineBreak()
@@ -28,9 +28,9 @@ namespace com.drg51.util
         public static global::System.String replaceNull(global::System.String x)
         {
             // Same as the two-argument form with "" as the replacement.
-            return (global::System.String)(((object)x == null)
+            return ((object)x == null)
                 ? ""
-                : global::java.lang.String.instancehelper_trim(x));
+                : global::java.lang.String.instancehelper_trim(x);
         }
 
         [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
@@ -63,9 +63,9 @@ namespace com.drg51.util
             // Rounds halves upward. 2.5 has a fractional part of 0.5, so it takes floor(3.5) = 3;
             // 2.4 takes floor(2.9) = 2. For negatives the % result is zero or negative, so the
             // first branch runs and -2.5 gives floor(-2.0) = -2.
-            return (global::System.Int64)((!((global::System.Double)a % 1f >= 0.5)) ? global::IKVM.Runtime.ByteCodeHelper.d2l(
-                global::java.lang.Math.floor((global::System.Double)a + 0.5)) : global::IKVM.Runtime.ByteCodeHelper.d2l(
-                global::java.lang.Math.floor((global::System.Double)a + 1f)));
+            return (!(a % 1f >= 0.5)) ? global::IKVM.Runtime.ByteCodeHelper.d2l(
+                global::java.lang.Math.floor(a + 0.5)) : global::IKVM.Runtime.ByteCodeHelper.d2l(
+                global::java.lang.Math.floor(a + 1f));
         }
 
         [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
@@ -83,10 +83,7 @@ namespace com.drg51.util
             global::System.Int32 index = 0;
             while (iterator.hasNext())
             {
-                global::System.String[] obj_0 = array;
-                global::System.Int32 num = index;
-                index = num + 1;
-                obj_0[num] = (global::System.String)iterator.next();
+                array[index++] = (global::System.String)iterator.next();
             }
             global::com.drg51.util.FormatUtil.printLineBreak();
             return array;

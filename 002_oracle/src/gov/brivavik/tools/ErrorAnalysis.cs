@@ -39,7 +39,7 @@ namespace gov.brivavik.tools
 			}
 			// Root mean square: sqrt(sum of squares / n). For example, {3, 4} gives sqrt(25 / 2),
 			// about 3.54.
-			double result = Math.Sqrt(num / (double)errors.Length);
+			double result = Math.Sqrt(num / errors.Length);
 			return result;
 		}
 	}
