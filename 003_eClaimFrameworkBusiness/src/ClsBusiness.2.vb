@@ -350,8 +350,7 @@ Partial Public Class ClsBusiness
 
         Dim dv As DataView = dt.DefaultView
         dv.RowFilter = "updateflag<>'D'"
-        Dim result As DataTable = dv.ToTable
-        Return result
+        Return dv.ToTable
     End Function
     Public Function FnDrugCatalog(ByVal q As String) As DataTable
         Dim dr As System.Data.Common.DbDataReader

@@ -548,8 +548,7 @@ Partial Public Class ClsBusiness
             Dim cmd As DbCommand = Lc_DataAcc.getCommand()
             cmd.CommandText = Lc_SQL
             cmd.Parameters.Add(Lc_DataAcc.createParameter("@claimno", strClaimNo))
-            Dim dt As DataTable = LoadTable(cmd)
-            Return dt
+            Return LoadTable(cmd)
         Catch ex As Exception
         End Try
         Return Nothing
@@ -571,8 +570,7 @@ Partial Public Class ClsBusiness
             Dim cmd As DbCommand = Lc_DataAcc.getCommand()
             cmd.CommandText = Lc_SQL
             cmd.Parameters.Add(Lc_DataAcc.createParameter("@claimno", strClaimNo))
-            Dim dt As DataTable = LoadTable(cmd)
-            Return dt
+            Return LoadTable(cmd)
         Catch ex As Exception
         End Try
         Return Nothing

@@ -266,8 +266,7 @@ Partial Public Class ClsBusiness
             ' The table name is inserted without escaping. The wrappers below pass fixed names.
             _sqlBuilder.Append(" FROM " & strTableName)
             _sqlBuilder.Append(" Where ID ='" & SqlValue(strID) & "'")
-            Dim dt As DataTable = Me.GetDataAdp(_sqlBuilder.ToString)
-            Return dt
+            Return Me.GetDataAdp(_sqlBuilder.ToString)
         Catch ex As Exception
             clsFunction.Log(ex)
             Return Nothing

@@ -569,14 +569,12 @@ Public Class clsFunction
 
     Public Shared Function IsValidSqlParam(ByVal text As String) As Boolean
         Dim re As String = "['\[\]]"
-        Dim b As Boolean = Regex.IsMatch(text, re)
-        Return Not b
+        Return Not Regex.IsMatch(text, re)
     End Function
 
     Public Shared Function isValidDoctorCode(ByVal text As String) As Boolean
         Dim re As String = "^[วท]\.?[0-9]+$"
-        Dim b As Boolean = Regex.IsMatch(text, re)
-        Return b
+        Return Regex.IsMatch(text, re)
     End Function
 
     Public Shared Sub Log(ByVal ex As Exception)

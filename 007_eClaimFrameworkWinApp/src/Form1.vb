@@ -343,7 +343,7 @@ Public Class Form1
             newrow.UNIT = txtUnit.Text
             newrow.COST = txtCost.Text
             ' Quantity is always 1, and the claimed amount equals the standard cost.
-            newrow.QTY = CStr("1")
+            newrow.QTY = "1"
             newrow.TOTPAY1 = txtCost.Text
             newrow.HCT = txtHCT.Text
             newrow.MCV = txtMcv.Text

@@ -11,7 +11,7 @@ Partial Public Class PatientForm
 #Region " LOAD DIAGNOSIS "
     Protected Sub loadDiag(ByVal strClaimNo As String)
 
-        Dim dsDiag As New DataTable
+        Dim dsDiag As DataTable
         dsDiag = ClsBusiness.Lc_Business.GetDiagnosis(strClaimNo)
         ' An empty result exits before the list is cleared, so items from a previously loaded
         ' claim stay on screen.

@@ -245,7 +245,7 @@ Partial Public Class frmRegis_OPD
             Me.cboAE.Items.Clear()
             Dim dateAdmit1 As String = clsFunction.DateofStr(Me.dateAdmit.Text)
             Dim gender As String
-            If CStr(txtSex.Text) = "ชาย" Then
+            If txtSex.Text = "ชาย" Then
                 gender = "1"
             Else
                 gender = "2"
