@@ -25,7 +25,7 @@ namespace oracle.jdbc.driver
 		"oracle.jdbc.internal.OraclePreparedStatement",
 		"oracle.jdbc.driver.ScrollRsetStatement"
 	})]
-	public abstract class OraclePreparedStatement : OracleStatement, Statement, PreparedStatement, Wrapper, AutoCloseable, oracle.jdbc.OracleStatement, oracle.jdbc.@internal.OracleStatement, ScrollRsetStatement, oracle.jdbc.OraclePreparedStatement, oracle.jdbc.@internal.OraclePreparedStatement
+	public abstract partial class OraclePreparedStatement : OracleStatement, Statement, PreparedStatement, Wrapper, AutoCloseable, oracle.jdbc.OracleStatement, oracle.jdbc.@internal.OracleStatement, ScrollRsetStatement, oracle.jdbc.OraclePreparedStatement, oracle.jdbc.@internal.OraclePreparedStatement
 	{
 		[LineNumberTable(new byte[]
 		{
