@@ -36,7 +36,7 @@ namespace com.icdauto06
 			java.lang.System.@out.println("combineCode Step");
 			for (int i = 0; i < list.size() - 1; i++)
 			{
-				string text = java.lang.String.instancehelper_toString((string)this.inputlist.get(i));
+				string firstCode = java.lang.String.instancehelper_toString((string)this.inputlist.get(i));
 				java.lang.System.@out.println("combineCode For loop_1");
 				for (int j = i + 1; j <= list.size() - 1; j++)
 				{
@@ -48,14 +48,14 @@ namespace com.icdauto06
 					{
 						// " NOT staywith" leaves out replace rules, so this pass matches only the
 						// merge rules for the pair.
-						string text2 = java.lang.String.instancehelper_toLowerCase(text) + " AND " + java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(j))) + " NOT staywith";
-						Query query = queryParser.parse(text2);
+						string queryText = java.lang.String.instancehelper_toLowerCase(firstCode) + " AND " + java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(j))) + " NOT staywith";
+						Query query = queryParser.parse(queryText);
 						TopDocs topDocs = indexSearcher.search(query, 10);
 						if (topDocs.totalHits > 0)
 						{
 							int position = i;
-							java.lang.System.@out.println("combindCode Hits =" + topDocs.totalHits + " " + topDocs.scoreDocs[0].score + "Term " + text2);
-							this.listICD = this.mergeCode(this.inputlist, text2, position, j);
+							java.lang.System.@out.println("combindCode Hits =" + topDocs.totalHits + " " + topDocs.scoreDocs[0].score + "Term " + queryText);
+							this.listICD = this.mergeCode(this.inputlist, queryText, position, j);
 						}
 						else
 						{
@@ -99,22 +99,22 @@ namespace com.icdauto06
 			"condition", analyzer);
 			for (int i = 0; i < list.size() - 1; i++)
 			{
-				string text = java.lang.String.instancehelper_toString((string)this.inputlist.get(i));
+				string firstCode = java.lang.String.instancehelper_toString((string)this.inputlist.get(i));
 				for (int j = i + 1; j <= list.size() - 1; j++)
 				{
 					if (!java.lang.String.instancehelper_isEmpty(java.lang.String.instancehelper_trim(java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(i))))))
 					{
 						// The "staywith" term limits matches to replace rules, and the second code
 						// must also match.
-						string text2 = java.lang.String.instancehelper_toLowerCase(text) + " AND staywith AND " + java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(j)));
-						java.lang.System.@out.println("changeCode : " + text2);
-						Query query = queryParser.parse(text2);
+						string queryText = java.lang.String.instancehelper_toLowerCase(firstCode) + " AND staywith AND " + java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(j)));
+						java.lang.System.@out.println("changeCode : " + queryText);
+						Query query = queryParser.parse(queryText);
 						TopDocs topDocs = indexSearcher.search(query, 10);
 						if (topDocs.totalHits > 0)
 						{
 							int position = i;
-							java.lang.System.@out.println("changeCode Hits =" + topDocs.totalHits + " " + topDocs.scoreDocs[0].score + "Term " + text2);
-							this.listICD = this.changeTo(this.inputlist, text2, position, j);
+							java.lang.System.@out.println("changeCode Hits =" + topDocs.totalHits + " " + topDocs.scoreDocs[0].score + "Term " + queryText);
+							this.listICD = this.changeTo(this.inputlist, queryText, position, j);
 						}
 						else
 						{
@@ -154,21 +154,21 @@ namespace com.icdauto06
 			"condition", analyzer);
 			for (int i = 0; i < list.size() - 1; i++)
 			{
-				string text = java.lang.String.instancehelper_toString((string)this.inputlist.get(i));
+				string firstCode = java.lang.String.instancehelper_toString((string)this.inputlist.get(i));
 				for (int j = i + 1; j <= list.size() - 1; j++)
 				{
 					if (!java.lang.String.instancehelper_isEmpty(java.lang.String.instancehelper_trim(java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(i))))))
 					{
 						// Order rules are stored under a "when_" prefix on the first code together
 						// with "comewith".
-						string text2 = "when_" + java.lang.String.instancehelper_toLowerCase(text) + " AND comewith AND " + java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(j)));
-						Query query = queryParser.parse(text2);
+						string queryText = "when_" + java.lang.String.instancehelper_toLowerCase(firstCode) + " AND comewith AND " + java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(j)));
+						Query query = queryParser.parse(queryText);
 						TopDocs topDocs = indexSearcher.search(query, 10);
 						if (topDocs.totalHits > 0)
 						{
 							int position = i;
-							java.lang.System.@out.println("Hits =" + topDocs.totalHits + " " + topDocs.scoreDocs[0].score + "Term " + text2);
-							this.listICD = this.setPos(this.inputlist, text2, position, j);
+							java.lang.System.@out.println("Hits =" + topDocs.totalHits + " " + topDocs.scoreDocs[0].score + "Term " + queryText);
+							this.listICD = this.setPos(this.inputlist, queryText, position, j);
 						}
 						else
 						{
@@ -235,13 +235,13 @@ namespace com.icdauto06
 				Document document = indexSearcher.doc(topDocs.scoreDocs[0].doc);
 				java.lang.System.@out.println("1: " + topDocs.scoreDocs[0].score + " " + 
 					document.get("condition") + " " + document.get("execute"));
-				this.todo = document.get("execute");
-				int num = java.lang.String.instancehelper_indexOf(this.todo, "combine");
+				this.action = document.get("execute");
+				int combineAt = java.lang.String.instancehelper_indexOf(this.action, "combine");
 				// The merged code is whatever follows "combine" plus ten characters. With execute
 				// "combine a with b as x", indexOf is 0, so everything from index 10 on becomes
 				// the new code. If "combine" is missing, indexOf is -1 and the cut starts at index
 				// 9.
-				newCode = java.lang.String.instancehelper_substring(this.todo, num + 10);
+				newCode = java.lang.String.instancehelper_substring(this.action, combineAt + 10);
 			}
 			this.closeLucene(indexSearcher);
 			if (!java.lang.String.instancehelper_isEmpty(newCode))
@@ -254,7 +254,7 @@ namespace com.icdauto06
 			}
 			// The rule line is recorded even when the cut code was empty and the list was not
 			// changed.
-			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.todo);
+			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.action);
 			this.addRules(this.rule);
 			return arrayList;
 		}
@@ -276,41 +276,41 @@ namespace com.icdauto06
 			Query query = queryParser.parse(input);
 			TopDocs topDocs = indexSearcher.search(query, 10);
 			string oldCode = "";
-			string item = "";
+			string newCode = "";
 			if (topDocs.totalHits > 0)
 			{
 				Document document = indexSearcher.doc(topDocs.scoreDocs[0].doc);
 				java.lang.System.@out.println("1: " + topDocs.scoreDocs[0].score + " " + 
 					document.get("condition") + " " + document.get("execute"));
-				this.todo = document.get("execute");
-				java.lang.String.instancehelper_indexOf(this.todo, "change");
+				this.action = document.get("execute");
+				java.lang.String.instancehelper_indexOf(this.action, "change");
 				// indexOf returns the first "to" anywhere in the text, not a whole word.
-				int num = java.lang.String.instancehelper_indexOf(this.todo, "to");
+				int toAt = java.lang.String.instancehelper_indexOf(this.action, "to");
 				// The old code is read from a fixed start at index 11 up to the next space. This
 				// only lines up when the execute text keeps one exact prefix length before the old
 				// code.
-				string text = java.lang.String.instancehelper_substring(this.todo, 11);
-				int num2 = java.lang.String.instancehelper_indexOf(text, " ");
-				oldCode = java.lang.String.instancehelper_substring(text, 0, num2);
+				string afterPrefix = java.lang.String.instancehelper_substring(this.action, 11);
+				int spaceAt = java.lang.String.instancehelper_indexOf(afterPrefix, " ");
+				oldCode = java.lang.String.instancehelper_substring(afterPrefix, 0, spaceAt);
 				// The replacement is everything after the first "to" plus three characters. The
 				// first "to" found may sit inside an earlier word rather than the keyword.
-				item = java.lang.String.instancehelper_substring(this.todo, num + 3);
+				newCode = java.lang.String.instancehelper_substring(this.action, toAt + 3);
 				this.marker = "stop";
 			}
 			this.marker = "here";
 			this.closeLucene(indexSearcher);
-			if (!java.lang.String.instancehelper_isEmpty(item))
+			if (!java.lang.String.instancehelper_isEmpty(newCode))
 			{
 				if (java.lang.String.instancehelper_equals((string)arrayList.get(position1), oldCode))
 				{
-					arrayList.set(position1, item);
+					arrayList.set(position1, newCode);
 				}
 				else if (java.lang.String.instancehelper_equals((string)arrayList.get(position2), oldCode))
 				{
-					arrayList.set(position2, item);
+					arrayList.set(position2, newCode);
 				}
 			}
-			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.todo);
+			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.action);
 			this.addRules(this.rule);
 			return arrayList;
 		}
@@ -326,32 +326,32 @@ namespace com.icdauto06
 			"condition", analyzer);
 			Query query = queryParser.parse(input);
 			TopDocs topDocs = indexSearcher.search(query, 10);
-			string text = "";
+			string firstCode = "";
 			if (topDocs.totalHits > 0)
 			{
 				Document document = indexSearcher.doc(topDocs.scoreDocs[0].doc);
 				java.lang.System.@out.println("1: " + topDocs.scoreDocs[0].score + " " + 
 					document.get("condition") + " " + document.get("execute"));
-				this.todo = java.lang.String.instancehelper_trim(document.get("execute"));
-				int num = java.lang.String.instancehelper_indexOf(this.todo, "first");
+				this.action = java.lang.String.instancehelper_trim(document.get("execute"));
+				int firstAt = java.lang.String.instancehelper_indexOf(this.action, "first");
 				// The code that must come first starts ten characters after "first". The text is
 				// trimmed first, so leading spaces cannot shift this offset.
-				text = java.lang.String.instancehelper_substring(this.todo, num + 10);
+				firstCode = java.lang.String.instancehelper_substring(this.action, firstAt + 10);
 				this.marker = "stop";
 			}
 			this.closeLucene(indexSearcher);
 			// Swap only when the second code is the one that must come first and the first code is
 			// not. A pair already in order is left as it is.
-			if (!java.lang.String.instancehelper_isEmpty(text) 
-				&& !java.lang.String.instancehelper_equals((string)arrayList.get(position1), text) 
-				&& java.lang.String.instancehelper_equals((string)arrayList.get(position2), text))
+			if (!java.lang.String.instancehelper_isEmpty(firstCode) 
+				&& !java.lang.String.instancehelper_equals((string)arrayList.get(position1), firstCode) 
+				&& java.lang.String.instancehelper_equals((string)arrayList.get(position2), firstCode))
 			{
 				object obj = arrayList.get(position1);
-				arrayList.set(position1, text);
+				arrayList.set(position1, firstCode);
 				arrayList.set(position2, obj);
 			}
 			this.marker = "here";
-			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.todo);
+			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.action);
 			this.addRules(this.rule);
 			return arrayList;
 		}
@@ -360,9 +360,9 @@ namespace com.icdauto06
 		{
 			this.listICD = new ArrayList();
 			this.inputlist = new ArrayList();
-			this.listParam = new ArrayList();
-			this.newICDList = new ArrayList();
-			this.newICDList2 = new ArrayList();
+			this.inputCodes = new ArrayList();
+			this.mergedCodes = new ArrayList();
+			this.replacedCodes = new ArrayList();
 			this.newICDList3 = new ArrayList();
 			this.rules = new ArrayList();
 		}
@@ -375,10 +375,10 @@ namespace com.icdauto06
 		public virtual void AssignRule(string sInput)
 		{
 			this.clearRules();
-			this.newICDList.clear();
-			this.newICDList2.clear();
+			this.mergedCodes.clear();
+			this.replacedCodes.clear();
 			this.newICDList3.clear();
-			this.listParam.clear();
+			this.inputCodes.clear();
 			string text = java.lang.String.instancehelper_toLowerCase(sInput);
 			// Dots are removed so that codes match the dot-free index terms. Spaces around the
 			// commas are removed so that codes compare equal to the codes in the rules.
@@ -386,17 +386,17 @@ namespace com.icdauto06
 			// split always returns at least one element, so the else branch never runs.
 			if (array.Length > 0)
 			{
-				this.listParam.addAll((java.util.Collection)Arrays.asList((object[])array));
+				this.inputCodes.addAll((java.util.Collection)Arrays.asList((object[])array));
 			}
 			else
 			{
-				this.listParam.add(java.lang.String.instancehelper_toLowerCase(sInput).Replace(".", ""));
+				this.inputCodes.add(java.lang.String.instancehelper_toLowerCase(sInput).Replace(".", ""));
 			}
 			// The order matters: merging first means the replace and reorder passes see the merged
 			// codes.
-			this.newICDList = this.combineCode(this.listParam);
-			this.newICDList2 = this.changeCode(this.newICDList);
-			this.newICDList3 = this.changePos(this.newICDList2);
+			this.mergedCodes = this.combineCode(this.inputCodes);
+			this.replacedCodes = this.changeCode(this.mergedCodes);
+			this.newICDList3 = this.changePos(this.replacedCodes);
 			// ruleResult holds the readable rule lines. When no rule applied, it holds a single
 			// placeholder line instead.
 			if (this.rules.size() > 0)
@@ -413,17 +413,17 @@ namespace com.icdauto06
  
 		private ArrayList inputlist;
  
-		private ArrayList listParam;
+		private ArrayList inputCodes;
  
-		private ArrayList newICDList;
+		private ArrayList mergedCodes;
 
-		private ArrayList newICDList2;
+		private ArrayList replacedCodes;
 
 		private ArrayList newICDList3;
 
 		private ArrayList rules;
 
-		private string todo;
+		private string action;
 
 		private string rule;
 
