@@ -36,7 +36,7 @@ namespace com.icdauto06
 			java.lang.System.@out.println("combineCode Step");
 			for (int i = 0; i < list.size() - 1; i++)
 			{
-				string firstCode = java.lang.String.instancehelper_toString((string)this.inputlist.get(i));
+				string firstCode = (string)this.inputlist.get(i);
 				java.lang.System.@out.println("combineCode For loop_1");
 				for (int j = i + 1; j <= list.size() - 1; j++)
 				{
@@ -44,18 +44,17 @@ namespace com.icdauto06
 					// The first code is checked for emptiness, not the second. That skips slots
 					// blanked by an earlier merge, but an empty partner can still go into the
 					// query.
-					if (!java.lang.String.instancehelper_isEmpty(java.lang.String.instancehelper_trim(java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(i))))))
+					if (!java.lang.String.instancehelper_isEmpty(java.lang.String.instancehelper_trim(java.lang.String.instancehelper_toLowerCase((string)this.inputlist.get(i)))))
 					{
 						// " NOT staywith" leaves out replace rules, so this pass matches only the
 						// merge rules for the pair.
-						string queryText = java.lang.String.instancehelper_toLowerCase(firstCode) + " AND " + java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(j))) + " NOT staywith";
+						string queryText = java.lang.String.instancehelper_toLowerCase(firstCode) + " AND " + java.lang.String.instancehelper_toLowerCase((string)this.inputlist.get(j)) + " NOT staywith";
 						Query query = queryParser.parse(queryText);
 						TopDocs topDocs = indexSearcher.search(query, 10);
 						if (topDocs.totalHits > 0)
 						{
-							int position = i;
 							java.lang.System.@out.println("combindCode Hits =" + topDocs.totalHits + " " + topDocs.scoreDocs[0].score + "Term " + queryText);
-							this.listICD = this.mergeCode(this.inputlist, queryText, position, j);
+							this.listICD = this.mergeCode(this.inputlist, queryText, i, j);
 						}
 						else
 						{
@@ -78,7 +77,7 @@ namespace com.icdauto06
 				// length. It is the same list object whenever the helper in this pass ran.
 				for (int k = 0; k < list.size(); k++)
 				{
-					if (!java.lang.String.instancehelper_equals(java.lang.String.instancehelper_toString((string)this.listICD.get(k)), ""))
+					if (!java.lang.String.instancehelper_equals((string)this.listICD.get(k), ""))
 					{
 						arrayList.add(this.listICD.get(k));
 					}
@@ -99,22 +98,21 @@ namespace com.icdauto06
 			"condition", analyzer);
 			for (int i = 0; i < list.size() - 1; i++)
 			{
-				string firstCode = java.lang.String.instancehelper_toString((string)this.inputlist.get(i));
+				string firstCode = (string)this.inputlist.get(i);
 				for (int j = i + 1; j <= list.size() - 1; j++)
 				{
-					if (!java.lang.String.instancehelper_isEmpty(java.lang.String.instancehelper_trim(java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(i))))))
+					if (!java.lang.String.instancehelper_isEmpty(java.lang.String.instancehelper_trim(java.lang.String.instancehelper_toLowerCase((string)this.inputlist.get(i)))))
 					{
 						// The "staywith" term limits matches to replace rules, and the second code
 						// must also match.
-						string queryText = java.lang.String.instancehelper_toLowerCase(firstCode) + " AND staywith AND " + java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(j)));
+						string queryText = java.lang.String.instancehelper_toLowerCase(firstCode) + " AND staywith AND " + java.lang.String.instancehelper_toLowerCase((string)this.inputlist.get(j));
 						java.lang.System.@out.println("changeCode : " + queryText);
 						Query query = queryParser.parse(queryText);
 						TopDocs topDocs = indexSearcher.search(query, 10);
 						if (topDocs.totalHits > 0)
 						{
-							int position = i;
 							java.lang.System.@out.println("changeCode Hits =" + topDocs.totalHits + " " + topDocs.scoreDocs[0].score + "Term " + queryText);
-							this.listICD = this.changeTo(this.inputlist, queryText, position, j);
+							this.listICD = this.changeTo(this.inputlist, queryText, i, j);
 						}
 						else
 						{
@@ -133,7 +131,7 @@ namespace com.icdauto06
 				ArrayList arrayList = new ArrayList();
 				for (int k = 0; k < list.size(); k++)
 				{
-					if (!java.lang.String.instancehelper_equals(java.lang.String.instancehelper_toString((string)this.listICD.get(k)), ""))
+					if (!java.lang.String.instancehelper_equals((string)this.listICD.get(k), ""))
 					{
 						arrayList.add(this.listICD.get(k));
 					}
@@ -154,21 +152,20 @@ namespace com.icdauto06
 			"condition", analyzer);
 			for (int i = 0; i < list.size() - 1; i++)
 			{
-				string firstCode = java.lang.String.instancehelper_toString((string)this.inputlist.get(i));
+				string firstCode = (string)this.inputlist.get(i);
 				for (int j = i + 1; j <= list.size() - 1; j++)
 				{
-					if (!java.lang.String.instancehelper_isEmpty(java.lang.String.instancehelper_trim(java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(i))))))
+					if (!java.lang.String.instancehelper_isEmpty(java.lang.String.instancehelper_trim(java.lang.String.instancehelper_toLowerCase((string)this.inputlist.get(i)))))
 					{
 						// Order rules are stored under a "when_" prefix on the first code together
 						// with "comewith".
-						string queryText = "when_" + java.lang.String.instancehelper_toLowerCase(firstCode) + " AND comewith AND " + java.lang.String.instancehelper_toLowerCase(java.lang.String.instancehelper_toString((string)this.inputlist.get(j)));
+						string queryText = "when_" + java.lang.String.instancehelper_toLowerCase(firstCode) + " AND comewith AND " + java.lang.String.instancehelper_toLowerCase((string)this.inputlist.get(j));
 						Query query = queryParser.parse(queryText);
 						TopDocs topDocs = indexSearcher.search(query, 10);
 						if (topDocs.totalHits > 0)
 						{
-							int position = i;
 							java.lang.System.@out.println("Hits =" + topDocs.totalHits + " " + topDocs.scoreDocs[0].score + "Term " + queryText);
-							this.listICD = this.setPos(this.inputlist, queryText, position, j);
+							this.listICD = this.setPos(this.inputlist, queryText, i, j);
 						}
 						else
 						{
@@ -187,7 +184,7 @@ namespace com.icdauto06
 				ArrayList arrayList = new ArrayList();
 				for (int k = 0; k < list.size(); k++)
 				{
-					if (!java.lang.String.instancehelper_equals(java.lang.String.instancehelper_toString((string)this.listICD.get(k)), ""))
+					if (!java.lang.String.instancehelper_equals((string)this.listICD.get(k), ""))
 					{
 						arrayList.add(this.listICD.get(k));
 					}
@@ -386,7 +383,7 @@ namespace com.icdauto06
 			// split always returns at least one element, so the else branch never runs.
 			if (array.Length > 0)
 			{
-				this.inputCodes.addAll((java.util.Collection)Arrays.asList((object[])array));
+				this.inputCodes.addAll(Arrays.asList(array));
 			}
 			else
 			{
@@ -402,7 +399,7 @@ namespace com.icdauto06
 			if (this.rules.size() > 0)
 			{
 				this.ruleResult = new string[this.rules.size()];
-				this.rules.toArray((object[])this.ruleResult);
+				this.rules.toArray(this.ruleResult);
 				return;
 			}
 			this.ruleResult = new string[1];
