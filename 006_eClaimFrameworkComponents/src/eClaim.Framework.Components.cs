@@ -9,7 +9,7 @@ namespace _eClaim.Framework.Components
     {
         private System.ComponentModel.IContainer components;
         private System.Windows.Forms.ErrorProvider ErrProvider;
-        internal System.Collections.Hashtable HtMagicTextBox;
+        internal System.Collections.Hashtable paintByPanel;
 
         public _eClaim_Panel(System.ComponentModel.IContainer container) : this()
         {
@@ -19,7 +19,7 @@ namespace _eClaim.Framework.Components
         public _eClaim_Panel()
         {
             this.ErrProvider = new System.Windows.Forms.ErrorProvider();
-            this.HtMagicTextBox = new System.Collections.Hashtable();
+            this.paintByPanel = new System.Collections.Hashtable();
             this.InitializeComponent();
         }
 
@@ -47,7 +47,7 @@ namespace _eClaim.Framework.Components
             // extended panel is painted even before any colour is set.
             if (extendee is System.Windows.Forms.Panel)
             {
-                this.MatchMagicPanelProvideProperty((System.Windows.Forms.Control)extendee);
+                this.GetPaint((System.Windows.Forms.Control)extendee);
                 return true;
             }
             else
@@ -60,25 +60,25 @@ namespace _eClaim.Framework.Components
         /// Returns the Paint settings for a control, creating and registering them on first use;
         /// the Paint handler is attached only then, so each panel is hooked exactly once.
         /// </summary>
-        private Paint MatchMagicPanelProvideProperty(System.Windows.Forms.Control xControl)
+        private Paint GetPaint(System.Windows.Forms.Control xControl)
         {
-            if (this.HtMagicTextBox.Contains(xControl))
-                return (Paint)this.HtMagicTextBox[xControl];
+            if (this.paintByPanel.Contains(xControl))
+                return (Paint)this.paintByPanel[xControl];
             else
             {
                 Paint pntObject = new Paint();
-                this.HtMagicTextBox.Add(xControl, pntObject);
-                xControl.Paint += new System.Windows.Forms.PaintEventHandler(this.xControl_Paint);
+                this.paintByPanel.Add(xControl, pntObject);
+                xControl.Paint += new System.Windows.Forms.PaintEventHandler(this.Panel_Paint);
                 return pntObject;
             }
         }
 
-        private void xControl_Paint(object sender, System.Windows.Forms.PaintEventArgs e)
+        private void Panel_Paint(object sender, System.Windows.Forms.PaintEventArgs e)
         {
             // Only controls that went through the settings lookup are hooked, and those are always
             // Panels, so the cast and the table lookup hold.
-            System.Windows.Forms.Panel _pReceiver = (System.Windows.Forms.Panel)sender;
-            Paint paintObject = (Paint)this.HtMagicTextBox[_pReceiver];
+            System.Windows.Forms.Panel panel = (System.Windows.Forms.Panel)sender;
+            Paint paintObject = (Paint)this.paintByPanel[panel];
             System.Drawing.Color color1 = paintObject.ColorI;
             System.Drawing.Color color2 = paintObject.ColorII;
             // The cast relies on TypeOrientation listing its members in the same order as
@@ -88,12 +88,12 @@ namespace _eClaim.Framework.Components
             // The gradient rectangle spans the whole panel from its own origin, so the fill covers
             // the full client area; Size is converted through Point only to build a Size from the
             // panel's width and height.
-            if (_pReceiver.Width <= 0 || _pReceiver.Height <= 0)
+            if (panel.Width <= 0 || panel.Height <= 0)
                 return;
-            System.Drawing.Brush brush = new System.Drawing.Drawing2D.LinearGradientBrush(new System.Drawing.Rectangle(new System.Drawing.Point(0, 0), new System.Drawing.Size((System.Drawing.Point)_pReceiver.Size)), color1, color2, mode);
+            System.Drawing.Brush brush = new System.Drawing.Drawing2D.LinearGradientBrush(new System.Drawing.Rectangle(new System.Drawing.Point(0, 0), new System.Drawing.Size((System.Drawing.Point)panel.Size)), color1, color2, mode);
             // The brush is created on every paint and fills the entire panel, painting over the
             // panel's background colour.
-            e.Graphics.FillRectangle(brush, new System.Drawing.Rectangle(new System.Drawing.Point(0, 0), new System.Drawing.Size((System.Drawing.Point)_pReceiver.Size)));
+            e.Graphics.FillRectangle(brush, new System.Drawing.Rectangle(new System.Drawing.Point(0, 0), new System.Drawing.Size((System.Drawing.Point)panel.Size)));
         }
 
         [System.ComponentModel.Description("สีที่ต้องการไล่สี(สีข้างบน)")]
@@ -102,8 +102,8 @@ namespace _eClaim.Framework.Components
         {
             // An unregistered control reports White, matching the default shown in the designer
             // before any value is set.
-            if (this.HtMagicTextBox.Contains(xControl))
-                return ((Paint)this.HtMagicTextBox[xControl]).ColorI;
+            if (this.paintByPanel.Contains(xControl))
+                return ((Paint)this.paintByPanel[xControl]).ColorI;
             else
             {
                 return System.Drawing.Color.White;
@@ -114,15 +114,15 @@ namespace _eClaim.Framework.Components
         {
             // Setting a value registers the control if needed, so a setter alone is enough to
             // start custom painting.
-            this.MatchMagicPanelProvideProperty(xControl).ColorI = xValue;
+            this.GetPaint(xControl).ColorI = xValue;
         }
 
         [System.ComponentModel.Description("สีที่ต้องการไล่สี(สีข้างล่าง)")]
         [System.ComponentModel.Category("สีที่ใช้")]
         public System.Drawing.Color GetColorII(System.Windows.Forms.Control xControl)
         {
-            if (this.HtMagicTextBox.Contains(xControl))
-                return ((Paint)this.HtMagicTextBox[xControl]).ColorII;
+            if (this.paintByPanel.Contains(xControl))
+                return ((Paint)this.paintByPanel[xControl]).ColorII;
             else
             {
                 return System.Drawing.Color.White;
@@ -131,15 +131,15 @@ namespace _eClaim.Framework.Components
 
         public void SetColorII(System.Windows.Forms.Control xControl, System.Drawing.Color xValue)
         {
-            this.MatchMagicPanelProvideProperty(xControl).ColorII = xValue;
+            this.GetPaint(xControl).ColorII = xValue;
         }
 
         [System.ComponentModel.Description("รูปแบบที่ใช้ไล่สี")]
         [System.ComponentModel.Category("สีที่ใช้")]
         public System.Drawing.Drawing2D.LinearGradientMode GetOrientation(System.Windows.Forms.Control xControl)
         {
-            if (this.HtMagicTextBox.Contains(xControl))
-                return (System.Drawing.Drawing2D.LinearGradientMode)((Paint)this.HtMagicTextBox[xControl]).Orientation;
+            if (this.paintByPanel.Contains(xControl))
+                return (System.Drawing.Drawing2D.LinearGradientMode)((Paint)this.paintByPanel[xControl]).Orientation;
             else
             {
                 // Unregistered controls report Horizontal, which is also the zero value of both
@@ -152,7 +152,7 @@ namespace _eClaim.Framework.Components
         {
             // Same ordering assumption as the paint handler: the mode is stored as TypeOrientation
             // by numeric value.
-            this.MatchMagicPanelProvideProperty(xControl).Orientation = (Paint.TypeOrientation)xValue;
+            this.GetPaint(xControl).Orientation = (Paint.TypeOrientation)xValue;
         }
     }
 
