@@ -86,14 +86,13 @@ namespace _eClaim.Framework.Components
             // numeric values line up.
             System.Drawing.Drawing2D.LinearGradientMode mode = (System.Drawing.Drawing2D.LinearGradientMode)paintObject.Orientation;
             // The gradient rectangle spans the whole panel from its own origin, so the fill covers
-            // the full client area; Size is converted through Point only to build a Size from the
-            // panel's width and height.
+            // the full client area.
             if (panel.Width <= 0 || panel.Height <= 0)
                 return;
-            System.Drawing.Brush brush = new System.Drawing.Drawing2D.LinearGradientBrush(new System.Drawing.Rectangle(new System.Drawing.Point(0, 0), new System.Drawing.Size((System.Drawing.Point)panel.Size)), color1, color2, mode);
+            System.Drawing.Brush brush = new System.Drawing.Drawing2D.LinearGradientBrush(new System.Drawing.Rectangle(new System.Drawing.Point(0, 0), panel.Size), color1, color2, mode);
             // The brush is created on every paint and fills the entire panel, painting over the
             // panel's background colour.
-            e.Graphics.FillRectangle(brush, new System.Drawing.Rectangle(new System.Drawing.Point(0, 0), new System.Drawing.Size((System.Drawing.Point)panel.Size)));
+            e.Graphics.FillRectangle(brush, new System.Drawing.Rectangle(new System.Drawing.Point(0, 0), panel.Size));
         }
 
         [System.ComponentModel.Description("สีที่ต้องการไล่สี(สีข้างบน)")]
@@ -315,11 +314,11 @@ namespace _eClaim.Framework.Components
             {
                 // Concatenating with an empty string turns null into "" and other values into
                 // their string form, so the cases below never see null.
-                string tmpData = (string)(value + "");
+                string tmpData = value + "";
                 switch (this.m_DataType)
                 {
                     case MISDataType.Text:
-                        Text = (string)(value + "");
+                        Text = value + "";
                         break;
 
                     case MISDataType.Integer:
