@@ -47,11 +47,11 @@ namespace _eClaim.Framework.WinApp.Test
 			_eClaim.Framework.DataAccess.clsDataAccess.G_DBPathName = dbPath;
 			
 			// INIT DataGridView
-			DataColumn Col0 = new DataColumn("Date");
-			DataColumn Col1 = new DataColumn("Desc");
-			DataColumn Col2 = new DataColumn("Result");
+			DataColumn dateColumn = new DataColumn("Date");
+			DataColumn descColumn = new DataColumn("Desc");
+			DataColumn resultColumn = new DataColumn("Result");
 			
-			dt.Columns.AddRange(new DataColumn[] {Col0, Col1, Col2});
+			dt.Columns.AddRange(new DataColumn[] {dateColumn, descColumn, resultColumn});
 		}
 
 		private void Form1_Shown(object sender, EventArgs e)
@@ -91,21 +91,21 @@ namespace _eClaim.Framework.WinApp.Test
 		private void Process()
 		{
 			DataRow dr;
-			string S1;
-			bool flag = true;
+			string description;
+			bool passed = true;
 			
 			// ################## TEST 1
-			S1 = "ยกเลิกรหัสโครงการพิเศษ ('DMISOH','SPV001','Q35670','Z46300')";
+			description = "ยกเลิกรหัสโครงการพิเศษ ('DMISOH','SPV001','Q35670','Z46300')";
 			// Passes only when none of the four retired codes is still present in l_projectcode.
-			flag = _eClaim.Framework.Business.ClsBusiness.Lc_Business.ExecuteQuery("select * from l_projectcode where code in ('DMISOH','SPV001','Q35670','Z46300')").Rows.Count == 0;
-			AddRow(new object[] {"30/07/2012", S1, flag});
+			passed = _eClaim.Framework.Business.ClsBusiness.Lc_Business.ExecuteQuery("select * from l_projectcode where code in ('DMISOH','SPV001','Q35670','Z46300')").Rows.Count == 0;
+			AddRow(new object[] {"30/07/2012", description, passed});
 			
 			// ################## TEST 2
-			flag = true;
-			S1 = "ปรับราคา specialdiag หัตถการหัวใจ";
+			passed = true;
+			description = "ปรับราคา specialdiag หัตถการหัวใจ";
 			
 			DataTable dtSP = _eClaim.Framework.Business.ClsBusiness.Lc_Business.ExecuteQuery("select * from l_specialdiag where code in ('71440','71441','71442','71451','71452','71460','71461','71570')");
-			// The flag stays true when a code has no row or isn't matched by any case. A row fails
+			// passed stays true when a code has no row or isn't matched by any case. A row fails
 			// only when its cost differs, so an empty result still passes.
 			foreach (DataRow dr_loopVariable in dtSP.Rows)
 			{
@@ -113,33 +113,33 @@ namespace _eClaim.Framework.WinApp.Test
 				switch (dr["code"].ToString())
 				{
 					case "71440":
-						flag &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 15000;
+						passed &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 15000;
 						break;
 					case "71441":
-						flag &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 78000;
+						passed &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 78000;
 						break;
 					case "71442":
-						flag &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 85000;
+						passed &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 85000;
 						break;
 					case "71451":
-						flag &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 65000;
+						passed &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 65000;
 						break;
 					case "71452":
-						flag &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 65000;
+						passed &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 65000;
 						break;
 					case "71460":
-						flag &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 33000;
+						passed &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 33000;
 						break;
 					case "71461":
-						flag &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 57000;
+						passed &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 57000;
 						break;
 					case "71570":
-						flag &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 6500;
+						passed &= _eClaim.Framework.Common.clsFunction.CastDbl(dr["cost"]) == 6500;
 						break;
 				}
 			}
 			
-			AddRow(new object[] {"test1", S1, flag});
+			AddRow(new object[] {"test1", description, passed});
 			
 			
 		}
