@@ -40,10 +40,10 @@ namespace _eClaim.Framework.WinApp.Test
 			// Reordering or inserting elements in ConfigDB.xml shifts every value.
 			_eClaim.Framework.DataAccess.clsDataAccess.Lc_DataAcc.TypeDB = dbmsNode[0].ChildNodes[1].InnerText;
 			
-			_eClaim.Framework.DataAccess.clsDataAccess.G_DBIPServer = dbmsNode[0].ChildNodes[2].InnerText.ToString();
-			_eClaim.Framework.DataAccess.clsDataAccess.G_DBUserName = dbmsNode[0].ChildNodes[3].InnerText.ToString();
-			_eClaim.Framework.DataAccess.clsDataAccess.G_DBPassword = dbmsNode[0].ChildNodes[4].InnerText.ToString();
-			_eClaim.Framework.DataAccess.clsDataAccess.G_DBPortServer = dbmsNode[0].ChildNodes[5].InnerText.ToString();
+			_eClaim.Framework.DataAccess.clsDataAccess.G_DBIPServer = dbmsNode[0].ChildNodes[2].InnerText;
+			_eClaim.Framework.DataAccess.clsDataAccess.G_DBUserName = dbmsNode[0].ChildNodes[3].InnerText;
+			_eClaim.Framework.DataAccess.clsDataAccess.G_DBPassword = dbmsNode[0].ChildNodes[4].InnerText;
+			_eClaim.Framework.DataAccess.clsDataAccess.G_DBPortServer = dbmsNode[0].ChildNodes[5].InnerText;
 			_eClaim.Framework.DataAccess.clsDataAccess.G_DBPathName = dbPath;
 			
 			// INIT DataGridView
@@ -90,7 +90,6 @@ namespace _eClaim.Framework.WinApp.Test
 		}
 		private void Process()
 		{
-			DataRow dr;
 			string description;
 			bool passed = true;
 			
@@ -107,9 +106,8 @@ namespace _eClaim.Framework.WinApp.Test
 			DataTable dtSP = _eClaim.Framework.Business.ClsBusiness.Lc_Business.ExecuteQuery("select * from l_specialdiag where code in ('71440','71441','71442','71451','71452','71460','71461','71570')");
 			// passed stays true when a code has no row or isn't matched by any case. A row fails
 			// only when its cost differs, so an empty result still passes.
-			foreach (DataRow dr_loopVariable in dtSP.Rows)
+			foreach (DataRow dr in dtSP.Rows)
 			{
-				dr = dr_loopVariable;
 				switch (dr["code"].ToString())
 				{
 					case "71440":
