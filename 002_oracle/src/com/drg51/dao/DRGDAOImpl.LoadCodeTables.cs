@@ -16,7 +16,7 @@ namespace com.drg51.dao {
             strSql.append("SELECT * \n");
             strSql.append("FROM DRG_C51BMDC \n");
             try {
-                java.lang.System.@out.println(" Start Load D51BMDC " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51BMDC " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
                 con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
                 // If no connection is returned, nothing is loaded, the existing table is kept, and
                 // the finish line is still printed.
@@ -59,7 +59,7 @@ namespace com.drg51.dao {
                     }
                     rs.close();
                 }
-                java.lang.System.@out.println(" Finish Load D51BMDC " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51BMDC " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
                 // Every failure is logged and swallowed, so callers cannot tell a failed load from
@@ -88,7 +88,7 @@ namespace com.drg51.dao {
             strSql.append("SELECT * \n");
             strSql.append("FROM DRG_C51AX \n");
             try {
-                java.lang.System.@out.println(" Start Load D51AX " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51AX " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
                 con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
                 if (null != con) {
                     con.getAutoCommit();
@@ -123,7 +123,7 @@ namespace com.drg51.dao {
                     }
                     rs.close();
                 }
-                java.lang.System.@out.println(" Finish Load D51AX " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51AX " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
                 this.log.error("Exception : ", ex);
@@ -148,7 +148,7 @@ namespace com.drg51.dao {
             strSql.append("SELECT * \n");
             strSql.append("FROM DRG_C51PROC \n");
             try {
-                java.lang.System.@out.println(" Start Load D51PROC " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51PROC " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
                 con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
                 if (null != con) {
                     con.getAutoCommit();
@@ -193,7 +193,7 @@ namespace com.drg51.dao {
                     }
                     rs.close();
                 }
-                java.lang.System.@out.println(" Finish Load D51PROC " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51PROC " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
                 this.log.error("Exception : ", ex);
@@ -218,7 +218,7 @@ namespace com.drg51.dao {
             strSql.append("SELECT * \n");
             strSql.append("FROM DRG_C51DA \n");
             try {
-                java.lang.System.@out.println(" Start Load D51DA " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51DA " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
                 con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
                 if (null != con) {
                     con.getAutoCommit();
@@ -252,7 +252,7 @@ namespace com.drg51.dao {
                     }
                     rs.close();
                 }
-                java.lang.System.@out.println(" Finish Load D51DA " + this.fmd.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51DA " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
                 // Errors are logged and not rethrown, so a failed load of the dagger/asterisk

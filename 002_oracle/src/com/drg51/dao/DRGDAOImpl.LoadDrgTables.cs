@@ -31,9 +31,9 @@ namespace com.drg51.dao{
 
                 try {
 
-                    // Start and finish times are printed with fmd to standard output, separately
+                    // Start and finish times are printed with timestampFormat to standard output, separately
                     // from the error log, so timing appears even when logging is off.
-                    java.lang.System.@out.println(" Start Load D51DCV "+fmd.format(Long.valueOf(java.lang.System.currentTimeMillis())));
+                    java.lang.System.@out.println(" Start Load D51DCV "+timestampFormat.format(Long.valueOf(java.lang.System.currentTimeMillis())));
 
                     // When no connection is returned, the query is skipped, the existing c51dcv
                     // table is kept, and the finish line is still printed.
@@ -86,7 +86,7 @@ namespace com.drg51.dao{
                         rs.close();
 
                     }
-                    java.lang.System.@out.println(" Finish Load D51DCV "+fmd.format(Long.valueOf(java.lang.System.currentTimeMillis())));
+                    java.lang.System.@out.println(" Finish Load D51DCV "+timestampFormat.format(Long.valueOf(java.lang.System.currentTimeMillis())));
 
                 }catch(global::System.Exception ex)
                 {
@@ -144,7 +144,7 @@ namespace com.drg51.dao{
 
                 try {
 
-                    java.lang.System.@out.println(" Start Load D51DRG "+fmd.format(Long.valueOf(java.lang.System.currentTimeMillis())));
+                    java.lang.System.@out.println(" Start Load D51DRG "+timestampFormat.format(Long.valueOf(java.lang.System.currentTimeMillis())));
 
 
                     con = cs.getConnection(Constant.CURRENTDB);
@@ -218,7 +218,7 @@ namespace com.drg51.dao{
                         rs.close();
 
                     }
-                    java.lang.System.@out.println(" Finish Load D51DRG "+fmd.format(Long.valueOf(java.lang.System.currentTimeMillis())));
+                    java.lang.System.@out.println(" Finish Load D51DRG "+timestampFormat.format(Long.valueOf(java.lang.System.currentTimeMillis())));
 
                 }catch(global::System.Exception ex)
                 {
@@ -266,7 +266,7 @@ namespace com.drg51.dao{
 
                 try {
 
-                    java.lang.System.@out.println(" Start Load D51ADJRW "+fmd.format(Long.valueOf(java.lang.System.currentTimeMillis())));
+                    java.lang.System.@out.println(" Start Load D51ADJRW "+timestampFormat.format(Long.valueOf(java.lang.System.currentTimeMillis())));
 
                     con = cs.getConnection(Constant.CURRENTDB);
                     if(!(con == null))
@@ -317,7 +317,7 @@ namespace com.drg51.dao{
                         rs.close();
 
                     }
-                    java.lang.System.@out.println(" Finish Load D51ADJRW "+fmd.format(Long.valueOf(java.lang.System.currentTimeMillis())));
+                    java.lang.System.@out.println(" Finish Load D51ADJRW "+timestampFormat.format(Long.valueOf(java.lang.System.currentTimeMillis())));
 
                 }catch(global::System.Exception ex)
                 {
@@ -363,7 +363,7 @@ namespace com.drg51.dao{
 
                 try {
 
-                    java.lang.System.@out.println(" Start Load D51PRPDC "+fmd.format(Long.valueOf(java.lang.System.currentTimeMillis())));
+                    java.lang.System.@out.println(" Start Load D51PRPDC "+timestampFormat.format(Long.valueOf(java.lang.System.currentTimeMillis())));
 
                     con = cs.getConnection(Constant.CURRENTDB);
                     if(!(con == null))
@@ -408,7 +408,7 @@ namespace com.drg51.dao{
                         rs.close();
 
                     }
-                    java.lang.System.@out.println(" Finish Load D51PRPDC "+fmd.format(Long.valueOf(java.lang.System.currentTimeMillis())));
+                    java.lang.System.@out.println(" Finish Load D51PRPDC "+timestampFormat.format(Long.valueOf(java.lang.System.currentTimeMillis())));
 
                 }catch(global::System.Exception ex)
                 {

@@ -27,9 +27,9 @@ namespace com.drg51.dao
 			// replaces the copies shared by all instances.
 			org.apache.log4j.Logger logger2 = org.apache.log4j.Logger.getLogger(ClassLiteral<DRGDAOImpl>.Value);
 			log = logger2;
-			thl = new java.util.Locale("th", "TH");
-			fmd = new java.text.SimpleDateFormat("dd/MM/yyyy HH:mm:ss.SSS", thl);
-			global::java.lang.System.@out.println(new java.lang.StringBuilder().append("Start Load Table ").append(fmd.format(global::java.lang.Long.valueOf(global::java.lang.System.currentTimeMillis()))).toString());
+			thaiLocale = new java.util.Locale("th", "TH");
+			timestampFormat = new java.text.SimpleDateFormat("dd/MM/yyyy HH:mm:ss.SSS", thaiLocale);
+			global::java.lang.System.@out.println(new java.lang.StringBuilder().append("Start Load Table ").append(timestampFormat.format(global::java.lang.Long.valueOf(global::java.lang.System.currentTimeMillis()))).toString());
 			// The tables are loaded one after another, so construction takes the combined time of
 			// all the loads printed between the start and end lines.
 			initialCCLMatrix();
@@ -45,7 +45,7 @@ namespace com.drg51.dao
 			initialC51PCOM();
 			initialC51PROC();
 			initialC51PRPDC();
-			global::java.lang.System.@out.println(new java.lang.StringBuilder().append("End Load Table ").append(fmd.format(global::java.lang.Long.valueOf(global::java.lang.System.currentTimeMillis()))).toString());
+			global::java.lang.System.@out.println(new java.lang.StringBuilder().append("End Load Table ").append(timestampFormat.format(global::java.lang.Long.valueOf(global::java.lang.System.currentTimeMillis()))).toString());
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]

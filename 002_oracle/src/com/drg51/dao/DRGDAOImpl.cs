@@ -15,8 +15,8 @@ namespace com.drg51.dao {
 
         private Logger log;
 
-        internal java.util.Locale thl;
-        internal java.text.SimpleDateFormat fmd;
+        internal java.util.Locale thaiLocale;
+        internal java.text.SimpleDateFormat timestampFormat;
 
         public static DRGDAOImpl getDRGDAOImpl()
         {
@@ -44,9 +44,9 @@ namespace com.drg51.dao {
             query.append("FROM DRG_C51PCOM \n");
             try
             {
-                // fmd must be set before this runs, otherwise formatting the start time throws and
+                // timestampFormat must be set before this runs, otherwise formatting the start time throws and
                 // nothing is loaded.
-                java.lang.System.@out.println(" Start Load D51PCOM " + fmd.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51PCOM " + timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
                 connection = sl.getConnection(com.drg51.constant.Constant.CURRENTDB);
                 // When no connection is returned, nothing is loaded and the table field keeps its
                 // previous value, yet the finish message is still printed.
@@ -103,7 +103,7 @@ namespace com.drg51.dao {
 
                 }
 
-                java.lang.System.@out.println(" Finish Load D51PCOM " + fmd.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51PCOM " + timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception f6)
             {
@@ -142,7 +142,7 @@ namespace com.drg51.dao {
             query.append("FROM DRG_C51CCEX \n");
             try
             {
-                java.lang.System.@out.println(" Start Load D51CCEX " + fmd.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51CCEX " + timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
                 connection = sl.getConnection(com.drg51.constant.Constant.CURRENTDB);
 
                 if (connection != null)
@@ -182,7 +182,7 @@ namespace com.drg51.dao {
                     rs1.close();
 
                 }
-                java.lang.System.@out.println(" Finish Load D51CCEX " + fmd.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51CCEX " + timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception f6)
             {
@@ -215,7 +215,7 @@ namespace com.drg51.dao {
         query.append("FROM DRG_C51DC \n");
         try
         {
-            java.lang.System.@out.println(" Start Load D51DC " + fmd.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
+            java.lang.System.@out.println(" Start Load D51DC " + timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             connection = sl.getConnection(com.drg51.constant.Constant.CURRENTDB);
 
             if (connection != null)
@@ -263,7 +263,7 @@ namespace com.drg51.dao {
 
 
             }
-            java.lang.System.@out.println(" Finish Load D51DC " + fmd.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
+            java.lang.System.@out.println(" Finish Load D51DC " + timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
         }
         catch (java.lang.Exception f6)
         {
@@ -297,7 +297,7 @@ namespace com.drg51.dao {
         query.append("FROM DRG_C51I10 \n");
         try
         {
-            java.lang.System.@out.println(" Start Load D51I10 " + fmd.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
+            java.lang.System.@out.println(" Start Load D51I10 " + timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             connection = sl.getConnection(com.drg51.constant.Constant.CURRENTDB);
 
             if (connection != null)
@@ -353,7 +353,7 @@ namespace com.drg51.dao {
 
 
             }
-            java.lang.System.@out.println(" Finish Load D51I10 " + fmd.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
+            java.lang.System.@out.println(" Finish Load D51I10 " + timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
         }
         catch (java.lang.Exception f6)
         {
