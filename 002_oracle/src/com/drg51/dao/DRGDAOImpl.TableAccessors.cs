@@ -66,7 +66,7 @@ namespace com.drg51.dao
 		{
 			// The byte is reinterpreted as signed before it is passed to Condition.isValidSex, so
 			// values above 127 arrive as negative numbers.
-			int num = (sbyte)sex;
+			int sexCode = (sbyte)sex;
 			ManPdxM manPdxM = null;
 			try
 			{
@@ -91,28 +91,28 @@ namespace com.drg51.dao
 					{
 						manPdxM.setMainCC("");
 					}
-					bool flag = true;
-					string text = genericRecord.stringValueForKey("MDC");
-					string text2 = genericRecord.stringValueForKey("PDC");
-					string text3 = genericRecord.stringValueForKey("TRAUMA");
-					if (text == null)
+					bool useI10Values = true;
+					string mdc = genericRecord.stringValueForKey("MDC");
+					string pdc = genericRecord.stringValueForKey("PDC");
+					string trauma = genericRecord.stringValueForKey("TRAUMA");
+					if (mdc == null)
 					{
-						text = "";
+						mdc = "";
 					}
-					if (text2 == null)
+					if (pdc == null)
 					{
-						text2 = "";
+						pdc = "";
 					}
-					if (text3 == null)
+					if (trauma == null)
 					{
-						text3 = "";
+						trauma = "";
 					}
 					// For categories 11, 12 and 13 the category and sub-category come from the
 					// C51BMDC table, which holds separate male and female columns for the same
 					// code.
-					if (global::java.lang.String.instancehelper_equals(text, "11") || global::java.lang.String.instancehelper_equals(text, "12") || global::java.lang.String.instancehelper_equals(text, "13"))
+					if (global::java.lang.String.instancehelper_equals(mdc, "11") || global::java.lang.String.instancehelper_equals(mdc, "12") || global::java.lang.String.instancehelper_equals(mdc, "13"))
 					{
-						if (flag)
+						if (useI10Values)
 						{
 							list = c51bmdc.getRecords(hashMap, new SortOrdering("CODE"));
 							if (list != null && list.size() > 0)
@@ -120,39 +120,39 @@ namespace com.drg51.dao
 								GenericRecord genericRecord2 = (GenericRecord)list.get(0);
 								// Male is tested first, so a sex value that passes both checks
 								// gets the male columns.
-								if (Condition.isValidSex('M', num))
+								if (Condition.isValidSex('M', sexCode))
 								{
 									manPdxM.setMdc(genericRecord2.stringValueForKey("MDCMALE"));
 									manPdxM.setPdc(genericRecord2.stringValueForKey("PDCMALE"));
-									manPdxM.setTrauma(text3);
+									manPdxM.setTrauma(trauma);
 								}
-								else if (Condition.isValidSex('F', num))
+								else if (Condition.isValidSex('F', sexCode))
 								{
 									manPdxM.setMdc(genericRecord2.stringValueForKey("MDCFEM"));
 									manPdxM.setPdc(genericRecord2.stringValueForKey("PDCFEM"));
-									manPdxM.setTrauma(text3);
+									manPdxM.setTrauma(trauma);
 								}
-								// Clearing the flag skips the generic assignment below, even when
+								// Clearing useI10Values skips the generic assignment below, even when
 								// neither sex check passed and Mdc and Pdc were left unset.
-								flag = false;
+								useI10Values = false;
 							}
 						}
 					}
-					// The flag is still true here when the category is not 11, 12 or 13, or when
+					// useI10Values is still true here when the category is not 11, 12 or 13, or when
 					// C51BMDC has no row for the code.
-					if (flag)
+					if (useI10Values)
 					{
-						manPdxM.setMdc(text);
-						manPdxM.setPdc(text2);
-						manPdxM.setTrauma(text3);
+						manPdxM.setMdc(mdc);
+						manPdxM.setPdc(pdc);
+						manPdxM.setTrauma(trauma);
 					}
 					// This catches the case where a C51BMDC row was found but neither sex check
 					// passed, and falls back to the values from C51I10.
 					if (manPdxM.getMdc() == null && manPdxM.getPdc() == null)
 					{
-						manPdxM.setMdc(text);
-						manPdxM.setPdc(text2);
-						manPdxM.setTrauma(text3);
+						manPdxM.setMdc(mdc);
+						manPdxM.setPdc(pdc);
+						manPdxM.setTrauma(trauma);
 					}
 					// Every linked code row is joined with ":" in sort order, for example rows "A"
 					// and "B" give "A:B".
@@ -160,14 +160,14 @@ namespace com.drg51.dao
 					for (int i = 0; i < list.size(); i++)
 					{
 						GenericRecord genericRecord3 = (GenericRecord)list.get(i);
-						string text4 = genericRecord3.stringValueForKey("AX");
+						string ax = genericRecord3.stringValueForKey("AX");
 						if (manPdxM.getAx() == null)
 						{
-							manPdxM.setAx(text4);
+							manPdxM.setAx(ax);
 						}
 						else
 						{
-							manPdxM.setAx(new java.lang.StringBuilder().append(manPdxM.getAx()).append(":").append(text4).toString());
+							manPdxM.setAx(new java.lang.StringBuilder().append(manPdxM.getAx()).append(":").append(ax).toString());
 						}
 					}
 					// Both the filter map and the list of linked codes are cleared once they have
@@ -491,7 +491,7 @@ namespace com.drg51.dao
 			163, 137, 127, 4, 106, 106, 127, 4, 102, 113,
 			177, 207, 113, 112, 113, 112, 113, 176, 143
 		})]
-		public static void main(string[] aaa)
+		public static void main(string[] args)
 		{
 			global::java.lang.System.@out.println(new java.lang.StringBuilder().append("1_").append(global::java.lang.System.currentTimeMillis()).toString());
 			new DRGDAOImpl().initialC51I10();
