@@ -265,16 +265,16 @@ namespace com.drg51.module
     private static DRGM innerProcess(DRGM drgM)
     {
       MDC14D mdc14D = new MDC14D();
-      int num = 0;
+      int chosenRank = 0;
       MDC14D mdc14 = MDC14.initSdx(drgM.getManSdxDesc(), mdc14D);
       MDC14D exsistsAx99 = MDC14.initProc(drgM.getManProc(), mdc14);
       // Error group check runs before every other rule, so any stay it matches gets 26529 with
       // error 3 and is passed to the next record, whatever its procedures or length of stay.
       if (MDC14.isDrg26529(drgM, exsistsAx99))
       {
-        // This condition is always true because num is still zero here; the group is unconditional
+        // This condition is always true because chosenRank is still zero here; the group is unconditional
         // once isDrg26529 matches.
-        if (num >= 1 || num == 0)
+        if (chosenRank >= 1 || chosenRank == 0)
         {
           drgM.setDc("2652");
           drgM.setDrg("26529");
@@ -285,28 +285,28 @@ namespace com.drg51.module
       else
       {
         // Long-stay rule takes priority over the principal-diagnosis branches: with a 99PDX
-        // procedure and at least 21 days, num becomes nonzero and the branches below are skipped.
+        // procedure and at least 21 days, chosenRank becomes nonzero and the branches below are skipped.
         if (exsistsAx99.isProcAx99PDX() && drgM.getLos() >= 21)
         {
           if (exsistsAx99.isProcAx99PCX())
           {
-            if (num >= 1 || num == 0)
+            if (chosenRank >= 1 || chosenRank == 0)
             {
               drgM.setDc("1413");
               drgM.setDrg("14139");
-              num = 1;
+              chosenRank = 1;
             }
           }
-          else if (num >= 2 || num == 0)
+          else if (chosenRank >= 2 || chosenRank == 0)
           {
             drgM.setDc("1414");
             drgM.setDrg("14149");
-            num = 2;
+            chosenRank = 2;
           }
         }
         // A null principal-diagnosis category leaves group and subgroup unset here; the record is
         // returned as it came in, apart from any long-stay group.
-        if (drgM.getManPdx().getPdc() != null && num == 0)
+        if (drgM.getManPdx().getPdc() != null && chosenRank == 0)
         {
           if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14A"))
             drgM = MDC14.path1(drgM, exsistsAx99);

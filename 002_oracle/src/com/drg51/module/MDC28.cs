@@ -106,7 +106,7 @@ namespace com.drg51.module
 		private static DRGM innerProcess(DRGM drgM)
 		{
 			MDC28D md = new MDC28D();
-			int num = 0;
+			int chosenRank = 0;
 			// Flags must be filled before the branches below, which read them.
 			md = MDC28.initSdx(drgM.getManSdxDesc(), md);
 			md = MDC28.initProc(drgM.getManProc(), md);
@@ -135,18 +135,18 @@ namespace com.drg51.module
 				}
 				else if (drgM.getManProc() != null && ((Array)drgM.getManProc()).Length > 0)
 				{
-					// num holds the rank of the group chosen so far; 0 means none yet. A procedure
+					// chosenRank holds the rank of the group chosen so far; 0 means none yet. A procedure
 					// replaces the group only when none is set or its rank is equal to or lower
 					// than the current one, so the lowest rank in the list wins regardless of
 					// order. For example, procedures ranked 5 then 3 end at rank 3, and ranked 3
 					// then 5 also stay at rank 3.
 					foreach (ManProcM manProcM in drgM.getManProc())
 					{
-						// Rank 1 always wins, so the loop stops at once without recording num.
+						// Rank 1 always wins, so the loop stops at once without recording chosenRank.
 						if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PB"))
 						{
 							// A rank 1 match is always taken, whatever was chosen earlier.
-							if (num >= 1 || num == 0)
+							if (chosenRank >= 1 || chosenRank == 0)
 							{
 								drgM.setDc("2804");
 								drgM.setDrg("28049");
@@ -155,310 +155,310 @@ namespace com.drg51.module
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PC"))
 						{
-							if (num >= 2 || num == 0)
+							if (chosenRank >= 2 || chosenRank == 0)
 							{
 								drgM.setDc("2805");
 								drgM.setDrg("28059");
-								num = 2;
+								chosenRank = 2;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PD"))
 						{
-							if (num >= 3 || num == 0)
+							if (chosenRank >= 3 || chosenRank == 0)
 							{
 								drgM.setDc("2806");
 								drgM.setDrg("28069");
-								num = 3;
+								chosenRank = 3;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PE"))
 						{
-							if (num >= 4 || num == 0)
+							if (chosenRank >= 4 || chosenRank == 0)
 							{
 								drgM.setDc("2807");
 								drgM.setDrg("28079");
-								num = 4;
+								chosenRank = 4;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PF"))
 						{
-							if (num >= 5 || num == 0)
+							if (chosenRank >= 5 || chosenRank == 0)
 							{
 								drgM.setDc("2808");
 								drgM.setDrg("28089");
-								num = 5;
+								chosenRank = 5;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PG"))
 						{
-							if (num >= 6 || num == 0)
+							if (chosenRank >= 6 || chosenRank == 0)
 							{
 								drgM.setDc("2809");
 								drgM.setDrg("28099");
-								num = 6;
+								chosenRank = 6;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PH"))
 						{
-							if (num >= 7 || num == 0)
+							if (chosenRank >= 7 || chosenRank == 0)
 							{
 								drgM.setDc("2810");
 								drgM.setDrg("28109");
-								num = 7;
+								chosenRank = 7;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PJ"))
 						{
-							if (num >= 8 || num == 0)
+							if (chosenRank >= 8 || chosenRank == 0)
 							{
 								drgM.setDc("2811");
 								drgM.setDrg("28119");
-								num = 8;
+								chosenRank = 8;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PK"))
 						{
-							if (num >= 9 || num == 0)
+							if (chosenRank >= 9 || chosenRank == 0)
 							{
 								drgM.setDc("2812");
 								drgM.setDrg("28129");
-								num = 9;
+								chosenRank = 9;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PL"))
 						{
-							if (num >= 10 || num == 0)
+							if (chosenRank >= 10 || chosenRank == 0)
 							{
 								drgM.setDc("2813");
 								drgM.setDrg("28139");
-								num = 10;
+								chosenRank = 10;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PM"))
 						{
-							if (num >= 11 || num == 0)
+							if (chosenRank >= 11 || chosenRank == 0)
 							{
 								drgM.setDc("2814");
 								drgM.setDrg("28149");
-								num = 11;
+								chosenRank = 11;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PN"))
 						{
-							if (num >= 12 || num == 0)
+							if (chosenRank >= 12 || chosenRank == 0)
 							{
 								drgM.setDc("2815");
 								drgM.setDrg("28159");
-								num = 12;
+								chosenRank = 12;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PP"))
 						{
-							if (num >= 13 || num == 0)
+							if (chosenRank >= 13 || chosenRank == 0)
 							{
 								drgM.setDc("2816");
 								drgM.setDrg("28169");
-								num = 13;
+								chosenRank = 13;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PQ"))
 						{
-							if (num >= 14 || num == 0)
+							if (chosenRank >= 14 || chosenRank == 0)
 							{
 								drgM.setDc("2817");
 								drgM.setDrg("28179");
-								num = 14;
+								chosenRank = 14;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PR"))
 						{
-							if (num >= 15 || num == 0)
+							if (chosenRank >= 15 || chosenRank == 0)
 							{
 								drgM.setDc("2818");
 								drgM.setDrg("28189");
-								num = 15;
+								chosenRank = 15;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PS"))
 						{
-							if (num >= 16 || num == 0)
+							if (chosenRank >= 16 || chosenRank == 0)
 							{
 								drgM.setDc("2819");
 								drgM.setDrg("28199");
-								num = 16;
+								chosenRank = 16;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PT"))
 						{
-							if (num >= 17 || num == 0)
+							if (chosenRank >= 17 || chosenRank == 0)
 							{
 								drgM.setDc("2820");
 								drgM.setDrg("28209");
-								num = 17;
+								chosenRank = 17;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PU"))
 						{
-							if (num >= 18 || num == 0)
+							if (chosenRank >= 18 || chosenRank == 0)
 							{
 								drgM.setDc("2821");
 								drgM.setDrg("28219");
-								num = 18;
+								chosenRank = 18;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PV"))
 						{
-							if (num >= 19 || num == 0)
+							if (chosenRank >= 19 || chosenRank == 0)
 							{
 								drgM.setDc("2822");
 								drgM.setDrg("28229");
-								num = 19;
+								chosenRank = 19;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PW"))
 						{
-							if (num >= 21 || num == 0)
+							if (chosenRank >= 21 || chosenRank == 0)
 							{
 								drgM.setDc("2823");
 								drgM.setDrg("28239");
-								num = 21;
+								chosenRank = 21;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PX"))
 						{
-							if (num >= 22 || num == 0)
+							if (chosenRank >= 22 || chosenRank == 0)
 							{
 								drgM.setDc("2824");
 								drgM.setDrg("28249");
-								num = 22;
+								chosenRank = 22;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PY"))
 						{
-							if (num >= 23 || num == 0)
+							if (chosenRank >= 23 || chosenRank == 0)
 							{
 								drgM.setDc("2825");
 								drgM.setDrg("28259");
-								num = 23;
+								chosenRank = 23;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28PZ"))
 						{
-							if (num >= 24 || num == 0)
+							if (chosenRank >= 24 || chosenRank == 0)
 							{
 								drgM.setDc("2826");
 								drgM.setDrg("28269");
-								num = 24;
+								chosenRank = 24;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QA"))
 						{
-							if (num >= 25 || num == 0)
+							if (chosenRank >= 25 || chosenRank == 0)
 							{
 								drgM.setDc("2827");
 								drgM.setDrg("28279");
-								num = 25;
+								chosenRank = 25;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QB"))
 						{
-							if (num >= 26 || num == 0)
+							if (chosenRank >= 26 || chosenRank == 0)
 							{
 								drgM.setDc("2828");
 								drgM.setDrg("28289");
-								num = 26;
+								chosenRank = 26;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QC"))
 						{
-							if (num >= 27 || num == 0)
+							if (chosenRank >= 27 || chosenRank == 0)
 							{
 								drgM.setDc("2829");
 								drgM.setDrg("28299");
-								num = 27;
+								chosenRank = 27;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QD"))
 						{
-							if (num >= 28 || num == 0)
+							if (chosenRank >= 28 || chosenRank == 0)
 							{
 								drgM.setDc("2830");
 								drgM.setDrg("28309");
-								num = 28;
+								chosenRank = 28;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QE"))
 						{
-							if (num >= 29 || num == 0)
+							if (chosenRank >= 29 || chosenRank == 0)
 							{
 								drgM.setDc("2831");
 								drgM.setDrg("28319");
-								num = 29;
+								chosenRank = 29;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QF"))
 						{
-							if (num >= 30 || num == 0)
+							if (chosenRank >= 30 || chosenRank == 0)
 							{
 								drgM.setDc("2832");
 								drgM.setDrg("28329");
-								num = 30;
+								chosenRank = 30;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QG"))
 						{
-							if (num >= 31 || num == 0)
+							if (chosenRank >= 31 || chosenRank == 0)
 							{
 								drgM.setDc("2833");
 								drgM.setDrg("28339");
-								num = 31;
+								chosenRank = 31;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QH"))
 						{
-							if (num >= 32 || num == 0)
+							if (chosenRank >= 32 || chosenRank == 0)
 							{
 								drgM.setDc("2834");
 								drgM.setDrg("28349");
-								num = 32;
+								chosenRank = 32;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QJ"))
 						{
-							if (num >= 33 || num == 0)
+							if (chosenRank >= 33 || chosenRank == 0)
 							{
 								drgM.setDc("2835");
 								drgM.setDrg("28359");
-								num = 33;
+								chosenRank = 33;
 							}
 						}
 						else if (Condition.chkAxAndPdc(manProcM.getPdc(), "28QK"))
 						{
-							if (num >= 34 || num == 0)
+							if (chosenRank >= 34 || chosenRank == 0)
 							{
 								drgM.setDc("2836");
 								drgM.setDrg("28369");
-								num = 34;
+								chosenRank = 34;
 							}
 						}
 						else if (Condition.IsORProc(manProcM))
 						{
-							if (num >= 35 || num == 0)
+							if (chosenRank >= 35 || chosenRank == 0)
 							{
 								drgM.setDc("2837");
 								drgM.setDrg("28379");
-								num = 35;
+								chosenRank = 35;
 							}
 						}
-						else if (num >= 36 || num == 0)
+						else if (chosenRank >= 36 || chosenRank == 0)
 						{
 							drgM.setDc("2869");
 							drgM.setDrg("28699");
-							num = 36;
+							chosenRank = 36;
 						}
 					}
 				}
-				else if (num >= 36 || num == 0)
+				else if (chosenRank >= 36 || chosenRank == 0)
 				{
 					drgM.setDc("2869");
 					drgM.setDrg("28699");

@@ -94,13 +94,13 @@ namespace com.drg51.module
 
 		/// <summary>
 		/// Tries the long-stay rule first, then the procedure hierarchy, then the principal
-		/// diagnosis table. Each stage runs only while num is still 0, so the first stage that
+		/// diagnosis table. Each stage runs only while chosenRank is still 0, so the first stage that
 		/// assigns a category wins.
 		/// </summary>
 		private static DRGM innerProcess(DRGM drgM)
 		{
 			MDC4D mDC4D = new MDC4D();
-			int num = 0;
+			int chosenRank = 0;
 			mDC4D = initSdx(drgM.getManSdxDesc(), mDC4D);
 			mDC4D = initProc(drgM.getManProc(), mDC4D);
 			// Entry needs a 99PDX procedure, a 4BX principal diagnosis or a 4BX secondary
@@ -117,24 +117,24 @@ namespace com.drg51.module
 					}
 					if (mDC4D.isProcAx99PCX())
 					{
-						// num is always 0 at this point, so the category is always assigned.
-						if (num >= 1 || num == 0)
+						// chosenRank is always 0 at this point, so the category is always assigned.
+						if (chosenRank >= 1 || chosenRank == 0)
 						{
 							drgM.setDc("0405");
-							num = 1;
+							chosenRank = 1;
 						}
 					}
-					else if (num >= 2 || num == 0)
+					else if (chosenRank >= 2 || chosenRank == 0)
 					{
 						drgM.setDc("0406");
-						num = 2;
+						chosenRank = 2;
 					}
 				}
 			}
-			// num works as a hierarchy rank, with lower non-zero values taking priority. A
+			// chosenRank works as a hierarchy rank, with lower non-zero values taking priority. A
 			// procedure only replaces the current category when the rank it would set is no higher
 			// than the present one, or when nothing is assigned yet.
-			if (num == 0 && drgM.getManProc() != null)
+			if (chosenRank == 0 && drgM.getManProc() != null)
 			{
 				for (int index = 0; index < drgM.getManProc().Length; index++)
 				{
@@ -142,46 +142,46 @@ namespace com.drg51.module
 					{
 						// A 4PA procedure takes rank 3 and ends the scan with break. If a stronger
 						// rank is already held, the loop moves to the next procedure instead.
-						if (num < 3 && num != 0)
+						if (chosenRank < 3 && chosenRank != 0)
 						{
 							continue;
 						}
 						drgM.setDc("0401");
-						num = 3;
+						chosenRank = 3;
 						break;
 					}
 					// The checks are ordered 4PB, 4PD, 4PE, 4PC. A procedure matching several
 					// groups takes only the first one in this order.
 					if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[index].getPdc(), "4PB"))
 					{
-						if (num >= 4 || num == 0)
+						if (chosenRank >= 4 || chosenRank == 0)
 						{
 							drgM.setDc("0402");
-							num = 4;
+							chosenRank = 4;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[index].getPdc(), "4PD"))
 					{
-						if (num >= 5 || num == 0)
+						if (chosenRank >= 5 || chosenRank == 0)
 						{
 							drgM.setDc("0403");
-							num = 5;
+							chosenRank = 5;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[index].getPdc(), "4PE"))
 					{
-						if (num >= 6 || num == 0)
+						if (chosenRank >= 6 || chosenRank == 0)
 						{
 							drgM.setDc("0407");
-							num = 6;
+							chosenRank = 6;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[index].getPdc(), "4PC"))
 					{
-						if (num >= 7 || num == 0)
+						if (chosenRank >= 7 || chosenRank == 0)
 						{
 							drgM.setDc("0408");
-							num = 7;
+							chosenRank = 7;
 						}
 					}
 					else
@@ -190,14 +190,14 @@ namespace com.drg51.module
 						// Procedures outside every MDC4 group go to the shared calculation with
 						// the current rank and category and a ceiling of 7. The rank and category
 						// it returns replace the current ones, possibly unchanged.
-						Result26 result26_1 = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[index], (byte)num, 7, drgM.getDc());
+						Result26 result26_1 = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[index], (byte)chosenRank, 7, drgM.getDc());
 						drgM.setDc(result26_1.getCurDC());
-						num = (sbyte)result26_1.getCurHierar();
+						chosenRank = (sbyte)result26_1.getCurHierar();
 					}
 				}
 			}
 			// This applies only when neither the long-stay rule nor any procedure set a category.
-			if (num == 0)
+			if (chosenRank == 0)
 			{
 				if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "4A"))
 				{

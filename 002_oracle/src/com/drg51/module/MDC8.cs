@@ -546,11 +546,11 @@ namespace com.drg51.module
 		})]
 		private static com.drg5.model.DRGM innerProcess(com.drg5.model.DRGM drgM)
 		{
-			// num holds the rank of the group chosen so far. 0 means no group is chosen yet, and a
-			// smaller rank wins. Each branch assigns its group only while num is 0 or at least its
+			// chosenRank holds the rank of the group chosen so far. 0 means no group is chosen yet, and a
+			// smaller rank wins. Each branch assigns its group only while chosenRank is 0 or at least its
 			// own rank, so a procedure later in the list cannot replace a higher-ranked group.
 			MDC8D mdc8D = new MDC8D();
-			int num = 0;
+			int chosenRank = 0;
 			// Both flag objects must be filled before the hierarchy runs. The branches below read
 			// flags for all procedures, not only the one being looked at.
 			mdc8D = initSdx(drgM.getManSdxDesc(), mdc8D);
@@ -562,16 +562,16 @@ namespace com.drg51.module
 			{
 				if (mdc8D.isProcAx99PCX())
 				{
-					if (num >= 1 || num == 0)
+					if (chosenRank >= 1 || chosenRank == 0)
 					{
 						drgM.setDc("0833");
-						num = 1;
+						chosenRank = 1;
 					}
 				}
-				else if (num >= 2 || num == 0)
+				else if (chosenRank >= 2 || chosenRank == 0)
 				{
 					drgM.setDc("0834");
-					num = 2;
+					chosenRank = 2;
 				}
 			}
 			if (drgM.getManProc() != null)
@@ -582,28 +582,28 @@ namespace com.drg51.module
 					// group.
 					if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QE"))
 					{
-						if (num < 1 && num != 0)
+						if (chosenRank < 1 && chosenRank != 0)
 						{
 							continue;
 						}
 						drgM.setDc("0835");
-						num = 1;
+						chosenRank = 1;
 						break;
 					}
 					if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QF"))
 					{
-						if (num >= 2 || num == 0)
+						if (chosenRank >= 2 || chosenRank == 0)
 						{
 							drgM.setDc("0836");
-							num = 2;
+							chosenRank = 2;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QD") || (mdc8D.isProcAx8PCX() && mdc8D.isProcAx8PDX()) || (mdc8D.isProcAx8PCX() && mdc8D.isProcAx8PEX()) || (mdc8D.isProcAx8PDX() && mdc8D.isProcAx8PEX()) || (sbyte)mdc8D.getNumProcAx8PCX() > 1 || (sbyte)mdc8D.getNumProcAx8PDX() > 1)
 					{
-						if (num >= 3 || num == 0)
+						if (chosenRank >= 3 || chosenRank == 0)
 						{
 							drgM.setDc("0801");
-							num = 3;
+							chosenRank = 3;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QB"))
@@ -612,112 +612,112 @@ namespace com.drg51.module
 						// case is in 8PH.
 						if (mdc8D.isProcPdc8PH())
 						{
-							if (num >= 4 || num == 0)
+							if (chosenRank >= 4 || chosenRank == 0)
 							{
 								drgM.setDc("0828");
-								num = 4;
+								chosenRank = 4;
 							}
 						}
-						else if (num >= 5 || num == 0)
+						else if (chosenRank >= 5 || chosenRank == 0)
 						{
 							drgM.setDc("0830");
-							num = 5;
+							chosenRank = 5;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PD"))
 					{
-						if (num >= 6 || num == 0)
+						if (chosenRank >= 6 || chosenRank == 0)
 						{
 							drgM.setDc("0805");
-							num = 6;
+							chosenRank = 6;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PW"))
 					{
-						if (num >= 7 || num == 0)
+						if (chosenRank >= 7 || chosenRank == 0)
 						{
 							drgM.setDc("0824");
-							num = 7;
+							chosenRank = 7;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PF"))
 					{
-						if (num >= 8 || num == 0)
+						if (chosenRank >= 8 || chosenRank == 0)
 						{
 							drgM.setDc("0807");
-							num = 8;
+							chosenRank = 8;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PZ"))
 					{
-						if (num >= 9 || num == 0)
+						if (chosenRank >= 9 || chosenRank == 0)
 						{
 							drgM.setDc("0827");
-							num = 9;
+							chosenRank = 9;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PX"))
 					{
-						if (num >= 10 || num == 0)
+						if (chosenRank >= 10 || chosenRank == 0)
 						{
 							drgM.setDc("0825");
-							num = 10;
+							chosenRank = 10;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PY"))
 					{
-						if (num >= 11 || num == 0)
+						if (chosenRank >= 11 || chosenRank == 0)
 						{
 							drgM.setDc("0826");
-							num = 11;
+							chosenRank = 11;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PA"))
 					{
-						if (num >= 12 || num == 0)
+						if (chosenRank >= 12 || chosenRank == 0)
 						{
 							drgM.setDc("0802");
-							num = 12;
+							chosenRank = 12;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PV"))
 					{
-						if (num >= 13 || num == 0)
+						if (chosenRank >= 13 || chosenRank == 0)
 						{
 							drgM.setDc("0823");
-							num = 13;
+							chosenRank = 13;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PE"))
 					{
-						if (num >= 14 || num == 0)
+						if (chosenRank >= 14 || chosenRank == 0)
 						{
 							drgM.setDc("0806");
-							num = 14;
+							chosenRank = 14;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PB"))
 					{
-						if (num >= 15 || num == 0)
+						if (chosenRank >= 15 || chosenRank == 0)
 						{
 							drgM.setDc("0803");
-							num = 15;
+							chosenRank = 15;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PC"))
 					{
-						if (num >= 16 || num == 0)
+						if (chosenRank >= 16 || chosenRank == 0)
 						{
 							drgM.setDc("0804");
-							num = 16;
+							chosenRank = 16;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PG"))
 					{
-						if (num >= 17 || num == 0)
+						if (chosenRank >= 17 || chosenRank == 0)
 						{
 							drgM.setDc("0808");
-							num = 17;
+							chosenRank = 17;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PJ"))
@@ -726,16 +726,16 @@ namespace com.drg51.module
 						// goes to the older one.
 						if (drgM.getAge() > 17f)
 						{
-							if (num >= 18 || num == 0)
+							if (chosenRank >= 18 || chosenRank == 0)
 							{
 								drgM.setDc("0810");
-								num = 18;
+								chosenRank = 18;
 							}
 						}
-						else if (num >= 19 || num == 0)
+						else if (chosenRank >= 19 || chosenRank == 0)
 						{
 							drgM.setDc("0811");
-							num = 19;
+							chosenRank = 19;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PH"))
@@ -744,120 +744,120 @@ namespace com.drg51.module
 						// case is in 8QA.
 						if (mdc8D.isProcPdc8QA())
 						{
-							if (num >= 20 || num == 0)
+							if (chosenRank >= 20 || chosenRank == 0)
 							{
 								drgM.setDc("0829");
-								num = 20;
+								chosenRank = 20;
 							}
 						}
-						else if (num >= 21 || num == 0)
+						else if (chosenRank >= 21 || chosenRank == 0)
 						{
 							drgM.setDc("0809");
-							num = 21;
+							chosenRank = 21;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PK"))
 					{
-						if (num >= 22 || num == 0)
+						if (chosenRank >= 22 || chosenRank == 0)
 						{
 							drgM.setDc("0812");
-							num = 22;
+							chosenRank = 22;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PU"))
 					{
-						if (num >= 23 || num == 0)
+						if (chosenRank >= 23 || chosenRank == 0)
 						{
 							drgM.setDc("0822");
-							num = 23;
+							chosenRank = 23;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QA"))
 					{
-						if (num >= 24 || num == 0)
+						if (chosenRank >= 24 || chosenRank == 0)
 						{
 							drgM.setDc("0831");
-							num = 24;
+							chosenRank = 24;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PT"))
 					{
-						if (num >= 25 || num == 0)
+						if (chosenRank >= 25 || chosenRank == 0)
 						{
 							drgM.setDc("0821");
-							num = 25;
+							chosenRank = 25;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PL"))
 					{
-						if (num >= 26 || num == 0)
+						if (chosenRank >= 26 || chosenRank == 0)
 						{
 							drgM.setDc("0813");
-							num = 26;
+							chosenRank = 26;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PM"))
 					{
 						if (drgM.getAge() > 17f)
 						{
-							if (num >= 27 || num == 0)
+							if (chosenRank >= 27 || chosenRank == 0)
 							{
 								drgM.setDc("0814");
-								num = 27;
+								chosenRank = 27;
 							}
 						}
-						else if (num >= 28 || num == 0)
+						else if (chosenRank >= 28 || chosenRank == 0)
 						{
 							drgM.setDc("0815");
-							num = 28;
+							chosenRank = 28;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QC"))
 					{
-						if (num >= 29 || num == 0)
+						if (chosenRank >= 29 || chosenRank == 0)
 						{
 							drgM.setDc("0832");
-							num = 29;
+							chosenRank = 29;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PS"))
 					{
-						if (num >= 30 || num == 0)
+						if (chosenRank >= 30 || chosenRank == 0)
 						{
 							drgM.setDc("0820");
-							num = 30;
+							chosenRank = 30;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PQ"))
 					{
-						if (num >= 31 || num == 0)
+						if (chosenRank >= 31 || chosenRank == 0)
 						{
 							drgM.setDc("0818");
-							num = 31;
+							chosenRank = 31;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PP"))
 					{
-						if (num >= 32 || num == 0)
+						if (chosenRank >= 32 || chosenRank == 0)
 						{
 							drgM.setDc("0817");
-							num = 32;
+							chosenRank = 32;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PR"))
 					{
-						if (num >= 33 || num == 0)
+						if (chosenRank >= 33 || chosenRank == 0)
 						{
 							drgM.setDc("0819");
-							num = 33;
+							chosenRank = 33;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PN"))
 					{
-						if (num >= 34 || num == 0)
+						if (chosenRank >= 34 || chosenRank == 0)
 						{
 							drgM.setDc("0816");
-							num = 34;
+							chosenRank = 34;
 						}
 					}
 					else
@@ -867,16 +867,16 @@ namespace com.drg51.module
 						// helper gets the current rank, the lowest rank 34 and the current group
 						// code, and it returns the group and rank to carry forward. Its result
 						// replaces both values, even when they are unchanged.
-						com.drg5.model.Result26 result = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[num2], unchecked((byte)num), 34, drgM.getDc());
+						com.drg5.model.Result26 result = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[num2], unchecked((byte)chosenRank), 34, drgM.getDc());
 						drgM.setDc(result.getCurDC());
-						num = unchecked((sbyte)result.getCurHierar());
+						chosenRank = unchecked((sbyte)result.getCurHierar());
 					}
 				}
 			}
 			// Grouping by principal diagnosis runs only when no procedure rank was set. This
 			// covers a case with no procedures and a case whose procedures matched nothing that
 			// set a rank.
-			if (num == 0)
+			if (chosenRank == 0)
 			{
 				if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "8A"))
 				{

@@ -134,34 +134,34 @@ namespace com.drg51.module
 		private static com.drg5.model.DRGM innerProcess(com.drg5.model.DRGM drgMObj)
 		{
 			com.drg51.module.MDC9D mDC9D = new com.drg51.module.MDC9D();
-			int num = 0;
+			int chosenRank = 0;
 			// All three scans must run before any rule below, because the rules read flags
 			// gathered from the whole case.
 			mDC9D = com.drg51.module.MDC9.initSdxPdc(drgMObj.getManSdx(), mDC9D);
 			mDC9D = com.drg51.module.MDC9.initSdx(drgMObj.getManSdxDesc(), mDC9D);
 			mDC9D = com.drg51.module.MDC9.initProc(drgMObj.getManProc(), mDC9D);
 			// A stay of 21 days or more with 99PDX takes precedence over every procedure rule.
-			// Once num is 1 or 2, the procedure loop is skipped.
+			// Once chosenRank is 1 or 2, the procedure loop is skipped.
 			if (mDC9D.isProcAx99PDX() && drgMObj.getLos() >= 21)
 			{
 				if (mDC9D.isProcAx99PCX())
 				{
-					// num is always 0 here, so the guard always passes.
-					if (num >= 1 || num == 0)
+					// chosenRank is always 0 here, so the guard always passes.
+					if (chosenRank >= 1 || chosenRank == 0)
 					{
 						drgMObj.setDc("0912");
-						num = 1;
+						chosenRank = 1;
 					}
 				}
-				else if (num >= 2 || num == 0)
+				else if (chosenRank >= 2 || chosenRank == 0)
 				{
 					drgMObj.setDc("0913");
-					num = 2;
+					chosenRank = 2;
 				}
 			}
 			// The procedure list is read again here, in its own order. Each procedure can only
 			// improve the rank.
-			if (drgMObj.getManProc() != null && num == 0)
+			if (drgMObj.getManProc() != null && chosenRank == 0)
 			{
 				int num2 = 0;
 				while (num2 < drgMObj.getManProc().Length)
@@ -169,10 +169,10 @@ namespace com.drg51.module
 					// Rank 3 is the best rank the loop can reach, so it stops at the first 9PJ.
 					if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PJ"))
 					{
-						if (num >= 3 || num == 0)
+						if (chosenRank >= 3 || chosenRank == 0)
 						{
 							drgMObj.setDc("0911");
-							num = 3;
+							chosenRank = 3;
 							break;
 						}
 					}
@@ -185,48 +185,48 @@ namespace com.drg51.module
 						{
 							if (mDC9D.isProcAx9PBX())
 							{
-								if (num >= 4 || num == 0)
+								if (chosenRank >= 4 || chosenRank == 0)
 								{
 									drgMObj.setDc("0910");
-									num = 4;
+									chosenRank = 4;
 								}
 							}
-							else if (num >= 5 || num == 0)
+							else if (chosenRank >= 5 || chosenRank == 0)
 							{
 								drgMObj.setDc("0905");
-								num = 5;
+								chosenRank = 5;
 							}
 						}
 						else if (mDC9D.isProcAx9PBX())
 						{
-							if (num >= 6 || num == 0)
+							if (chosenRank >= 6 || chosenRank == 0)
 							{
 								drgMObj.setDc("0915");
-								num = 6;
+								chosenRank = 6;
 							}
 						}
-						else if (num >= 7 || num == 0)
+						else if (chosenRank >= 7 || chosenRank == 0)
 						{
 							drgMObj.setDc("0906");
-							num = 7;
+							chosenRank = 7;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PA"))
 					{
 						if (mDC9D.isProcAx9PDX())
 						{
-							if (num >= 8 || num == 0)
+							if (chosenRank >= 8 || chosenRank == 0)
 							{
 								drgMObj.setDc("0914");
-								num = 8;
+								chosenRank = 8;
 							}
 						}
 						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E") || mDC9D.isSdxPdc9E())
 						{
-							if (num >= 9 || num == 0)
+							if (chosenRank >= 9 || chosenRank == 0)
 							{
 								drgMObj.setDc("0901");
-								num = 9;
+								chosenRank = 9;
 								// When 9E came only from a secondary diagnosis, that secondary is
 								// marked as used. The stored index is the first 9E match.
 								if (!com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E"))
@@ -235,28 +235,28 @@ namespace com.drg51.module
 								}
 							}
 						}
-						else if (num >= 10 || num == 0)
+						else if (chosenRank >= 10 || chosenRank == 0)
 						{
 							drgMObj.setDc("0903");
-							num = 10;
+							chosenRank = 10;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PF"))
 					{
-						if (num >= 11 || num == 0)
+						if (chosenRank >= 11 || chosenRank == 0)
 						{
 							drgMObj.setDc("0908");
-							num = 11;
+							chosenRank = 11;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PB") || com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PC"))
 					{
 						if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E") || mDC9D.isSdxPdc9E())
 						{
-							if (num >= 12 || num == 0)
+							if (chosenRank >= 12 || chosenRank == 0)
 							{
 								drgMObj.setDc("0902");
-								num = 12;
+								chosenRank = 12;
 								if (!com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E"))
 								{
 									drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mDC9D.getNumSdxPdc9E()));
@@ -265,32 +265,32 @@ namespace com.drg51.module
 						}
 						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PB"))
 						{
-							if (num >= 13 || num == 0)
+							if (chosenRank >= 13 || chosenRank == 0)
 							{
 								drgMObj.setDc("0903");
-								num = 13;
+								chosenRank = 13;
 							}
 						}
-						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PC") && (num >= 14 || num == 0))
+						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PC") && (chosenRank >= 14 || chosenRank == 0))
 						{
 							drgMObj.setDc("0904");
-							num = 14;
+							chosenRank = 14;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PG") || com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PH"))
 					{
-						if (num >= 15 || num == 0)
+						if (chosenRank >= 15 || chosenRank == 0)
 						{
 							drgMObj.setDc("0909");
-							num = 15;
+							chosenRank = 15;
 						}
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PE"))
 					{
-						if (num >= 16 || num == 0)
+						if (chosenRank >= 16 || chosenRank == 0)
 						{
 							drgMObj.setDc("0907");
-							num = 16;
+							chosenRank = 16;
 						}
 					}
 					else
@@ -299,16 +299,16 @@ namespace com.drg51.module
 						// the limit 16. It returns the group and rank, which may be unchanged.
 						com.drg5.model.Result26 result = new com.drg5.model.Result26();
 						// The assigned object is replaced at once by the call's result.
-						result = com.drg5.model.util.Condition.calProc26(drgMObj.getManProc()[num2], (byte)num, 16, drgMObj.getDc());
+						result = com.drg5.model.util.Condition.calProc26(drgMObj.getManProc()[num2], (byte)chosenRank, 16, drgMObj.getDc());
 						drgMObj.setDc(result.getCurDC());
-						num = result.getCurHierar();
+						chosenRank = result.getCurHierar();
 					}
 					num2++;
 				}
 			}
 			// No procedure rule matched, so the group comes from the principal diagnosis category.
 			// This comparison ignores case.
-			if (num == 0)
+			if (chosenRank == 0)
 			{
 				if (java.lang.String.instancehelper_equalsIgnoreCase(drgMObj.getManPdx().getPdc(), "9A"))
 				{
