@@ -21,25 +21,25 @@ namespace gov.brivavik.tools
 		})]
 		public static double rmsError(double[] errors)
 		{
-			double num = 0.0;
+			double sumOfSquares = 0.0;
 			// An empty input returns 0 instead of dividing by zero.
 			if (errors.Length == 0)
 			{
 				return 0.0;
 			}
-			int num2 = 0;
+			int i = 0;
 			while (true)
 			{
-				if (num2 >= errors.Length)
+				if (i >= errors.Length)
 				{
 					break;
 				}
-				num += errors[num2] * errors[num2];
-				num2++;
+				sumOfSquares += errors[i] * errors[i];
+				i++;
 			}
 			// Root mean square: sqrt(sum of squares / n). For example, {3, 4} gives sqrt(25 / 2),
 			// about 3.54.
-			double result = Math.Sqrt(num / errors.Length);
+			double result = Math.Sqrt(sumOfSquares / errors.Length);
 			return result;
 		}
 	}
