@@ -1,11 +1,12 @@
 // Stand-in for the IKVM "ghost" interfaces java.lang.Comparable, java.lang.Cloneable and
 // java.io.Serializable: each is a struct wrapping the object, with a nested __Interface that
-// classes implement, and (Comparable) a __Helper that calls the method on any object.
+// classes implement, and (Comparable) a __Helper that calls the method on any object. The field
+// __ref stands for IKVM's ghost field __<ref>, which C# cannot spell.
 namespace java.lang
 {
 	public struct Comparable
 	{
-		public object __n419d09ce27d40ccf8a2fb2a7;
+		public object __ref;
 
 		public interface __Interface
 		{
@@ -30,7 +31,7 @@ namespace java.lang
 
 	public struct Cloneable
 	{
-		public object __n419d09ce27d40ccf8a2fb2a7;
+		public object __ref;
 
 		public interface __Interface
 		{
@@ -42,7 +43,7 @@ namespace java.io
 {
 	public struct Serializable
 	{
-		public object __n419d09ce27d40ccf8a2fb2a7;
+		public object __ref;
 
 		public interface __Interface
 		{

@@ -132,7 +132,7 @@ namespace com.drg5.model
 		public static implicit operator java.io.Serializable(MDC value)
 		{
 			java.io.Serializable __unboxed = default(java.io.Serializable);
-			__unboxed.__n419d09ce27d40ccf8a2fb2a7 = value;
+			__unboxed.__ref = value;
 			return __unboxed;
 		}
 

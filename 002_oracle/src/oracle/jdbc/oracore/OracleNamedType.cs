@@ -44,7 +44,7 @@ namespace oracle.jdbc.oracore
 		public static implicit operator java.io.Serializable(OracleNamedType __obj)
 		{
 			java.io.Serializable result;
-			result.__n419d09ce27d40ccf8a2fb2a7 = __obj;
+			result.__ref = __obj;
 			return result;
 		}
 

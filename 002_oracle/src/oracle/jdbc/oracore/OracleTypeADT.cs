@@ -227,7 +227,7 @@ namespace oracle.jdbc.oracore
 		public static implicit operator java.io.Serializable(OracleTypeADT oracleTypeADT)
 		{
 			java.io.Serializable result;
-			result.__n419d09ce27d40ccf8a2fb2a7 = oracleTypeADT;
+			result.__ref = oracleTypeADT;
 			return result;
 		}
 

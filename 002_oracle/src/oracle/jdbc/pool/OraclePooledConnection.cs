@@ -794,7 +794,7 @@ namespace oracle.jdbc.pool
 			global::java.io.Serializable result;
 			// Wraps this instance in the Serializable struct view used when the class is passed as
 			// java.io.Serializable.
-			result.__n419d09ce27d40ccf8a2fb2a7 = reference_;
+			result.__ref = reference_;
 			return result;
 		}
 

@@ -42,7 +42,7 @@ namespace oracle.jdbc.rowset
 			global::java.io.Serializable result;
 			// The Java interface is represented as a struct wrapping the object, so conversion
 			// stores the reference in its single field.
-			result.__n419d09ce27d40ccf8a2fb2a7 = a;
+			result.__ref = a;
 			return result;
 		}
 
