@@ -82,7 +82,7 @@ Partial Public Class frmCheckICDRule
     Private Sub CalculateAll()
         Try
             Dim rowcount = lsvIPD.Items.Count()
-            Dim SOXArrDR() As DataRow = Nothing
+            Dim procedureRows() As DataRow = Nothing
             Dim eclaim_no As String
             Dim row As Integer
             processStatus.Visible = True
@@ -102,8 +102,8 @@ Partial Public Class frmCheckICDRule
                 End If
 
                 eclaim_no = GetIPD(row, "ECLAIM_NO")
-                Dim ad5rows As DataRow() = _eClaim.Framework.Business.ClsBusiness.Lc_Business.GetDiagnosis(eclaim_no).Select()
-                AssignRule(row, ad5rows, SOXArrDR)
+                Dim diagnosisRows As DataRow() = _eClaim.Framework.Business.ClsBusiness.Lc_Business.GetDiagnosis(eclaim_no).Select()
+                AssignRule(row, diagnosisRows, procedureRows)
                 processed += 1
                 processStatus.Text = "process " & processed & " of " & (rowcount - 1)
 
@@ -157,16 +157,16 @@ Partial Public Class frmCheckICDRule
 
                 Dim eclaim_no As String = GetIPD(rowselect, "ECLAIM_NO")
                 Dim an As String = GetIPD(rowselect, "AN")
-                Dim ad5rows As DataRow() = _eClaim.Framework.Business.ClsBusiness.Lc_Business.GetDiagnosis(eclaim_no).Select()
+                Dim diagnosisRows As DataRow() = _eClaim.Framework.Business.ClsBusiness.Lc_Business.GetDiagnosis(eclaim_no).Select()
 
-                Dim SOXArrDR() As DataRow = Nothing
-                ShowDXOP(ad5rows, SOXArrDR)
+                Dim procedureRows() As DataRow = Nothing
+                ShowDXOP(diagnosisRows, procedureRows)
                 ' Diagnoses are always refreshed, but the rule runs only once per row; later
                 ' selections reuse the stored Result.
                 If Not String.IsNullOrEmpty(GetIPD(rowselect, "Result")) Then
                     Exit Sub
                 End If
-                AssignRule(rowselect, ad5rows, SOXArrDR)
+                AssignRule(rowselect, diagnosisRows, procedureRows)
             End If
 
         Catch ex As Exception
