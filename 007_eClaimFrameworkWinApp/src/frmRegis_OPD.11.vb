@@ -266,16 +266,16 @@ Partial Public Class frmRegis_OPD
                     Me.lsvICDCMList.Items.Clear()
 
                     For i = 0 To dt.Rows.Count - 1
-                        Dim itms1 As String = ""
-                        Dim times1 As String = ""
-                        Dim dgv4 As String = dt.Rows(i)("PROCC").ToString
-                        Dim dgv4_des As String = ""
+                        Dim procDateTime As String = ""
+                        Dim procTime As String = ""
+                        Dim procCode As String = dt.Rows(i)("PROCC").ToString
+                        Dim procName As String = ""
 
                         Try
                             ' Only the part before the first "+" is looked up, so "X+Y" is named
                             ' by "X". A failed lookup leaves the description blank and the row is
                             ' still added.
-                            dgv4_des = ClsBusiness.Lc_Business.FnNameICDCM(dgv4.Split("+")(0), Nothing)
+                            procName = ClsBusiness.Lc_Business.FnNameICDCM(procCode.Split("+")(0), Nothing)
 
                         Catch ex As Exception
 
@@ -285,15 +285,15 @@ Partial Public Class frmRegis_OPD
                         ' Any other length gives no time, and no time is appended when DATEIN
                         ' converts to blank.
                         If dt.Rows(i)("TIMEIN").ToString.Length = 4 Then
-                            times1 = Mid(dt.Rows(i)("TIMEIN").ToString(), 1, 2) & ":" & Mid(dt.Rows(i)("TIMEIN").ToString(), 3, 2)
+                            procTime = Mid(dt.Rows(i)("TIMEIN").ToString(), 1, 2) & ":" & Mid(dt.Rows(i)("TIMEIN").ToString(), 3, 2)
                         End If
-                        itms1 = clsFunction.StrofDate(dt.Rows(i)("DATEIN").ToString())
-                        If itms1 <> "" Then
-                            itms1 = itms1 & " " & times1
+                        procDateTime = clsFunction.StrofDate(dt.Rows(i)("DATEIN").ToString())
+                        If procDateTime <> "" Then
+                            procDateTime = procDateTime & " " & procTime
                         End If
-                        strDG = New String() {dgv4, dgv4_des, dt.Rows(i)("DRPROC").ToString, itms1}
-                        Dim lts2 As ListViewItem = New ListViewItem(strDG)
-                        Me.lsvICDCMList.Items.Add(lts2)
+                        strDG = New String() {procCode, procName, dt.Rows(i)("DRPROC").ToString, procDateTime}
+                        Dim procItem As ListViewItem = New ListViewItem(strDG)
+                        Me.lsvICDCMList.Items.Add(procItem)
 
                     Next
                 End If
