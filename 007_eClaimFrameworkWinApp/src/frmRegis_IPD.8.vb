@@ -259,7 +259,7 @@ Partial Public Class frmRegis_IPD
 
                 Dim strAMOUNT As String = ""
                 Dim SEVTOTAL As String = "0"
-                Dim strNoInvo As Boolean = False
+                Dim hasNoInvoice As Boolean = False
                 dtRegis = ClsBusiness.Lc_Business.FnTable12ServieceItem(id)
                 ' Each CHRGITEM code fills one cost box. The first character picks the category
                 ' and the trailing 1 or 2 picks the plain or the "U" box. Many boxes are filled
@@ -392,7 +392,7 @@ Partial Public Class frmRegis_IPD
                             txtCost_SEV18U.Text = strAMOUNT
 
                         ' Ambulance codes are matched on purpose so they are ignored without
-                        ' setting strNoInvo.
+                        ' setting hasNoInvoice.
                         Case "21", "J1", "22", "J2" 'ค่ารถพยาบาล
 
                         Case "TT"
@@ -409,19 +409,19 @@ Partial Public Class frmRegis_IPD
                         Case Else
                             ' Any code not listed above marks the claim as having no itemised
                             ' invoice.
-                            strNoInvo = True
+                            hasNoInvoice = True
                     End Select
 
                     ' Under UCS, once the flag is set it stays True for the rest of the loop, so
                     ' this branch runs again after every later row. The total shown is the "TT"
                     ' amount read so far, or 0 if none has been read yet. Under other rights the
                     ' flag is reset on every row.
-                    If strNoInvo And cboMainInscl.Right_id = "UCS" Then
+                    If hasNoInvoice And cboMainInscl.Right_id = "UCS" Then
                         txtCost_SUMSALL_1.Text = CDbl(SEVTOTAL)
                         rdTotalCost.Checked = True
                         Helper.ClearControl(PanelServiceCost1)
                     Else
-                        strNoInvo = False
+                        hasNoInvoice = False
                     End If
 
                 Next
@@ -546,7 +546,7 @@ Partial Public Class frmRegis_IPD
                 Try
                     ' When an unknown charge code was seen under UCS, the drug table is not read.
                     ' The box totals stay as set above.
-                    If strNoInvo Then
+                    If hasNoInvoice Then
                     ElseIf cboMainInscl.Right_main = "C" Or cboMainInscl.Right_id = "UCS" Then
                         dtRegis = ClsBusiness.Lc_Business.FnTable12DRU(id)
                         If dtRegis.Rows.Count > 0 Then
