@@ -360,7 +360,7 @@ namespace com.icdauto06
 			this.inputCodes = new ArrayList();
 			this.mergedCodes = new ArrayList();
 			this.replacedCodes = new ArrayList();
-			this.newICDList3 = new ArrayList();
+			this.reorderedCodes = new ArrayList();
 			this.rules = new ArrayList();
 		}
  
@@ -374,7 +374,7 @@ namespace com.icdauto06
 			this.clearRules();
 			this.mergedCodes.clear();
 			this.replacedCodes.clear();
-			this.newICDList3.clear();
+			this.reorderedCodes.clear();
 			this.inputCodes.clear();
 			string text = java.lang.String.instancehelper_toLowerCase(sInput);
 			// Dots are removed so that codes match the dot-free index terms. Spaces around the
@@ -393,7 +393,7 @@ namespace com.icdauto06
 			// codes.
 			this.mergedCodes = this.combineCode(this.inputCodes);
 			this.replacedCodes = this.changeCode(this.mergedCodes);
-			this.newICDList3 = this.changePos(this.replacedCodes);
+			this.reorderedCodes = this.changePos(this.replacedCodes);
 			// ruleResult holds the readable rule lines. When no rule applied, it holds a single
 			// placeholder line instead.
 			if (this.rules.size() > 0)
@@ -416,7 +416,7 @@ namespace com.icdauto06
 
 		private ArrayList replacedCodes;
 
-		private ArrayList newICDList3;
+		private ArrayList reorderedCodes;
 
 		private ArrayList rules;
 

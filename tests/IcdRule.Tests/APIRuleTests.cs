@@ -45,7 +45,7 @@ namespace com.icdauto06.Tests
 		// The codes left after the three passes (APIRule keeps them in a private list; the screen shows only ruleResult).
 		private static string Codes(APIRule api)
 		{
-			var list = (java.util.ArrayList)typeof(APIRule).GetField("newICDList3", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(api);
+			var list = (java.util.ArrayList)typeof(APIRule).GetField("reorderedCodes", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(api);
 			var codes = new List<string>();
 			for (int i = 0; i < list.size(); i++)
 			{
