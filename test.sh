@@ -9,7 +9,7 @@ dotnet build eClaim.slnx -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 fai
 
 SOCK=/run/mysqld/eclaim.sock
 mariadb --socket=$SOCK -uroot -e "DROP DATABASE IF EXISTS drg4; DROP DATABASE IF EXISTS eclaim; CREATE DATABASE eclaim CHARACTER SET utf8mb4;"
-mariadb --socket=$SOCK -uroot eclaim < 007_eClaimFrameworkWinApp/src/Database/eclaim.sql || { echo "0 passed, 1 failed"; exit 1; }
+mariadb --socket=$SOCK -uroot eclaim < eClaimFrameworkWinApp/src/Database/eclaim.sql || { echo "0 passed, 1 failed"; exit 1; }
 
 export DISPLAY=${DISPLAY:-:99} MONO_IOMAP=all LANG=th_TH.UTF-8
 runner_dir="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48"
