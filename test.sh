@@ -26,7 +26,8 @@ for dll in tests/*/bin/Debug/*.Tests.dll; do
                  esac
                  grep -hoP '^\s*(Public|public) (sealed )?[Cc]lass \K\w+' "$f" | sed "s/^/$ns./"
                done | sort -u); do
-    out=$(cd "$(dirname "$dll")" && mono xunit.console.exe "$(basename "$dll")" -noshadow -class "$cls" 2>&1) || status=1
+    # No test AppDomain: Mono can hang unloading one (its timer thread is aborted mid-sort) after the tests finish.
+    out=$(cd "$(dirname "$dll")" && mono xunit.console.exe "$(basename "$dll")" -noshadow -noappdomain -class "$cls" 2>&1) || status=1
     echo "$out"
     line=$(echo "$out" | grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" | tail -n 1)
     if [ -z "$line" ] && echo "$out" | grep -qE "Total: 0$"; then continue; fi
