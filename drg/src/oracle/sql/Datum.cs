@@ -374,7 +374,7 @@ namespace oracle.sql
 		}), MethodImpl(MethodImplOptions.NoInlining)]
 		protected internal static int compareBytes(byte[] barr1, byte[] barr2)
 		{
-			// Lexicographic order on signed bytes: 0x80 (-128) sorts before 0x01. Example: {1,2}
+			// Lexicographic order on unsigned bytes: 0x01 sorts before 0x80. Example: {1,2}
 			// vs {1,2,3} returns -1, the shorter prefix first.
 			int length1 = barr1.Length;
 			int length2 = barr2.Length;
