@@ -156,8 +156,8 @@ namespace oracle.jdbc.rowset
 			for (k = 0; (k < j) && (presentRow <= rowCount); k++)
 				if (!next())
 					return false;
-			// k reaches j only when all j steps landed on a matching row. The loop can also end
-			// early because presentRow has passed rowCount; in that case the method returns false.
+			// k reaches j only when all j steps landed on a matching row; a next() that finds no
+			// further matching row returns false at once, and next() no longer moves past rowCount.
 			if (k == j)
 			{
 				notifyCursorMoved();
