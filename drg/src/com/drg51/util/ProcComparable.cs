@@ -78,13 +78,8 @@ namespace com.drg51.util
                 // The sort key is the text before any "+" plus the last character of the whole
                 // string, or '0' when there is no "+". Example: "123+4" becomes "1234" and "123"
                 // becomes "1230".
-                var insertStr = insert.ToString().Substring(0, insert.ToString().IndexOf("+") >= 0 ? insert.ToString().IndexOf("+") : insert.ToString().Length);
-                var lastcharInsert = insert.ToString().IndexOf("+") >= 0 ? insert.ToString()[insert.ToString().Length - 1] : '0';
-                var insertComp = insertStr + lastcharInsert;
-
-                var valStr = procComparable.getValue().ToString().Substring(0, procComparable.getValue().ToString().IndexOf("+") >= 0 ? procComparable.getValue().ToString().IndexOf("+") : procComparable.getValue().ToString().Length);
-                var lastcharVal = procComparable.getValue().ToString().IndexOf("+") >= 0 ? procComparable.getValue().ToString()[procComparable.getValue().ToString().Length - 1] : '0';
-                var valComp = valStr + lastcharVal;
+                var insertComp = sortKey(insert);
+                var valComp = sortKey(procComparable.getValue());
 
                 // Ordinal comparison, so upper and lower case letters order by character value.
                 var isGreater = string.CompareOrdinal(valComp, insertComp);
@@ -102,7 +97,7 @@ namespace com.drg51.util
             return this.empty;
         }
 
-        // Same key that insert builds: text before any "+" plus the last character, or '0'.
+        // The key insert and find order by: text before any "+" plus the last character, or '0'.
         private static string sortKey(IComparable v)
         {
             string s = v.ToString();
