@@ -47,6 +47,7 @@ Partial Public Class ClsBusiness
                 For Each r As DataRow In dt.Rows
                     If Array.IndexOf(icd10Arr, r("icd10").ToString.Trim) = -1 Then Return ValidateResult.NotPass
                 Next
+                Return ValidateResult.Pass
             ' All 'R' rows must be present. If any 'P' rows exist, the first diagnosis must be one
             ' of them. Then at least one 'Y' row must be present. When there are no 'Y' rows the
             ' result is NotCheck, even if the 'R' and 'P' checks held.
@@ -145,6 +146,7 @@ Partial Public Class ClsBusiness
                 For Each r As DataRow In dt.Rows
                     If Array.IndexOf(icd09Arr, r("icd09").ToString.Trim) = -1 Then Return ValidateResult.NotPass
                 Next
+                Return ValidateResult.Pass
             ' Types 2, 4 and 6 pass when any listed procedure is present.
             Case "2", "4"
                 For Each r As DataRow In dt.Rows
