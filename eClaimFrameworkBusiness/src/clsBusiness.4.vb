@@ -28,7 +28,8 @@ Partial Public Class ClsBusiness
             Ds = Me.GetDataAdp(Lc_SQL, "Table1")
 
         Catch ex As Exception
-
+            clsFunction.Log(ex)
+            Return Nothing
         End Try
         Return Ds.Tables(0)
     End Function
@@ -59,6 +60,7 @@ Partial Public Class ClsBusiness
             Lc_SQL = _sqlBuilder.ToString
             Ds = Me.GetDataAdp(Lc_SQL, "Table1")
         Catch ex As Exception
+            clsFunction.Log(ex)
         End Try
         Return Ds
     End Function
@@ -424,6 +426,7 @@ Partial Public Class ClsBusiness
             Lc_SQL = _sqlBuilder.ToString
             Ds = Me.GetDataAdp(Lc_SQL, "Table1")
         Catch ex As Exception
+            clsFunction.Log(ex)
         End Try
         Return Ds
     End Function
@@ -462,8 +465,14 @@ Partial Public Class ClsBusiness
         _sqlBuilder = New StringBuilder
         Try
             _sqlBuilder.Append("SELECT * ")
-            _sqlBuilder.Append(" FROM m_18_service LEFT JOIN m_18_person ON m_18_service.18FPID = m_18_person.18FPID")
-            _sqlBuilder.Append(" Where m_18_service.18FPID = '" & SqlValue(str18FID) & "' ")
+            If clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.Access Then
+                ' Brackets are needed in Access because the column name starts with a digit.
+                _sqlBuilder.Append(" FROM m_18_service LEFT JOIN m_18_person ON m_18_service.[18FPID] = m_18_person.[18FPID]")
+                _sqlBuilder.Append(" Where m_18_service.[18FPID] = '" & SqlValue(str18FID) & "' ")
+            Else
+                _sqlBuilder.Append(" FROM m_18_service LEFT JOIN m_18_person ON m_18_service.18FPID = m_18_person.18FPID")
+                _sqlBuilder.Append(" Where m_18_service.18FPID = '" & SqlValue(str18FID) & "' ")
+            End If
             ' Unlike FnTable18Service, an empty PID is not skipped here and adds PID = ''.
             If strPID <> "0000000000000" Then
                 _sqlBuilder.Append(" AND m_18_person.PID = '" & SqlValue(strPID) & "' ")
