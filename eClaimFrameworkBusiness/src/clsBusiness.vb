@@ -47,7 +47,7 @@ Partial Public Class ClsBusiness
 
             _sqlBuilder.Append("SELECT code FROM L_SEV15 ")
             _sqlBuilder.Append(" WHERE code in (select code from m_12_adp where id = @id and type = '13') and maininscl = @maininscl  ")
-            If Not gdate Is Nothing Then
+            If gdate <> "" Then
                 ' TypeDBValue 4 takes the MySQL syntax (DATE_FORMAT). Every other value takes
                 ' the FORMAT branch.
                 If CDbl(Lc_DataAcc.TypeDBValue) = 4 Then
@@ -73,7 +73,7 @@ Partial Public Class ClsBusiness
             ' empty.
             cmd.Parameters.Add(Lc_DataAcc.createParameter("@id", If(id, "")))
             cmd.Parameters.Add(Lc_DataAcc.createParameter("@maininscl", If(maininscl, "")))
-            If Not gdate Is Nothing Then
+            If gdate <> "" Then
                 ' @gdate is added only where the SQL text refers to it, because the MySQL
                 ' branch uses @gdateCon alone.
                 If CDbl(Lc_DataAcc.TypeDBValue) <> 4 Then
@@ -441,7 +441,7 @@ Partial Public Class ClsBusiness
             cmd.Parameters.Add(Lc_DataAcc.createParameter("@hmain", "%" & strHmain & "%"))
             Dt.Load(cmd.ExecuteReader)
         Catch ex As Exception
-
+            clsFunction.Log(ex)
         End Try
 
         Return Dt
