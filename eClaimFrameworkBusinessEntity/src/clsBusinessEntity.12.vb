@@ -165,10 +165,12 @@ Partial Public Class clsBusinessEntity
             MsgBox(SqlStr & vbCrLf & Lc_dbExc.ToString)
             clsDataAccess.Lc_DataAcc.CloseConnection()
             ' Only this error code reaches the caller. For any other code the method returns
-            ' the DataSet as filled so far, not Nothing.
+            ' Nothing, with the message stored in Lc_Errmsg.
             If Lc_dbExc.ErrorCode = -2147217865 Then
                 Throw Lc_dbExc
             End If
+            Lc_DataSet = Nothing
+            Lc_Errmsg = Lc_dbExc.Message
         Catch Lc_dbExc As MySqlException
             ' Same handling as the OLE DB branch, using the MySQL provider's code.
             MsgBox(SqlStr & vbCrLf & Lc_dbExc.ToString)
@@ -176,6 +178,8 @@ Partial Public Class clsBusinessEntity
             If Lc_dbExc.ErrorCode = -2147467259 Then
                 Throw Lc_dbExc
             End If
+            Lc_DataSet = Nothing
+            Lc_Errmsg = Lc_dbExc.Message
         Catch ex As Exception
             ' Any other failure gives Nothing, with the message stored in Lc_Errmsg.
             clsDataAccess.Lc_DataAcc.CloseConnection()
