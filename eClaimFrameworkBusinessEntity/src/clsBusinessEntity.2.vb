@@ -25,6 +25,7 @@ Partial Public Class clsBusinessEntity
             Lc_SQL = _sqlBuilder.ToString
             bolRet = CommExecuteTrans(Lc_SQL)
         Catch ex As Exception
+            clsFunction.Log(ex)
         End Try
         Return bolRet
     End Function
@@ -241,6 +242,7 @@ Partial Public Class clsBusinessEntity
             Lc_SQL = _sqlBuilder.ToString
             bolRet = CommExecuteTrans(Lc_SQL)
         Catch ex As Exception
+            clsFunction.Log(ex)
         End Try
         Return bolRet
     End Function
@@ -260,6 +262,7 @@ Partial Public Class clsBusinessEntity
         Dim bolRet As Boolean
         Dim Lc_Cmd As DbCommand = CreateInsertSev6Command(dr)
         Lc_Cmd.ExecuteNonQuery()
+        bolRet = True
         Return bolRet
     End Function
     Public Function DelSev6(ByVal strECLAIM_NO As String) As Boolean
@@ -279,6 +282,7 @@ Partial Public Class clsBusinessEntity
         Dim bolRet As Boolean
         Dim Lc_Cmd As DbCommand = CreateInsertSev7Command(dr)
         Lc_Cmd.ExecuteNonQuery()
+        bolRet = True
         Return bolRet
     End Function
     Public Function DelSev7(ByVal strECLAIM_NO As String) As Boolean
@@ -298,6 +302,7 @@ Partial Public Class clsBusinessEntity
         Dim bolRet As Boolean
         Dim Lc_Cmd As DbCommand = CreateInsertSev8Command(dr)
         Lc_Cmd.ExecuteNonQuery()
+        bolRet = True
         Return bolRet
     End Function
     Public Function DelSev8(ByVal strECLAIM_NO As String) As Boolean
@@ -317,6 +322,7 @@ Partial Public Class clsBusinessEntity
         Dim bolRet As Boolean
         Dim Lc_Cmd As DbCommand = CreateInsertSev13Command(dr)
         Lc_Cmd.ExecuteNonQuery()
+        bolRet = True
         Return bolRet
     End Function
     Public Function DelSev13(ByVal strECLAIM_NO As String) As Boolean
@@ -336,12 +342,14 @@ Partial Public Class clsBusinessEntity
         Dim bolRet As Boolean
         Dim Lc_Cmd As DbCommand = CreateInsertSev15Command(dr)
         Lc_Cmd.ExecuteNonQuery()
+        bolRet = True
         Return bolRet
     End Function
     Public Function InsSev12(ByVal dr As EclaimDS.M_SEV12Row) As Boolean
         Dim bolRet As Boolean
         Dim Lc_Cmd As DbCommand = CreateInsertSev12Command(dr)
         Lc_Cmd.ExecuteNonQuery()
+        bolRet = True
         Return bolRet
     End Function
     Public Function DelSev15(ByVal strECLAIM_NO As String) As Boolean
