@@ -149,7 +149,11 @@ Partial Public Class clsBusinessEntity
         dbCmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@ised", dr.ISED))
         dbCmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@ndc24", dr.NDC24))
         dbCmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@packsize", dr.PACKSIZE))
-        dbCmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createDateParameter("@datechange", dr.DATECHANGE))
+        If dr.IsDATECHANGENull Then
+            dbCmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@datechange", DBNull.Value))
+        Else
+            dbCmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createDateParameter("@datechange", dr.DATECHANGE))
+        End If
         dbCmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@filename", dr.FILENAME))
         dbCmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@hospdrugcode", dr.HOSPDRUGCODE))
         Return dbCmd.ExecuteNonQuery
@@ -165,7 +169,7 @@ Partial Public Class clsBusinessEntity
     Function deleteSubfundByFile(ByVal filename_send) As Boolean
         Dim ds As DataSet = Nothing
         Try
-            Lc_SQL = String.Format("Select distinct a.tran_id from m_registerdata a inner Join m_sum_subfund b On(a.tran_id = b.tran_id) where a.filename_send = '{0}'", filename_send)
+            Lc_SQL = String.Format("Select distinct a.tran_id from m_registerdata a inner Join m_sum_subfund b On(a.tran_id = b.tran_id) where a.filename_send = '{0}'", EscapeSqlValue(filename_send))
             ds = GetDataAdp(Lc_SQL, "Table1")
             Dim dt As DataTable = ds.Tables(0)
             For Each dr As DataRow In dt.Rows
@@ -177,29 +181,29 @@ Partial Public Class clsBusinessEntity
     End Function
     Function deleteSubfundByTranid(ByVal tran_id As String) As Boolean
         Lc_SQL = String.Format("delete from m_sum_subfund where tran_id  = '{0}'", tran_id)
-        CommExecuteTrans(Lc_SQL)
+        Return CommExecuteTrans(Lc_SQL)
     End Function
 
     Function deleteRegisterByFile(ByVal eclaim_no As String) As Boolean
         Lc_SQL = String.Format("delete from m_registerdata where eclaim_no  = '{0}'", eclaim_no)
-        CommExecuteTrans(Lc_SQL)
+        Return CommExecuteTrans(Lc_SQL)
     End Function
 
     Function deletePpcomByEclaimno(ByVal eclaim_no As String) As Boolean
         Lc_SQL = String.Format("delete from m_ppcom where eclaim_no  = '{0}'", eclaim_no)
-        CommExecuteTrans(Lc_SQL)
+        Return CommExecuteTrans(Lc_SQL)
     End Function
     Function deleteDiagByEclaimno(ByVal eclaim_no As String) As Boolean
         Lc_SQL = String.Format("delete from m_diagnosis where eclaim_no  = '{0}'", eclaim_no)
-        CommExecuteTrans(Lc_SQL)
+        Return CommExecuteTrans(Lc_SQL)
     End Function
     Function deleteProcByEclaimno(ByVal eclaim_no As String) As Boolean
         Lc_SQL = String.Format("delete from m_procedures where eclaim_no  = '{0}'", eclaim_no)
-        CommExecuteTrans(Lc_SQL)
+        Return CommExecuteTrans(Lc_SQL)
     End Function
     Function deleteServiceByEclaimno(ByVal eclaim_no As String) As Boolean
         Lc_SQL = String.Format("delete from m_serviceitem where eclaim_no  = '{0}'", eclaim_no)
-        CommExecuteTrans(Lc_SQL)
+        Return CommExecuteTrans(Lc_SQL)
     End Function
     Function deleteSumfundByFile(ByVal filename_send) As Boolean
         Dim tablename As String = "m_sumfund"
@@ -208,7 +212,7 @@ Partial Public Class clsBusinessEntity
         End If
 
         Lc_SQL = String.Format("delete from {1} where filename_send = '{0}'", filename_send, tablename)
-        CommExecuteTrans(Lc_SQL)
+        Return CommExecuteTrans(Lc_SQL)
     End Function
     Function DeleteM12Data(ByVal strID As String, Optional ByVal deleteRegister As Boolean = True) As Boolean
         Dim tablelist() As String = {"m_12_registerdata", "m_12_diagnosis", "m_12_procedures", _
@@ -217,11 +221,9 @@ Partial Public Class clsBusinessEntity
             For Each tablename As String In tablelist
                 If tablename = "m_12_registerdata" Then
                     If Not deleteRegister Then Continue For
-                    Lc_SQL = "Delete From " + tablename + " Where ID = " + strID
-                Else
-                    Lc_SQL = "Delete From " + tablename + " Where ID = '" + strID + "'"
                 End If
-                CommExecuteTrans(Lc_SQL)
+                Lc_SQL = "Delete From " + tablename + " Where ID = @p0"
+                CommExecuteTrans(Lc_SQL, strID)
             Next
         Catch ex As Exception
             Return False
@@ -251,9 +253,9 @@ Partial Public Class clsBusinessEntity
         Try
             For Each tablename As String In tablelist
                 _sqlBuilder = New StringBuilder()
-                _sqlBuilder.Append("Delete From " + tablename + " Where ECLAIM_NO = '" + strECLAIM_NO + "'")
+                _sqlBuilder.Append("Delete From " + tablename + " Where ECLAIM_NO = @p0")
                 Lc_SQL = _sqlBuilder.ToString
-                CommExecuteTrans(Lc_SQL)
+                CommExecuteTrans(Lc_SQL, strECLAIM_NO)
             Next
         Catch ex As Exception
             Return False
@@ -303,8 +305,8 @@ Partial Public Class clsBusinessEntity
     End Function
     Function DeleteAllTMLT(ByRef dr As EclaimDS.L_TMLTRow) As Boolean
         Try
-            Lc_SQL = "Delete From L_" + dr.TYPE_L + " WHERE maininscl = '" + dr.MAININSCL + "'  and TYPE_INSERT = '" + dr.TYPE_INSERT + "' AND PROJECTCODE IS  NULL"
-            Return CommExecuteTrans(Lc_SQL)
+            Lc_SQL = "Delete From L_" + dr.TYPE_L + " WHERE maininscl = @p0  and TYPE_INSERT = @p1 AND PROJECTCODE IS  NULL"
+            Return CommExecuteTrans(Lc_SQL, dr.MAININSCL, dr.TYPE_INSERT)
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -336,6 +338,7 @@ Partial Public Class clsBusinessEntity
             dbCmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@spec", strSpecialist))
 
             dbCmd.ExecuteNonQuery()
+            Return True
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -368,9 +371,9 @@ Partial Public Class clsBusinessEntity
         Try
             _sqlBuilder = New StringBuilder()
             _sqlBuilder.Append("Delete From l_accessing_data ")
-            _sqlBuilder.Append("WHERE USER ='" + strUser + "'")
+            _sqlBuilder.Append("WHERE USER = @p0")
             Lc_SQL = _sqlBuilder.ToString
-            blndResult = CommExecuteTrans(Lc_SQL)
+            blndResult = CommExecuteTrans(Lc_SQL, strUser)
         Catch ex As Exception
 
         End Try
@@ -381,9 +384,9 @@ Partial Public Class clsBusinessEntity
         Try
             _sqlBuilder = New StringBuilder()
             _sqlBuilder.Append("INSERT INTO l_accessing_data VALUES")
-            _sqlBuilder.Append("('" + strUser + "','" + strECLAIMNO + "')")
+            _sqlBuilder.Append("(@p0,@p1)")
             Lc_SQL = _sqlBuilder.ToString
-            blndResult = CommExecuteTrans(Lc_SQL)
+            blndResult = CommExecuteTrans(Lc_SQL, strUser, strECLAIMNO)
         Catch ex As Exception
 
         End Try
