@@ -109,15 +109,15 @@ Partial Public Class clsBusinessEntity
         Lc_cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@hcode", dr.HCODE))
         Lc_cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@gr_itemname", dr.GR_ITEMNAME))
         Lc_cmd.Parameters.Add(clsDataAccess.Lc_DataAcc.createParameter("@itemname", dr.ITEMNAME))
-        ' Both this line and the next read ITEMNAME.Substring(6, 8), so ITEMNAME must hold at
-        ' least 14 characters, or Substring throws an ArgumentOutOfRangeException before any unit
-        ' is bound. For example, "ABCDEF" followed by eight characters works, but a 10-character
-        ' name fails here.
-        Console.WriteLine(dr.ITEMNAME.Substring(6, 8) & " Test")
+        ' Both this line and the next use the eight characters of ITEMNAME from index 6. A name
+        ' shorter than 14 characters gives an empty string here instead.
+        ' For example, "ABCDEF" followed by eight characters yields those eight characters.
+        Dim Lc_itempart As String = If(dr.ITEMNAME.Length >= 14, dr.ITEMNAME.Substring(6, 8), "")
+        Console.WriteLine(Lc_itempart & " Test")
         ' Only an item whose eight characters from index 6 equal the prenatal term keeps its UNIT.
         ' Every other item has UNIT overwritten with a single space. This writes into the caller's
         ' row, so the blanked unit stays in the dataset after this method returns.
-        If (dr.ITEMNAME.Substring(6, 8) <> "ฝากครรภ์") Then
+        If (Lc_itempart <> "ฝากครรภ์") Then
             dr.UNIT = " "
         End If
         ' This must come after the UNIT override above, because the parameter takes whatever
