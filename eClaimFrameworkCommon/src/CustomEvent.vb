@@ -8,7 +8,7 @@ Public Class CustomEvent
         If Asc(e.KeyChar) = 22 Then
             If (Clipboard.ContainsText) Then
 
-                If Not Regex.IsMatch(Clipboard.GetText(), "^" & pattern) Then e.Handled = True
+                If Not Regex.IsMatch(Clipboard.GetText(), "^" & pattern & "+\z") Then e.Handled = True
                 Exit Sub
             End If
         End If
