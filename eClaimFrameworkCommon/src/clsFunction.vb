@@ -112,21 +112,22 @@ Public Class clsFunction
         Dim nCount2 As Integer
 
         Dim filedate As String = strPath & "\Datas\Export\" & strTableName & "_" & _
-            Today.Day & Today.Month & Today.AddYears(543).Year & ".txt"
+            Today.Day.ToString("00") & Today.Month.ToString("00") & Today.AddYears(543).Year & ".txt"
 
-        Dim writer As New StreamWriter(filedate)
+        Using writer As New StreamWriter(filedate)
 
-        For nCount1 = 0 To ds.Tables("Table1").Rows.Count - 1
-            For nCount2 = 0 To ds.Tables("Table1").Columns.Count - 1
-                Dim value As String = ""
+            For nCount1 = 0 To ds.Tables("Table1").Rows.Count - 1
+                For nCount2 = 0 To ds.Tables("Table1").Columns.Count - 1
+                    Dim value As String = ""
 
-                value = value & ds.Tables("Table1").Rows(nCount1).Item(nCount2).ToString() & ";"
-                writer.Write(value)
-            Next
-            writer.Write(vbNewLine)
-        Next nCount1
-        writer.Flush()
-        writer.Close()
+                    value = value & ds.Tables("Table1").Rows(nCount1).Item(nCount2).ToString() & ";"
+                    writer.Write(value)
+                Next
+                writer.Write(vbNewLine)
+            Next nCount1
+            writer.Flush()
+            writer.Close()
+        End Using
     End Sub
 
     Public Shared Function ChkDate(ByVal [date] As String) As String
@@ -198,7 +199,7 @@ Public Class clsFunction
     End Function
     Public Shared Function SafeSubString(ByVal val As String, ByVal start_index As Integer, ByVal length As Integer) As String
         If val.Length > start_index + length Then
-            Return val.Substring(0, length)
+            Return val.Substring(start_index, length)
 
         End If
         Return val.Substring(0)
@@ -431,7 +432,7 @@ Public Class clsFunction
         Try
             If value.Trim.Length = 4 Then
                 For i = 0 To 3
-                    If value.Substring(i, 1) = "1" Then
+                    If value.Trim.Substring(i, 1) = "1" Then
                         txtreason &= (i + 1).ToString()
                     End If
                     If i <> 3 Then
