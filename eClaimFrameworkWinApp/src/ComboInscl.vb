@@ -99,10 +99,13 @@ Partial Public Class ComboInscl
     End Sub
 
     Private Sub ComboInscl_ParentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ParentChanged
-        ' Items are added only at run time. Every parent change appends rightArr again, so moving
-        ' the control to another parent duplicates the entries.
+        ' Items are added only at run time, on the first parent change. Later parent changes
+        ' leave the entries as they are.
         If Not Me.DesignMode Then
-            Me.Items.AddRange(rightArr)
+            If first_shown Then
+                Me.Items.AddRange(rightArr)
+                first_shown = False
+            End If
             SetDefault()
         End If
     End Sub
