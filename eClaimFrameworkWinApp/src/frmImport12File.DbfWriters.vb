@@ -56,7 +56,7 @@ Partial Public Class frmImport12File
                     End If
                     Dim cols As String() = lineTxt.Split("|"c)
                     ' Short lines are padded with Nothing up to 18 entries, so missing trailing
-                    ' fields reach the parameters as Nothing instead of raising IndexOutOfRange.
+                    ' fields reach the parameters as DBNull instead of raising IndexOutOfRange.
                     ' Field 3 is not read.
                     If cols.Length < 18 Then
                         Array.Resize(cols, 18)
@@ -86,6 +86,9 @@ Partial Public Class frmImport12File
                         dalert.Value = DBNull.Value
                     End If
                     talert.Value = cols(17)
+                    For Each p As OleDbParameter In cmd.Parameters
+                        If p.Value Is Nothing Then p.Value = DBNull.Value
+                    Next
                     ' Each line is inserted on its own. Rows written before a failing line stay in
                     ' the table.
                     cmd.ExecuteNonQuery()
