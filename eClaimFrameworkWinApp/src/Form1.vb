@@ -93,10 +93,14 @@ Public Class Form1
 
         ' txtCode is set first because its TextChanged handler clears txtName and txtHCT. Filling
         ' txtName afterwards keeps the picked name.
-        txtCode.Text = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
-        txtName.Text = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
-        txtCost.Text = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
-        txtUnit.Text = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        Dim lc_Code As String = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
+        Dim lc_Name As String = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
+        Dim lc_Cost As String = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
+        Dim lc_Unit As String = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        txtCode.Text = lc_Code
+        txtName.Text = lc_Name
+        txtCost.Text = lc_Cost
+        txtUnit.Text = lc_Unit
         ' A zero standard cost has no fixed price, so the co-pay box becomes editable.
         If CastDbl(txtCost.Text) = 0.0 Then
             txtTOTCOPay.ReadOnly = False
