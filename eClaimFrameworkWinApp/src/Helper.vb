@@ -138,7 +138,7 @@ Public Class Helper
 
             End If
             '******
-            If TypeOf ctrl Is CheckBox Then
+            If TypeOf ctrl Is CheckBox AndAlso ctrl.Name <> "CheckBox1" Then
                 Dim chk As CheckBox = CType(ctrl, CheckBox)
                 chk.Checked = False
             End If
@@ -181,10 +181,9 @@ Public Class Helper
     Public Shared Sub Exporttext(ByVal ds As DataSet, ByVal strPath As String, ByVal strTableName As String)
         Dim i, j As Integer
         Dim tw As StreamWriter
-        ' The file name is strTableName, "_", then day, month and year+543 with no zero padding.
-        ' An export on day 1 of month 12 and one on day 11 of month 2 of the same year therefore
-        ' both start with "112" and get the same name.
-        tw = New StreamWriter(strPath + "\Datas\Export\" + strTableName & "_" & Today.Day & Today.Month & Today.AddYears(543).Year & ".txt")
+        ' The file name is strTableName, "_", then two-digit day, two-digit month and year+543,
+        ' so exports on different dates get different names.
+        tw = New StreamWriter(strPath + "\Datas\Export\" + strTableName & "_" & Today.Day.ToString("00") & Today.Month.ToString("00") & Today.AddYears(543).Year & ".txt")
         For i = 0 To ds.Tables("Table1").Rows.Count - 1
             For j = 0 To ds.Tables("Table1").Columns.Count - 1
                 Dim strLine As String = ""
