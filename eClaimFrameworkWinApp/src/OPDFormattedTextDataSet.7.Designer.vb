@@ -452,7 +452,7 @@ Namespace OPDFormattedTextDataSetTableAdapters
                 "struco10`, `instru1inc`, `otherdesc`, `otherchrg`, `totalchrg`, `emercost`, `eme"& _ 
                 "rtype`, `emertreat`, `emercause`, `transchrg`, `claimcode`, `hosp_prov`, `notes`,"& _ 
                 " `surename`, `referincau`, `referoutca`, `aenotes`, `send`, `car_act`, `distant`,"& _ 
-                " `dobs`, `weight`, `special1`, `projcode`, `timeadm`, `pp`, `cmvtype`, `special2`"& _ 
+                " `dob`, `weight`, `special1`, `projcode`, `timeadm`, `pp`, `cmvtype`, `special2`"& _ 
                 ", `transchrg2`, `transchrg3`, `mmtdvisit`, `mmtdcost`, `hbotvisit`, `hbotcost`, `"& _ 
                 "form_code`, `run_no`, `year_no`, `set_type`, `running_no` FROM `114811023`"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
