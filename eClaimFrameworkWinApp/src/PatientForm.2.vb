@@ -21,6 +21,7 @@ Partial Public Class PatientForm
             Return Me._formtype
         End Get
         Set(ByVal value As patient_type)
+            Me._formtype = value
             ' Only IP gets the light pink (255, 220, 220). Every other patient_type falls back to
             ' (255, 192, 128).
             If value = patient_type.IP Then
@@ -45,7 +46,7 @@ Partial Public Class PatientForm
         'Add any initialization after the InitializeComponent() call.
         Try
             ' Handlers are attached after InitializeComponent because the controls are created
-            ' there. Any exception in this Try, including one from a lookup call, is swallowed and
+            ' there. Any exception in this Try, including one from a lookup call, is shown to the user and
             ' skips all later steps. That can leave the nation and marital combos unbound.
             AddHandler Me.txtHcode.KeyPress, AddressOf Framework.Common.CustomEvent.txtAlphaNumeric_KeyPress
             AddHandler Me.txtHmain.KeyPress, AddressOf Framework.Common.CustomEvent.txtAlphaNumeric_KeyPress
@@ -88,7 +89,7 @@ Partial Public Class PatientForm
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

@@ -39,11 +39,10 @@ Partial Public Class PatientForm
             ' "nothing to pick" state.
             Me.dvgDisplayHmain.DataSource = Nothing
             Me.dvgDisplayHmain.Hide()
-            ' This runs only when the chosen code is a prefix of Lc_HCodeName. In AddNew mode a
-            ' Yes answer moves on. A No answer, or any other form state, returns focus to txtHmain
-            ' so the code can be changed.
+            ' This runs only when the chosen code is a prefix of Lc_HCodeName. A Yes answer moves
+            ' on. A No answer returns focus to txtHmain so the code can be changed.
             If txtHmain.Enabled And Lc_HCodeName.StartsWith(txtHmain.Text.Trim) Then
-                If FormType = FormState.AddNew AndAlso MessageBox.Show("หน่วยบริการหลักตรงกับหน่วยบริการที่รับรักษา ท่านต้องการยืนยันข้อมูลหรือไม่", "ยืนยัน", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                If MessageBox.Show("หน่วยบริการหลักตรงกับหน่วยบริการที่รับรักษา ท่านต้องการยืนยันข้อมูลหรือไม่", "ยืนยัน", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     SelectNextControl(txtHmain)
                 Else : txtHmain.Focus()
                 End If
