@@ -211,8 +211,7 @@ Partial Public Class PatientForm
         Dim lvi As ListViewItem
         Dim pass As Boolean
         For k As Integer = 0 To lsvICDCMList.Items.Count - 1
-            ' An exception on one row is caught and ignored, so that row is not inserted, the loop
-            ' continues, and the function can still return True.
+            ' An exception on one row is caught and reported, and the function returns False.
             Try
                 lvi = lsvICDCMList.Items(k)
                 Dim code As String = lvi.SubItems(0).Text
@@ -238,7 +237,8 @@ Partial Public Class PatientForm
                     Return False
                 End If
             Catch ex As Exception
-
+                MessageBox.Show("มีข้อผิดพลาดในการบันทึกข้อมูล หัตถการผ่าตัด " & ex.ToString)
+                Return False
             End Try
         Next
         Return True
