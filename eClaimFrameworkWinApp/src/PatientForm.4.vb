@@ -171,8 +171,7 @@ Partial Public Class PatientForm
             ' The loaded record starts as unchanged, so the next navigation does not prompt.
             Lc_isSave = True
 
-            Lc_CurrentRow += value
-            Dim row As DataRow = Lc_DS.Rows(Lc_CurrentRow)
+            Dim row As DataRow = Lc_DS.Rows(Lc_CurrentRow + value)
             Me.Cursor = Cursors.WaitCursor
             ' "IPD" and "OPD" load by ECLAIM_NO and "12" loads by ID. Any other type moves the
             ' index and label but loads nothing.
@@ -183,11 +182,13 @@ Partial Public Class PatientForm
                 WinApp_12FID = row.Item("ID")
                 search12F(row.Item("ID"))
             End If
-            Me.Cursor = Cursors.Hand
+            Me.Cursor = Cursors.Default
+            Lc_CurrentRow += value
             ' Rows are shown counting from 1.
             lblCurrentRow.Text = Lc_CurrentRow + 1
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MessageBox.Show("มีข้อผิดพลาดในการโหลดข้อมูล" & vbCrLf & ex.Message, "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
