@@ -67,6 +67,10 @@ Partial Public Class PatientForm
                     Me.txtHmainRece.Text = ""
                     Return
                 End If
+                If dvgDisplayHmainRece.Rows.Count = 0 Then
+                    SelectNextControl(sender)
+                    Return
+                End If
                 Me.dvgDisplayHmainRece.Focus()
                 Dim index As Integer = dvgDisplayHmainRece.CurrentRow.Index
                 selectHmainRece(index)
@@ -466,8 +470,9 @@ Partial Public Class PatientForm
                 Dim index As Integer = dvgDisplayICD10_2.CurrentRow.Index
                 ' Code before name, for the same reason as in selectPDX: the code change clears
                 ' txtNameICD10_2.
+                Dim Name As String = dvgDisplayICD10_2.Rows(index).Cells(1).Value.ToString()
                 txtICD10_2.Text = dvgDisplayICD10_2.Rows(index).Cells(0).Value.ToString
-                txtNameICD10_2.Text = dvgDisplayICD10_2.Rows(index).Cells(1).Value.ToString()
+                txtNameICD10_2.Text = Name
                 Me.dvgDisplayICD10_2.Visible = False
                 cboTypeICD.Focus()
                 ' This opens the type drop-down right away, so the type can be chosen from the
@@ -502,19 +507,20 @@ Partial Public Class PatientForm
                 Return
             End If
 
-            ' Lc_ICD10DV is the same DataView that the first diagnosis list binds to. Setting its
-            ' filter here also changes the rows behind dvgDisplayICD10_1.
+            ' The second diagnosis list filters its own view of the table behind Lc_ICD10DV, so
+            ' the rows behind dvgDisplayICD10_1 are left as they are.
+            Dim ICD10DV As New DataView(Lc_ICD10DV.Table, "", Lc_ICD10DV.Sort, Lc_ICD10DV.RowStateFilter)
             Dim strFilter As String = txtICD10_2.Text.Replace("'", "''")
             If txtICD10_2.Text.Length = 1 Then
-                Lc_ICD10DV.RowFilter = "CODE LIKE '" & strFilter & "%'"
+                ICD10DV.RowFilter = "CODE LIKE '" & strFilter & "%'"
             Else
-                Lc_ICD10DV.RowFilter = "CODE LIKE '" & strFilter & "%' or DESC_R LIKE '%" & strFilter & "%'"
+                ICD10DV.RowFilter = "CODE LIKE '" & strFilter & "%' or DESC_R LIKE '%" & strFilter & "%'"
             End If
 
-            If Lc_ICD10DV.Count Then
+            If ICD10DV.Count Then
                 Me.dvgDisplayICD10_2.Visible = True
                 With dvgDisplayICD10_2
-                    .DataSource = Lc_ICD10DV
+                    .DataSource = ICD10DV
                     .ReadOnly = True
                     .Columns(0).Width = 50
 
@@ -547,7 +553,7 @@ Partial Public Class PatientForm
             If e.KeyCode = Keys.Enter Then
                 ' A date later than today is rejected and focus stays on the picker until it is
                 ' corrected.
-                If DateICD10.Value > Today Then
+                If DateICD10.Value.Date > Today Then
                     MessageBox.Show("คุณป้อนข้อมูลวันที่ เกินวันที่ปัจจุบัน กรุณาป้อนวันที่ใหม่อีกครั้ง", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     DateICD10.Focus()
                     Return
