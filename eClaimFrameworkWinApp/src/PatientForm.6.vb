@@ -181,6 +181,7 @@ Partial Class PatientForm
             cboTypeICD.SelectedIndex = 0
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -512,7 +513,11 @@ Partial Class PatientForm
             Else
                 sCM = txtICDCM.Text + "+" + txtICDCM_Exten.Text
             End If
-            sDateTime = DateICDCM.Text + " " + ChkDate(txtTimeICDCM.Text)
+            If DateICDCM.IsNullDate Then
+                sDateTime = " "
+            Else
+                sDateTime = DateICDCM.Text + " " + ChkDate(txtTimeICDCM.Text)
+            End If
             'ตรวจสอบหัตถการหลัก แต่ละแถว
             For i_CountCM As Integer = 0 To lsvICDCMList.Items.Count - 1
                 ' A duplicate needs the same code with extension and the same date-time text. The
