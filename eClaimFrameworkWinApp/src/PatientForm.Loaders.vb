@@ -13,9 +13,10 @@ Partial Public Class PatientForm
 
         Dim dsDiag As DataTable
         dsDiag = ClsBusiness.Lc_Business.GetDiagnosis(strClaimNo)
-        ' An empty result exits before the list is cleared, so items from a previously loaded
+        ' An empty result clears the list and exits, so no items from a previously loaded
         ' claim stay on screen.
         If dsDiag.Rows.Count = 0 Then
+            lsvICD101List.Items.Clear()
             Exit Sub
         End If
 
@@ -70,8 +71,9 @@ Partial Public Class PatientForm
 #Region " LOAD PROCEDURE "
     Protected Sub loadProcedure(ByVal strClaimNo As String)
         Dim dsProc As DataTable = Lc_Business.GetProcedures(strClaimNo)
-        ' As with diagnoses, no procedures leaves the old list in place.
+        ' As with diagnoses, no procedures clears the old list.
         If dsProc.Rows.Count = 0 Then
+            lsvICDCMList.Items.Clear()
             Exit Sub
         End If
 
@@ -182,8 +184,9 @@ Partial Public Class PatientForm
                 End Select
                 ' DID may already have been replaced by the catalogue's hospital code, so this
                 ' match applies to that code when the catalogue has an entry. It runs after the EF
-                ' and copay step and overrides whatever that step set.
-                If adr.DID = "XXXX3" Then
+                ' and copay step and overrides what that step set, except for remark EF, where the
+                ' amount is already in co-pay.
+                If adr.DID = "XXXX3" AndAlso adr.DRUG_REMARK_CODE <> "EF" Then
                     adr.TOTCOPAY = adr.TOTPAY1
                     adr.TOTPAY1 = 0
                 End If
