@@ -191,6 +191,7 @@ Public Class frmCalSev12
     End Sub
     Private Sub dgvDisplayItem_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDisplayItem.CellDoubleClick
         Try
+            If e.RowIndex < 0 Then Exit Sub
             Me.select_item(e.RowIndex)
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -262,7 +263,7 @@ Public Class frmCalSev12
                 Me.txtQty.Focus()
                 Exit Sub
             End If
-            If Me.txtTOTPay1.Text = "0.00" Then
+            If CastDbl(Me.txtTOTPay1.Text) = 0 Then
                 MessageBox.Show("ระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.txtTOTPay1.SelectAll()
                 Me.txtTOTPay1.Focus()
