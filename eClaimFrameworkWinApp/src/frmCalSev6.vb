@@ -249,8 +249,8 @@ Public Class frmCalSev6
                 txtQty.Focus()
                 Exit Sub
             End If
-            ' This is a text comparison, so only the exact text "0.00" is rejected here.
-            If txtTOTPay1.Text = "0.00" Then
+            ' The claim amount is compared as a number, so any text that reads as zero is rejected here.
+            If clsFunction.CastDbl(txtTOTPay1.Text) = 0 Then
                 MessageBox.Show("ระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 txtTOTPay1.SelectAll()
                 txtTOTPay1.Focus()
