@@ -460,6 +460,7 @@ Public Class frmCalSev7
     End Sub
     Private Sub dgvDisplayItem_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDisplayItem.CellDoubleClick
         Try
+            If e.RowIndex < 0 Then Exit Sub
             select_item(e.RowIndex)
             If anc = "1" And txtCode.Text = "30104" Then
                 txtHCT.Enabled = True
@@ -619,7 +620,7 @@ Public Class frmCalSev7
                     txtHCT.Focus()
                     Exit Sub
                 End If
-                If txtTOTPay1.Text = "0.00" Then
+                If CastDbl(txtTOTPay1.Text) = 0 Then
                     MessageBox.Show("ระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     txtTOTPay1.SelectAll()
                     txtTOTPay1.Focus()
@@ -631,9 +632,9 @@ Public Class frmCalSev7
                     txtQty.Focus()
                     Exit Sub
                 End If
-                ' A new item is refused only when both lookups find a match. The two matches need
-                ' not be in the same row.
-                If dt.Select(String.Format("code = '{0}'", txtCode.Text)).Length > 0 And dt.Select(String.Format("labcode = '{0}'", txtTMLTCode.Text)).Length > 0 Then
+                ' A new item is refused when one row already holds both the same code and the same
+                ' TMLT code.
+                If dt.Select(String.Format("code = '{0}' AND tmltcode = '{1}'", txtCode.Text, txtTMLTCode.Text)).Length > 0 Then
                     MessageBox.Show("คุณเลือกรหัสรายการซ้ำ กรุณาเลือกใหม่อีกครั้ง", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     txtCode.SelectAll()
                     txtCode.Focus()
@@ -802,7 +803,7 @@ Public Class frmCalSev7
             ' Editing takes the row out of the list. The user saves the changes by adding the item
             ' again, and cancelling the dialog restores it because the shared table was never
             ' touched.
-            row = dgvItem.SelectedRows.Item(0)
+            row = dgvItem.Rows(index)
             CType(row.DataBoundItem, DataRowView).Delete() ' Mono's Rows.Remove drops only the grid row
             dt.AcceptChanges()
             CalculateCost()
@@ -811,6 +812,7 @@ Public Class frmCalSev7
             dgvDisplayItemTMLT.Visible = False
 
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
