@@ -248,7 +248,7 @@ Partial Class frmCalSev8
         '
         'MINSTRUMENTBindingSource
         '
-        Me.MINSTRUMENTBindingSource.DataMember = "M_SEV6"
+        Me.MINSTRUMENTBindingSource.DataMember = "M_SEV8"
         Me.MINSTRUMENTBindingSource.DataSource = Me.EclaimDS
         '
         'EclaimDS
