@@ -95,10 +95,14 @@ Public Class frmCalSev8
 
     Public Sub select_item(ByVal index As Integer)
         ' Cell order is code, name, cost, unit, matching Column1 to Column4.
-        txtCode.Text = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
-        txtName.Text = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
-        txtCost.Text = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
-        txtUnit.Text = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        Dim code As String = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
+        Dim name As String = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
+        Dim cost As String = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
+        Dim unit As String = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        txtCode.Text = code
+        txtName.Text = name
+        txtCost.Text = cost
+        txtUnit.Text = unit
 
         ' Items with no standard price leave the excess box open for manual entry.
         If clsFunction.CastDbl(txtCost.Text) = 0 Then
@@ -286,7 +290,7 @@ Public Class frmCalSev8
                 Return
             End If
 
-            If txtTOTPay1.Text = "0.00" Then
+            If clsFunction.CastDbl(txtTOTPay1.Text) = 0 Then
                 MessageBox.Show("ระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 txtTOTPay1.SelectAll()
                 txtTOTPay1.Focus()
