@@ -68,6 +68,7 @@ Public Class frmCalculateDrug
             loadData()
 
         Catch ex As Exception
+            MessageBox.Show(ex.ToString)
         End Try
     End Sub
 
@@ -115,7 +116,7 @@ Public Class frmCalculateDrug
                 ' A two-character remark code is swapped for its "code description" text from
                 ' nedReason. Rows shown here hold that display text, and the edit path at 1514
                 ' takes the first two characters back as the code.
-                If Not dr.DRUG_REMARK_CODE Is Nothing And dr.DRUG_REMARK_CODE.Length = 2 Then
+                If Not dr.DRUG_REMARK_CODE Is Nothing AndAlso dr.DRUG_REMARK_CODE.Length = 2 Then
                     Dim resultAF As DataRow() = nedReason.Select( _
                                   String.Format("DRUG_REMARK_CODE='{0}'", dr.DRUG_REMARK_CODE))
                     If resultAF.Length > 0 Then
@@ -170,6 +171,7 @@ Public Class frmCalculateDrug
             update_serviceItem()
             Me.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.ToString)
 
         End Try
     End Sub
@@ -395,8 +397,8 @@ Public Class frmCalculateDrug
             End If
 
             ' A zero or blank amount is refused unless the enabled reason combo is on EF. The
-            ' check compares text, so only "0.00" or blank counts as zero.
-            If (txtDrug_TOTPay1.Text = "0.00" Or txtDrug_TOTPay1.Text.Trim = "") And Not (cboNedReason.Enabled And cboNedReason.SelectedValue = "EF") Then
+            ' amount is read as a number, so "0", "0.00" and blank all count as zero.
+            If clsFunction.CastDec(txtDrug_TOTPay1.Text) = 0 And Not (cboNedReason.Enabled And cboNedReason.SelectedValue = "EF") Then
                 MessageBox.Show("ระบุจำนวนเงินขอเบิกก่อนครับ", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 txtDrug_TOTPay1.SelectAll()
                 txtDrug_TOTPay1.Focus()
@@ -519,7 +521,7 @@ Public Class frmCalculateDrug
 
             cboNedReason.Enabled = grpcode = "dr02"
 
-            If cboNedReason.Enabled And r.DRUG_REMARK_CODE.Length >= 2 Then
+            If cboNedReason.Enabled AndAlso r.DRUG_REMARK_CODE.Length >= 2 Then
                 cboNedReason.SelectedValue = r.DRUG_REMARK_CODE.Substring(0, 2)
             Else
                 cboNedReason.SelectedIndex = 0
