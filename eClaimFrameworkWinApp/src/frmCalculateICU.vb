@@ -403,7 +403,7 @@ Public Class frmCalculateICU
                 txtQty.SelectAll()
                 txtQty.Focus()
                 Exit Sub
-            ElseIf txtTOTPay1.Text = "0.00" Then
+            ElseIf clsFunction.CastDbl(txtTOTPay1.Text) = 0 Then
                 MessageBox.Show("ระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 txtTOTPay1.SelectAll()
                 txtTOTPay1.Focus()
