@@ -12,7 +12,7 @@ Imports _eClaim.Framework.Business
 Public Class frmCalculateInstrument
     ''' <summary>
     ''' When True, the next Add overwrites row Lc_EditRow instead of appending. A list double-click
-    ''' or a confirmed duplicate sets it, and only an overwrite clears it.
+    ''' or a confirmed duplicate sets it, and an overwrite or a delete clears it.
     ''' </summary>
     Private Lc_Edit As Boolean = False
     Private Lc_EditRow As Integer
@@ -216,19 +216,26 @@ Public Class frmCalculateInstrument
                 Dim loc As Integer = dvgDisplayInstrument.CurrentRow.Index
 
                 Lc_checkClear = False
+                Dim instCode As String = dvgDisplayInstrument.Rows(loc).Cells(0).Value.ToString
+                Dim instName As String = dvgDisplayInstrument.Rows(loc).Cells(1).Value.ToString
+                Dim instUnit As String = dvgDisplayInstrument.Rows(loc).Cells(2).Value.ToString
+                Dim instCost As String = dvgDisplayInstrument.Rows(loc).Cells(3).Value.ToString
+                Dim instChose As String = dvgDisplayInstrument.Rows(loc).Cells(4).Value.ToString
+                ' Catalogue row layout: 0 code, 1 name, 2 unit, 3 unit price, 4 reference, 5
+                ' serial flag, 6 flag1.
+                Dim instSN As String = dvgDisplayInstrument.Rows(loc).Cells(5).Value.ToString
+                Dim instFlag1 As String = dvgDisplayInstrument.Rows(loc).Cells(6).Value.ToString
                 ' The code is written first because its TextChanged clears the name and reruns the
                 ' lookup. The name and other fields are filled after it, and hideDVG below hides
                 ' the grid that lookup reopens.
-                txtInstrumentID.Text = dvgDisplayInstrument.Rows(loc).Cells(0).Value.ToString
-                txtInstrumentName.Text = dvgDisplayInstrument.Rows(loc).Cells(1).Value.ToString
-                txtInstrument_Unit.Text = dvgDisplayInstrument.Rows(loc).Cells(2).Value.ToString
-                txtInstrument_Cost.Text = dvgDisplayInstrument.Rows(loc).Cells(3).Value.ToString
-                txtInstrument_Chose.Text = dvgDisplayInstrument.Rows(loc).Cells(4).Value.ToString
-                ' Catalogue row layout: 0 code, 1 name, 2 unit, 3 unit price, 4 reference, 5
-                ' serial flag, 6 flag1.
-                lblSN.Text = dvgDisplayInstrument.Rows(loc).Cells(5).Value.ToString ' จาก FnTableInstrument sn
-                lblflag1.Text = dvgDisplayInstrument.Rows(loc).Cells(6).Value.ToString ' flag1
-                InstSurgery.sn_flag = dvgDisplayInstrument.Rows(loc).Cells(5).Value.ToString
+                txtInstrumentID.Text = instCode
+                txtInstrumentName.Text = instName
+                txtInstrument_Unit.Text = instUnit
+                txtInstrument_Cost.Text = instCost
+                txtInstrument_Chose.Text = instChose
+                lblSN.Text = instSN ' จาก FnTableInstrument sn
+                lblflag1.Text = instFlag1 ' flag1
+                InstSurgery.sn_flag = instSN
                 Lc_checkClear = True
 
                 ' Resetting the quantity fires its TextChanged, which zeroes the claim and the
@@ -484,7 +491,7 @@ Public Class frmCalculateInstrument
                 txtInstrument_QYT.Focus()
                 Exit Sub
             End If
-            If txtInstrument_TOTPay1.Text = "0.00" Then
+            If clsFunction.CastDec(txtInstrument_TOTPay1.Text) = 0 Then
                 MessageBox.Show("ระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 txtInstrument_TOTPay1.SelectAll()
                 txtInstrument_TOTPay1.Focus()
@@ -654,6 +661,7 @@ Public Class frmCalculateInstrument
         For i = lsvInstrumentList.SelectedItems.Count - 1 To 0 Step -1
             Dim lvi As ListViewItem = lsvInstrumentList.SelectedItems(i)
             lsvInstrumentList.Items.Remove(lvi)
+            Lc_Edit = False
         Next
         Call cmdCal_INSTRUMENT_Click(Me.cmdCal_INSTRUMENT, New System.EventArgs())
 
@@ -1122,8 +1130,9 @@ Public Class frmCalculateInstrument
 
                 Dim loc As Integer = dvgLotNo.CurrentRow.Index
 
-                txtInstLotNo.Text = dvgLotNo.Rows(loc).Cells(0).Value.ToString
-                InstSurgery.lot_no = dvgLotNo.Rows(loc).Cells(0).Value.ToString
+                Dim lot As String = dvgLotNo.Rows(loc).Cells(0).Value.ToString
+                txtInstLotNo.Text = lot
+                InstSurgery.lot_no = lot
                 hideDVG()
                 ' Choosing a lot moves straight to the serial box without clearing it.
                 TxtInstrumentSN.Focus()
@@ -1242,8 +1251,9 @@ Public Class frmCalculateInstrument
 
                 ' This Text assignment runs txtInstModel_TextChanged, which stores the name. The
                 ' id is written afterwards so the picked id replaces "99".
+                Dim model_id As String = dvgInstModel.Rows(loc).Cells(1).Value.ToString
                 txtInstModel.Text = dvgInstModel.Rows(loc).Cells(0).Value.ToString
-                InstSurgery.model_id = dvgInstModel.Rows(loc).Cells(1).Value.ToString
+                InstSurgery.model_id = model_id
 
                 hideDVG()
                 checkSerial("3")
