@@ -57,6 +57,8 @@ Public Class frmCalculateLeaveDay
                     ' Column 4 of each holds that row's leave days.
                     lsvLeaveDetails.Items.Add(ilv.Clone())
                     leaveday += CInt(ilv.SubItems(4).Text)
+                    totalLeaveMinute += DateDiff(DateInterval.Minute, rowDate(ilv, 0), rowDate(ilv, 2))
+                    minDate = rowDate(ilv, 2)
                 Next
                 txtLeaveDay.Text = leaveday
             End If
@@ -158,6 +160,12 @@ Public Class frmCalculateLeaveDay
         If txtBackHosTime.Text = "  :" Then
             txtBackHosTime.Text = "00:00"
         End If
+        If txtBackHomeTime.Text.Substring(3).Trim = "" Then
+            txtBackHomeTime.Text = txtBackHomeTime.Text.Substring(0, 2) & ":00"
+        End If
+        If txtBackHosTime.Text.Substring(3).Trim = "" Then
+            txtBackHosTime.Text = txtBackHosTime.Text.Substring(0, 2) & ":00"
+        End If
 
         backHomeDate = ccBackHomeDate.Value.AddHours(txtBackHomeTime.Text.Substring(0, 2))
         backHomeDate = backHomeDate.AddMinutes(txtBackHomeTime.Text.Substring(3))
@@ -245,6 +253,12 @@ Public Class frmCalculateLeaveDay
         Return leaveDay
     End Function
 
+    Private Function rowDate(ByVal lvi As ListViewItem, ByVal col As Integer) As Date
+        Dim d As Date = lvi.SubItems(col).Text
+        d = d.AddHours(CInt(lvi.SubItems(col + 1).Text.Substring(0, 2)))
+        Return d.AddMinutes(CInt(lvi.SubItems(col + 1).Text.Substring(3, 2)))
+    End Function
+
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         Try
             Dim intCount As Integer = CType(lsvLeaveDetails.SelectedItems.Count - 1, Integer)
@@ -253,6 +267,7 @@ Public Class frmCalculateLeaveDay
             For i As Integer = 0 To intCount
                 txtLeaveDay.Text = CInt(txtLeaveDay.Text) - CInt(lsvLeaveDetails.SelectedItems(0).SubItems(4).Text)
                 Dim lvw As ListViewItem = lsvLeaveDetails.SelectedItems(0)
+                totalLeaveMinute -= DateDiff(DateInterval.Minute, rowDate(lvw, 0), rowDate(lvw, 2))
                 lsvLeaveDetails.Items.Remove(lvw)
             Next
             If lsvLeaveDetails.Items.Count <> 0 Then
