@@ -314,7 +314,7 @@ Public Class frmCalculateMedSupply
                 Exit Sub
             End If
 
-            If txtTOTPay1.Text = "0.00" Then
+            If CastDbl(txtTOTPay1.Text) = 0 Then
                 MessageBox.Show("กรุณาระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 txtTOTPay1.SelectAll()
                 txtTOTPay1.Focus()
