@@ -364,7 +364,7 @@ Public Class frmCalculateSeviceOth
             Exit Sub
         End If
 
-        If Me.txtService_TOTPAY1.Text = "0.00" Then
+        If clsFunction.CastDec(Me.txtService_TOTPAY1.Text) = 0 Then
             MessageBox.Show("กรุณาระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.txtService_TOTPAY1.SelectAll()
             Me.txtService_TOTPAY1.Focus()
@@ -373,7 +373,7 @@ Public Class frmCalculateSeviceOth
 
         ' Days are required only for codes starting with "M" or "P". HD3995 enables the day field,
         ' but a zero value is accepted for it.
-        If (Me.txtServiceCode.Text.StartsWith("M") Or Me.txtServiceCode.Text.StartsWith("P")) And Me.txtDay.Text = "0" Then
+        If (Me.txtServiceCode.Text.StartsWith("M") Or Me.txtServiceCode.Text.StartsWith("P")) And (Me.txtDay.Text = "0" Or Me.txtDay.Text.Trim = "") Then
             MessageBox.Show("กรุณาระบุจำนวนวันขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.txtDay.SelectAll()
             Me.txtDay.Focus()
@@ -468,6 +468,7 @@ Public Class frmCalculateSeviceOth
                 eachNewItem = lsvServiceOtherList.SelectedItems(inti)
                 lsvServiceOtherList.Items.Remove(eachNewItem)
             Next
+            Lc_Edit = False
             ' The totals are zeroed first. If recalculation fails they show 0.00 rather than stale
             ' sums.
             Me.txtTotal_RATECOST.Text = "0.00"
@@ -500,12 +501,17 @@ Public Class frmCalculateSeviceOth
             Me.txtService_Unit.Text = eachNewItem.SubItems(2).Text
             Me.txtService_Cost.Text = eachNewItem.SubItems(3).Text
             ' Quantity must be restored before payable, claimed and excess. Its TextChanged
-            ' handler zeroes claimed and excess, and the next three lines then overwrite those
+            ' handler zeroes claimed and excess, and the following lines then overwrite those
             ' zeroes with the stored values.
             Me.txtService_QTY.Text = eachNewItem.SubItems(4).Text
             Me.txtService_RATECOST.Text = eachNewItem.SubItems(5).Text
-            Me.txtService_TOTPAY1.Text = eachNewItem.SubItems(6).Text
-            Me.txtService_TOTCOPAY.Text = eachNewItem.SubItems(7).Text
+            If eachNewItem.SubItems(0).Text = "XXX19" Then
+                Me.txtService_TOTPAY1.Text = eachNewItem.SubItems(7).Text
+                Me.txtService_TOTCOPAY.Text = eachNewItem.SubItems(6).Text
+            Else
+                Me.txtService_TOTPAY1.Text = eachNewItem.SubItems(6).Text
+                Me.txtService_TOTCOPAY.Text = eachNewItem.SubItems(7).Text
+            End If
             Me.txtDay.Text = eachNewItem.SubItems(8).Text
 
 
