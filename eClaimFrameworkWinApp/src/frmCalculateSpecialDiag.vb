@@ -81,23 +81,15 @@ Public Class frmCalculateSpecialDiag
             Call updateServiceitem()
             Me.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     ''' <summary>
-    ''' Writes the dialog's rows back to the shared list first, then rebuilds every per-group total.
+    ''' Rebuilds every per-group total first, then writes the dialog's rows back to the shared list.
     ''' All twenty Reg fields are always overwritten, so a group with no rows becomes 0.
     ''' </summary>
     Sub updateServiceitem()
-        ' An empty list stores Nothing, which loaddata treats as nothing to load.
-        If lsvServiceDetailList.Items.Count = 0 Then
-            EclaimModule.lviServiceDetail = Nothing
-        Else
-            ' Sized to the item count so CopyTo fills the array exactly.
-            ReDim EclaimModule.lviServiceDetail(lsvServiceDetailList.Items.Count - 1)
-            lsvServiceDetailList.Items.CopyTo(EclaimModule.lviServiceDetail, 0)
-        End If
         '*********** การแบ่งกลุ่มตรวจวินิจฉัย 27/10/2010 *************
         Dim v05_AMT As Double = 0
         Dim v06_AMT As Double = 0
@@ -183,6 +175,14 @@ Public Class frmCalculateSpecialDiag
         Reg.SEV12U = v12_TOTCOPAY
         Reg.SEV13U = v13_TOTCOPAY
         Reg.SEV14U = v14_TOTCOPAY
+        ' An empty list stores Nothing, which loaddata treats as nothing to load.
+        If lsvServiceDetailList.Items.Count = 0 Then
+            EclaimModule.lviServiceDetail = Nothing
+        Else
+            ' Sized to the item count so CopyTo fills the array exactly.
+            ReDim EclaimModule.lviServiceDetail(lsvServiceDetailList.Items.Count - 1)
+            lsvServiceDetailList.Items.CopyTo(EclaimModule.lviServiceDetail, 0)
+        End If
     End Sub
 
     Private Sub txtServiceCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtServiceCode.TextChanged
@@ -274,9 +274,12 @@ Public Class frmCalculateSpecialDiag
         End Try
     End Sub
     Private Sub selectItem(ByVal index As Integer)
-        ' Setting the code fires the TextChanged lookup, which clears the name and reshows the
-        ' grid. So the name is set after the code, and the grid is cleared and hidden afterwards.
-        txtServiceCode.Text = dvgDisplayServiceDetail.Rows(index).Cells(0).Value.ToString
+        ' The TextChanged lookup is suppressed while the code is set, so the grid keeps the picked
+        ' row. The name is set after the code, and the grid is cleared and hidden afterwards.
+        Dim strCode As String = dvgDisplayServiceDetail.Rows(index).Cells(0).Value.ToString
+        Lc_checkClear = False
+        txtServiceCode.Text = strCode
+        Lc_checkClear = True
         txtServiceName.Text = dvgDisplayServiceDetail.Rows(index).Cells(1).Value.ToString
         txtService_Unit.Text = dvgDisplayServiceDetail.Rows(index).Cells(2).Value.ToString
         txtService_Cost.Text = dvgDisplayServiceDetail.Rows(index).Cells(3).Value.ToString
@@ -353,7 +356,7 @@ Public Class frmCalculateSpecialDiag
             txtService_QTY.Focus()
             Exit Sub
         End If
-        If txtService_TOTPAY1.Text = "0.00" And txtService_TOTPAY1.Enabled Then
+        If CastDec(txtService_TOTPAY1.Text) = 0 And txtService_TOTPAY1.Enabled Then
             MessageBox.Show("กรุณาระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
             txtService_TOTPAY1.SelectAll()
             txtService_TOTPAY1.Focus()
