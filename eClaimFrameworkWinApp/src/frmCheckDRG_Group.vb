@@ -113,7 +113,7 @@ Public Class frmCheckDRG_Group
                     Dim ProcArrDR As DataRow() = ClsBusiness.Lc_Business.GetProcedures(ECLAIM_NO).Select()
                     CallDRG(i, SdxArrDR, ProcArrDR)
                     processed += 1
-                    processStatus.Text = "process " & processed & " of " & count - 1
+                    processStatus.Text = "process " & processed & " of " & count
                     Application.DoEvents()
                 End If
             Next
@@ -121,6 +121,10 @@ Public Class frmCheckDRG_Group
             processing = False
             cmdCulateDRG.Text = "     หา DRG"
         Catch ex As Exception
+            Me.processStatus.Visible = False
+            processing = False
+            cmdCulateDRG.Text = "     หา DRG"
+            MessageBox.Show(ex.ToString)
         End Try
     End Sub
     Private Sub CallDRG(ByVal rowselect As Integer, ByRef SdxArrDR As DataRow(), ByRef ProcArrDR As DataRow())
@@ -140,6 +144,7 @@ Public Class frmCheckDRG_Group
             lsvIPD.Items(rowselect).SubItems(lsvIPD.Columns("Warning").Index).Text = Drg.getWarn()
             lsvIPD.Items(rowselect).SubItems(lsvIPD.Columns("Error").Index).Text = Drg.getErr()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Private Function BuildDRGObj(ByVal rowselect As Integer, ByRef SdxArrDR As DataRow(), ByRef ProcArrDR As DataRow()) As clsDrgObject
@@ -180,8 +185,9 @@ Public Class frmCheckDRG_Group
             obj.Proc = ListProc.ToArray(GetType(String))
             obj.RowSelect = rowselect
         Catch ex As Exception
+            Throw
         End Try
-        ' If any step throws, the object comes back partly filled.
+        ' If any step throws, the exception is passed on to the caller.
         Return obj
     End Function
 
@@ -239,6 +245,8 @@ Public Class frmCheckDRG_Group
 
 
     Private Sub cmdDisplayData_Click(sender As Object, e As EventArgs) Handles cmdDisplayData.Click
+        processing = False
+        cmdCulateDRG.Text = "     หา DRG"
         lsvIPD.Items.Clear()
         ' Resets the resume point so the next batch starts again from the first row.
         processed = 0
