@@ -90,6 +90,7 @@ Public Class frmCheckDRG_Person
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.ToString)
             If Not DRGM.getDetails Is Nothing Then
                 MessageBox.Show(DRGM.getDetails.toString)
