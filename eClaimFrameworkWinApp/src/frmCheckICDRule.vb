@@ -105,7 +105,7 @@ Partial Public Class frmCheckICDRule
                 Dim diagnosisRows As DataRow() = _eClaim.Framework.Business.ClsBusiness.Lc_Business.GetDiagnosis(eclaim_no).Select()
                 AssignRule(row, diagnosisRows, procedureRows)
                 processed += 1
-                processStatus.Text = "process " & processed & " of " & (rowcount - 1)
+                processStatus.Text = "process " & processed & " of " & rowcount
 
                 ' DoEvents lets a second click on cmdCulateDRG, or closing the form, run here and
                 ' clear processing, which the next pass checks before doing more rows.
@@ -198,6 +198,10 @@ Partial Public Class frmCheckICDRule
     End Sub
 
     Private Sub cmdDisplayData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDisplayData.Click
+        If processing Then
+            processing = False
+            cmdCulateDRG.Text = "     Coding Rules"
+        End If
         lsvIPD.Items.Clear()
         processed = 0
         Dim sDate As String = ""
@@ -251,6 +255,7 @@ Partial Public Class frmCheckICDRule
                 lsvIPD.Items.Add(row)
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
