@@ -30,7 +30,7 @@ Public Class frmConfigHmain
             hideHtype()
 
         Catch ex As Exception
-
+            MessageBox.Show("มีข้อผิดพลาด ดังนี้ : " & ex.ToString, "คำเตือน", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -132,10 +132,10 @@ Public Class frmConfigHmain
             If status = False Then
                 MessageBox.Show("ไม่พบรหัสหน่วยบริการ กรุณาลองใหม่อีกครั้งหนึ่ง ", "แนะนำ", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
-            ds.Dispose()
+            If ds IsNot Nothing Then ds.Dispose()
 
         Catch ex As Exception
-
+            MessageBox.Show("มีข้อผิดพลาด ดังนี้ : " & ex.ToString, "คำเตือน", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
