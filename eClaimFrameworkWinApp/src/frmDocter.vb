@@ -30,6 +30,7 @@ Public Class frmDocter
                 lsvDocter.Items.Add(lvdata)
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -47,6 +48,7 @@ Public Class frmDocter
             clsBusinessEntity.Lc_BusinessEntity.Del_L_DOCTER(item.SubItems(0).Text)
             lsvDocter.Items.Remove(item)
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
