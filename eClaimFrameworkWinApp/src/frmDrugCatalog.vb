@@ -126,6 +126,7 @@ Public Class frmDrugCatalog
 
             loadData()
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
 
     End Sub
@@ -167,7 +168,7 @@ Public Class frmDrugCatalog
 
                     ' Saved remarks may be a bare two-character code. Expand it to the same "code
                     ' description" text that addDrug stores, so every row looks the same.
-                    If Not r.DRUG_REMARK_CODE Is Nothing And r.DRUG_REMARK_CODE.Length = 2 Then
+                    If Not r.DRUG_REMARK_CODE Is Nothing AndAlso r.DRUG_REMARK_CODE.Length = 2 Then
                         Dim c = nedReason.Select(String.Format("DRUG_REMARK_CODE='{0}'", Replace(r.DRUG_REMARK_CODE, "'", "''")))
                         If c.Length > 0 Then
                             r.DRUG_REMARK_CODE = c(0)("DRUG_REMARK_DESC").ToString
@@ -317,6 +318,7 @@ Public Class frmDrugCatalog
         Try
             tmtid = ""
             did = ""
+            regno = ""
 
 
             Dim d_desc As String = dvgDisplayDrug.Rows(index).Cells("COLGENERICNAME").Value.ToString
@@ -359,8 +361,8 @@ Public Class frmDrugCatalog
             dvgDisplayDrug.Hide()
 
             txtDrug_QYT.Text = "1"
-            ' A quantity of "1" has no decimal point, so the TextChanged handler does not
-            ' recalculate. The calculation is done here instead.
+            ' If the quantity is already "1", the TextChanged handler does not fire, so the
+            ' calculation is done here as well.
             CalCost()
             txtDrug_QYT.Focus()
             txtDrug_QYT.SelectAll()
@@ -390,7 +392,7 @@ Public Class frmDrugCatalog
     Private Sub txtDrug_QYT_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDrug_QYT.TextChanged
         Dim strPoint As String = "." ' String ที่อยู่ในเงื่อนไขที่ 1
         Dim iPoint As Object = txtDrug_QYT.Text.IndexOf(strPoint) ' ตำแหน่งที่พบ String ในเงื่อนไขที่ 1
-        ' The quantity is checked and recalculated only when a point appears within the first five
+        ' The decimal places are checked only when a point appears within the first five
         ' characters. For example, "2.12345" has five decimals, so it is reset to "0".
         If iPoint >= 0 And iPoint <= 4 Then
             Dim strResult As String = txtDrug_QYT.Text.Substring(iPoint + strPoint.Length) ' ตัด String ในเงื่อนไขที1 ทิ้ง
@@ -405,7 +407,7 @@ Public Class frmDrugCatalog
 
 
         Else
-
+            CalCost()
         End If
 
     End Sub
@@ -581,7 +583,7 @@ Public Class frmDrugCatalog
             company = row.COMPANYNAME
             cboNedReason.Enabled = (grpcode = "dr02")
             ' The first two characters of the stored remark text are the code.
-            If cboNedReason.Enabled And row.DRUG_REMARK_CODE.Length >= 2 Then
+            If cboNedReason.Enabled AndAlso Not row.DRUG_REMARK_CODE Is Nothing AndAlso row.DRUG_REMARK_CODE.Length >= 2 Then
                 cboNedReason.SelectedValue = row.DRUG_REMARK_CODE.Substring(0, 2)
             Else
                 cboNedReason.SelectedIndex = 0
@@ -628,6 +630,8 @@ Public Class frmDrugCatalog
                 txtDrugID.Text = row("hospdrugcode").ToString
                 tmtid = row("tmtid").ToString
                 didstd = row("ndc24").ToString
+                regno = ""
+                company = ""
 
                 txtDrugName.Text = row("tradename").ToString
 
@@ -636,7 +640,7 @@ Public Class frmDrugCatalog
                 txtDrug_Strength.Text = row("strength").ToString
                 txtDrug_RateCost.Text = row("unitprice").ToString
                 txtDrug_QYT.Text = "1"
-                ' The claim amount stays 0.00 here. Setting quantity "1" does not recalculate it.
+                ' The claim amount stays 0.00 here. It is reset after quantity "1" recalculates it.
                 txtDrug_TOTPay1.Text = "0.00"
 
                 ' The "ised" column goes through the same group mapping as catalogue search
@@ -651,6 +655,7 @@ Public Class frmDrugCatalog
                 txtDrug_QYT.Focus()
             End If
             frm.Close()
+            frm.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
