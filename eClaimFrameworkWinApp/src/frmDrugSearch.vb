@@ -34,6 +34,9 @@ Public Class frmDrugSearch
     End Sub
     Private Sub rowSelected()
         Dim tmpdt As DataTable = dgvDruglist.DataSource
+        If dgvDruglist.SelectedRows.Count = 0 Then
+            Exit Sub
+        End If
         selectRow = dgvDruglist.SelectedRows(0).DataBoundItem.Row
         ' Hides instead of closing, so the opener can still read selectRow.
         Me.Hide()
