@@ -206,7 +206,7 @@ Public Class frmExport12File
             DAdbf.Update(OPDDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -238,14 +238,14 @@ Public Class frmExport12File
                 Lc_TimeAdmit = dr_Pt("timeadm").ToString
                 Lc_Eclaimno = dr_Pt("eclaim_no").ToString
                 If Not String.IsNullOrEmpty(dr_Pt("HMAIN_REFER_IN").ToString) Then
-                    ' Remove(5) keeps the first five characters, for example "ABCDEFG" becomes
-                    ' "ABCDE". A value shorter than five characters throws, which ends this file.
-                    Lc_Hrefer = dr_Pt("HMAIN_REFER_IN").ToString.Remove(5)
+                    ' Only the first five characters are kept, for example "ABCDEFG" becomes
+                    ' "ABCDE". A value shorter than five characters is kept whole.
+                    Lc_Hrefer = Microsoft.VisualBasic.Left(dr_Pt("HMAIN_REFER_IN").ToString, 5)
                     Lc_ReferType = "1"
                 Else
                     ' This branch is reached when HMAIN_REFER_IN is empty, and ReferType becomes
                     ' "2".
-                    Lc_Hrefer = dr_Pt("HMAIN_REFER_OUT").ToString.Remove(5)
+                    Lc_Hrefer = Microsoft.VisualBasic.Left(dr_Pt("HMAIN_REFER_OUT").ToString, 5)
                     Lc_ReferType = "2"
                 End If
                 Lc_CID = dr_Pt("PID").ToString
@@ -255,7 +255,7 @@ Public Class frmExport12File
             DAdbf.Update(OPDDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -285,7 +285,7 @@ Public Class frmExport12File
             Dim dt_Diag As DataTable = Lc_Business.ExTable("M_DIAGNOSIS", Lc_ArrEclaimNoOPD).Tables(0)
             For Each dr_Diag As DataRow In dt_Diag.Rows
                 ' Every diagnosis row needs a matching ECLAIM_NO in the export table. Otherwise
-                ' (0) throws and the rest of ODX is lost. The number is placed inside quotes in
+                ' (0) throws and the export stops. The number is placed inside quotes in
                 ' the filter, so a quote in it breaks the Select.
                 Dim dr_Pt As DataRow = Lc_ExportDataTable.Select("ECLAIM_NO ='" & dr_Diag("ECLAIM_NO") & "'")(0)
                 Lc_HN = dr_Pt("HN")
@@ -297,9 +297,9 @@ Public Class frmExport12File
                 Lc_DrPdx = dr_Diag("DRDX").ToString
                 OPDXDataTable.LoadDataRow(New Object() {Lc_HN, Lc_DateAdmit, "", Lc_diag, Lc_Dxtype, Lc_DrPdx, Lc_CID, Lc_Eclaimno}, LoadOption.Upsert)
             Next
-            ' This loop adds a type "1" row with the PDX column for every row of the export table,
-            ' whatever its person type.
-            For Each dr_Pt As DataRow In Lc_ExportDataTable.Rows
+            ' This loop adds a type "1" row with the PDX column for every outpatient row of the
+            ' export table.
+            For Each dr_Pt As DataRow In Lc_ExportDataTable.Select("person_type = '1'")
                 Lc_HN = dr_Pt("HN").ToString
                 Lc_DateAdmit = StrofDate(dr_Pt("DATEADM"))
 
@@ -313,7 +313,7 @@ Public Class frmExport12File
             DAdbf.Update(OPDXDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -355,7 +355,7 @@ Public Class frmExport12File
             DAdbf.Update(OPDXDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Sub ExportIPD()
@@ -402,7 +402,7 @@ Public Class frmExport12File
             DAdbf.Update(IPDDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Sub ExportIRF()
@@ -430,10 +430,10 @@ Public Class frmExport12File
                 Else
                     Lc_AN = dr_Pt("AN").ToString
                     If Not String.IsNullOrEmpty(dr_Pt("HMAIN_REFER_IN").ToString) Then
-                        Lc_Hrefer = dr_Pt("HMAIN_REFER_IN").ToString.Remove(5)
+                        Lc_Hrefer = Microsoft.VisualBasic.Left(dr_Pt("HMAIN_REFER_IN").ToString, 5)
                         Lc_ReferType = "1"
                     Else
-                        Lc_Hrefer = dr_Pt("HMAIN_REFER_OUT").ToString.Remove(5)
+                        Lc_Hrefer = Microsoft.VisualBasic.Left(dr_Pt("HMAIN_REFER_OUT").ToString, 5)
                         Lc_ReferType = "2"
                     End If
                     OPDDataTable.LoadDataRow(New Object() {Lc_AN, Lc_Hrefer, Lc_ReferType}, LoadOption.Upsert)
@@ -443,7 +443,7 @@ Public Class frmExport12File
             DAdbf.Update(OPDDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -477,7 +477,7 @@ Public Class frmExport12File
                 OPDXDataTable.LoadDataRow(New Object() {Lc_AN, Lc_diag, Lc_Eclaimno, Lc_DrPdx}, LoadOption.Upsert)
             Next
             ' The PDX rows use the fixed type "1" and an empty fourth column.
-            For Each dr_Pt In Lc_ExportDataTable.Rows
+            For Each dr_Pt In Lc_ExportDataTable.Select("person_type = '2'")
                 Lc_AN = dr_Pt("AN")
                 Lc_diag = dr_Pt("PDX")
                 OPDXDataTable.LoadDataRow(New Object() {Lc_AN, Lc_diag, "1", ""}, LoadOption.Upsert)
@@ -486,7 +486,7 @@ Public Class frmExport12File
             DAdbf.Update(OPDXDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Sub ExportIOP()
@@ -527,7 +527,7 @@ Public Class frmExport12File
             DAdbf.Update(OPDXDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Sub ExportPAT()
@@ -564,7 +564,7 @@ Public Class frmExport12File
                 Lc_Sex = dr_Pt("SEX")
                 Lc_Marrystatus = dr_Pt("MARRY_STATUS")
                 ' The first three characters of OCCUPA are kept.
-                Lc_Occupa = dr_Pt("OCCUPA").ToString.Remove(3)
+                Lc_Occupa = Microsoft.VisualBasic.Left(dr_Pt("OCCUPA").ToString, 3)
                 Lc_Nation = dr_Pt("NATIONS")
                 Lc_CID = dr_Pt("PID").ToString
 
@@ -575,7 +575,7 @@ Public Class frmExport12File
             DAdbf.Update(OPDXDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Sub ExportCHA()
@@ -635,6 +635,8 @@ Public Class frmExport12File
                                 Lc_Chargeitem = "I"
                             Case "SEV19"
                                 Lc_Chargeitem = "J"
+                            Case Else
+                                Continue For
                         End Select
                         ' CastDbl returns a Double, and assigning it to an Integer rounds to the
                         ' nearest even whole number. For example, 0.4 becomes 0 and no row is
@@ -650,9 +652,10 @@ Public Class frmExport12File
                     Next
                 Next
             End With
+            DAdbf.Update(OPDXDataTable)
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Sub ExportCHT()
@@ -694,6 +697,7 @@ Public Class frmExport12File
             Dim dt_HC As DataTable = Lc_Business.ExTable("M_HC", Lc_ArrEclaimNoIPD).Tables(0)
             For Each dr_Pt As DataRow In dt_HC.Rows
                 Dim dr_HC As DataRow = Lc_ExportDataTable.Select("ECLAIM_NO ='" & dr_Pt("ECLAIM_NO") & "'")(0)
+                Lc_Eclaimno = dr_Pt("ECLAIM_NO").ToString
                 OPDDataTable.LoadDataRow(New Object() {Lc_Eclaimno, System.DBNull.Value, ""}, LoadOption.Upsert)
             Next
             OPDDataTable.EndLoadData()
@@ -701,7 +705,7 @@ Public Class frmExport12File
 
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 #End Region
