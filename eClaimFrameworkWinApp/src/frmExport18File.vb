@@ -43,7 +43,8 @@ Public Class frmExport18File
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.ToString)
+            Me.Close()
         End Try
 
     End Sub
@@ -196,14 +197,14 @@ Public Class frmExport18File
                             ' one writes "0" and leaves the code field empty.
                             If row("HMAIN_REFER_IN").ToString.Trim <> "" Then
                                 farr(12) = "1"
-                                farr(13) = row("HMAIN_REFER_IN").ToString.Substring(0, 5)
+                                farr(13) = Microsoft.VisualBasic.Left(row("HMAIN_REFER_IN").ToString.Trim, 5)
                             Else
                                 farr(12) = "0"
                             End If
 
                             If row("HMAIN_REFER_OUT").ToString.Trim <> "" Then
                                 farr(14) = "1"
-                                farr(15) = row("HMAIN_REFER_OUT").ToString.Substring(0, 5)
+                                farr(15) = Microsoft.VisualBasic.Left(row("HMAIN_REFER_OUT").ToString.Trim, 5)
                             Else
                                 farr(14) = "0"
                             End If
@@ -216,7 +217,7 @@ Public Class frmExport18File
 
             Next i
         Catch ex As Exception
-            MessageBox.Show(ex.ToString)
+            Throw
         Finally
             If Not sw Is Nothing Then
                 sw.Close()
