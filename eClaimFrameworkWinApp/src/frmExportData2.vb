@@ -208,8 +208,8 @@ Public Class frmExportData2
                     ZipFile()
                     EncryptFile()
 
-                    ' ZipFile and EncryptFile handle their own errors, so every claim is stamped
-                    ' with trueFileName even if they failed.
+                    ' ZipFile and EncryptFile pass their errors on, so claims are stamped with
+                    ' trueFileName only when both succeeded.
                     For Each item In strArr
                         Lc_BusinessEntity.Update_M_RegisterExportEcd(item, trueFileName)
                     Next
@@ -287,7 +287,7 @@ Public Class frmExportData2
                     ExportXML(strArr, False)
                     With SaveFileDialog1
                         .Title = "ส่งออกข้อมูล"
-                        .InitialDirectory = exportPath & "\Datats\Export\"
+                        .InitialDirectory = exportPath & "\Datas\Export\"
                         .OverwritePrompt = True
                         .DefaultExt = "zip"
                         .FileName = Path.GetFileNameWithoutExtension(trueFileName)
@@ -478,6 +478,7 @@ Public Class frmExportData2
 
         Catch ex As Exception
             MessageBox.Show("ExportXML:" & ex.Message)
+            Throw
         End Try
     End Sub
 
@@ -544,7 +545,7 @@ Public Class frmExportData2
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
-            Return
+            Throw
         End Try
 
     End Sub
@@ -558,7 +559,7 @@ Public Class frmExportData2
             Dim objFS1 As System.IO.FileStream = objFile1.OpenRead()
             Dim numBytes1 As Long = objFS1.Length
             Dim btString1(numBytes1) As Byte
-            Dim btString2(numBytes1) As Byte
+            Dim btString2(numBytes1 - 1) As Byte
             objFS1.Read(btString2, 0, numBytes1)
             objFS1.Close()
 
@@ -573,6 +574,7 @@ Public Class frmExportData2
             objBinaryWriter.Close()
             objFile2.Close()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
