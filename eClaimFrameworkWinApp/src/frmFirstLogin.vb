@@ -20,23 +20,23 @@ Public Class frmFirstLogin
                 Exit Sub
             End If
 
-            ' Length counts untrimmed text, so "  ab" passes at 4 characters. All three boxes have
+            ' Length counts trimmed text, so leading and trailing spaces do not count. All three boxes have
             ' MaxLength 16, so typing alone cannot go past the upper bound.
-            If MistxtUserNameAdd.Text.Length < 4 Or MistxtUserNameAdd.Text.Length > 16 Then
+            If MistxtUserNameAdd.Text.Trim.Length < 4 Or MistxtUserNameAdd.Text.Length > 16 Then
                 MessageBox.Show("UserName ต้องมีจำนวนตัวอักษรระหว่าง 4-16 ตัวอักษร ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 MistxtUserNameAdd.Focus()
                 MistxtUserNameAdd.SelectAll()
                 Exit Sub
             End If
 
-            If MistxtPasswordAdd.Text.Length < 4 Or MistxtPasswordAdd.Text.Length > 16 Then
+            If MistxtPasswordAdd.Text.Trim.Length < 4 Or MistxtPasswordAdd.Text.Length > 16 Then
                 MessageBox.Show("รหัส Password ต้องมีจำนวนตัวอักษรระหว่าง 4-16 ตัวอักษร ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 MistxtPasswordAdd.Focus()
                 MistxtPasswordAdd.SelectAll()
                 Exit Sub
             End If
 
-            If MistxtPasswordAgainAdd.Text.Length < 4 Or MistxtPasswordAgainAdd.Text.Length > 16 Then
+            If MistxtPasswordAgainAdd.Text.Trim.Length < 4 Or MistxtPasswordAgainAdd.Text.Length > 16 Then
                 MessageBox.Show("รหัส Password ต้องมีจำนวนตัวอักษรระหว่าง 4-16 ตัวอักษร ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 MistxtPasswordAgainAdd.Focus()
                 MistxtPasswordAgainAdd.SelectAll()
@@ -50,9 +50,9 @@ Public Class frmFirstLogin
                 Exit Sub
             End If
 
-            ' Leading and trailing spaces are ignored when matching the two passwords, but the
+            ' The two passwords must match exactly, including leading and trailing spaces, as the
             ' value saved below is the untrimmed confirmation text.
-            If MistxtPasswordAdd.Text.Trim <> MistxtPasswordAgainAdd.Text.Trim Then
+            If MistxtPasswordAdd.Text <> MistxtPasswordAgainAdd.Text Then
                 MessageBox.Show("คุณป้อนรหัส Password ไม่เหมือนกัน กรุณาป้อนใหม่ ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 MistxtPasswordAgainAdd.Focus()
                 MistxtPasswordAgainAdd.SelectAll()
@@ -63,11 +63,11 @@ Public Class frmFirstLogin
             ' DateNow is formatted by the current culture's date settings.
             BusinessEntity.clsBusinessEntity.Lc_BusinessEntity.InstTables_TUsername("A000000001", MistxtUserNameAdd.Text, _
                                                                                     MistxtPasswordAgainAdd.Text, "T|T|T|T|T|T", "2", DateNow)
-            ' Reached only if the insert did not throw. Any exception is swallowed, so the form
-            ' stays open with no message.
+            ' Reached only if the insert did not throw. Any exception is shown below, and the form
+            ' stays open.
             Me.Close()
         Catch ex As Exception
-
+            MessageBox.Show("มีข้อผิดพลาด ดังนี้ : " & ex.ToString, "คำเตือน", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
