@@ -47,6 +47,7 @@ Public Class frmHospDrugImport
             Dim fm As New frmHospDrugImportResult
             fm.result = sbResult.ToString
             fm.ShowDialog()
+            fm.Dispose()
         End If
         Me.Close()
 
