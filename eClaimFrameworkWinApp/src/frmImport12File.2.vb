@@ -293,7 +293,7 @@ Partial Public Class frmImport12File
                     ' Only the first three letters, upper-cased, identify a table, so
                     ' "insdata.dbf" counts as INS. Index i still matches chkFileList(i), which
                     ' ValidateFormat relies on.
-                    fileListUC(i) = System.IO.Path.GetFileNameWithoutExtension(chkFileList(i)).Substring(0, 3).ToUpper
+                    fileListUC(i) = Microsoft.VisualBasic.Strings.Left(System.IO.Path.GetFileNameWithoutExtension(chkFileList(i)), 3).ToUpper
                 Next
 
                 Dim result As New Text.StringBuilder
