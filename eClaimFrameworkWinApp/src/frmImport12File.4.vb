@@ -37,7 +37,7 @@ Partial Public Class frmImport12File
                     .SUBCLASS = r("DXTYPE").ToString.Trim
                     .DRDX = r("DRDX").ToString.Trim
                 End With
-                If hn = "" OrElse nr.IsDIAGNull OrElse nr.SUBCLASS = "" Then
+                If hn = "" OrElse nr.DIAG = "" OrElse nr.SUBCLASS = "" Then
                     addProgress()
                     Continue For
                 End If
