@@ -342,7 +342,7 @@ Partial Public Class frmImport12File
                 drAdp.USE_STATUS = Row("USE_STATUS").ToString.Trim
                 drAdp.QTYDAY = clsFunction.CastInt(Row("QTYDAY").ToString.Trim)
                 ' Rows without TYPE are skipped before any visit lookup.
-                If drAdp.TYPE = "" Then Continue For
+                If drAdp.TYPE = "" Then addProgress() : Continue For
                 If drAdp.CODE <> "" Then
                     ' Rows with this code are collapsed to one unit: RATE 12.5 with QTY 4 becomes
                     ' RATE 50 with QTY 1.
