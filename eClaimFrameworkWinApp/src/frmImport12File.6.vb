@@ -455,6 +455,9 @@ Partial Public Class frmImport12File
                     ' ones, so the fixed indexes below never go out of range. Fields 0, 2 and 3
                     ' are not used.
                     If Not valArr.Length = 15 Then Array.Resize(valArr, 15)
+                    For k As Integer = 0 To valArr.Length - 1
+                        If valArr(k) Is Nothing Then valArr(k) = ""
+                    Next
                     p1.Value = valArr(1)
                     p2.Value = ParseDate(valArr(4))
                     p3.Value = valArr(5)
