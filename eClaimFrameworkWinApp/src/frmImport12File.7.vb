@@ -85,20 +85,21 @@ Partial Class frmImport12File
 
         ' Must run after all rows are inserted. The insert above names an and seq, so dropping
         ' either column earlier would make every insert fail.
-        Dim cmdcheck = condbf.CreateCommand()
-        ' Counts rows with a non-blank an. The column is dropped only when that count is 0, which
-        ' includes a file with no rows at all.
-        cmdcheck.CommandText = "select count(0) from ins where len(trim(an))>0"
-        If clsFunction.CastInt(cmdcheck.ExecuteScalar()) = 0 Then
-            cmdcheck.CommandText = "alter table ins drop column an"
-            cmdcheck.ExecuteNonQuery()
-        End If
-        ' Same rule for seq, checked on its own, so either, both or neither column may remain.
-        cmdcheck.CommandText = "select count(0) from ins where len(trim(seq))>0"
-        If clsFunction.CastInt(cmdcheck.ExecuteScalar()) = 0 Then
-            cmdcheck.CommandText = "alter table ins drop column seq"
-            cmdcheck.ExecuteNonQuery()
-        End If
+        Using cmdcheck = condbf.CreateCommand()
+            ' Counts rows with a non-blank an. The column is dropped only when that count is 0, which
+            ' includes a file with no rows at all.
+            cmdcheck.CommandText = "select count(0) from ins where len(trim(an))>0"
+            If clsFunction.CastInt(cmdcheck.ExecuteScalar()) = 0 Then
+                cmdcheck.CommandText = "alter table ins drop column an"
+                cmdcheck.ExecuteNonQuery()
+            End If
+            ' Same rule for seq, checked on its own, so either, both or neither column may remain.
+            cmdcheck.CommandText = "select count(0) from ins where len(trim(seq))>0"
+            If clsFunction.CastInt(cmdcheck.ExecuteScalar()) = 0 Then
+                cmdcheck.CommandText = "alter table ins drop column seq"
+                cmdcheck.ExecuteNonQuery()
+            End If
+        End Using
     End Sub
 
     ''' <summary>
