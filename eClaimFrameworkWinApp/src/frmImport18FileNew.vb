@@ -38,14 +38,15 @@ Public Class frmImport18FileNew
     Private haveOPD As String = CType(False, String) ' ตัวแปรตรวจสอบว่ามี OPD หรือไม่
     Private resultOPD As Integer = 0 'ตัวแปรใช้เก็บ จำนวน OPD
     Private fileName, fileText1, fileText2, fileText3, fileText4 As String
+    Private lvLoadItems As ListViewItem()
+    Private Delegate Sub SetLvImageDelegate(ByVal lvi As ListViewItem, ByVal idx As Integer)
 
     Public Sub New()
         MyBase.New()
         InitializeComponent()
         SystemImageListManager.SetListViewImageList(lv1, False, False)
         SystemImageListManager.SetListViewImageList(lv1, True, False)
-        ' DoLoadLv writes lv1 items from a worker thread; with this check off those writes do not
-        ' raise cross-thread exceptions.
+        ' DoLoadLv hands its lv1 item writes back to the UI thread; this check is left off here.
         Control.CheckForIllegalCrossThreadCalls = False
     End Sub
 
@@ -168,6 +169,9 @@ Public Class frmImport18FileNew
         ' Apartment state can only be set before Start.
         tLoadLv.SetApartmentState(ApartmentState.STA)
         ' Reset before Start so that any node selected while icons load waits at Event1.WaitOne.
+        Dim arr(lv1.Items.Count - 1) As ListViewItem
+        lv1.Items.CopyTo(arr, 0)
+        lvLoadItems = arr
         Event1.Reset()
         tLoadLv.Start()
     End Sub
@@ -175,14 +179,20 @@ Public Class frmImport18FileNew
     Private Sub DoLoadLv()
         'Retrieve ImageList indices and place back into LV Tag
         Dim lvi As ListViewItem
-        For Each lvi In lv1.Items
+        For Each lvi In lvLoadItems
             Dim csi As CShItem = CType(lvi.Tag, CShItem)
             Dim idx As Integer = SystemImageListManager.GetIconIndex(csi, False, False)
-            lvi.Tag = csi
-            lvi.ImageIndex = idx
+            Try
+                lv1.BeginInvoke(New SetLvImageDelegate(AddressOf SetLvImage), lvi, idx)
+            Catch ex As InvalidOperationException
+            End Try
         Next lvi
         ' Releases AfterNodeSelect; this is the only place Event1 is set again after Reset.
         Event1.Set()
+    End Sub
+
+    Private Sub SetLvImage(ByVal lvi As ListViewItem, ByVal idx As Integer)
+        lvi.ImageIndex = idx
     End Sub
 
     Private Sub lv1_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lv1.ItemDrag
