@@ -32,7 +32,7 @@ Public Class frmImportDataTMLT
                     sdt = New DataTable
                     Dim cn As OleDb.OleDbConnection
                     Dim da As OleDb.OleDbDataAdapter
-                    If filename.EndsWith("xlsx") Then
+                    If filename.EndsWith("xlsx", StringComparison.CurrentCultureIgnoreCase) Then
                         cn = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" & filename & "';Extended Properties=Excel 12.0 Xml;")
                         ' Only the sheet named Sheet0 is read. Any other sheet name makes the fill
                         ' throw, and the message is shown.
