@@ -142,7 +142,7 @@ Public Class frmImportFormatText
             newDBFConnection.Open()
             newDBFConnection.Close()
         Catch vfp_ex As Exception
-            newDBFConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & file & _
+            newDBFConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.GetDirectoryName(file) & _
                     ";Extended Properties=DBASE IV;")
         End Try
     End Function
@@ -472,9 +472,9 @@ Public Class frmImportFormatText
             ' UNIT keeps visits and rate for both kinds as "visits#rate|visits#rate". Example:
             ' hemovisit 4 at hemocost 1500 and peritovisi 2 at peritocost 500 give "4#1500|2#500"
             ' and COST 7,000.
-            ihc.UNIT = dr.hemovisit & "#" & dr.hemocost & "|" & dr.peritovisi & "#" & dr.peritocost
-            ihc.COST = clsFunction.CastDbl(dr.hemovisit) * clsFunction.CastDbl(dr.hemocost) + _
-                clsFunction.CastDbl(dr.peritovisi) * clsFunction.CastDbl(dr.peritocost)
+            ihc.UNIT = dr("hemovisit").ToString & "#" & dr("hemocost").ToString & "|" & dr("peritovisi").ToString & "#" & dr("peritocost").ToString
+            ihc.COST = clsFunction.CastDbl(dr("hemovisit").ToString) * clsFunction.CastDbl(dr("hemocost").ToString) + _
+                clsFunction.CastDbl(dr("peritovisi").ToString) * clsFunction.CastDbl(dr("peritocost").ToString)
 
             hcDT.AddM_HCRow(ihc)
             reg.SUMS_HC = clsFunction.CastDbl(reg.SUMS_HC) + clsFunction.CastDbl(ihc.COST)
@@ -714,6 +714,10 @@ Public Class frmImportFormatText
                 ' file's service type minus one. Type "1" fills SERVICETYPE 0 and "2" fills
                 ' SERVICETYPE 1. Only ANs accepted in the IPADT section have such rows.
                 Dim iServItem As M_SERVICEITEMRow = ServiceDT.FindByECLAIM_NOSERVICETYPE(val(0), CType(val(2), Double) - 1)
+                If iServItem Is Nothing Then
+                    line += 1
+                    Continue While
+                End If
                 val(3) = val(3).Replace(vbCr, "")
 
                 ' Codes "1" to "9" fill SEV01 to SEV09, "A" to "J" fill SEV10 to SEV19, and "K"
@@ -778,17 +782,21 @@ Public Class frmImportFormatText
                 ' are passed over. Their amounts later feed SEV02 and SEV19 in Insert.
                 If val(1) = "2" Then
                     Dim iReg As RegisterData
-                    Dim year As Integer
+                    Dim caseReg As RegisterData = Nothing
                     For Each iReg In RegList
                         If iReg.AN = val(0) Then
-                            year = clsFunction.GetGYear(clsFunction.StrofDate(iReg.DATEDSC))
+                            caseReg = iReg
                         End If
                     Next
+                    If caseReg Is Nothing Then
+                        line += 1
+                        Continue While
+                    End If
 
                     Dim insdr As DataRow
-                    ' The lookup uses the scheme and date held in EclaimModule.Reg, not values
-                    ' from this case.
-                    insdr = Lc_Business.MapInst(val(2), EclaimModule.Reg.MAININSCL, EclaimModule.Reg.GDATE)
+                    ' The lookup uses the UCS list, as the other items of this file do, and the
+                    ' discharge date of this case.
+                    insdr = Lc_Business.MapInst(val(2), "UCS", caseReg.DATEDSC)
                     If insdr Is Nothing Then
                         PreValidate(val(0), "IPADDPAY", val(2), "ไม่พบรหัสในฐานข้อมูล ข้อมูลจะไม่ถูกนำเข้า")
                         line += 1
