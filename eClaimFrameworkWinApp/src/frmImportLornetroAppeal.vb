@@ -124,10 +124,21 @@ Public Class frmImportLornetroAppeal
         Dim thrLV As New Threading.Thread(ths)
         thrLV.SetApartmentState(Threading.ApartmentState.STA)   ' Needed for Shell Calls
         ListView_Select_States.Reset()  ' Signal the other thread we are working
+        Dim items(lv1.Items.Count - 1) As ListViewItem
+        lv1.Items.CopyTo(items, 0)
+        lvItemsToLoad = items
         thrLV.Start()
     End Sub
 
     Private Shared ListView_Select_States As New System.Threading.ManualResetEvent(True)
+
+    Private lvItemsToLoad As ListViewItem()
+
+    Private Delegate Sub SetImageIndexDelegate(ByVal lvi As ListViewItem, ByVal idx As Integer)
+
+    Private Sub SetItemImageIndex(ByVal lvi As ListViewItem, ByVal idx As Integer)
+        lvi.ImageIndex = idx
+    End Sub
 
     Private Sub DoLoadLv()
         ' Retrieve the Images      
@@ -136,11 +147,15 @@ Public Class frmImportLornetroAppeal
         ' the threads do not get aborted before
         ' they iterate through the new list.
 
-        For Each LVI As ListViewItem In lv1.Items
+        For Each LVI As ListViewItem In lvItemsToLoad
             Dim CSI As CShItem = LVI.Tag
             Dim idx As Integer = SystemImageListManager.GetIconIndex(CSI, False, False)
             LVI.Tag = CSI
-            LVI.ImageIndex = idx
+            Try
+                lv1.BeginInvoke(New SetImageIndexDelegate(AddressOf SetItemImageIndex), LVI, idx)
+            Catch ex As InvalidOperationException
+                Exit For
+            End Try
         Next
         'Tell other thread we are finished
         ListView_Select_States.Set()
@@ -212,6 +227,7 @@ Public Class frmImportLornetroAppeal
     Private Sub btnImportREP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportREP.Click
         Dim MS As MemoryStream = New MemoryStream
         Dim dsMy As DataSet = New DataSet
+        Dim list As ZipFile = Nothing
         Try
 
             Dim dtMData As DataTable
@@ -231,16 +247,20 @@ Public Class frmImportLornetroAppeal
                 MS = New MemoryStream
                 MS.Write(byteBuff, 0, byteBuff.Length)
 
-                Dim list = New ZipFile(MS)
+                If list IsNot Nothing Then list.Close()
+                list = New ZipFile(MS)
                 Dim stream = list.GetInputStream(0)
                 If list.EntryByIndex(0).Name <> "APPEAL_LORNETRO.xml" Then
                     MessageBox.Show("ไฟล์ที่นำเข้าผิดประเภท")
+                    stream.Close()
                     Exit Sub
 
 
                 End If
                 Dim dataString As String = ""
+                dsMy = New DataSet
                 dsMy.ReadXml(stream)
+                stream.Close()
                 dtTmp = dsMy.Tables(0)
 
                 If ClsVariableShare.Win_HCODE.StartsWith(dtTmp.Rows(0).Item("HCODE").ToString) Then
@@ -274,6 +294,7 @@ Public Class frmImportLornetroAppeal
 
                     dsMy = New DataSet
                     dsMy.ReadXml(stream)
+                    stream.Close()
                     If dsMy.Tables.Count = 0 Then Continue For
 
                     dtTmp = dsMy.Tables(0)
@@ -297,6 +318,7 @@ Public Class frmImportLornetroAppeal
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "ข้อผิดพลาด")
         Finally
+            If list IsNot Nothing Then list.Close()
             MS.Close()
         End Try
 
