@@ -95,7 +95,8 @@ Public Class frmImportREP
                 Me.sbr1.Text = pathName & " Has No Items"
             End If
         Catch ex As Exception
-
+            Me.lv1.Items.Clear()
+            MessageBox.Show(ex.Message, "ข้อผิดพลาด")
         End Try
 
     End Sub
@@ -110,21 +111,33 @@ Public Class frmImportREP
         Dim mythread As New System.Threading.Thread(myThreadStart)
 
         mythread.SetApartmentState(System.Threading.ApartmentState.STA)
+        lvItems = New ArrayList(Me.lv1.Items)
         Event1.Reset()
         mythread.Start()
 
     End Sub
 
+    Private lvItems As ArrayList
+    Private Delegate Sub SetImageIndexDelegate(ByVal lvi As ListViewItem, ByVal imgIndex As Integer)
+
+    Private Sub SetItemImage(ByVal lvi As ListViewItem, ByVal imgIndex As Integer)
+        lvi.ImageIndex = imgIndex
+    End Sub
+
     Private Sub DoLoadLv()
-        For Each lvi As ListViewItem In lv1.Items
-            With CType(lvi, ListViewItem)
-                Dim shci As CShItem = CType(.Tag, CShItem)
-                Dim imgIndex As Integer = SystemImageListManager.GetIconIndex(shci, False, False)
-                .Tag = shci
-                lvi.ImageIndex = imgIndex
-            End With
-        Next
-        Event1.Set()
+        Try
+            For Each lvi As ListViewItem In lvItems
+                With CType(lvi, ListViewItem)
+                    Dim shci As CShItem = CType(.Tag, CShItem)
+                    Dim imgIndex As Integer = SystemImageListManager.GetIconIndex(shci, False, False)
+                    .Tag = shci
+                    Me.BeginInvoke(New SetImageIndexDelegate(AddressOf SetItemImage), lvi, imgIndex)
+                End With
+            Next
+        Catch ex As InvalidOperationException
+        Finally
+            Event1.Set()
+        End Try
     End Sub
 
     Private Sub lv1_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lv1.ItemDrag
@@ -227,7 +240,7 @@ Public Class frmImportREP
                     Else
                         MessageBox.Show("ไฟล์ที่นำเข้าผิดประเภท กรุณานำไฟล์ตอบกลับ(REP)นำเข้าใหม่อีกครั้ง")
                     End If
-                    Exit Sub
+                    Continue For
                 Else
                     Dim tmp As String = ""
 
