@@ -146,9 +146,10 @@ Public Class frmImportREP2
                     lvi.ImageIndex = SystemImageListManager.GetIconIndex(.Tag, False, False)
                 End With
             Next
-            Event1.Set()
         Catch ex As Exception
 
+        Finally
+            Event1.Set()
         End Try
 
 
@@ -276,7 +277,7 @@ Public Class frmImportREP2
                         Else
                             MessageBox.Show("ไฟล์ที่นำเข้าผิดประเภท กรุณานำไฟล์ตอบกลับ(REP)นำเข้าใหม่อีกครั้ง")
                         End If
-                        Exit Sub
+                        Continue For
                     End If
 
                     Dim FNameSend As String = ""
@@ -582,8 +583,10 @@ Public Class frmImportREP2
                 ds = New DataSet
                 txtFilename = sbr1.Text & "\" & lvi.Text
                 file = New System.IO.FileInfo(txtFilename)
-                Console.WriteLine(lvi.Text.Substring(17, 4))
-                Console.WriteLine(lvi.Text.Substring(11, 5))
+                If lvi.Text.Length >= 21 Then
+                    Console.WriteLine(lvi.Text.Substring(17, 4))
+                    Console.WriteLine(lvi.Text.Substring(11, 5))
+                End If
 
                 If (file.Exists = False) Then
                 ElseIf Not file.Extension.EndsWith("ecd", StringComparison.InvariantCultureIgnoreCase) Then
@@ -596,6 +599,7 @@ Public Class frmImportREP2
                     If Not lvi.Text.Contains("OP43") Then
 
                         MessageBox.Show("ไฟล์ที่นำเข้าไม่ใช่ข้อมูล OP43 แฟ้ม ")
+                        stream.Close()
                         Continue For
                     End If
                     Dim num2 As Long = stream.Length
