@@ -116,6 +116,7 @@ Public Class frmImportText
     Private Sub btnContinue_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnContinue.Click
         Try
             SetImportScreen()
+            displayData()
             Insert()
         Catch ex As Exception
             MessageBox.Show(clsFunction.ExceptionHelper(ex))
@@ -870,7 +871,7 @@ Public Class frmImportText
             displayData()
             Insert()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Public Sub Insert()
@@ -1069,12 +1070,27 @@ Public Class frmImportText
                     End If
 
                     ' Records with any UUC other than "2" are read back after saving and run
-                    ' through newValidate. Only UUC "2" records get a result line and a count in
+                    ' through newValidate. Failed checks are stored (STATUS "2") and decide their
+                    ' result line and count. UUC "2" records get a result line and a count in
                     ' impfalse here.
                     If reg.UUC <> "2" Then
                         Dim dt As DataTable = ClsBusiness.Lc_Business.ExTable("M_REGISTERDATA", reg.ECLAIM_NO).Tables(0)
                         Dim values As String() = Lc_Business.newValidate(dt.Rows(0))
-
+                        If values.Length <> 0 Then
+                            reg.STATUS = "2"
+                            clsBusinessEntity.Lc_BusinessEntity.Update_ValidateResult(reg.ECLAIM_NO, String.Join(",", values), reg.getEclaimHashCode(Nothing))
+                        End If
+                        If Not Me.IsDisposed Then
+                            If values.Length <> 0 Then
+                                Me.lsvResult.Items(impres).SubItems.Add("นำเข้าสำเร็จ แต่ไม่ผ่านการตรวจสอบขั้นต้น" & String.Join(",", values))
+                                Me.lsvResult.Items(impres).BackColor = Color.LemonChiffon
+                                invalid += 1
+                            Else
+                                Me.lsvResult.Items(impres).SubItems.Add("นำเข้าสำเร็จ")
+                                Me.lsvResult.Items(impres).BackColor = Color.LightCyan
+                                impfalse += 1
+                            End If
+                        End If
                     Else
                         If Not Me.IsDisposed Then
                             Me.lsvResult.Items(impres).SubItems.Add("นำเข้าสำเร็จ")
