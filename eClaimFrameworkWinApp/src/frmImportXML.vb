@@ -28,8 +28,7 @@ Public Class frmImportXML
         ' Add any initialization after the InitializeComponent() call.
         ExpTreeLib.SystemImageListManager.SetListViewImageList(Me.lv1, False, False)
         ExpTreeLib.SystemImageListManager.SetListViewImageList(Me.lv1, True, False)
-        ' Lets DoLoadLv set item icons on lv1 from its worker thread without the cross-thread
-        ' exception.
+        ' Turns off the cross-thread call check for the controls on this form.
         System.Windows.Forms.Form.CheckForIllegalCrossThreadCalls = False
     End Sub
     Sub AfterNodeSelect(ByVal pathName As String, ByVal CSI As ExpTreeLib.CShItem) Handles ExpTree1.ExpTreeNodeSelected
@@ -137,6 +136,8 @@ Public Class frmImportXML
                 sbr1.Text = pathName & " Has No Items"
             End If
         Catch ex As Exception
+            lv1.EndUpdate()
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub LoadLV1Images()
@@ -145,18 +146,29 @@ Public Class frmImportXML
         th.SetApartmentState(Threading.ApartmentState.STA)
         ' Reset before starting, so the next folder selection waits for this thread to call Set.
         Event1.Reset()
+        lv1LoadItems = New ListViewItem(lv1.Items.Count - 1) {}
+        lv1.Items.CopyTo(lv1LoadItems, 0)
         th.Start()
     End Sub
     ''' <summary>
     ''' Starts signalled, so the first folder selection does not wait.
     ''' </summary>
     Private Shared Event1 As New Threading.ManualResetEvent(True)
+    Private lv1LoadItems() As ListViewItem
+    Private Delegate Sub SetLvImageIndex(ByVal lvi As ListViewItem, ByVal index As Integer)
+    Private Sub SetLv1ImageIndex(ByVal lvi As ListViewItem, ByVal index As Integer)
+        lvi.ImageIndex = index
+    End Sub
     Private Sub DoLoadLv()
-        For Each lvi As ListViewItem In lv1.Items
+        For Each lvi As ListViewItem In lv1LoadItems
             Dim di As ExpTreeLib.CShItem = CType(lvi.Tag, ExpTreeLib.CShItem)
             Dim lvIconIndex As Integer = ExpTreeLib.SystemImageListManager.GetIconIndex(di, False, False)
             lvi.Tag = di
-            lvi.ImageIndex = lvIconIndex
+            Try
+                lv1.BeginInvoke(New SetLvImageIndex(AddressOf SetLv1ImageIndex), lvi, lvIconIndex)
+            Catch ex As InvalidOperationException
+                Exit For
+            End Try
 
         Next
         Event1.Set()
@@ -226,6 +238,7 @@ Public Class frmImportXML
 
     Private Sub cmdImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdImport.Click
         Dim Generator As String = ""
+        Dim zFile As ICSharpCode.SharpZipLib.Zip.ZipFile = Nothing
         Try
 
             Dim dtTemp As DataTable
@@ -242,7 +255,7 @@ Public Class frmImportXML
                 ' The status bar text doubles as the source folder, so it must hold a real path.
                 nMP = sbr1.Text & "\" & itm2.Text
 
-                Dim zFile As New ICSharpCode.SharpZipLib.Zip.ZipFile(System.IO.File.OpenRead(nMP))
+                zFile = New ICSharpCode.SharpZipLib.Zip.ZipFile(System.IO.File.OpenRead(nMP))
 
                 Dim Code As String = ClsBusiness.Lc_Business.GetNewClaimNo()
                 Dim NewClaim As Long = CLng(Code)
@@ -311,6 +324,8 @@ Public Class frmImportXML
 
 
                 Next
+                zFile.Close()
+                zFile = Nothing
             Next
 
             ' Runs after a successful import and again in the Catch.
@@ -325,6 +340,7 @@ Public Class frmImportXML
 
         Catch ex As Exception
             ' The title shows the table name being processed when the error occurred.
+            If zFile IsNot Nothing Then zFile.Close()
             MsgBox(ex.Message, , Generator)
             clsBusinessEntity.Lc_BusinessEntity.CleanFragmentData("")
         End Try
