@@ -63,6 +63,7 @@ Public Class frmLogin
             End If
 
         Catch ex As Exception
+            MessageBox.Show("มีข้อผิดพลาด ดังนี้ : " & ex.Message, "คำเตือน", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
         End Try
     End Sub
@@ -218,6 +219,7 @@ Public Class frmLogin
                 frmfirst.ShowDialog()
             End If
         Catch ex As System.Exception
+            MessageBox.Show("มีข้อผิดพลาด ดังนี้ : " & ex.Message, "คำเตือน", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
