@@ -82,6 +82,7 @@ Public Class frmPrevalidate12File
             End If
             frm.DisplayText = String.Format("{0} จำนวน {1} รายการ", dg.Rows(e.RowIndex).Cells(0).Value.ToString, dg.Rows(e.RowIndex).Cells(1).Value.ToString)
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -89,6 +90,6 @@ Public Class frmPrevalidate12File
     End Sub
 
     Private Sub dgvOpdNotPass_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvOpdNotPass.MouseHover, dgvIpdNotPass.MouseHover
-        Me.Cursor = System.Windows.Forms.Cursors.Hand
+        CType(sender, Control).Cursor = System.Windows.Forms.Cursors.Hand
     End Sub
 End Class
