@@ -153,6 +153,7 @@ Partial Public Class frmRegis_IPD
             frmdrug.gdate = dateDsc.Text
             frmdrug.ShowDialog()
             UpdateDrugCost()
+            frmdrug.Dispose()
 
         Catch ex As Exception
 
@@ -177,6 +178,7 @@ Partial Public Class frmRegis_IPD
         dtSev15 = Nothing
         dtSev6 = Nothing
         dtSev7 = Nothing
+        dtSev8 = Nothing
         lviServiceOth = Nothing
 
 
@@ -542,6 +544,7 @@ Partial Public Class frmRegis_IPD
             oMedsup.ShowDialog()
             txtCost_SEV05.Text = Reg.SEV05
             txtCost_SEV05U.Text = Reg.SEV05U
+            oMedsup.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.StackTrace)
@@ -568,6 +571,7 @@ Partial Public Class frmRegis_IPD
 
             txtCost_SEV01.Text = Reg.SEV01
             txtCost_SEV01U.Text = Reg.SEV01U
+            oIcu.Dispose()
 
 
         Catch ex As Exception
@@ -594,18 +598,26 @@ Partial Public Class frmRegis_IPD
     End Sub
 
 
+    Private mSyncingHC As Boolean
+
     ''' <summary>
-    ''' HC02 and HC03 are exclusive, and HC mirrors whichever one was typed in. Assigning the other
-    ''' box raises its TextChanged only when its text was not already "0.00".
+    ''' HC02 and HC03 are exclusive, and HC mirrors whichever one was typed in. While one handler
+    ''' resets the other box to "0.00", mSyncingHC makes the other box's handler do nothing.
     ''' </summary>
     Private Sub txtCost_HC02_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCost_HC02.TextChanged
+        If mSyncingHC Then Exit Sub
+        mSyncingHC = True
         txtCost_HC03.Text = "0.00"
+        mSyncingHC = False
         txtCost_HC.Text = txtCost_HC02.Text
         CalculateServiceCost()
     End Sub
 
     Private Sub txtCost_HC03_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCost_HC03.TextChanged
+        If mSyncingHC Then Exit Sub
+        mSyncingHC = True
         txtCost_HC02.Text = "0.00"
+        mSyncingHC = False
         txtCost_HC.Text = txtCost_HC03.Text
         CalculateServiceCost()
     End Sub
