@@ -258,7 +258,7 @@ Partial Class frmRegis_IPD
 
     Private Sub cmdSev12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSev12.Click
         Try
-            If DateofStr(Me.dateDsc.Text) = "" Then
+            If DateofStr(Me.dateAdmit.Text) = "" Then
                 MessageBox.Show("กรุณากรอกวันที่เข้ารับบริการ")
                 Exit Sub
             End If
