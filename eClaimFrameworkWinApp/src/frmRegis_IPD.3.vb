@@ -528,8 +528,8 @@ Partial Public Class frmRegis_IPD
                     Try
 
                         ' Subitems are read in this order: start date, start time, end date, end
-                        ' time, status. An insert returning False exits Save. An exception is only
-                        ' shown, and the save continues with diagnoses.
+                        ' time, status. An insert returning False exits Save. An exception is
+                        ' shown and also exits Save.
                         For x = 0 To EclaimModule.lviLeaveDay.Length - 1
                             Dim rowLeave As ListViewItem = EclaimModule.lviLeaveDay(x)
 
@@ -550,6 +550,7 @@ Partial Public Class frmRegis_IPD
                         Next
                     Catch ex As Exception
                         MessageBox.Show(ex.ToString)
+                        Exit Sub
                     End Try
                 End If
 
