@@ -354,6 +354,7 @@ Partial Public Class frmRegis_IPD
                         CalculaBirth(dateBirth.Text, dateAdmit.Text)
                         CheckAge()
                     End If
+                    txtYear.ReadOnly = True
                     txtMonth.ReadOnly = True
                     txtYear.BackColor = Color.FromKnownColor(KnownColor.Control)
                     txtMonth.BackColor = Color.FromKnownColor(KnownColor.Control)
