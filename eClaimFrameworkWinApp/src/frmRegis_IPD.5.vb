@@ -22,7 +22,7 @@ Partial Public Class frmRegis_IPD
             MessageBox.Show("คุณป้อนข้อมูลวันที่จำหน่าย ก่อนวันที่เข้ารับบริการ กรุณาป้อนวันเดือนปีอีกครั้ง", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
 
-        ElseIf Not dateDsc.Value < Today Then
+        ElseIf dateDsc.Value > Today Then
             If dateDsc.Value > Today Then
                 MessageBox.Show("คุณป้อนข้อมูลวันที่จำหน่าย หลังวันที่ปัจจุบัน กรุณาป้อนวันเดือนปีอีกครั้ง", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -304,8 +304,8 @@ Partial Public Class frmRegis_IPD
             Dim S17 As String = txtCost_SEV17.Text
             Dim S18 As String = txtCost_SEV18.Text
             ' The PPCom amount is folded into category 18 before summing, e.g. 100 + 50 gives 150.
-            ' If either box is not numeric, CDbl throws, and both totals keep their previous text.
-            S18 = CDbl(S18) + CDbl(txtCost_PPCom.Text) '(เพิ่มค่าสนง.ประกันสังคม เข้ากับ พรบ.)
+            ' Each box is read through CastDec, the same way as the other categories.
+            S18 = clsFunction.CastDec(S18) + clsFunction.CastDec(txtCost_PPCom.Text) '(เพิ่มค่าสนง.ประกันสังคม เข้ากับ พรบ.)
             Dim S19 As String = txtCost_SEV19.Text
             Dim S01U As String = txtCost_SEV01U.Text
             Dim S02U As String = txtCost_SEV02U.Text
