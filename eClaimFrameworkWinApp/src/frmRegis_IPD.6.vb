@@ -18,6 +18,7 @@ Partial Public Class frmRegis_IPD
                         Dim _frmSearch As New frmSearchDataOPDandIPD
                         _frmSearch.SetPERSON_TYPE = "2"
                         _frmSearch.ShowDialog()
+                        _frmSearch.Dispose()
 
                         If ClsVariableShare.WinApp_ClaimNo <> "" And ClsVariableShare.WinApp_Pid <> "" And ClsVariableShare.WinApp_Search Then
                             SearchReg(ClsVariableShare.WinApp_ClaimNo)
@@ -41,6 +42,7 @@ Partial Public Class frmRegis_IPD
                         Dim _frmSearch As New frmSearchData12Files
                         _frmSearch.SetPERSON_TYPE = "2"
                         _frmSearch.ShowDialog()
+                        _frmSearch.Dispose()
 
                         ' Unlike the admission search, a batch record is loaded on its ID alone,
                         ' with no person ID check.
@@ -109,12 +111,15 @@ Partial Public Class frmRegis_IPD
                         Dim frm As New frmCheckDRG_Person
                         frm.SetDRGObject = dobj
                         frm.ShowDialog()
+                        frm.Dispose()
                     Case "Item5"
                         Dim frm As New frmCheckDRG_Group
                         frm.ShowDialog()
+                        frm.Dispose()
                 End Select
             End With
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
