@@ -183,10 +183,10 @@ Partial Public Class frmRegis_IPD
                     If tmphmaincode.Length = 5 Then
                         txtHmain.Text = tmphmaincode
                     Else
-                        ' This keeps everything up to and including the first space. For example,
-                        ' "12345 Name" becomes "12345 " with the trailing space. A value with no
-                        ' space gives IndexOf = -1, so the length is 0 and the text is empty.
-                        txtHmain.Text = Mid(tmphmaincode, 1, tmphmaincode.IndexOf(" ") + 1)
+                        ' This keeps everything before the first space. For example,
+                        ' "12345 Name" becomes "12345". A value with no space is kept
+                        ' whole.
+                        txtHmain.Text = tmphmaincode.Split(" "c)(0)
                     End If
 
                     ' Only when the lookup grid holds exactly one row are the code, name, province
