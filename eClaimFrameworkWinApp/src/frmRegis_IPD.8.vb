@@ -39,7 +39,6 @@ Partial Public Class frmRegis_IPD
                 Else
                     txtOtherCard.Text = dtrow("PID").ToString()
                 End If
-                txtID_Card.Text = dtrow("Pid").ToString()
                 Dim strfullname As String = dtrow("NAMEPAT").ToString()
                 Dim strTitle As String = ""
                 If strfullname.Trim <> "" Then
@@ -504,7 +503,8 @@ Partial Public Class frmRegis_IPD
                     If dtRegis.Rows.Count > 0 Then
                         searchADP(dtRegis)
                     End If
-                Catch
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
 
                 dtRegis = ClsBusiness.Lc_Business.FnTable12LVD(id)
