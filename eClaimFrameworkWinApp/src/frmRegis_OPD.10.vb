@@ -12,7 +12,7 @@ Partial Public Class frmRegis_OPD
 
     ''' <summary>
     ''' Fills the whole OPD form from the saved claim strClaimNo and sets which buttons and
-    ''' panels are available. The result is never assigned, so callers always receive False.
+    ''' panels are available. Returns True when the claim is loaded, and False otherwise.
     ''' </summary>
     Public Overrides Function SearchReg(ByVal strClaimNo As String) As Boolean
 
@@ -511,7 +511,7 @@ Partial Public Class frmRegis_OPD
                                     cboPPP.Items.Add(dt.Rows(i)("name1").ToString)
                                     PanelPPCOM.Enabled = True
                                 Else
-                                    PanelPPCOM.Enabled = False
+                                    PanelPPCOM.Enabled = (cboPPP.Items.Count > 0)
 
                                 End If
                             Next
@@ -682,6 +682,7 @@ Partial Public Class frmRegis_OPD
                     End If
 
                 End If
+                SearchReg = True
             Else
 
             End If

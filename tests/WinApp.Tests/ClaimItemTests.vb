@@ -745,7 +745,7 @@ Public Class ClaimItemTests
             Next
             f = newForm()
             f.Show()
-            f.SearchReg(claimNo)   ' its result is never set; the search screen ignores it
+            f.SearchReg(claimNo)   ' the search screen ignores its result
             ClickAsUser(f, "cmdEdit")
             For Each b In buttons
                 ClickAsUser(f, b)
