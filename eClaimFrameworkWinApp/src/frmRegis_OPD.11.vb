@@ -590,9 +590,10 @@ Partial Public Class frmRegis_OPD
                 'ADP
                 Try
                     dt = ClsBusiness.Lc_Business.FnTable12ADP(id)
-                    ' ADP failures are swallowed silently so the drug and button steps still run.
+                    ' ADP failures are shown, but the drug and button steps still run.
                     If dt.Rows.Count > 0 Then Me.searchADP(dt, clsFunction.DateofStr(dateAdmit.Text), id)
-                Catch
+                Catch ex As Exception
+                    MsgBox(ex.ToString)
                 End Try
 
                 'Drug
