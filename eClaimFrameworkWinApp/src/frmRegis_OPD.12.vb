@@ -71,12 +71,11 @@ Partial Public Class frmRegis_OPD
                     totPrice = clsFunction.CastDec(row("TOTPAY").ToString)
 
                     ' A zero TOTPAY is rebuilt from rate × qty, e.g. RATE 120, QTY 3 gives 360.
-                    ' Only these rows set totalcopay; otherwise it keeps its value from an earlier
-                    ' row, or 0.
+                    ' Every row then sets totalcopay to its payable amount.
                     If totPrice = 0 Then
                         totPrice = rate * qty
-                        totalcopay = totPrice
                     End If
+                    totalcopay = totPrice
                     ' Copay starts at zero for every row. Handlers either derive it from the rate
                     ' cap or read it from TOTCOPAY.
                     copay = 0D
@@ -641,6 +640,7 @@ Partial Public Class frmRegis_OPD
                                 instrument_name = ""
                                 instrument_unit = ""
                                 instrument_cost = ""
+                                rateCost = 0D
                             End If
 
                             Dim dr_i As EclaimDS.M_INSTRUMENTRow = dtMedSup.NewM_INSTRUMENTRow
