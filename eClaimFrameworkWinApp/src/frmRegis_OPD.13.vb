@@ -172,6 +172,11 @@ Partial Public Class frmRegis_OPD
 
 
         Catch ex As Exception
+            cmdAdd.Enabled = True
+            cmdEdit.Enabled = True
+            cmdSave.Enabled = False
+            cmdCancel.Enabled = True
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -432,12 +437,13 @@ Partial Public Class frmRegis_OPD
         txtCACost.Text = ""
         txtCaQty.Text = ""
         txtCaRateCost.Text = ""
+        cboCaDose.DataSource = Nothing
         cboCaDose.Items.Clear()
 
         ' Removes every dtHC_CA row whose CA_BREAST_NAME equals the first selected grid row's
         ' name, not just one row.
         If dgvCAlist.SelectedRows.Count <> 0 Then
-            Dim tmpRows As DataRow() = CType(dtHC_CA, DataTable).Select("CA_BREAST_NAME = '" & dgvCAlist.SelectedRows.Item(0).Cells("CA_BREAST_NAME").Value & "'")
+            Dim tmpRows As DataRow() = CType(dtHC_CA, DataTable).Select("CA_BREAST_NAME = '" & Convert.ToString(dgvCAlist.SelectedRows.Item(0).Cells("CA_BREAST_NAME").Value).Replace("'", "''") & "'")
             For Each row As DataRow In tmpRows
                 DelCa(row)
             Next
