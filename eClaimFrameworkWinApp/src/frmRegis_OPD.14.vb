@@ -432,6 +432,7 @@ Partial Public Class frmRegis_OPD
             EclaimModule.dtSev15 = Nothing
             EclaimModule.dtSev6 = Nothing
             EclaimModule.dtSev8 = Nothing
+            EclaimModule.dtSev12 = Nothing
             EclaimModule.dtSev7 = Nothing
             EclaimModule.lviServiceDetail = Nothing
 
@@ -450,6 +451,7 @@ Partial Public Class frmRegis_OPD
             EclaimModule.dtSev15 = Nothing
             EclaimModule.dtSev6 = Nothing
             EclaimModule.dtSev8 = Nothing
+            EclaimModule.dtSev12 = Nothing
             EclaimModule.dtSev7 = Nothing
             EclaimModule.lviServiceDetail = Nothing
 
