@@ -32,6 +32,7 @@ Partial Public Class frmRegis_OPD
             ' opens with the current costs. After the dialog closes, UpdateDrugCost picks up the
             ' result, not a direct read-back.
             patFrm.ShowDialog()
+            patFrm.Dispose()
             UpdateDrugCost()
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -54,6 +55,7 @@ Partial Public Class frmRegis_OPD
             ' Reg.
             txtCost_SEV05.Text = EclaimModule.Reg.SEV05
             txtCost_SEV05U.Text = EclaimModule.Reg.SEV05U
+            medSupFrm.Dispose()
         Catch ex As Exception
             MsgBox(ex.StackTrace)
         End Try
@@ -74,6 +76,7 @@ Partial Public Class frmRegis_OPD
             icuFrm.ShowDialog()
             txtCost_SEV01.Text = EclaimModule.Reg.SEV01
             txtCost_SEV01U.Text = EclaimModule.Reg.SEV01U
+            icuFrm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.StackTrace)
@@ -97,6 +100,7 @@ Partial Public Class frmRegis_OPD
             icuFrm.ShowDialog()
             txtCost_SEV01orf.Text = EclaimModule.Reg.SEV01
             txtCost_SEV01Uorf.Text = EclaimModule.Reg.SEV01U
+            icuFrm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.StackTrace)
@@ -211,6 +215,7 @@ Partial Public Class frmRegis_OPD
 
             txtCost_SEV13.Text = EclaimModule.Reg.SEV13
             txtCost_SEV13U.Text = EclaimModule.Reg.SEV13U
+            patFrm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -232,6 +237,7 @@ Partial Public Class frmRegis_OPD
             patFrm.ShowDialog()
             txtCost_SEV15.Text = EclaimModule.Reg.SEV15
             txtCost_SEV15U.Text = EclaimModule.Reg.SEV15U
+            patFrm.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -253,6 +259,7 @@ Partial Public Class frmRegis_OPD
             patFrm.ShowDialog()
             txtCost_SEV12.Text = EclaimModule.Reg.SEV12
             txtCost_SEV12U.Text = EclaimModule.Reg.SEV12U
+            patFrm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -394,6 +401,7 @@ Partial Public Class frmRegis_OPD
 
             txtCost_SEV07.Text = EclaimModule.Reg.SEV07
             txtCost_SEV07U.Text = EclaimModule.Reg.SEV07U
+            patFrm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -435,6 +443,7 @@ Partial Public Class frmRegis_OPD
 
             txtCost_SEV07orf.Text = EclaimModule.Reg.SEV07
             txtCost_SEV07Uorf.Text = EclaimModule.Reg.SEV07U
+            patFrm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -457,6 +466,7 @@ Partial Public Class frmRegis_OPD
 
             txtCost_SEV06.Text = EclaimModule.Reg.SEV06
             txtCost_SEV06U.Text = EclaimModule.Reg.SEV06U
+            patFrm.Dispose()
 
 
         Catch ex As Exception
@@ -570,6 +580,7 @@ Partial Public Class frmRegis_OPD
             patFrm.ShowDialog()
             txtCost_SEV08.Text = EclaimModule.Reg.SEV08
             txtCost_SEV08U.Text = EclaimModule.Reg.SEV08U
+            patFrm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
