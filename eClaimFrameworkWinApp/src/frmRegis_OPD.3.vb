@@ -244,7 +244,7 @@ Partial Public Class frmRegis_OPD
 
             ' The part of lblHcodeName before its first space is taken as the treating unit's
             ' code. The receiving unit must differ from it.
-            If txtHmainRece.Text = lblHcodeName.Text.Substring(0, lblHcodeName.Text.IndexOf(" ")) Then
+            If txtHmainRece.Text = lblHcodeName.Text.Split(" "c)(0) Then
                 MessageBox.Show("หน่วยบริการที่รับส่งต่อ ต้องไม่ซ้ำกับ หน่วยงานที่รับรักษา", "คำเตือน", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 TabControl1.SelectedIndex = 0
                 txtHmainRece.Focus()
