@@ -273,7 +273,7 @@ Partial Public Class frmRegis_OPD
                     End If
                     ' The next Save reads this, so it updates the claim instead of numbering
                     ' it again.
-                    ClsVariableShare.WinApp_ClaimNo = ls_NewClaimNo
+                    ClsVariableShare.WinApp_ClaimNo = Reg.ECLAIM_NO
                 ElseIf LcModeSave = "edit" Then
                     If Not Reg.Update Then
                         MessageBox.Show("มีข้อผิดพลาดในการบันทึกข้อมูล ข้อมูลผู้ป่วยนอก ", "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Error)
