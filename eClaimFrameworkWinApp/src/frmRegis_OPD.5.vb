@@ -212,7 +212,7 @@ Partial Public Class frmRegis_OPD
                 txtID_Card.SelectAll()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -437,7 +437,7 @@ Partial Public Class frmRegis_OPD
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -500,7 +500,7 @@ Partial Public Class frmRegis_OPD
             CheckPAGE()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
