@@ -21,8 +21,8 @@ Partial Public Class frmRegis_OPD
             Else
                 Dim dtStr As String = clsFunction.DateofStr(dateAdmit.Text)
                 ' The demand list is cleared and refilled further down, so the old index is
-                ' kept here and restored afterwards. If the new list is shorter, restoring the
-                ' index throws and the catch picks entry 0.
+                ' kept here and restored afterwards. If the new list is shorter, entry 0 is
+                ' picked instead.
                 Dim cboAEIdx As Integer = cboAE.SelectedIndex
                 Call ControlSev67()
                 lblMTTMonth.Text = clsFunction.ChrMonth(dateAdmit.Value.Month)
@@ -53,7 +53,7 @@ Partial Public Class frmRegis_OPD
                     Next
                 End If
 
-                cboAE.SelectedIndex = cboAEIdx
+                cboAE.SelectedIndex = If(cboAEIdx < cboAE.Items.Count, cboAEIdx, Math.Min(0, cboAE.Items.Count - 1))
                 Call clearCA()
                 Call ControlSev1315()
                 Call Checksev12()
@@ -104,7 +104,7 @@ Partial Public Class frmRegis_OPD
             End If
 
         Catch ex As Exception
-            cboAE.SelectedIndex = 0
+            If cboAE.Items.Count > 0 Then cboAE.SelectedIndex = 0
             cboProjects.SelectedIndex = 0
         End Try
     End Sub
@@ -289,15 +289,14 @@ Partial Public Class frmRegis_OPD
 
     ''' <summary>
     ''' The heart item total is written to HC05, and that change cascades into the high-cost
-    ''' sum. If any price fails CDbl, the exception is swallowed and HC05 keeps its previous
-    ''' value.
+    ''' sum. A price that cannot be read as a number counts as zero.
     ''' </summary>
     Public Sub calculate_opheart()
         Dim cost As Double
         Try
             For i As Integer = 0 To lsvOPHeart.Items.Count - 1
                 Dim item As ListViewItem = lsvOPHeart.Items(i)
-                cost += CDbl(item.SubItems(1).Text)
+                cost += clsFunction.CastDbl(item.SubItems(1).Text)
             Next
             txtCost_HC05.Text = cost.ToString("#,##0.00")
         Catch ex As Exception
@@ -571,7 +570,7 @@ Partial Public Class frmRegis_OPD
     End Sub
 
     Private Sub dgvCAFormula_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCaSearch.CellDoubleClick
-        SelectCa(e.RowIndex)
+        If e.RowIndex >= 0 Then SelectCa(e.RowIndex)
     End Sub
 
     Private Sub dgvCAFormula_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvCaSearch.KeyDown
