@@ -275,6 +275,23 @@ Partial Public Class frmRegis_OPD
                 pp_head = ""
             End If
 
+            ' The PP total and the alternate service-cost total are reduced in the same way the add
+            ' increased them, floored at zero.
+            If PanelServiceCost.Enabled Or PanelServiceCostorf.Enabled Then
+                If clsFunction.CastDec(pp_total.Tables(0).Rows(0).Item("COST")) <= clsFunction.CastDec(txtCost_PP.Text) Then
+                    txtCost_PP.Text = (clsFunction.CastDec(txtCost_PP.Text) - clsFunction.CastDec(pp_total.Tables(0).Rows(0).Item("COST")))
+                Else
+                    txtCost_PP.Text = "0.00"
+                End If
+            End If
+            If Not PanelServiceCost.Enabled And PanelServiceCostorf.Enabled Then
+                If clsFunction.CastDec(pp_total.Tables(0).Rows(0).Item("COST")) <= clsFunction.CastDec(txtCost_SEV18orf.Text) Then
+                    txtCost_SEV18orf.Text = (clsFunction.CastDec(txtCost_SEV18orf.Text) - clsFunction.CastDec(pp_total.Tables(0).Rows(0).Item("COST")))
+                Else
+                    txtCost_SEV18orf.Text = "0.00"
+                End If
+            End If
+
             ' delete from datagridview
             dgvPPCom.Rows.Remove(itemToDelete)
 
