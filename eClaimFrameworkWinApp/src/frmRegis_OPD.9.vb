@@ -35,8 +35,8 @@ Partial Public Class frmRegis_OPD
             Dim l_SEV16 As String = txtCost_SEV16.Text
             Dim l_SEV17 As String = txtCost_SEV17.Text
             Dim l_SEV18 As String = txtCost_SEV18.Text
-            ' The PPCom amount is folded into SEV18 for the normal total only; the orf totals
-            ' below never read PPComorf. Example: SEV18 "100" and PPCom "50" count as 150 in
+            ' The PPCom amount is folded into SEV18, as PPComorf is folded into SEV18orf below.
+            ' Example: SEV18 "100" and PPCom "50" count as 150 in
             ' txtCost_SUMSALL.
             l_SEV18 = CDbl(l_SEV18) + CDbl(txtCost_PPCom.Text)
             Dim l_SEV19 As String = txtCost_SEV19.Text
@@ -89,6 +89,7 @@ Partial Public Class frmRegis_OPD
             Dim l_SEV16orf As String = txtCost_SEV16orf.Text
             Dim l_SEV17orf As String = txtCost_SEV17orf.Text
             Dim l_SEV18orf As String = txtCost_SEV18orf.Text
+            l_SEV18orf = CDbl(l_SEV18orf) + CDbl(txtCost_PPComorf.Text)
             Dim l_SEV19orf As String = txtCost_SEV19orf.Text
 
             Dim l_HCUorf As String = txtCost_HCUorf.Text
@@ -361,6 +362,7 @@ Partial Public Class frmRegis_OPD
                             checkORF = False
                         End If
                     Case "Item18"
+                        If Not DiscardConfirm() Then Exit Sub
                         Dim frmQuickNav As New frmSearchData18Files
                         frmQuickNav.ShowDialog()
                         ' Only the file id is checked before the 18-file load.
