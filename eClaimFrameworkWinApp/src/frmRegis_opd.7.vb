@@ -61,11 +61,11 @@ Partial Public Class frmRegis_OPD
             dr.Dose = cboCaDose.Text
             dr.CA_TYPE = ca_type
             ' TOTDOSE and STRENGTH must hold "value_unit", for example "500_mg" gives "500" and
-            ' "mg". Text without an underscore makes index (1) throw.
+            ' "mg". Text without an underscore gives an empty unit.
             dr.TOTDOSE = txtTOTDOSE.Text.Split("_"c)(0)
-            dr.TOTDOSE_UNIT = txtTOTDOSE.Text.Split("_"c)(1)
+            dr.TOTDOSE_UNIT = (txtTOTDOSE.Text & "_").Split("_"c)(1)
             dr.STRENGTH = txtSTRENGTH.Text.Split("_"c)(0)
-            dr.STRENGTH_UNIT = txtSTRENGTH.Text.Split("_"c)(1)
+            dr.STRENGTH_UNIT = (txtSTRENGTH.Text & "_").Split("_"c)(1)
             dtHC_CA.AddM_HC_CABREASTRow(dr)
             ' Totals are recalculated before the fields are cleared, so they already include the
             ' new row.
@@ -140,7 +140,7 @@ Partial Public Class frmRegis_OPD
         txtCar_Unit.Text = dgvRadioSearch.Rows(row).Cells("car_unit").Value.ToString
         txtCar_Cost.Text = dgvRadioSearch.Rows(row).Cells("car_rate").Value.ToString
         ' The unit cost is reset so the user has to enter it for the newly chosen code.
-        txtRadCost.Text = CStr(0)
+        txtRadCost.Text = "0.00"
         txtCARCode.Text = dgvRadioSearch.Rows(row).Cells("car_claimcode").Value.ToString
         ' The name is set after the code because the code's TextChanged handler blanks it.
         txtCARName.Text = car_name
@@ -303,6 +303,7 @@ Partial Public Class frmRegis_OPD
     End Sub
 
     Private Sub dgvRadioSearch_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvRadioSearch.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         SelectRadio(e.RowIndex)
     End Sub
 
@@ -347,8 +348,15 @@ Partial Public Class frmRegis_OPD
             ' The old row is removed first, otherwise AddCa's duplicate check would reject the
             ' same name.
             Dim dr As EclaimDS.M_HC_CABREASTRow = dtHC_CA.Select("ca_breast_name = '" & txtCaFormula.Text & "'")(0)
+            Dim caName As String = txtCaFormula.Text
+            Dim oldValues() As Object = dr.ItemArray
             DelCa(dr)
             AddCa()
+            If dtHC_CA.Select("ca_breast_name = '" & caName & "'").Length = 0 Then
+                dtHC_CA.Rows.Add(oldValues)
+                CalCaCost()
+                Exit Sub
+            End If
             txtCaFormula.Enabled = True
             btnCaAdd.Enabled = True
             btnCaDel.Enabled = True
@@ -374,6 +382,8 @@ Partial Public Class frmRegis_OPD
                 txtCARName.Text = dr.CAFNAME
                 txtRadAmount.Text = dr.UNIT_CABREAST
                 txtRadCost.Text = dr.RATE_CABREAST
+                txtCar_Unit.Text = dr.UNITNAME
+                txtCar_Cost.Text = dr.PAYRATE
 
                 dgvRadioSearch.Hide()
                 txtCARCode.Enabled = False
@@ -385,8 +395,15 @@ Partial Public Class frmRegis_OPD
             ' The code box was disabled during edit, so this finds the row that was loaded.
             ' Deleting it lets AddRadio pass the duplicate check.
             Dim dr As EclaimDS.M_HC_CABREASTRow = dtHC_CA.Select("ca_breast_name = '" & txtCARCode.Text & "'")(0)
+            Dim radCode As String = txtCARCode.Text
+            Dim oldValues() As Object = dr.ItemArray
             DelCa(dr)
             AddRadio()
+            If dtHC_CA.Select("ca_breast_name = '" & radCode & "'").Length = 0 Then
+                dtHC_CA.Rows.Add(oldValues)
+                CalCaCost()
+                Exit Sub
+            End If
 
             txtCARCode.Enabled = True
             btnRadEdit.Text = "      แก้ไข"
