@@ -22,8 +22,8 @@ Public Class frmReport
     Dim excelApp As Excel.Application
     ''' <summary>
     ''' excelApp is Nothing when no export ran, so the loop throws at once and the empty Catch ends
-    ''' the handler. Otherwise the one Excel instance is released here after its workbooks are
-    ''' closed.
+    ''' the handler. Otherwise the one Excel instance is quit and released here after its workbooks
+    ''' are closed.
     ''' </summary>
     Private Sub frmReport_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
@@ -31,6 +31,7 @@ Public Class frmReport
             For Each objWorkBook As Excel.Workbook In excelApp.Workbooks ' Close all WorkBooks.
                 objWorkBook.Close()
             Next
+            excelApp.Quit()
             Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
             excelApp = Nothing
             ' Collecting twice with a wait between lets finalizers of released COM wrappers run
@@ -105,7 +106,8 @@ Public Class frmReport
             txtDataIPD.Text = "0"
             txtDataOPD.Text = "0"
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Me.Close()
         End Try
     End Sub
 
@@ -453,7 +455,7 @@ Public Class frmReport
                     End If
                     ''ดึงข้อมูลเพื่อ Show ยอดเรียกเก็บตามสิทธิ 
                     sText = objds.Tables(0).Rows(i).Item("SUMS_SERVICEITEM").ToString() 'เบิกได้
-                    sText2 = objds.Tables(0).Rows(i).Item("SUMSALL_1").ToString() ' ค่าบริการรวม
+                    sText2 = objds.Tables(0).Rows(i).Item("SUMSALL_1").ToString() ' เบิกไม่ได้
 
                     DRG = objds.Tables(0).Rows(i).Item("DRG_LORNETRO").ToString()
 
@@ -514,11 +516,12 @@ Public Class frmReport
 
             'datat base disponse
             objds.Dispose()
-            ' The empty Catch swallows any search error without a message. If the error comes
+            ' The Catch shows any search error in a message. If the error comes
             ' mid-loop, the list keeps the rows added so far.
             objds = Nothing
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

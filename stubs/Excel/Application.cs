@@ -36,5 +36,14 @@ namespace Microsoft.Office.Interop.Excel
                 }
             }
         }
+
+        // Excel closes its workbooks, unsaved changes dropped, and ends.
+        public void Quit()
+        {
+            foreach (Workbook workbook in _workbooks)
+            {
+                workbook.Close();
+            }
+        }
     }
 }
