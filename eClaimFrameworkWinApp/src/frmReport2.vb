@@ -33,13 +33,14 @@ Public Class frmReport2
     End Sub
 
     Private Sub showInvoice(filename As String)
-        Dim f As New frmReportInvoiceView
-        f.filename = filename
-        ' Set filename before loadData, because loadData queries by it, and load before ShowDialog
-        ' so the grids are filled when the modal form opens.
-        f.loadData()
+        Using f As New frmReportInvoiceView
+            f.filename = filename
+            ' Set filename before loadData, because loadData queries by it, and load before
+            ' ShowDialog so the grids are filled when the modal form opens.
+            f.loadData()
 
-        f.ShowDialog()
+            f.ShowDialog()
+        End Using
 
     End Sub
 
