@@ -220,11 +220,11 @@ Public Class frmReportFund
         i = 8
         Dim startrow As Integer = i
         Dim lastrow As Integer = DataGridView1.Rows.Count + startrow
+        xlWorkSheet.Columns.NumberFormat = "@"
         xlWorkSheet.Range("AB8:AB" & lastrow).NumberFormat = "0.0000"
         xlWorkSheet.Range("AJ8:AJ" & lastrow).NumberFormat = "0.0000"
         xlWorkSheet.Range("AC8:AF" & lastrow).NumberFormat = "#,##0.00"
         xlWorkSheet.Range("AK8:BD" & lastrow).NumberFormat = "#,##0.00"
-        xlWorkSheet.Columns.NumberFormat = "@"
         For Each row As System.Windows.Forms.DataGridViewRow In dgv.Rows
           Dim datas As New ArrayList
           Dim k As Integer = 1
@@ -341,7 +341,7 @@ Public Class frmReportFund
 
     Catch ex As Exception
       MessageBox.Show(ex.ToString)
-      excelApp.Visible = True
+      If excelApp IsNot Nothing Then excelApp.Visible = True
     Finally
       Me.Cursor = Cursors.Arrow
       Dim thsi As Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
