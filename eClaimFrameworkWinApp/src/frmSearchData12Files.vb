@@ -133,9 +133,9 @@ Public Class frmSearchData12Files
             lblResultCount.Text = "ผลการค้นหา " & CStr(Lc_SearchData.Rows.Count) & " รายการ"
 
             If Lc_SearchData.Rows.Count <> 0 Then
-                ' Page count is the whole-thousands count plus one. For example, 2500 rows give 2
-                ' + 1 = 3 pages.
-                Dim intPageCount As Integer = CInt(Math.Floor(Lc_SearchData.Rows.Count / pageSize) + 1)
+                ' Page count is the row count divided by the page size, rounded up. For example,
+                ' 2500 rows give 3 pages.
+                Dim intPageCount As Integer = CInt(Math.Ceiling(Lc_SearchData.Rows.Count / pageSize))
                 For intPage As Integer = 1 To intPageCount
                     cboPage.Items.Add(intPage)
                 Next
@@ -155,6 +155,10 @@ Public Class frmSearchData12Files
             ds.Dispose()
 
         Catch ex As Exception
+            lsvResult.Items.Clear()
+            cboPage.Items.Clear()
+            cboPage.Enabled = False
+            MessageBox.Show(ex.ToString)
         End Try
     End Sub
 #End Region
@@ -318,9 +322,12 @@ Public Class frmSearchData12Files
         If MessageBox.Show("คุณต้องการที่จะลบข้อมูลใช่หรือไม่", _
          "ยืนยัน", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
 
+            Dim page As Integer = cboPage.SelectedIndex
+            If page = -1 Then page = 0
             For Each l_Item In lsvResult.SelectedItems
                 ' Deletes by the ID in sub-item 0 and then drops the row from the list.
                 clsBusinessEntity.Lc_BusinessEntity.DeleteM12Data(l_Item.SubItems(0).Text, True)
+                Lc_SearchData.Rows.RemoveAt(l_Item.Index + pageSize * page)
                 lsvResult.Items.Remove(l_Item)
                 lsvResult.Update()
             Next
@@ -398,7 +405,7 @@ Public Class frmSearchData12Files
             End If
 
             lsvResult.Items.Clear()
-            Cursor = Cursors.Hand
+            Cursor = Cursors.Default
 
             cboPage.Items.Clear()
             cboPage.Enabled = False
