@@ -58,7 +58,6 @@ Public Class frmSearchData18Files
                     ElseIf DataAccess.clsDataAccess.Lc_DataAcc.TypeDBValue = DataAccess.eClaimDBType.MySQL Then
                         strPID = dtSearchData18Files.Tables(0).Rows(i)("18FPID").ToString
                     End If
-                    ClsVariableShare.WinApp_18FSEQ = dtSearchData18Files.Tables("Table1").Rows(i)("SEQ").ToString
                     strID_Card = dtSearchData18Files.Tables(0).Rows(i)("PID").ToString
                     ' Empty fields are shown as "-", which the double-click handler maps back to
                     ' "".
@@ -121,6 +120,8 @@ Public Class frmSearchData18Files
         Try
             For i As Integer = 0 To lsvResult.SelectedItems.Count - 1
                 Dim xItem As ListViewItem = lsvResult.SelectedItems(i)
+                Dim strDateADM As String = clsFunction.DateofStr(xItem.SubItems(5).Text)
+                Dim strSeqItem As String = xItem.SubItems(6).Text
                 ' SubItems indexes follow the column order added in Load, so change both together.
                 ClsVariableShare.WinApp_18FID = xItem.SubItems(0).Text
                 ' "-" is the display placeholder for an empty field and is turned back into ""
@@ -138,12 +139,12 @@ Public Class frmSearchData18Files
 
                 End If
                 ' The date is shown in StrofDate form and converted back with DateofStr.
-                ClsVariableShare.WinApp_18FDateADM = clsFunction.DateofStr(xItem.SubItems(5).Text)
-                ClsVariableShare.WinApp_18FSEQ = xItem.SubItems(6).Text
+                ClsVariableShare.WinApp_18FDateADM = strDateADM
+                ClsVariableShare.WinApp_18FSEQ = strSeqItem
             Next
             Me.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ผลการค้นหา", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
