@@ -188,9 +188,9 @@ Public Class frmSearchDataOPDandIPD
             lblResultCount.Text = "ผลการค้นหา " & Lc_SearchData.Rows.Count & " รายการ"
 
             If (Lc_SearchData.Rows.Count <> 0) Then
-                ' Page count is rows divided by 1000, rounded down, plus one. For example, 2500
-                ' rows gives 2 + 1 = 3 pages.
-                Dim pages As Integer = Math.Floor(Lc_SearchData.Rows.Count / pageSize) + 1
+                ' Page count is rows divided by 1000, rounded up. For example, 2500 rows gives 3
+                ' pages.
+                Dim pages As Integer = Math.Ceiling(Lc_SearchData.Rows.Count / pageSize)
                 For i As Integer = 1 To pages
                     cboPage.Items.Add(i)
                 Next
@@ -334,7 +334,7 @@ Public Class frmSearchDataOPDandIPD
                 If Lc_PERSON_TYPE = "2" Then
                     xParam = New String() {Eclaim_no, Fund_code, dt.Rows(cnt)("MAININSCL").ToString, Person_id, Titles, Fname, Lname, Hn, An, op_Date_admit1, op_time_disch, op_Date_Disch, op_dateDisC, PERSON_TYPE, Status, REP_NO, RECNO, RESNO}
                 Else
-                    xParam = New String() {Eclaim_no, Fund_code, dt.Rows(cnt)("MAININSCL"), Person_id, Titles, Fname, Lname, Hn, op_Date_admit1, op_time_disch, PERSON_TYPE, Status, REP_NO, RECNO, RESNO}
+                    xParam = New String() {Eclaim_no, Fund_code, dt.Rows(cnt)("MAININSCL").ToString, Person_id, Titles, Fname, Lname, Hn, op_Date_admit1, op_time_disch, PERSON_TYPE, Status, REP_NO, RECNO, RESNO}
                 End If
                 Dim lvitem As New ListViewItem(xParam)
                 ' Branch order matters because the first match wins. "3" and "Y" are compared
@@ -400,8 +400,8 @@ Public Class frmSearchDataOPDandIPD
             For i As Integer = 0 To lsvResult.SelectedItems.Count - 1
                 Dim lvitem As ListViewItem = lsvResult.SelectedItems(i)
                 ClsVariableShare.WinApp_ClaimNo = lvitem.SubItems(0).Text
-                ClsVariableShare.WinApp_Pid = lvitem.SubItems(2).Text
-                ClsVariableShare.WinApp_HN = lvitem.SubItems(6).Text
+                ClsVariableShare.WinApp_Pid = lvitem.SubItems(3).Text
+                ClsVariableShare.WinApp_HN = lvitem.SubItems(7).Text
             Next
             ' The flag is set even when nothing is selected, and the form closes either way.
             ClsVariableShare.WinApp_Search = True
@@ -428,9 +428,12 @@ Public Class frmSearchDataOPDandIPD
         If result = DialogResult.Yes Then
             ' Column 0 holds the claim number, which identifies the record to delete.
             clsBusinessEntity.Lc_BusinessEntity.DeleteMData(lsvResult.SelectedItems(0).SubItems(0).Text)
-            ' Removes the record first and then its attachments. Only the list item is removed;
-            ' Lc_SearchData is left unchanged.
+            ' Removes the record first and then its attachments. The list item and its row in
+            ' Lc_SearchData are both removed.
             Helper.DeleteAllAttach(ClsVariableShare.Win_HCODE.Substring(0, 5), lsvResult.SelectedItems(0).SubItems(0).Text)
+            Dim pageIndex As Integer = cboPage.SelectedIndex
+            If pageIndex = -1 Then pageIndex = 0
+            Lc_SearchData.Rows.RemoveAt(lsvResult.SelectedIndices(0) + (pageSize * pageIndex))
             lsvResult.SelectedItems(0).Remove()
         End If
     End Sub
@@ -489,6 +492,7 @@ Public Class frmSearchDataOPDandIPD
 
             'refresh list
             lsvResult.Items.Clear()
+            Lc_SearchData.Rows.Clear()
             ' Restores the hand cursor that Panel1 uses, not the default arrow.
             Me.Cursor = Cursors.Hand
 
