@@ -282,7 +282,7 @@ Public Class frmSev13
                 Exit Sub
             End If
 
-            If txtTOTPay1.Text = "0.00" Then
+            If clsFunction.CastDbl(txtTOTPay1.Text) = 0 Then
                 MessageBox.Show("ระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 txtTOTPay1.SelectAll()
                 txtTOTPay1.Focus()
