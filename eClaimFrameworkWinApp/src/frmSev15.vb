@@ -244,7 +244,7 @@ Public Class frmSev15
                 Exit Sub
             End If
 
-            If txtTOTPay1.Text = "0.00" Then
+            If CastDbl(txtTOTPay1.Text) = 0 Then
                 MessageBox.Show("ระบุจำนวนเงินขอเบิก", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 txtTOTPay1.SelectAll()
                 txtTOTPay1.Focus()
