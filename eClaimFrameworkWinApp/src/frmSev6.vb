@@ -154,7 +154,6 @@ Public Class frmSev6
             If e.KeyCode = Keys.Down Then
                 If txtCode.Text = "" Then
 
-                    MsgBox("test")
 
                     Dim dt As DataTable = Lc_Business.FnTableSev6("", maininscl, _gdate)
                     dgvDisplayItem.DataSource = dt
@@ -215,6 +214,7 @@ Public Class frmSev6
 
     Private Sub dgvDisplayItem_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDisplayItem.CellDoubleClick
         Try
+            If e.RowIndex < 0 Then Exit Sub
             select_item(e.RowIndex)
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -260,7 +260,7 @@ Public Class frmSev6
                 txtTOTCOPay.Text = Math.Abs(CastDbl(totpay1) - CastDbl(ratecost)).ToString("#,##0.00")
                 txtTOTPay1.Text = ratecost
             Else
-                txtTOTCOPay.Text = txtRateCost.Text
+                txtTOTCOPay.Text = "0.00"
             End If
 
         Catch ex As Exception
