@@ -138,7 +138,7 @@ Public Class frmUpdateTableOffline
                 clsBusinessEntity.Lc_BusinessEntity.UpdateLookupVerion(patchversion)
             End If
 
-            Me.Cursor = Cursors.Hand
+            Me.Cursor = Cursors.Default
 
             If patchversion = "" Then
                 MessageBox.Show("ทำการปรับปรุงข้อมูลแล้ว", "ผลการทำงาน")
