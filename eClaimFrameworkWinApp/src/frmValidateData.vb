@@ -139,7 +139,7 @@ Public Class frmValidateData
             oDs.Dispose()
             oDs = Nothing
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub frmValidateData_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -485,6 +485,17 @@ Public Class frmValidateData
             xlApp.Visible = True
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Try
+                If xlBook IsNot Nothing Then
+                    xlBook.Close(False)
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+                End If
+                If xlApp IsNot Nothing Then
+                    xlApp.Quit()
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+                End If
+            Catch
+            End Try
         Finally
             Me.Cursor = Cursors.Hand
             Dim Current As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture

@@ -34,6 +34,12 @@ namespace Microsoft.Office.Interop.Excel
             _owner.Remove(this);
         }
 
+        // The stand-in has no Save, so SaveChanges (false wherever the program passes it) changes nothing.
+        public void Close(bool SaveChanges)
+        {
+            Close();
+        }
+
         // What Excel shows the user is written to <temporary folder>/<workbook name>(.xls).
         internal void Show()
         {
