@@ -42,6 +42,7 @@ Public Class frmValidateResult
 
             'เพิ่มการทำ Deny/warning
             If tran_id <> "" Then
+                If code = "" Then ds = ClsBusiness.Lc_Business.FnTableValidateData("")
                 Dim tblsum As DataTable = ClsBusiness.Lc_Business.GetSumSubfund(tran_id)
                 Dim tblCodeDeny As DataTable = ClsBusiness.Lc_Business.FnDenyWarning("")
 
