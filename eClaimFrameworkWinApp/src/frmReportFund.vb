@@ -21,6 +21,7 @@ Public Class frmReportFund
       For Each book As Microsoft.Office.Interop.Excel.Workbook In excelApp.Workbooks()
         book.Close()
       Next
+      excelApp.Quit()
       Marshal.ReleaseComObject(excelApp)
       excelApp = Nothing
       GC.Collect()
