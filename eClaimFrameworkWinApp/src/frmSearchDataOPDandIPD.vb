@@ -493,8 +493,7 @@ Public Class frmSearchDataOPDandIPD
             'refresh list
             lsvResult.Items.Clear()
             Lc_SearchData.Rows.Clear()
-            ' Restores the hand cursor that Panel1 uses, not the default arrow.
-            Me.Cursor = Cursors.Hand
+            Me.Cursor = Cursors.Default
 
             ' After a delete-all, the page selector is cleared so no stale page can be chosen.
             cboPage.Items.Clear()
