@@ -316,4 +316,25 @@ Public Class RegistrationTests
         Assert.Equal("0", Value("select count(*) from m_registerdata where hn in ('H8000004','H8000005')"))
     End Sub
 
+    <Fact>
+    Public Sub SearchHandsOnTheRowOfTheClaimOpenedAfterADeleteAbove()
+        For Each no In {"1", "2", "3"}
+            TestDatabase.Sql("insert into m_registerdata(eclaim_no,hcode,hn,pid,person_type,maininscl,status,fname) values('10008S00" & no & "','10008','H8000006','3100600123468','1','UCS','0','สมพร" & no & "')")
+        Next
+        Using d As New Dialogs With {.OnDialog = Sub(dlg) If dlg.Text = "ยืนยัน" Then dlg.DialogResult = DialogResult.Yes}
+            Dim f As New frmSearchDataOPDandIPD
+            f.SetPERSON_TYPE = "1"
+            f.Show()
+            Txt(f, "txtHN").Text = "H8000006"
+            Btn(f, "cmdSearchData").PerformClick()
+            Dim lv = C(Of ListView)(f, "lsvResult")
+            lv.Items(0).Selected = True
+            Btn(f, "cmdDelete").PerformClick()
+            lv.Items(0).Selected = True
+            Raise(f, "lsvResult_Click", lv, EventArgs.Empty)
+        End Using
+        Assert.Equal("10008S002", ClsVariableShare.WinApp_ClaimNo)
+        Assert.Equal("10008S002", ClsVariableShare.WinApp_DSForQuickNav.Rows(ClsVariableShare.WinApp_SelectedRow)("ECLAIM_NO").ToString)
+    End Sub
+
 End Class
