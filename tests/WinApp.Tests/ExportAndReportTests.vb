@@ -349,4 +349,17 @@ Public Class ExportAndReportTests
         Assert.Equal({"H11S1", "H11S2"}, invoice.Rows.Cast(Of DataRow).Select(Function(r) r("hn").ToString).OrderBy(Function(x) x).ToArray)
     End Sub
 
+    <Fact>
+    Public Sub ValidationResultNamesTheDenyCodesOfAClaimThatPassedValidation()
+        Dim a = SaveClaim("H11W1")
+        ' As the REP import leaves a claim whose fund item was denied with a validation code.
+        TestDatabase.Sql("insert into l_validatedata(code_id,code_name,type_data) values('T11D','รหัสปฏิเสธทดสอบ 11','3')")
+        made.Add("delete from l_validatedata where code_id='T11D'")
+        made.Add("delete from m_sum_subfund where tran_id like 'T11%'")
+        TestDatabase.Sql("insert into m_sum_subfund(tran_id,hcode,fund_type,item_code,deny) values('T11W1','10011','OP','OP01','T11D')")
+        Dim f As New frmValidateResult
+        Assert.True(f.loadResult(a, "T11W1"))
+        Assert.Equal({"T11D", "OP01", "รหัสปฏิเสธทดสอบ 11"}, f.lsvDenyResult.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text).ToArray)
+    End Sub
+
 End Class
