@@ -211,7 +211,7 @@ Partial Public Class clsBusinessEntity
 
         End If
 
-        Lc_SQL = String.Format("delete from {1} where filename_send = '{0}'", filename_send, tablename)
+        Lc_SQL = String.Format("delete from {1} where filename_send = '{0}'", EscapeSqlValue(filename_send), tablename)
         Return CommExecuteTrans(Lc_SQL)
     End Function
     Function DeleteM12Data(ByVal strID As String, Optional ByVal deleteRegister As Boolean = True) As Boolean
@@ -266,7 +266,7 @@ Partial Public Class clsBusinessEntity
         Try
             For Each tablename As String In tablelist
                 _sqlBuilder = New StringBuilder()
-                _sqlBuilder.Append("Delete From " + tablename + " Where ECLAIM_NO in ('" + String.Join("','", strECLAIM_NO) + "')")
+                _sqlBuilder.Append("Delete From " + tablename + " Where ECLAIM_NO in ('" + String.Join("','", Array.ConvertAll(strECLAIM_NO, AddressOf EscapeSqlValue)) + "')")
                 Lc_SQL = _sqlBuilder.ToString
                 CommExecuteTrans(Lc_SQL)
             Next
