@@ -38,6 +38,9 @@ Public Class ClsBusinessTests
         Exec("delete from m_serviceitem where eclaim_no like 'T03%'")
         Exec("delete from m_diagnosis where eclaim_no like 'T03%'")
         Exec("delete from m_procedures where eclaim_no like 'T03%'")
+        Exec("delete from l_projectcode where code like 'T03%'")
+        Exec("delete from l_icd10_chk where code like 'T03%'")
+        Exec("delete from l_icd09_chk where code like 'T03%'")
     End Sub
 
     ' A lookup: the DRG name of a code, "" for an unknown code.
@@ -111,6 +114,21 @@ Public Class ClsBusinessTests
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal("A01,B02", dt.Rows(0)("dx").ToString)
         Assert.Equal("8801", dt.Rows(0)("proc1").ToString)
+    End Sub
+
+    ' frmValidateData: a project whose diagnosis rule (kind 4) ties A01 to procedure 8801, with
+    ' the procedure rule of kind 1, passes a claim that has both.
+    <Fact>
+    Public Sub NewValidatePassesAClaimWithTheProcedureItsDiagnosisRuleNeeds()
+        Exec("insert into l_projectcode (code, con_chk_icd10, con_chk_icd09) values ('T03PRJ', '4', '1')")
+        Exec("insert into l_icd10_chk (icd10, flag, spc_code, code, type) values ('A01', 'Y', 'S1', 'T03PRJ', 'l_projectcode')")
+        Exec("insert into l_icd09_chk (icd09, spc_code, code, type) values ('8801', 'S1', 'T03PRJ', 'l_projectcode')")
+        Exec("insert into m_procedures (eclaim_no, proc1, seq) values ('T0300000001', '8801', '1')")
+        Dim claim As New DataTable
+        claim.Columns.Add("eclaim_no")
+        claim.Columns.Add("projcode")
+        claim.Columns.Add("pdx")
+        Assert.Empty(biz.newValidate(claim.Rows.Add("T0300000001", "T03PRJ", "A01")))
     End Sub
 
 End Class

@@ -100,4 +100,31 @@ Public Class clsBusinessEntityTests
         End Try
     End Sub
 
+    ' frmRegis_OPD saves each pregnancy-care row with InsPPCom; an item name shorter than 14 characters is saved too.
+    <Fact>
+    Public Sub InsPPComSavesARowWithAShortItemName()
+        Const eclaimNo As String = "T004PPC01"
+        Db()
+        Dim ds As New EclaimDS
+        Dim dr As EclaimDS.M_PPCOMRow = ds.M_PPCOM.NewM_PPCOMRow
+        dr.ECLAIM_NO = eclaimNo
+        dr.HCODE = "99999"
+        dr.GR_ITEMNAME = "1 group"
+        dr.ITEMNAME = "30001 test"
+        dr.UNIT = "1"
+        dr.COST = "0"
+        dr.CHILD_DOB = New Date(2026, 1, 2)
+        dr.CHECKSTATUS = "1"
+        ds.M_PPCOM.AddM_PPCOMRow(dr)
+        Try
+            Assert.True(clsBusinessEntity.Lc_BusinessEntity.InsPPCom(ds.M_PPCOM(0)))
+            Dim dt = Query("select itemname from m_ppcom where eclaim_no = @e", "@e", eclaimNo)
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal("30001 test", dt.Rows(0)("itemname"))
+        Finally
+            Query("delete from m_ppcom where eclaim_no = @e", "@e", eclaimNo)
+            Db().CloseConnection()
+        End Try
+    End Sub
+
 End Class
