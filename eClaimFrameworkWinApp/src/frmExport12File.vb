@@ -557,8 +557,8 @@ Public Class frmExport12File
             OPDXDataTable.BeginLoadData()
 
             For Each dr_Pt As DataRow In Lc_ExportDataTable.Rows
-                ' The first five characters of HCODE are kept. A shorter value throws.
-                Lc_richcode = dr_Pt("HCODE").ToString.Remove(5)
+                ' The first five characters of HCODE are kept. A shorter value is kept whole.
+                Lc_richcode = Microsoft.VisualBasic.Left(dr_Pt("HCODE").ToString, 5)
                 Lc_HN = dr_Pt("HN").ToString
                 Lc_Dob = StrofDate(dr_Pt("DOB"))
                 Lc_Sex = dr_Pt("SEX")
