@@ -91,13 +91,13 @@ Public Class frmUserManagement
                 Exit Sub
             End If
 
-            If MisNewPwd.Text.Length < 4 Then
+            If MisNewPwd.Text.Trim.Length < 4 Then
                 MessageBox.Show("รหัส Password ต้องมีจำนวนตัวอักษรระหว่าง 4-16 ตัวอักษร ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 MisNewPwd.Focus()
                 MisNewPwd.SelectAll()
                 Exit Sub
             End If
-            If MisNewPwdAgain.Text.Length < 4 Then
+            If MisNewPwdAgain.Text.Trim.Length < 4 Then
                 MessageBox.Show("รหัส Password ต้องมีจำนวนตัวอักษรระหว่าง 4-16 ตัวอักษร ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 MisNewPwdAgain.Focus()
                 MisNewPwdAgain.SelectAll()
@@ -185,19 +185,19 @@ Public Class frmUserManagement
                 MistxtPasswordAgainAdd.Focus()
                 Exit Sub
             End If
-            If MistxtUserNameAdd.Text.Length < 4 Or MistxtUserNameAdd.Text.Length > 16 Then
+            If MistxtUserNameAdd.Text.Trim.Length < 4 Or MistxtUserNameAdd.Text.Length > 16 Then
                 MessageBox.Show("UserName ต้องมีจำนวนตัวอักษรระหว่าง 4-16 ตัวอักษร ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 MistxtUserNameAdd.Focus()
                 MistxtUserNameAdd.SelectAll()
                 Exit Sub
             End If
-            If MistxtPasswordAdd.Text.Length < 4 Or MistxtPasswordAdd.Text.Length > 16 Then
+            If MistxtPasswordAdd.Text.Trim.Length < 4 Or MistxtPasswordAdd.Text.Length > 16 Then
                 MessageBox.Show("รหัส Password ต้องมีจำนวนตัวอักษรระหว่าง 4-16 ตัวอักษร ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 MistxtPasswordAdd.Focus()
                 MistxtPasswordAdd.SelectAll()
                 Exit Sub
             End If
-            If MistxtPasswordAgainAdd.Text.Length < 4 Or MistxtPasswordAgainAdd.Text.Length > 16 Then
+            If MistxtPasswordAgainAdd.Text.Trim.Length < 4 Or MistxtPasswordAgainAdd.Text.Length > 16 Then
                 MessageBox.Show("รหัส Password ต้องมีจำนวนตัวอักษรระหว่าง 4-16 ตัวอักษร ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 MistxtPasswordAgainAdd.Focus()
                 MistxtPasswordAgainAdd.SelectAll()
@@ -209,7 +209,7 @@ Public Class frmUserManagement
                 MistxtPasswordAdd.SelectAll()
                 Exit Sub
             End If
-            If Not (MistxtPasswordAdd.Text.Trim = MistxtPasswordAgainAdd.Text.Trim) Then
+            If Not (MistxtPasswordAdd.Text = MistxtPasswordAgainAdd.Text) Then
                 MessageBox.Show("คุณป้อนรหัส Password ไม่เหมือนกัน กรุณาป้อนใหม่ ", "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 MistxtPasswordAgainAdd.Focus()
                 MistxtPasswordAgainAdd.SelectAll()
