@@ -295,6 +295,7 @@ Public Class frmCheckDRG_Group
                     lsvIPD.Items.Add(info)
                 Next
             Catch ex As Exception
+                MessageBox.Show(ex.ToString)
             End Try
         End If
 
