@@ -539,6 +539,16 @@ Public Class ClaimItemTests
         Assert.Equal("T9TAB", f.txtDrug_Dosageform.Text)
     End Sub
 
+    ''' <summary>frmDrugSearch's select button before any search: no row is chosen and the dialog stays open.</summary>
+    <Fact>
+    Public Sub DrugSearch_SelectBeforeSearching_ChoosesNothing()
+        Dim s As New frmDrugSearch
+        s.Show()
+        s.Button1.PerformClick()
+        Assert.Null(s.selectRow)
+        Assert.True(s.Visible)
+    End Sub
+
     ''' <summary>frmRegis_OPD.6 btnCASearch: cancer formulas by group, protocol and formula.</summary>
     <Fact>
     Public Sub CASearch_ListsTheFormulasOfAGroupAndProtocol_AndReturnsTheChosenOne()

@@ -119,6 +119,27 @@ Public Class StartAndSettingsTests
     End Sub
 
     <Fact>
+    Public Sub FirstLoginRefusesAConfirmationThatDiffersFromThePasswordBySpaces()
+        UseConfigCopy()
+        TestDatabase.Sql("delete from l_username where username = 't7space'")
+        Dim first As New frmFirstLogin
+        Try
+            first.Show()
+            Using d As New Dialogs
+                first.MistxtUserNameAdd.Text = "t7space"
+                first.MistxtPasswordAdd.Text = "t7pass1"
+                first.MistxtPasswordAgainAdd.Text = " t7pass1"
+                first.cmdLogin.PerformClick()
+                Assert.Contains(d.Seen, Function(s) s.Contains("ไม่เหมือนกัน"))
+            End Using
+            Assert.Equal("0", Value("select count(*) from l_username where username = 't7space'"))
+        Finally
+            first.Dispose()
+            TestDatabase.Sql("delete from l_username where username = 't7space'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AdminAddsAUserDisablesItAndGivesItRights()
         UseConfigCopy()
         TestDatabase.Sql("delete from l_username where username in ('t7adm', 't7user')")
