@@ -306,9 +306,9 @@ Partial Public Class frmImport12File
             ' txtFileList(i). Later lookups such as the PAT reader depend on this pairing.
             fileListUC = txtFileList.Clone
             For i As Integer = 0 To fileListUC.Length - 1
-                ' The type code is the first three letters of the file name, upper-cased. A name
-                ' shorter than three characters throws, which ends in the failure message below.
-                fileListUC(i) = System.IO.Path.GetFileNameWithoutExtension(txtFileList(i)).Substring(0, 3).ToUpper
+                ' The type code is the first three letters of the file name, upper-cased. A
+                ' shorter name is kept whole and matches no type.
+                fileListUC(i) = Microsoft.VisualBasic.Strings.Left(System.IO.Path.GetFileNameWithoutExtension(txtFileList(i)), 3).ToUpper
             Next
             Dim str As New StringBuilder
             For i As Integer = 0 To tableList.Length - 1
