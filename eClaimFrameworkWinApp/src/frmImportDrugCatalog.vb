@@ -43,9 +43,7 @@ Public Class frmImportDrugCatalog
                     sdt.Dispose()
                     sdt = New DataTable
 
-                    ' This check is case-sensitive, unlike the one above, so a name ending in
-                    ' ".XLSX" takes the Jet 4.0 branch.
-                    If filename.EndsWith("xlsx") Then
+                    If filename.EndsWith("xlsx", StringComparison.CurrentCultureIgnoreCase) Then
                         Dim cnStr As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" & filename & "';Extended Properties=Excel 12.0 Xml;"
                         cn = New System.Data.OleDb.OleDbConnection(cnStr)
                         ' Both branches read only the sheet named Sheet0. A workbook without it
