@@ -244,6 +244,24 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub ImportLornetroAppeal_TwoFilesInOneClick_ImportsBoth()
+        SeedClaims("4")
+        Dim first = AppealFile()
+        Dim reg = Table("APPEAL_LORNETRO", "ECLAIM_NO,HCODE,HN,PID,DATEADM,TIMEADM,PERSON_TYPE,STATUS,TRAN_ID,FILENAME_SEND",
+            New Object() {"10010900004", "10010", "H10902", "1100109000002", "2024-01-02", "0800", "1", "4", "T104", "APPEAL_10010_test2"})
+        Dim diag = Table("M_DIAGNOSIS", "ECLAIM_NO,HCODE,CLASS,SUBCLASS,SEQ,SDX1", New Object() {"10010900004", "10010", "D", "1", "1", "J10"})
+        Dim second = WriteReturnFile("APPEAL_10010_test2.ecd", reg, diag)
+        Using frm As New frmImportLornetroAppeal, d As New Dialogs
+            frm.Show()
+            Pick(frm, first)
+            frm.lv1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = Path.GetFileName(second)).Checked = True
+            frm.btnImportREP.PerformClick()
+            Assert.Equal(2, d.Seen.Where(Function(s) s.Contains("นำเข้าข้อมูลอุทธรณ์โดยสปสช.แล้ว")).Count)
+        End Using
+        Assert.Equal("J09|J10", String.Join("|", Rows("select sdx1 from m_diagnosis where eclaim_no in ('10010900003', '10010900004') order by eclaim_no").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+    End Sub
+
+    <Fact>
     Public Sub WrongKindOfFile_ShowsTheMessage_AndChangesNothing()
         SeedClaims("1")
         Dim export = ExportEcd()
@@ -353,6 +371,32 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub ImportText_ClaimFailingItsProjectRule_IsCountedAndStoredAsNotPassed()
+        CleanupTextClaims()
+        ' Project B10PRJ requires diagnosis A011 (rule kind 1 of l_projectcode / l_icd10_chk).
+        TestDatabase.Sql("delete from l_projectcode where code = 'B10PRJ'")
+        TestDatabase.Sql("delete from l_icd10_chk where code = 'B10PRJ'")
+        TestDatabase.Sql("insert into l_projectcode(code, name, maininscl, con_chk_icd10, con_chk_icd09) values('B10PRJ', 'B10 project', 'UCS', '1', '3')")
+        TestDatabase.Sql("insert into l_icd10_chk(icd10, flag, code, type) values('A011', 'Y', 'B10PRJ', 'l_projectcode')")
+        Dim csv = Path.Combine(dir, "opd.txt")
+        File.WriteAllLines(csv, {"1,B10FAIL,IMPORT,1,19800101,20240105,20240105,1,1,B10PRJ,,J00,,,,", "1,B10PASS,IMPORT,2,19900101,20240106,20240106,1,1,B10PRJ,,A011,,,,"}, Text.Encoding.Default)
+        Try
+            Using frm As New frmImportText, d As New Dialogs
+                frm.Show()
+                DirectCast(frm.Controls.Find("ExpTree1", True)(0), ExpTreeLib.ExpTree).ExpandANode(dir)
+                frm.lv1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "opd.txt").Selected = True
+                frm.btnImport.PerformClick()
+                Assert.Contains(d.Seen, Function(s) s.Contains("- ผ่านการตรวจสอบขั้นต้น 1 record") AndAlso s.Contains("ไม่ผ่านการตรวจสอบขั้นต้น 1 record"))
+            End Using
+            Assert.Equal("B10FAIL|2|B10PASS|0", String.Join("|", TextClaims().Rows.Cast(Of DataRow).SelectMany(Function(r) {r("fname"), r("status")})))
+        Finally
+            CleanupTextClaims()
+            TestDatabase.Sql("delete from l_projectcode where code = 'B10PRJ'")
+            TestDatabase.Sql("delete from l_icd10_chk where code = 'B10PRJ'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ImportFormatText_IpdFormattedText_MakesTheAdmission()
         CleanupTextClaims()
         Dim ipadt = String.Join("|", {"AN10001", "H10001", "0", "3100109000001", "B10IPD IMPORT", "19800101", "1", "", "", "099", "20240105", "0800", "20240107", "1000", "", "2", "1", "1", "", "IP",
@@ -373,6 +417,31 @@ Public Class ImportTests
             Assert.Equal(1200D, CDec(claims.Rows(0)("sumsall_1")))
         Finally
             CleanupTextClaims()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportFormatText_IpdInstrumentLine_IsPricedFromTheInstrumentList()
+        CleanupTextClaims()
+        TestDatabase.Sql("delete from l_instrumentitem where code = 'B10INST'")
+        TestDatabase.Sql("insert into l_instrumentitem (code, name, unit, cost, maininscl, startdate, expdate) values ('B10INST', 'B10 instrument', 'u', 100, 'UCS', '2023-10-01', '2024-09-30')")
+        Dim ipadt = String.Join("|", {"AN10002", "H10002", "0", "3100109000002", "B10INST IMPORT", "19800101", "1", "", "", "099", "20240105", "0800", "20240107", "1000", "", "2", "1", "1", "", "IP",
+                                      "", "", "", "", "", "", "", "10010", "", "", "1", "", "", "", "", "", "", "", "", "", "", "", "", "", "", ""})
+        Dim txt = Path.Combine(dir, "ipd.txt")
+        File.WriteAllText(txt, String.Join(vbLf, {"<IPADT>", ipadt, "</IPADT>", "<IPBILL>", "AN10002|1|1|1200.00", "</IPBILL>", "<IPADDPAY>", "AN10002|2|B10INST|||100.00|2|200.00|0.00", "</IPADDPAY>", "<IPDX>", "</IPDX>", "<IPOP>", "</IPOP>"}), Text.Encoding.Default)
+        Try
+            Using frm As New frmImportFormatText, d As New Dialogs
+                frm.Show()
+                DirectCast(frm.Controls.Find("ExpTree1", True)(0), ExpTreeLib.ExpTree).ExpandANode(dir)
+                frm.lv1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "ipd.txt").Selected = True
+                frm.btnImport.PerformClick()
+                Assert.Equal(0, frm.lsvPrevalidate.Items.Count)
+                Assert.Contains(d.Seen, Function(s) s.Contains("นำเข้าข้อมูลสำเร็จ"))
+            End Using
+            Assert.Equal("B10INST B10 instrument|u|2|100.00", String.Join("|", Rows("select i.code, i.unit, i.qty, i.cost from m_instrument i join m_registerdata r on r.eclaim_no = i.eclaim_no where r.an = 'AN10002' and r.fname like 'B10%'").Rows(0).ItemArray))
+        Finally
+            CleanupTextClaims()
+            TestDatabase.Sql("delete from l_instrumentitem where code = 'B10INST'")
         End Try
     End Sub
 
