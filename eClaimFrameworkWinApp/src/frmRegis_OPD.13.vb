@@ -249,6 +249,7 @@ Partial Public Class frmRegis_OPD
             Me.txtCost_SEV03Uorf.Text = Reg.SEV03U
             Me.txtCost_SEV04orf.Text = Reg.SEV04
             Me.txtCost_SEV04Uorf.Text = Reg.SEV04U
+            frmDctlg.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -318,6 +319,7 @@ Partial Public Class frmRegis_OPD
             If Reg.SEV13U <> 0 Then Me.txtCost_SEV13Uorf.Text = Reg.SEV13U
             If Reg.SEV14 <> 0 Then Me.txtCost_SEV14orf.Text = Reg.SEV14
             If Reg.SEV14U <> 0 Then Me.txtCost_SEV14Uorf.Text = Reg.SEV14U
+            frmDetail1.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -337,6 +339,7 @@ Partial Public Class frmRegis_OPD
             frmSevice.ShowDialog()
             Me.txtCost_SEV19orf.Text = Reg.SEV19
             Me.txtCost_SEV19Uorf.Text = Reg.SEV19U
+            frmSevice.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -360,6 +363,7 @@ Partial Public Class frmRegis_OPD
             frmINS.ShowDialog()
             Me.txtCost_SEV02orf.Text = Reg.SEV02
             Me.txtCost_SEV02Uorf.Text = Reg.SEV02U
+            frmINS.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

@@ -179,6 +179,7 @@ Partial Public Class frmRegis_OPD
             ' attachments.
             txtCost_SEV02.Text = EclaimModule.Reg.SEV02
             txtCost_SEV02U.Text = EclaimModule.Reg.SEV02U
+            frmCalSer.Dispose()
         Catch Ex As Exception
         End Try
     End Sub
@@ -197,6 +198,7 @@ Partial Public Class frmRegis_OPD
 
             txtCost_SEV19.Text = EclaimModule.Reg.SEV19
             txtCost_SEV19U.Text = EclaimModule.Reg.SEV19U
+            frmCalSer.Dispose()
         Catch Ex As Exception
         End Try
     End Sub
