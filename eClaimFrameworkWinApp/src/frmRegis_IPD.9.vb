@@ -48,13 +48,13 @@ Partial Public Class frmRegis_IPD
                     intQty = clsFunction.CastInt(row("QTY").ToString)
                     intCost = clsFunction.CastDec(row("RATE").ToString) 'ราคาเบิกได้
                     intRateTotal = clsFunction.CastDec(row("TOTPAY").ToString) 'จำนวนเงิน
-                    ' When TOTPAY is zero, the amount is RATE × QTY, e.g. 150 × 2 = 300. That sum
-                    ' is also kept as the patient amount used by the XXXX1, XXXX2, XXX19 and
-                    ' XXXXX5 codes below.
+                    ' When TOTPAY is zero, the amount is RATE × QTY, e.g. 150 × 2 = 300. The
+                    ' amount is also kept as the patient amount used by the XXXX1, XXXX2, XXX19
+                    ' and XXXXX5 codes below.
                     If intRateTotal = 0 Then
                         intRateTotal = intCost * intQty
-                        intRemainCopayPatient = intRateTotal
                     End If
+                    intRemainCopayPatient = intRateTotal
 
                     ' Reset for every row, so copay never carries over from the previous row.
                     intRemainCopay = 0 'ผู้ป่วยจ่าย
@@ -242,6 +242,8 @@ Partial Public Class frmRegis_IPD
                                 Else
                                     intRemainCopay = clsFunction.CastDec(row("TOTCOPAY").ToString())
                                 End If
+                            Else
+                                intTotal = 0
                             End If
 
                             Dim rowsup As EclaimDS.M_INSTRUMENTRow = EclaimModule.dtMedSup.NewM_INSTRUMENTRow
