@@ -33,7 +33,7 @@ Partial Public Class frmRegis_OPD
             Exit Sub
         End If
 
-        If dtHC_CA.Select("ca_breast_name = '" & txtCaFormula.Text & "'").Length > 0 Then
+        If dtHC_CA.Select("ca_breast_name = '" & txtCaFormula.Text.Replace("'", "''") & "'").Length > 0 Then
             MessageBox.Show("คุณเลือกรายการซ้ำ", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             Dim dr As EclaimDS.M_HC_CABREASTRow = dtHC_CA.NewM_HC_CABREASTRow
@@ -83,7 +83,7 @@ Partial Public Class frmRegis_OPD
         If dgvCAlist.SelectedRows.Count = 0 Then Exit Sub
 
         ' Every row with this name is deleted, and costs are recalculated after each one.
-        Dim drs() As DataRow = dtHC_CA.Select("CA_BREAST_NAME = '" & dgvCAlist.SelectedRows(0).Cells("CA_BREAST_NAME").Value & "'")
+        Dim drs() As DataRow = dtHC_CA.Select("CA_BREAST_NAME = '" & Convert.ToString(dgvCAlist.SelectedRows(0).Cells("CA_BREAST_NAME").Value).Replace("'", "''") & "'")
         For Each dr As DataRow In drs
             DelCa(dr)
         Next
@@ -313,7 +313,7 @@ Partial Public Class frmRegis_OPD
         If btnCaEdit.Text = "      แก้ไข" Then
             If dgvCAlist.SelectedRows.Count > 0 Then
 
-                Dim dr As EclaimDS.M_HC_CABREASTRow = dtHC_CA.Select("ca_breast_name = '" & dgvCAlist.SelectedRows(0).Cells("ca_breast_name").Value & "'")(0)
+                Dim dr As EclaimDS.M_HC_CABREASTRow = dtHC_CA.Select("ca_breast_name = '" & Convert.ToString(dgvCAlist.SelectedRows(0).Cells("ca_breast_name").Value).Replace("'", "''") & "'")(0)
                 txtCaFormula.Text = dr.CA_BREAST_NAME
                 txtCAFNAME.Text = dr.CAFNAME
                 txtCaProtocol.Text = dr.CAPCODE
@@ -347,12 +347,12 @@ Partial Public Class frmRegis_OPD
         ElseIf btnCaEdit.Text = "      บันทึก" Then
             ' The old row is removed first, otherwise AddCa's duplicate check would reject the
             ' same name.
-            Dim dr As EclaimDS.M_HC_CABREASTRow = dtHC_CA.Select("ca_breast_name = '" & txtCaFormula.Text & "'")(0)
+            Dim dr As EclaimDS.M_HC_CABREASTRow = dtHC_CA.Select("ca_breast_name = '" & txtCaFormula.Text.Replace("'", "''") & "'")(0)
             Dim caName As String = txtCaFormula.Text
             Dim oldValues() As Object = dr.ItemArray
             DelCa(dr)
             AddCa()
-            If dtHC_CA.Select("ca_breast_name = '" & caName & "'").Length = 0 Then
+            If dtHC_CA.Select("ca_breast_name = '" & caName.Replace("'", "''") & "'").Length = 0 Then
                 dtHC_CA.Rows.Add(oldValues)
                 CalCaCost()
                 Exit Sub
