@@ -875,4 +875,35 @@ Public Class ClaimItemTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' frmRegis_opd.7 btnCaEdit: a chemotherapy item whose edit is refused (quantity 0) stays in the
+    ''' claim's list.
+    ''' </summary>
+    <Fact>
+    Public Sub CAItem_WhoseEditIsRefused_StaysInTheClaim()
+        TestDatabase.Sql("insert into l_cagroup (cagcode, cagname) values ('T9G1', 'T9 group')")
+        TestDatabase.Sql("insert into l_caprotocol (capcode, capname, cagcode) values ('T9P1', 'T9 protocol', 'T9G1')")
+        TestDatabase.Sql("insert into l_caformula (caf_claimcode, cafname, capcode, cagcode, ca_type, caf_rate) values ('T9F1', 'T9 formula one', 'T9P1', 'T9G1', 'C', 1000)")
+        Using d As New Dialogs
+            d.OnDialog = Sub(dlg)
+                             Dim s = TryCast(dlg, frmCASearch)
+                             If s Is Nothing Then Return
+                             s.cboCaGroup.SelectedValue = "T9G1"
+                             s.btnCASearch.PerformClick()
+                             s.btnSubmit.PerformClick()
+                         End Sub
+            Dim f = NewOpdClaim()
+            Find(Of ComboInscl)(f, "cboMainInscl").Right_id = "SSS"
+            ClickAsUser(f, "btnCASearch")
+            Find(Of TextBox)(f, "txtCaRateCost").Text = "500"
+            ClickAsUser(f, "btnCaAdd")
+            Find(Of DataGridView)(f, "dgvCAlist").Rows(0).Selected = True
+            ClickAsUser(f, "btnCaEdit")
+            Find(Of TextBox)(f, "txtCaQty").Text = "0"
+            ClickAsUser(f, "btnCaEdit")
+            Assert.Contains("ยังไม่ได้ระบุจำนวน", d.Seen.Last())
+            Assert.Equal("T9F1", Assert.Single(EclaimModule.dtHC_CA).CA_BREAST_NAME)
+        End Using
+    End Sub
+
 End Class

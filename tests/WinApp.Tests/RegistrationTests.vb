@@ -22,7 +22,8 @@ Public Class RegistrationTests
         "l_config(configkey,configval) values('ATTACHSIZE','1024')",
         "l_icd101(code,desc_r,valid) values('J008','Test eight nasopharyngitis','T')",
         "l_icd101(code,desc_r,valid) values('J018','Test eight sinusitis','T')",
-        "l_icdcm(code,desc_r,valid) values('8808','Test eight procedure','T')"}
+        "l_icdcm(code,desc_r,valid) values('8808','Test eight procedure','T')",
+        "l_instrumentitem(code,name,unit,cost,maininscl,startdate,expdate) values('XXXX2','อุปกรณ์ทดสอบแปด','ชิ้น',100,'UCS','2000-01-01','2099-12-31')"}
 
     Public Sub New()
         TestDatabase.Connect()
@@ -62,6 +63,9 @@ Public Class RegistrationTests
             TestDatabase.Sql("delete from " & table & " where eclaim_no in (select eclaim_no from m_registerdata where hcode like '10008%')")
         Next
         TestDatabase.Sql("delete from m_registerdata where hcode like '10008%'")
+        ' The imported (12-file) records of these tests.
+        TestDatabase.Sql("delete from m_12_adp where id in (select id from m_12_registerdata where hn like 'H8%')")
+        TestDatabase.Sql("delete from m_12_registerdata where hn like 'H8%'")
         ' The attachment folder the program has beside its exe (the build makes it).
         IO.Directory.CreateDirectory(Application.StartupPath & "\Datas\Attach\")
         For Each file In IO.Directory.GetFiles(Application.StartupPath & "\Datas\Attach\", "10008_*")
@@ -335,6 +339,25 @@ Public Class RegistrationTests
         End Using
         Assert.Equal("10008S002", ClsVariableShare.WinApp_ClaimNo)
         Assert.Equal("10008S002", ClsVariableShare.WinApp_DSForQuickNav.Rows(ClsVariableShare.WinApp_SelectedRow)("ECLAIM_NO").ToString)
+    End Sub
+
+    ''' <summary>
+    ''' An imported OPD record (12 files) opened on frmRegis_OPD: its instrument row of the special
+    ''' code XXXX2 goes whole to the patient's part, also when the import gives the row's amount.
+    ''' </summary>
+    <Fact>
+    Public Sub OpdImportedRecord_PutsTheWholeAmountOfASpecialInstrumentCodeOnThePatient()
+        TestDatabase.Sql("insert into m_12_registerdata(hn,seq,dateadm,timeadm,person_type,pid,fname,lname,dob,sex,inscl,idtype,nations) values('H8000007','1','25670310','0930','1','3100600123468','สมบัติ','ทดสอบแปด','25230501','1','UCS','1','099')")
+        Dim id = Value("select id from m_12_registerdata where hn='H8000007'")
+        TestDatabase.Sql("insert into m_12_adp(id,code,type,qty,rate,totpay,totcopay) values('" & id & "','XXXX2','2','1','500',500,0)")
+        Using d As New Dialogs
+            Dim f As New frmRegis_OPD
+            f.Show()
+            f.search12F(id)
+            Assert.Equal({0D, 500D}, {CDec(Txt(f, "txtCost_SEV02").Text), CDec(Txt(f, "txtCost_SEV02U").Text)})
+            Assert.Empty(d.Seen)
+            f.Close()
+        End Using
     End Sub
 
 End Class
