@@ -542,13 +542,18 @@ Partial Public Class PatientForm
             If e.KeyCode = Keys.Enter Then
                 If Not ChkEmptyControl(sender) Then Exit Sub
 
-                ' The empty-grid path is skipped when a name is already filled in.
+                ' The empty-grid path is skipped when a name is already filled in. An empty grid
+                ' with a name means a pick was made, so Enter moves on.
                 If dvgDisplayHmain.Rows.Count = 0 And txtHmainName.Text = "" Then
                     sender.focus()
                     dvgDisplayHmain.Visible = False
                     txtHmain.Text = ""
                     ' The text was just cleared, so this shows the missing-field prompt.
                     If Not ChkEmptyControl(sender) Then Exit Sub
+                    Exit Sub
+                End If
+                If dvgDisplayHmain.Rows.Count = 0 Then
+                    SelectNextControl(sender)
                     Exit Sub
                 End If
 

@@ -176,6 +176,10 @@ Partial Public Class PatientForm
                     Me.txtHmainRef.Text = ""
                     Return
                 End If
+                If dvgDisplayHmainRef.Rows.Count = 0 Then
+                    SelectNextControl(sender)
+                    Return
+                End If
                 Me.dvgDisplayHmainRef.Focus()
                 Dim index As Integer = dvgDisplayHmainRef.CurrentRow.Index
                 selectHmainRef(index)
