@@ -86,8 +86,11 @@ Partial Class PatientForm
             If dvgDisplayICD10_2.Rows.Count = 0 Then Exit Sub
             Dim i As Integer = dvgDisplayICD10_2.CurrentRow.Index
             If (e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab) Then
+                ' The name is read before the code is set, because setting the code re-filters
+                ' this list.
+                Dim Name As String = dvgDisplayICD10_2.Rows(i).Cells(1).Value.ToString
                 txtICD10_2.Text = dvgDisplayICD10_2.Rows(i).Cells(0).Value.ToString
-                txtNameICD10_2.Text = dvgDisplayICD10_2.Rows(i).Cells(1).Value.ToString
+                txtNameICD10_2.Text = Name
                 dvgDisplayICD10_2.DataSource = Nothing
                 dvgDisplayICD10_2.Hide()
                 cboTypeICD.Focus()
