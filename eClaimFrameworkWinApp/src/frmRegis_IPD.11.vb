@@ -124,6 +124,7 @@ Partial Class frmRegis_IPD
             frm.ShowDialog()
             txtCost_SEV13.Text = Reg.SEV13
             txtCost_SEV13U.Text = Reg.SEV13U
+            frm.Dispose()
 
 
         Catch ex As Exception
@@ -147,6 +148,7 @@ Partial Class frmRegis_IPD
             frm.ShowDialog()
             txtCost_SEV15.Text = Reg.SEV15
             txtCost_SEV15U.Text = Reg.SEV15U
+            frm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -173,6 +175,7 @@ Partial Class frmRegis_IPD
             frm.ShowDialog()
             txtCost_SEV07.Text = Reg.SEV07
             txtCost_SEV07U.Text = Reg.SEV07U
+            frm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -194,6 +197,7 @@ Partial Class frmRegis_IPD
             frm.ShowDialog()
             txtCost_SEV06.Text = Reg.SEV06
             txtCost_SEV06U.Text = Reg.SEV06U
+            frm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -216,6 +220,7 @@ Partial Class frmRegis_IPD
             frm.ShowDialog()
             txtCost_SEV08.Text = Reg.SEV08
             txtCost_SEV08U.Text = Reg.SEV08U
+            frm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -274,6 +279,7 @@ Partial Class frmRegis_IPD
             frm.ShowDialog()
             txtCost_SEV12.Text = Reg.SEV12
             txtCost_SEV12U.Text = Reg.SEV12U
+            frm.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)

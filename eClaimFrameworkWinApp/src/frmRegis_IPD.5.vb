@@ -100,6 +100,7 @@ Partial Public Class frmRegis_IPD
             freg.SetDateDsc = dateDsc.Value
             freg.ShowDialog()
             txtLeaveDay.Text = ClsVariableShare.WinApp_Los
+            freg.Dispose()
 
             ' Opens the discharge-status list when none has been chosen yet, so entry continues
             ' there.
@@ -372,6 +373,7 @@ Partial Public Class frmRegis_IPD
                 f.ShowDialog()
                 txtCost_SEV02.Text = EclaimModule.Reg.SEV02
                 txtCost_SEV02U.Text = EclaimModule.Reg.SEV02U
+                f.Dispose()
             End If
 
         Catch ex As Exception
@@ -397,6 +399,7 @@ Partial Public Class frmRegis_IPD
                 f.ShowDialog()
                 txtCost_SEV19.Text = EclaimModule.Reg.SEV19
                 txtCost_SEV19U.Text = EclaimModule.Reg.SEV19U
+                f.Dispose()
             End If
 
         Catch ex As Exception
