@@ -360,4 +360,47 @@ Public Class RegistrationTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub IpdTotalAddsUpTheCostsWhileThePPBoxIsEmpty()
+        Using d As New Dialogs
+            Dim f As New frmRegis_IPD
+            f.Show()
+            Btn(f, "cmdAdd").PerformClick()
+            Txt(f, "txtCost_PPCom").Text = "" ' the user clears the 0 the new claim put there
+            Txt(f, "txtCost_SEV01").Text = "2500.00"
+            Txt(f, "txtCost_SEV02").Text = "500.00"
+            Assert.Equal("3,000.00", Txt(f, "txtCost_SUMSALL").Text)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrincipalDiagnosisStaysWhenItsBoxGetsEnterAgainAfterTheSecondIsTyped()
+        Using d As New Dialogs
+            Dim f As New frmRegis_IPD
+            f.Show()
+            Btn(f, "cmdAdd").PerformClick()
+            TypeCode(f, "txtICD10_1", "J008")
+            Txt(f, "txtICD10_2").Text = "J018" ' filters the second list, not the first
+            TypeCode(f, "txtICD10_1", "J008")
+            Assert.Equal("J008|Test eight nasopharyngitis", Txt(f, "txtICD10_1").Text & "|" & Txt(f, "txtNameICD10_1").Text)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IpdImportedDrugWithRemarkEFKeepsItsAmountAsCopayAndIsUsedInHospital()
+        Dim f As New frmRegis_IPD
+        Dim dru As New DataTable
+        For Each col In {"DID", "AMOUNT", "DRUGPRIC", "DRUGREMARK", "PA_NO", "TOTPAY", "SIGCODE", "SIGTEXT", "DIDSTD", "TOTCOPAY", "USE_STATUS"}
+            dru.Columns.Add(col)
+        Next
+        dru.Rows.Add("XXXX3", "2", "50", "EF", "", "100", "", "", "", "0", "0") ' USE_STATUS 0: no category of its own
+        ' The loader frmRegis_IPD.search12F runs on the drugs of an imported 12-file record.
+        GetType(PatientForm).GetMethod("searchDrugDbf", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {dru, New Date(2024, 3, 14)})
+        Dim drug = EclaimModule.dtDrug(0)
+        Assert.Equal("2|0|100", drug.CATEGORY & "|" & CDec(drug.TOTPAY1) & "|" & CDec(drug.TOTCOPAY))
+        f.Dispose()
+    End Sub
+
 End Class
