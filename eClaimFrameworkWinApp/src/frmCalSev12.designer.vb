@@ -248,7 +248,7 @@ Partial Class frmCalSev12
         '
         'MINSTRUMENTBindingSource
         '
-        Me.MINSTRUMENTBindingSource.DataMember = "M_SEV6"
+        Me.MINSTRUMENTBindingSource.DataMember = "M_SEV12"
         Me.MINSTRUMENTBindingSource.DataSource = Me.EclaimDS
         '
         'EclaimDS
