@@ -94,12 +94,16 @@ Public Class frmCalSev12
         EclaimModule.Reg.SEV12U = Me.txtTotal_TOTCOPAY.Text
     End Sub
     Public Sub select_item(ByVal index As Integer)
-        ' The code must be set before the name, because txtCode_TextChanged clears txtName when it
-        ' runs.
-        txtCode.Text = Me.dgvDisplayItem.Rows(index).Cells(0).Value.ToString()
-        Me.txtName.Text = Me.dgvDisplayItem.Rows(index).Cells(1).Value.ToString()
-        Me.txtCost.Text = Me.dgvDisplayItem.Rows(index).Cells(2).Value.ToString()
-        Me.txtUnit.Text = Me.dgvDisplayItem.Rows(index).Cells(3).Value.ToString()
+        ' The row is read first and the code set before the name, because txtCode_TextChanged
+        ' reruns the lookup, which rebinds the list, and clears txtName.
+        Dim code As String = Me.dgvDisplayItem.Rows(index).Cells(0).Value.ToString()
+        Dim name As String = Me.dgvDisplayItem.Rows(index).Cells(1).Value.ToString()
+        Dim cost As String = Me.dgvDisplayItem.Rows(index).Cells(2).Value.ToString()
+        Dim unit As String = Me.dgvDisplayItem.Rows(index).Cells(3).Value.ToString()
+        txtCode.Text = code
+        Me.txtName.Text = name
+        Me.txtCost.Text = cost
+        Me.txtUnit.Text = unit
         ' An item with a zero price has no computed rate, so the excess field is opened for manual
         ' entry.
         If CastDbl(Me.txtCost.Text) = 0 Then

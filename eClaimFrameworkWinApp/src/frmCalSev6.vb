@@ -87,10 +87,14 @@ Public Class frmCalSev6
         EclaimModule.Reg.SEV06U = txtTotal_TOTCOPAY.Text
     End Sub
     Sub select_item(ByVal index As Integer)
-        txtCode.Text = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
-        txtName.Text = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
-        txtCost.Text = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
-        txtUnit.Text = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        Dim code As String = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
+        Dim name As String = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
+        Dim cost As String = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
+        Dim unit As String = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        txtCode.Text = code
+        txtName.Text = name
+        txtCost.Text = cost
+        txtUnit.Text = unit
         ' An item with a unit price of 0 lets the user type the excess directly. Otherwise the
         ' excess is only derived from the claim.
         If clsFunction.CastDbl(txtCost.Text) = 0 Then

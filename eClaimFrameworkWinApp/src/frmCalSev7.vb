@@ -145,23 +145,33 @@ Public Class frmCalSev7
     End Sub
 
     Public Sub select_item(ByVal index As Integer)
+        ' Cell indexes follow the column order of dgvDisplayItem: 0 CODE, 1 NAME, 2 COST, 3
+        ' UNIT, 4 unbound, 5 LABCODE, 6 TMLTCODE, 7 TMLTNAME, 8 HCODE_PRICE, 9 LOINC.
+        ' Reordering columns in the designer changes what lands in each box. The row is read
+        ' before the code is set, because txtCode_TextChanged reruns the lookup and rebinds the
+        ' list.
+        Dim name As String = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
+        Dim cost As String = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
+        Dim unit As String = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        Dim labCode As String = dgvDisplayItem.Rows(index).Cells(5).Value.ToString
+        Dim tmltCode As String = dgvDisplayItem.Rows(index).Cells(6).Value.ToString
+        Dim loinc As String = dgvDisplayItem.Rows(index).Cells(9).Value.ToString
+        Dim tmltName As String = dgvDisplayItem.Rows(index).Cells(7).Value.ToString
+        Dim hcodePrice As String = dgvDisplayItem.Rows(index).Cells(8).Value.ToString
         ' A code of exactly one space is left as it is. Any other text is replaced by the picked
         ' row's code.
         If txtCode.Text = " " Then
         Else
-            ' Cell indexes follow the column order of dgvDisplayItem: 0 CODE, 1 NAME, 2 COST, 3
-            ' UNIT, 4 unbound, 5 LABCODE, 6 TMLTCODE, 7 TMLTNAME, 8 HCODE_PRICE, 9 LOINC.
-            ' Reordering columns in the designer changes what lands in each box.
             txtCode.Text = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
         End If
-        txtName.Text = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
-        txtCost.Text = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
-        txtUnit.Text = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
-        txtCodeLab.Text = dgvDisplayItem.Rows(index).Cells(5).Value.ToString
-        txtTMLTCode.Text = dgvDisplayItem.Rows(index).Cells(6).Value.ToString
-        txtLOINC.Text = dgvDisplayItem.Rows(index).Cells(9).Value.ToString
-        txtNameLab.Text = dgvDisplayItem.Rows(index).Cells(7).Value.ToString
-        txtCostLab.Text = dgvDisplayItem.Rows(index).Cells(8).Value.ToString
+        txtName.Text = name
+        txtCost.Text = cost
+        txtUnit.Text = unit
+        txtCodeLab.Text = labCode
+        txtTMLTCode.Text = tmltCode
+        txtLOINC.Text = loinc
+        txtNameLab.Text = tmltName
+        txtCostLab.Text = hcodePrice
 
 
         ' With a standard price of zero, the claimable amount works out to 0, and txtTOTPay1_Leave
@@ -216,16 +226,17 @@ Public Class frmCalSev7
     End Sub
     Public Sub select_item_labcode(ByVal index As Integer)
         ' Cell indexes follow dgvDisplayItemTMLT's column order: 0 LABCODE, 1 TMLTCODE, 2
-        ' TMLTNAME, 3 HCODE_PRICE, 4 COST, 5 LOINC, 6 NAME, 7 CODE, 8 UNIT.
+        ' TMLTNAME, 3 HCODE_PRICE, 4 COST, 5 LOINC, 6 NAME, 7 CODE, 8 UNIT. The TMLT code is set
+        ' last, because txtTMLTCode_TextChanged reruns the lookup and rebinds this list.
         txtCodeLab.Text = dgvDisplayItemTMLT.Rows(index).Cells(0).Value.ToString
         txtCode.Text = dgvDisplayItemTMLT.Rows(index).Cells(7).Value.ToString
-        txtTMLTCode.Text = dgvDisplayItemTMLT.Rows(index).Cells(1).Value.ToString
         txtName.Text = dgvDisplayItemTMLT.Rows(index).Cells(6).Value.ToString
         txtCost.Text = dgvDisplayItemTMLT.Rows(index).Cells(4).Value.ToString
         txtLOINC.Text = dgvDisplayItemTMLT.Rows(index).Cells(5).Value.ToString
         txtUnit.Text = dgvDisplayItemTMLT.Rows(index).Cells(8).Value.ToString
         txtNameLab.Text = dgvDisplayItemTMLT.Rows(index).Cells(2).Value.ToString
         txtCostLab.Text = dgvDisplayItemTMLT.Rows(index).Cells(3).Value.ToString
+        txtTMLTCode.Text = dgvDisplayItemTMLT.Rows(index).Cells(1).Value.ToString
 
         If CastDbl(txtCost.Text) = 0.0# Then
             txtTOTCOPay.ReadOnly = False

@@ -127,18 +127,23 @@ Public Class frmCalculateICU
     End Sub
 
     Public Sub select_item(ByVal index As Integer)
-        txtCode.Text = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
-        txtName.Text = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
-        txtCost.Text = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
-        txtUnit.Text = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        Dim code As String = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
+        Dim name As String = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
+        Dim cost As String = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
+        Dim unit As String = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        txtCode.Text = code
+        txtName.Text = name
+        txtCost.Text = cost
+        txtUnit.Text = unit
         dgvDisplayItem.Visible = False
         txtQty.Text = "0"
         txtQty.Focus()
     End Sub
 
     Public Sub select_itemHotel(ByVal index As Integer)
+        Dim nameHotel As String = dgvDisplayItemHotel.Rows(index).Cells(1).Value.ToString
         txtCodeHotel.Text = dgvDisplayItemHotel.Rows(index).Cells(0).Value.ToString
-        txtNameHotel.Text = dgvDisplayItemHotel.Rows(index).Cells(1).Value.ToString
+        txtNameHotel.Text = nameHotel
         dgvDisplayItemHotel.Visible = False
         cmdAddItem.Focus()
     End Sub

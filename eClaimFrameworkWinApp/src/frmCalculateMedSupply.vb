@@ -138,12 +138,16 @@ Public Class frmCalculateMedSupply
     End Sub
 
     Sub select_item(ByVal index As Integer)
-        txtCode.Text = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
-        txtName.Text = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
-        txtCost.Text = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
-        txtUnit.Text = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        Dim code As String = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
+        Dim name As String = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
+        Dim cost As String = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
+        Dim unit As String = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
         ' The EDITABLE column decides whether the excess box can be edited for this item.
         editable = dgvDisplayItem.Rows(index).Cells(4).Value.ToString
+        txtCode.Text = code
+        txtName.Text = name
+        txtCost.Text = cost
+        txtUnit.Text = unit
         If editable = "Y" Then
             txtTOTCOPay.ReadOnly = False
             txtTOTCOPay.TabStop = True

@@ -88,10 +88,14 @@ Public Class frmSev13
     End Sub
 
     Sub select_item(ByVal index As Integer)
-        txtCode.Text = dgvDisplayItem.Rows(index).Cells(0).Value.ToString()
-        txtName.Text = dgvDisplayItem.Rows(index).Cells(1).Value.ToString()
-        txtCost.Text = dgvDisplayItem.Rows(index).Cells(2).Value.ToString()
-        txtUnit.Text = dgvDisplayItem.Rows(index).Cells(3).Value.ToString()
+        Dim code As String = dgvDisplayItem.Rows(index).Cells(0).Value.ToString()
+        Dim name As String = dgvDisplayItem.Rows(index).Cells(1).Value.ToString()
+        Dim cost As String = dgvDisplayItem.Rows(index).Cells(2).Value.ToString()
+        Dim unit As String = dgvDisplayItem.Rows(index).Cells(3).Value.ToString()
+        txtCode.Text = code
+        txtName.Text = name
+        txtCost.Text = cost
+        txtUnit.Text = unit
         ' With a standard cost of zero no reimbursable amount can be derived, so the excess box is
         ' opened for direct entry.
         If clsFunction.CastDbl(txtCost.Text) = 0 Then

@@ -79,10 +79,14 @@ Public Class frmSev15
         Reg.SEV15U = txtTotal_TOTCOPAY.Text
     End Sub
     Public Sub select_item(ByVal index As Integer)
-        txtCode.Text = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
-        txtName.Text = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
-        txtCost.Text = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
-        txtUnit.Text = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        Dim code As String = dgvDisplayItem.Rows(index).Cells(0).Value.ToString
+        Dim name As String = dgvDisplayItem.Rows(index).Cells(1).Value.ToString
+        Dim cost As String = dgvDisplayItem.Rows(index).Cells(2).Value.ToString
+        Dim unit As String = dgvDisplayItem.Rows(index).Cells(3).Value.ToString
+        txtCode.Text = code
+        txtName.Text = name
+        txtCost.Text = cost
+        txtUnit.Text = unit
         ' A zero unit cost makes allowed 0 for any quantity. In that case the excess box is opened
         ' for typing; otherwise it stays read-only.
         If CastDbl(txtCost.Text) = 0 Then
