@@ -525,7 +525,7 @@ Public Class frmCalculateICU
             Lc_Edit = True
 
             'Delete
-            Dim row2 As DataGridViewRow = Me.dgvItem.SelectedRows(0)
+            Dim row2 As DataGridViewRow = Me.dgvItem.Rows(row)
             CType(row2.DataBoundItem, DataRowView).Delete()
             dt.AcceptChanges()
 
