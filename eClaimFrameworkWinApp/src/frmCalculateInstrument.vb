@@ -606,8 +606,14 @@ Public Class frmCalculateInstrument
             txtInstrument_Cost.Text = lvi.SubItems(3).Text
             txtInstrument_QYT.Text = lvi.SubItems(4).Text
             txtInstrument_RateCost.Text = lvi.SubItems(5).Text
-            txtInstrument_TOTPay1.Text = lvi.SubItems(6).Text
-            txtInstrument_TOTCOPay.Text = lvi.SubItems(7).Text
+            ' "XXXX2" rows hold claimed and excess in each other's columns (see Add).
+            If lvi.SubItems(0).Text = "XXXX2" Then
+                txtInstrument_TOTPay1.Text = lvi.SubItems(7).Text
+                txtInstrument_TOTCOPay.Text = lvi.SubItems(6).Text
+            Else
+                txtInstrument_TOTPay1.Text = lvi.SubItems(6).Text
+                txtInstrument_TOTCOPay.Text = lvi.SubItems(7).Text
+            End If
             TxtInstrumentSN.Text = lvi.SubItems(9).Text
             ' A fresh InstSurgery comes first, because the Text assignments below fire handlers
             ' that write into it.
