@@ -327,6 +327,22 @@ Public Class ClaimItemTests
         Assert.Equal("360.00", f.txtTotal_TOTPAY1.Text)
     End Sub
 
+    ''' <summary>frmCalculateSpecialDiag: of the items a partly typed code lists, the one picked is taken.</summary>
+    <Fact>
+    Public Sub SpecialDiag_PickingTheSecondItemAPartCodeLists_TakesThatItem()
+        TestDatabase.Sql("insert into l_specialdiag (code, name, unit, cost, diaggroup, costtype) values ('T9SDA', 'T9 item A', 'u', 120, '7', '1'), ('T9SDB', 'T9 special B', 'u', 50, '8', '1')")
+        EclaimModule.lviServiceDetail = Nothing
+        Dim f As New frmCalculateSpecialDiag
+        f.gdate = New Date(2026, 12, 15)
+        f.ReadonlyMode = False
+        f.Show()
+        f.txtServiceCode.Text = "T9SD"
+        Assert.Equal(2, f.dvgDisplayServiceDetail.Rows.Count)
+        Pick(f.dvgDisplayServiceDetail, 1)
+        Assert.Equal({"T9SDB", "T9 special B"}, {f.txtServiceCode.Text, f.txtServiceName.Text})
+        Assert.Equal(50D, CDec(f.txtService_Cost.Text))
+    End Sub
+
     ''' <summary>frmRegis_OPD.9 cmdFindInstrument: prostheses and instruments (no serial number here).</summary>
     <Fact>
     Public Sub Instrument_FindsComputesAddsDeletes_AndItsItemsAreSavedWithTheClaim()
