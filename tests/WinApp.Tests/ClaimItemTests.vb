@@ -451,6 +451,35 @@ Public Class ClaimItemTests
     End Sub
 
     ''' <summary>
+    ''' frmCalculateLeaveDay opened again with the claim's leaves refuses a new leave that starts
+    ''' before the last of them ends, as it does while they are being entered.
+    ''' </summary>
+    <Fact>
+    Public Sub LeaveDay_OpenedAgain_RefusesALeaveOverlappingAnEarlierOne()
+        EclaimModule.lviLeaveDay = Nothing
+        Dim seen As New List(Of String)
+        For Each leave In {({3, 5}), ({4, 6})}
+            Dim f As New frmCalculateLeaveDay
+            f.SetTimeAdm = "08:00"
+            f.SetTimeDsc = "10:00"
+            f.SetDateAdmit = New Date(2026, 12, 1)
+            f.SetDateDsc = New Date(2026, 12, 10)
+            f.Show()
+            Using d As New Dialogs
+                f.ccBackHomeDate.Value = New Date(2026, 12, leave(0))
+                f.txtBackHomeTime.Text = "09:00"
+                f.ccBackHosDate.Value = New Date(2026, 12, leave(1))
+                f.txtBackHosTime.Text = "09:00"
+                f.btnAddLeaveDay.PerformClick()
+                seen.AddRange(d.Seen)
+            End Using
+            f.cmdClose.PerformClick()
+        Next
+        Assert.Contains("การลาครั้งล่าสุด", Assert.Single(seen))
+        Assert.Equal("03/12/2569", Assert.Single(EclaimModule.lviLeaveDay).SubItems(0).Text)
+    End Sub
+
+    ''' <summary>
     ''' frmRegis_OPD.16 cmdFindDrug: the drug catalogue; home drugs (category 3 for an OPD claim) total
     ''' into SEV04, drugs used in hospital into SEV03.
     ''' </summary>
