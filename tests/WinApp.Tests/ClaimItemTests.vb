@@ -52,6 +52,7 @@ Public Class ClaimItemTests
         Next
         TestDatabase.Sql("delete from l_drug_catalog where hospdrugcode like 'T9%'")
         TestDatabase.Sql("delete from l_hospitel where code like 'T9%'")
+        TestDatabase.Sql("delete from l_serviceother where code = 'XXX19'")
         TestDatabase.Sql("delete from l_drug_group where grpname like 'T9%'")
         TestDatabase.Sql("delete from l_drug_dosageform where dosageform like 'T9%'")
         TestDatabase.Sql("delete from l_caformula where caf_claimcode like 'T9%'")
@@ -264,6 +265,39 @@ Public Class ClaimItemTests
         f.Show()
         Assert.Equal("T9SOB", Assert.Single(f.lsvServiceOtherList.Items.Cast(Of ListViewItem)).SubItems(0).Text)
         Assert.Equal("100.00", f.txtTotal_TOTPAY1.Text)
+    End Sub
+
+    ''' <summary>
+    ''' frmCalculateSeviceOth: an XXX19 row keeps its claim and excess in each other's columns;
+    ''' loading it for editing and adding it again leaves them where they were.
+    ''' </summary>
+    <Fact>
+    Public Sub ServiceOther_AnXXX19RowEditedAndAddedAgain_KeepsItsClaimAndExcess()
+        TestDatabase.Sql("insert into l_serviceother (code, maininscl, name, unit, cost, startdate, expdate) values ('XXX19', 'UCS', 'T9 XXX19', 'u', 100, '2020-01-01', '2030-12-31')")
+        EclaimModule.lviServiceOth = Nothing
+        Dim f As New frmCalculateSeviceOth
+        f.maininscl = "UCS"
+        f.ReadonlyMode = False
+        f.gdate = _eClaim.Framework.Common.clsFunction.DateofStr(AdmitText)
+        f.Show()
+        f.txtServiceCode.Text = "XXX19"
+        Pick(f.dvgDisplayServiceOther, 0)
+        f.txtService_QTY.Text = "1"
+        f.txtService_TOTPAY1.Text = "150"
+        Raise(f.txtService_TOTPAY1, "OnLeave", EventArgs.Empty)
+        f.cmdAdd_Service.PerformClick()
+        Dim item = Assert.Single(f.lsvServiceOtherList.Items.Cast(Of ListViewItem))
+        Dim stored = {item.SubItems(6).Text, item.SubItems(7).Text}
+        Assert.Equal({50D, 100D}, stored.Select(Function(x) CDec(x)))
+
+        item.Selected = True
+        Raise(f.lsvServiceOtherList, "OnDoubleClick", EventArgs.Empty)
+        Using d As New Dialogs   ' the add asks before it overwrites the row
+            d.OnDialog = Sub(dlg) dlg.DialogResult = DialogResult.Yes
+            f.cmdAdd_Service.PerformClick()
+        End Using
+        item = Assert.Single(f.lsvServiceOtherList.Items.Cast(Of ListViewItem))
+        Assert.Equal(stored, {item.SubItems(6).Text, item.SubItems(7).Text})
     End Sub
 
     ''' <summary>
