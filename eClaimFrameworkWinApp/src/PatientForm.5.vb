@@ -39,11 +39,10 @@ Partial Public Class PatientForm
             ' "nothing to pick" state.
             Me.dvgDisplayHmain.DataSource = Nothing
             Me.dvgDisplayHmain.Hide()
-            ' This runs only when the chosen code is a prefix of Lc_HCodeName. In AddNew mode a
-            ' Yes answer moves on. A No answer, or any other form state, returns focus to txtHmain
-            ' so the code can be changed.
+            ' This runs only when the chosen code is a prefix of Lc_HCodeName. A Yes answer moves
+            ' on. A No answer returns focus to txtHmain so the code can be changed.
             If txtHmain.Enabled And Lc_HCodeName.StartsWith(txtHmain.Text.Trim) Then
-                If FormType = FormState.AddNew AndAlso MessageBox.Show("หน่วยบริการหลักตรงกับหน่วยบริการที่รับรักษา ท่านต้องการยืนยันข้อมูลหรือไม่", "ยืนยัน", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                If MessageBox.Show("หน่วยบริการหลักตรงกับหน่วยบริการที่รับรักษา ท่านต้องการยืนยันข้อมูลหรือไม่", "ยืนยัน", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     SelectNextControl(txtHmain)
                 Else : txtHmain.Focus()
                 End If
@@ -66,6 +65,10 @@ Partial Public Class PatientForm
                     SelectNextControl(sender)
                     Me.dvgDisplayHmainRece.Visible = False
                     Me.txtHmainRece.Text = ""
+                    Return
+                End If
+                If dvgDisplayHmainRece.Rows.Count = 0 Then
+                    SelectNextControl(sender)
                     Return
                 End If
                 Me.dvgDisplayHmainRece.Focus()
@@ -171,6 +174,10 @@ Partial Public Class PatientForm
                     SelectNextControl(sender)
                     Me.dvgDisplayHmainRef.Visible = False
                     Me.txtHmainRef.Text = ""
+                    Return
+                End If
+                If dvgDisplayHmainRef.Rows.Count = 0 Then
+                    SelectNextControl(sender)
                     Return
                 End If
                 Me.dvgDisplayHmainRef.Focus()
@@ -467,8 +474,9 @@ Partial Public Class PatientForm
                 Dim index As Integer = dvgDisplayICD10_2.CurrentRow.Index
                 ' Code before name, for the same reason as in selectPDX: the code change clears
                 ' txtNameICD10_2.
+                Dim Name As String = dvgDisplayICD10_2.Rows(index).Cells(1).Value.ToString()
                 txtICD10_2.Text = dvgDisplayICD10_2.Rows(index).Cells(0).Value.ToString
-                txtNameICD10_2.Text = dvgDisplayICD10_2.Rows(index).Cells(1).Value.ToString()
+                txtNameICD10_2.Text = Name
                 Me.dvgDisplayICD10_2.Visible = False
                 cboTypeICD.Focus()
                 ' This opens the type drop-down right away, so the type can be chosen from the
@@ -503,19 +511,20 @@ Partial Public Class PatientForm
                 Return
             End If
 
-            ' Lc_ICD10DV is the same DataView that the first diagnosis list binds to. Setting its
-            ' filter here also changes the rows behind dvgDisplayICD10_1.
+            ' The second diagnosis list filters its own view of the table behind Lc_ICD10DV, so
+            ' the rows behind dvgDisplayICD10_1 are left as they are.
+            Dim ICD10DV As New DataView(Lc_ICD10DV.Table, "", Lc_ICD10DV.Sort, Lc_ICD10DV.RowStateFilter)
             Dim strFilter As String = txtICD10_2.Text.Replace("'", "''")
             If txtICD10_2.Text.Length = 1 Then
-                Lc_ICD10DV.RowFilter = "CODE LIKE '" & strFilter & "%'"
+                ICD10DV.RowFilter = "CODE LIKE '" & strFilter & "%'"
             Else
-                Lc_ICD10DV.RowFilter = "CODE LIKE '" & strFilter & "%' or DESC_R LIKE '%" & strFilter & "%'"
+                ICD10DV.RowFilter = "CODE LIKE '" & strFilter & "%' or DESC_R LIKE '%" & strFilter & "%'"
             End If
 
-            If Lc_ICD10DV.Count Then
+            If ICD10DV.Count Then
                 Me.dvgDisplayICD10_2.Visible = True
                 With dvgDisplayICD10_2
-                    .DataSource = Lc_ICD10DV
+                    .DataSource = ICD10DV
                     .ReadOnly = True
                     .Columns(0).Width = 50
 
@@ -548,7 +557,7 @@ Partial Public Class PatientForm
             If e.KeyCode = Keys.Enter Then
                 ' A date later than today is rejected and focus stays on the picker until it is
                 ' corrected.
-                If DateICD10.Value > Today Then
+                If DateICD10.Value.Date > Today Then
                     MessageBox.Show("คุณป้อนข้อมูลวันที่ เกินวันที่ปัจจุบัน กรุณาป้อนวันที่ใหม่อีกครั้ง", "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     DateICD10.Focus()
                     Return

@@ -86,8 +86,11 @@ Partial Class PatientForm
             If dvgDisplayICD10_2.Rows.Count = 0 Then Exit Sub
             Dim i As Integer = dvgDisplayICD10_2.CurrentRow.Index
             If (e.KeyCode = Keys.Return Or e.KeyCode = Keys.Tab) Then
+                ' The name is read before the code is set, because setting the code re-filters
+                ' this list.
+                Dim Name As String = dvgDisplayICD10_2.Rows(i).Cells(1).Value.ToString
                 txtICD10_2.Text = dvgDisplayICD10_2.Rows(i).Cells(0).Value.ToString
-                txtNameICD10_2.Text = dvgDisplayICD10_2.Rows(i).Cells(1).Value.ToString
+                txtNameICD10_2.Text = Name
                 dvgDisplayICD10_2.DataSource = Nothing
                 dvgDisplayICD10_2.Hide()
                 cboTypeICD.Focus()
@@ -181,6 +184,7 @@ Partial Class PatientForm
             cboTypeICD.SelectedIndex = 0
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "ตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -512,7 +516,11 @@ Partial Class PatientForm
             Else
                 sCM = txtICDCM.Text + "+" + txtICDCM_Exten.Text
             End If
-            sDateTime = DateICDCM.Text + " " + ChkDate(txtTimeICDCM.Text)
+            If DateICDCM.IsNullDate Then
+                sDateTime = " "
+            Else
+                sDateTime = DateICDCM.Text + " " + ChkDate(txtTimeICDCM.Text)
+            End If
             'ตรวจสอบหัตถการหลัก แต่ละแถว
             For i_CountCM As Integer = 0 To lsvICDCMList.Items.Count - 1
                 ' A duplicate needs the same code with extension and the same date-time text. The

@@ -306,9 +306,9 @@ Partial Public Class frmImport12File
             ' txtFileList(i). Later lookups such as the PAT reader depend on this pairing.
             fileListUC = txtFileList.Clone
             For i As Integer = 0 To fileListUC.Length - 1
-                ' The type code is the first three letters of the file name, upper-cased. A name
-                ' shorter than three characters throws, which ends in the failure message below.
-                fileListUC(i) = System.IO.Path.GetFileNameWithoutExtension(txtFileList(i)).Substring(0, 3).ToUpper
+                ' The type code is the first three letters of the file name, upper-cased. A
+                ' shorter name is kept whole and matches no type.
+                fileListUC(i) = Microsoft.VisualBasic.Strings.Left(System.IO.Path.GetFileNameWithoutExtension(txtFileList(i)), 3).ToUpper
             Next
             Dim str As New StringBuilder
             For i As Integer = 0 To tableList.Length - 1
@@ -455,6 +455,9 @@ Partial Public Class frmImport12File
                     ' ones, so the fixed indexes below never go out of range. Fields 0, 2 and 3
                     ' are not used.
                     If Not valArr.Length = 15 Then Array.Resize(valArr, 15)
+                    For k As Integer = 0 To valArr.Length - 1
+                        If valArr(k) Is Nothing Then valArr(k) = ""
+                    Next
                     p1.Value = valArr(1)
                     p2.Value = ParseDate(valArr(4))
                     p3.Value = valArr(5)

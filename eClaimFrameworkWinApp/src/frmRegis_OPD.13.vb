@@ -172,6 +172,11 @@ Partial Public Class frmRegis_OPD
 
 
         Catch ex As Exception
+            cmdAdd.Enabled = True
+            cmdEdit.Enabled = True
+            cmdSave.Enabled = False
+            cmdCancel.Enabled = True
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -244,6 +249,7 @@ Partial Public Class frmRegis_OPD
             Me.txtCost_SEV03Uorf.Text = Reg.SEV03U
             Me.txtCost_SEV04orf.Text = Reg.SEV04
             Me.txtCost_SEV04Uorf.Text = Reg.SEV04U
+            frmDctlg.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -313,6 +319,7 @@ Partial Public Class frmRegis_OPD
             If Reg.SEV13U <> 0 Then Me.txtCost_SEV13Uorf.Text = Reg.SEV13U
             If Reg.SEV14 <> 0 Then Me.txtCost_SEV14orf.Text = Reg.SEV14
             If Reg.SEV14U <> 0 Then Me.txtCost_SEV14Uorf.Text = Reg.SEV14U
+            frmDetail1.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -332,6 +339,7 @@ Partial Public Class frmRegis_OPD
             frmSevice.ShowDialog()
             Me.txtCost_SEV19orf.Text = Reg.SEV19
             Me.txtCost_SEV19Uorf.Text = Reg.SEV19U
+            frmSevice.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -355,6 +363,7 @@ Partial Public Class frmRegis_OPD
             frmINS.ShowDialog()
             Me.txtCost_SEV02orf.Text = Reg.SEV02
             Me.txtCost_SEV02Uorf.Text = Reg.SEV02U
+            frmINS.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -432,12 +441,13 @@ Partial Public Class frmRegis_OPD
         txtCACost.Text = ""
         txtCaQty.Text = ""
         txtCaRateCost.Text = ""
+        cboCaDose.DataSource = Nothing
         cboCaDose.Items.Clear()
 
         ' Removes every dtHC_CA row whose CA_BREAST_NAME equals the first selected grid row's
         ' name, not just one row.
         If dgvCAlist.SelectedRows.Count <> 0 Then
-            Dim tmpRows As DataRow() = CType(dtHC_CA, DataTable).Select("CA_BREAST_NAME = '" & dgvCAlist.SelectedRows.Item(0).Cells("CA_BREAST_NAME").Value & "'")
+            Dim tmpRows As DataRow() = CType(dtHC_CA, DataTable).Select("CA_BREAST_NAME = '" & Convert.ToString(dgvCAlist.SelectedRows.Item(0).Cells("CA_BREAST_NAME").Value).Replace("'", "''") & "'")
             For Each row As DataRow In tmpRows
                 DelCa(row)
             Next

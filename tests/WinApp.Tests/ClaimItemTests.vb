@@ -52,6 +52,7 @@ Public Class ClaimItemTests
         Next
         TestDatabase.Sql("delete from l_drug_catalog where hospdrugcode like 'T9%'")
         TestDatabase.Sql("delete from l_hospitel where code like 'T9%'")
+        TestDatabase.Sql("delete from l_serviceother where code = 'XXX19'")
         TestDatabase.Sql("delete from l_drug_group where grpname like 'T9%'")
         TestDatabase.Sql("delete from l_drug_dosageform where dosageform like 'T9%'")
         TestDatabase.Sql("delete from l_caformula where caf_claimcode like 'T9%'")
@@ -267,6 +268,39 @@ Public Class ClaimItemTests
     End Sub
 
     ''' <summary>
+    ''' frmCalculateSeviceOth: an XXX19 row keeps its claim and excess in each other's columns;
+    ''' loading it for editing and adding it again leaves them where they were.
+    ''' </summary>
+    <Fact>
+    Public Sub ServiceOther_AnXXX19RowEditedAndAddedAgain_KeepsItsClaimAndExcess()
+        TestDatabase.Sql("insert into l_serviceother (code, maininscl, name, unit, cost, startdate, expdate) values ('XXX19', 'UCS', 'T9 XXX19', 'u', 100, '2020-01-01', '2030-12-31')")
+        EclaimModule.lviServiceOth = Nothing
+        Dim f As New frmCalculateSeviceOth
+        f.maininscl = "UCS"
+        f.ReadonlyMode = False
+        f.gdate = _eClaim.Framework.Common.clsFunction.DateofStr(AdmitText)
+        f.Show()
+        f.txtServiceCode.Text = "XXX19"
+        Pick(f.dvgDisplayServiceOther, 0)
+        f.txtService_QTY.Text = "1"
+        f.txtService_TOTPAY1.Text = "150"
+        Raise(f.txtService_TOTPAY1, "OnLeave", EventArgs.Empty)
+        f.cmdAdd_Service.PerformClick()
+        Dim item = Assert.Single(f.lsvServiceOtherList.Items.Cast(Of ListViewItem))
+        Dim stored = {item.SubItems(6).Text, item.SubItems(7).Text}
+        Assert.Equal({50D, 100D}, stored.Select(Function(x) CDec(x)))
+
+        item.Selected = True
+        Raise(f.lsvServiceOtherList, "OnDoubleClick", EventArgs.Empty)
+        Using d As New Dialogs   ' the add asks before it overwrites the row
+            d.OnDialog = Sub(dlg) dlg.DialogResult = DialogResult.Yes
+            f.cmdAdd_Service.PerformClick()
+        End Using
+        item = Assert.Single(f.lsvServiceOtherList.Items.Cast(Of ListViewItem))
+        Assert.Equal(stored, {item.SubItems(6).Text, item.SubItems(7).Text})
+    End Sub
+
+    ''' <summary>
     ''' frmRegis_OPD.13 (refer-out costs): special diagnostic items; each item's group decides which SEV
     ''' total of the claim it adds to.
     ''' </summary>
@@ -325,6 +359,22 @@ Public Class ClaimItemTests
         Dim item = Assert.Single(f.lsvServiceDetailList.Items.Cast(Of ListViewItem))
         Assert.Equal({"T9SDA", "T9 item A", "360.00", "7", "90.00"}, {item.SubItems(0).Text, item.SubItems(1).Text, CDec(item.SubItems(5).Text).ToString("0.00"), item.SubItems(6).Text, CDec(item.SubItems(7).Text).ToString("0.00")})
         Assert.Equal("360.00", f.txtTotal_TOTPAY1.Text)
+    End Sub
+
+    ''' <summary>frmCalculateSpecialDiag: of the items a partly typed code lists, the one picked is taken.</summary>
+    <Fact>
+    Public Sub SpecialDiag_PickingTheSecondItemAPartCodeLists_TakesThatItem()
+        TestDatabase.Sql("insert into l_specialdiag (code, name, unit, cost, diaggroup, costtype) values ('T9SDA', 'T9 item A', 'u', 120, '7', '1'), ('T9SDB', 'T9 special B', 'u', 50, '8', '1')")
+        EclaimModule.lviServiceDetail = Nothing
+        Dim f As New frmCalculateSpecialDiag
+        f.gdate = New Date(2026, 12, 15)
+        f.ReadonlyMode = False
+        f.Show()
+        f.txtServiceCode.Text = "T9SD"
+        Assert.Equal(2, f.dvgDisplayServiceDetail.Rows.Count)
+        Pick(f.dvgDisplayServiceDetail, 1)
+        Assert.Equal({"T9SDB", "T9 special B"}, {f.txtServiceCode.Text, f.txtServiceName.Text})
+        Assert.Equal(50D, CDec(f.txtService_Cost.Text))
     End Sub
 
     ''' <summary>frmRegis_OPD.9 cmdFindInstrument: prostheses and instruments (no serial number here).</summary>
@@ -435,6 +485,35 @@ Public Class ClaimItemTests
     End Sub
 
     ''' <summary>
+    ''' frmCalculateLeaveDay opened again with the claim's leaves refuses a new leave that starts
+    ''' before the last of them ends, as it does while they are being entered.
+    ''' </summary>
+    <Fact>
+    Public Sub LeaveDay_OpenedAgain_RefusesALeaveOverlappingAnEarlierOne()
+        EclaimModule.lviLeaveDay = Nothing
+        Dim seen As New List(Of String)
+        For Each leave In {({3, 5}), ({4, 6})}
+            Dim f As New frmCalculateLeaveDay
+            f.SetTimeAdm = "08:00"
+            f.SetTimeDsc = "10:00"
+            f.SetDateAdmit = New Date(2026, 12, 1)
+            f.SetDateDsc = New Date(2026, 12, 10)
+            f.Show()
+            Using d As New Dialogs
+                f.ccBackHomeDate.Value = New Date(2026, 12, leave(0))
+                f.txtBackHomeTime.Text = "09:00"
+                f.ccBackHosDate.Value = New Date(2026, 12, leave(1))
+                f.txtBackHosTime.Text = "09:00"
+                f.btnAddLeaveDay.PerformClick()
+                seen.AddRange(d.Seen)
+            End Using
+            f.cmdClose.PerformClick()
+        Next
+        Assert.Contains("การลาครั้งล่าสุด", Assert.Single(seen))
+        Assert.Equal("03/12/2569", Assert.Single(EclaimModule.lviLeaveDay).SubItems(0).Text)
+    End Sub
+
+    ''' <summary>
     ''' frmRegis_OPD.16 cmdFindDrug: the drug catalogue; home drugs (category 3 for an OPD claim) total
     ''' into SEV04, drugs used in hospital into SEV03.
     ''' </summary>
@@ -537,6 +616,16 @@ Public Class ClaimItemTests
         Assert.Equal("T9DRA", f.txtDrugID.Text)
         Assert.Equal("T9 trade A", f.txtDrugName.Text)
         Assert.Equal("T9TAB", f.txtDrug_Dosageform.Text)
+    End Sub
+
+    ''' <summary>frmDrugSearch's select button before any search: no row is chosen and the dialog stays open.</summary>
+    <Fact>
+    Public Sub DrugSearch_SelectBeforeSearching_ChoosesNothing()
+        Dim s As New frmDrugSearch
+        s.Show()
+        s.Button1.PerformClick()
+        Assert.Null(s.selectRow)
+        Assert.True(s.Visible)
     End Sub
 
     ''' <summary>frmRegis_OPD.6 btnCASearch: cancer formulas by group, protocol and formula.</summary>
@@ -745,7 +834,7 @@ Public Class ClaimItemTests
             Next
             f = newForm()
             f.Show()
-            f.SearchReg(claimNo)   ' its result is never set; the search screen ignores it
+            f.SearchReg(claimNo)   ' the search screen ignores its result
             ClickAsUser(f, "cmdEdit")
             For Each b In buttons
                 ClickAsUser(f, b)
@@ -862,6 +951,37 @@ Public Class ClaimItemTests
             ClickAsUser(f, "btnCASearch")
             Assert.Equal("T9F1 T9 formula one", Find(Of TextBox)(f, "txtCaFormula").Text & " " & Find(Of TextBox)(f, "txtCAFNAME").Text)
             Assert.True(f.Enabled) ' disabled while frmCASearch is shown; under Mono a hidden (not ended) dialog left it so
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' frmRegis_opd.7 btnCaEdit: a chemotherapy item whose edit is refused (quantity 0) stays in the
+    ''' claim's list.
+    ''' </summary>
+    <Fact>
+    Public Sub CAItem_WhoseEditIsRefused_StaysInTheClaim()
+        TestDatabase.Sql("insert into l_cagroup (cagcode, cagname) values ('T9G1', 'T9 group')")
+        TestDatabase.Sql("insert into l_caprotocol (capcode, capname, cagcode) values ('T9P1', 'T9 protocol', 'T9G1')")
+        TestDatabase.Sql("insert into l_caformula (caf_claimcode, cafname, capcode, cagcode, ca_type, caf_rate) values ('T9F1', 'T9 formula one', 'T9P1', 'T9G1', 'C', 1000)")
+        Using d As New Dialogs
+            d.OnDialog = Sub(dlg)
+                             Dim s = TryCast(dlg, frmCASearch)
+                             If s Is Nothing Then Return
+                             s.cboCaGroup.SelectedValue = "T9G1"
+                             s.btnCASearch.PerformClick()
+                             s.btnSubmit.PerformClick()
+                         End Sub
+            Dim f = NewOpdClaim()
+            Find(Of ComboInscl)(f, "cboMainInscl").Right_id = "SSS"
+            ClickAsUser(f, "btnCASearch")
+            Find(Of TextBox)(f, "txtCaRateCost").Text = "500"
+            ClickAsUser(f, "btnCaAdd")
+            Find(Of DataGridView)(f, "dgvCAlist").Rows(0).Selected = True
+            ClickAsUser(f, "btnCaEdit")
+            Find(Of TextBox)(f, "txtCaQty").Text = "0"
+            ClickAsUser(f, "btnCaEdit")
+            Assert.Contains("ยังไม่ได้ระบุจำนวน", d.Seen.Last())
+            Assert.Equal("T9F1", Assert.Single(EclaimModule.dtHC_CA).CA_BREAST_NAME)
         End Using
     End Sub
 

@@ -22,7 +22,8 @@ Public Class RegistrationTests
         "l_config(configkey,configval) values('ATTACHSIZE','1024')",
         "l_icd101(code,desc_r,valid) values('J008','Test eight nasopharyngitis','T')",
         "l_icd101(code,desc_r,valid) values('J018','Test eight sinusitis','T')",
-        "l_icdcm(code,desc_r,valid) values('8808','Test eight procedure','T')"}
+        "l_icdcm(code,desc_r,valid) values('8808','Test eight procedure','T')",
+        "l_instrumentitem(code,name,unit,cost,maininscl,startdate,expdate) values('XXXX2','อุปกรณ์ทดสอบแปด','ชิ้น',100,'UCS','2000-01-01','2099-12-31')"}
 
     Public Sub New()
         TestDatabase.Connect()
@@ -62,6 +63,9 @@ Public Class RegistrationTests
             TestDatabase.Sql("delete from " & table & " where eclaim_no in (select eclaim_no from m_registerdata where hcode like '10008%')")
         Next
         TestDatabase.Sql("delete from m_registerdata where hcode like '10008%'")
+        ' The imported (12-file) records of these tests.
+        TestDatabase.Sql("delete from m_12_adp where id in (select id from m_12_registerdata where hn like 'H8%')")
+        TestDatabase.Sql("delete from m_12_registerdata where hn like 'H8%'")
         ' The attachment folder the program has beside its exe (the build makes it).
         IO.Directory.CreateDirectory(Application.StartupPath & "\Datas\Attach\")
         For Each file In IO.Directory.GetFiles(Application.StartupPath & "\Datas\Attach\", "10008_*")
@@ -314,6 +318,89 @@ Public Class RegistrationTests
             ipd.Close()
         End Using
         Assert.Equal("0", Value("select count(*) from m_registerdata where hn in ('H8000004','H8000005')"))
+    End Sub
+
+    <Fact>
+    Public Sub SearchHandsOnTheRowOfTheClaimOpenedAfterADeleteAbove()
+        For Each no In {"1", "2", "3"}
+            TestDatabase.Sql("insert into m_registerdata(eclaim_no,hcode,hn,pid,person_type,maininscl,status,fname) values('10008S00" & no & "','10008','H8000006','3100600123468','1','UCS','0','สมพร" & no & "')")
+        Next
+        Using d As New Dialogs With {.OnDialog = Sub(dlg) If dlg.Text = "ยืนยัน" Then dlg.DialogResult = DialogResult.Yes}
+            Dim f As New frmSearchDataOPDandIPD
+            f.SetPERSON_TYPE = "1"
+            f.Show()
+            Txt(f, "txtHN").Text = "H8000006"
+            Btn(f, "cmdSearchData").PerformClick()
+            Dim lv = C(Of ListView)(f, "lsvResult")
+            lv.Items(0).Selected = True
+            Btn(f, "cmdDelete").PerformClick()
+            lv.Items(0).Selected = True
+            Raise(f, "lsvResult_Click", lv, EventArgs.Empty)
+        End Using
+        Assert.Equal("10008S002", ClsVariableShare.WinApp_ClaimNo)
+        Assert.Equal("10008S002", ClsVariableShare.WinApp_DSForQuickNav.Rows(ClsVariableShare.WinApp_SelectedRow)("ECLAIM_NO").ToString)
+    End Sub
+
+    ''' <summary>
+    ''' An imported OPD record (12 files) opened on frmRegis_OPD: its instrument row of the special
+    ''' code XXXX2 goes whole to the patient's part, also when the import gives the row's amount.
+    ''' </summary>
+    <Fact>
+    Public Sub OpdImportedRecord_PutsTheWholeAmountOfASpecialInstrumentCodeOnThePatient()
+        TestDatabase.Sql("insert into m_12_registerdata(hn,seq,dateadm,timeadm,person_type,pid,fname,lname,dob,sex,inscl,idtype,nations) values('H8000007','1','25670310','0930','1','3100600123468','สมบัติ','ทดสอบแปด','25230501','1','UCS','1','099')")
+        Dim id = Value("select id from m_12_registerdata where hn='H8000007'")
+        TestDatabase.Sql("insert into m_12_adp(id,code,type,qty,rate,totpay,totcopay) values('" & id & "','XXXX2','2','1','500',500,0)")
+        Using d As New Dialogs
+            Dim f As New frmRegis_OPD
+            f.Show()
+            f.search12F(id)
+            Assert.Equal({0D, 500D}, {CDec(Txt(f, "txtCost_SEV02").Text), CDec(Txt(f, "txtCost_SEV02U").Text)})
+            Assert.Empty(d.Seen)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IpdTotalAddsUpTheCostsWhileThePPBoxIsEmpty()
+        Using d As New Dialogs
+            Dim f As New frmRegis_IPD
+            f.Show()
+            Btn(f, "cmdAdd").PerformClick()
+            Txt(f, "txtCost_PPCom").Text = "" ' the user clears the 0 the new claim put there
+            Txt(f, "txtCost_SEV01").Text = "2500.00"
+            Txt(f, "txtCost_SEV02").Text = "500.00"
+            Assert.Equal("3,000.00", Txt(f, "txtCost_SUMSALL").Text)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrincipalDiagnosisStaysWhenItsBoxGetsEnterAgainAfterTheSecondIsTyped()
+        Using d As New Dialogs
+            Dim f As New frmRegis_IPD
+            f.Show()
+            Btn(f, "cmdAdd").PerformClick()
+            TypeCode(f, "txtICD10_1", "J008")
+            Txt(f, "txtICD10_2").Text = "J018" ' filters the second list, not the first
+            TypeCode(f, "txtICD10_1", "J008")
+            Assert.Equal("J008|Test eight nasopharyngitis", Txt(f, "txtICD10_1").Text & "|" & Txt(f, "txtNameICD10_1").Text)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IpdImportedDrugWithRemarkEFKeepsItsAmountAsCopayAndIsUsedInHospital()
+        Dim f As New frmRegis_IPD
+        Dim dru As New DataTable
+        For Each col In {"DID", "AMOUNT", "DRUGPRIC", "DRUGREMARK", "PA_NO", "TOTPAY", "SIGCODE", "SIGTEXT", "DIDSTD", "TOTCOPAY", "USE_STATUS"}
+            dru.Columns.Add(col)
+        Next
+        dru.Rows.Add("XXXX3", "2", "50", "EF", "", "100", "", "", "", "0", "0") ' USE_STATUS 0: no category of its own
+        ' The loader frmRegis_IPD.search12F runs on the drugs of an imported 12-file record.
+        GetType(PatientForm).GetMethod("searchDrugDbf", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {dru, New Date(2024, 3, 14)})
+        Dim drug = EclaimModule.dtDrug(0)
+        Assert.Equal("2|0|100", drug.CATEGORY & "|" & CDec(drug.TOTPAY1) & "|" & CDec(drug.TOTCOPAY))
+        f.Dispose()
     End Sub
 
 End Class
