@@ -32,25 +32,25 @@ namespace com.drg51.module
 			237,
 			78
 		})]
-		internal static MDC8D initSdx(com.drg5.model.ManDxM[] array, MDC8D mdc8D)
+		internal static MDC8D initSdx(com.drg5.model.ManDxM[] manSdxDesc, MDC8D mdc8D)
 		{
-			if (array != null && array.Length > 0)
+			if (manSdxDesc != null && manSdxDesc.Length > 0)
 			{
-				for (int i = 0; i < array.Length; i = (sbyte)(i + 1))
+				for (int i = 0; i < manSdxDesc.Length; i = (sbyte)(i + 1))
 				{
 					// The flag test keeps the first match only. A later diagnosis in the same
 					// group does not overwrite the stored position.
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "99BX") && !mdc8D.isSdxAx99BX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manSdxDesc[i].getAx(), "99BX") && !mdc8D.isSdxAx99BX())
 					{
 						mdc8D.setSdxAx99BX(true);
 						// The position goes through sbyte into byte, so only values 0 to 127 keep
 						// their sign meaning. For example, a position of 3 is stored as 3.
-						mdc8D.setNumSdxAx99BX(unchecked((byte)(sbyte)array[i].getRealIndex()));
+						mdc8D.setNumSdxAx99BX(unchecked((byte)(sbyte)manSdxDesc[i].getRealIndex()));
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "99CX") && !mdc8D.isSdxAx99CX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manSdxDesc[i].getAx(), "99CX") && !mdc8D.isSdxAx99CX())
 					{
 						mdc8D.setSdxAx99CX(true);
-						mdc8D.setNumSdxAx99CX(unchecked((byte)(sbyte)array[i].getRealIndex()));
+						mdc8D.setNumSdxAx99CX(unchecked((byte)(sbyte)manSdxDesc[i].getRealIndex()));
 					}
 				}
 			}
@@ -110,68 +110,68 @@ namespace com.drg51.module
 			237,
 			119
 		})]
-		internal static MDC8D initProc(com.drg5.model.ManProcM[] array, MDC8D mdc8D)
+		internal static MDC8D initProc(com.drg5.model.ManProcM[] manProcs, MDC8D mdc8D)
 		{
-			if (array != null && array.Length > 0)
+			if (manProcs != null && manProcs.Length > 0)
 			{
-				for (int i = 0; i < array.Length; i = (sbyte)(i + 1))
+				for (int i = 0; i < manProcs.Length; i = (sbyte)(i + 1))
 				{
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getPdc(), "8PH") && !mdc8D.isProcPdc8PH())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getPdc(), "8PH") && !mdc8D.isProcPdc8PH())
 					{
 						mdc8D.setProcPdc8PH(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getPdc(), "8QA") && !mdc8D.isProcPdc8QA())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getPdc(), "8QA") && !mdc8D.isProcPdc8QA())
 					{
 						mdc8D.setProcPdc8QA(true);
 					}
 					// The first 8PCX procedure sets the flag and makes the count 1. Each further
 					// one adds 1, so two 8PCX procedures give a count of 2. Any count above 1
 					// qualifies the case for 0801.
-					bool isAx8PCX = com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "8PCX");
+					bool isAx8PCX = com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "8PCX");
 					if (isAx8PCX && !mdc8D.isProcAx8PCX())
 					{
 						mdc8D.setProcAx8PCX(true);
 						mdc8D.setNumProcAx8PCX((sbyte)mdc8D.getNumProcAx8PCX() + 1);
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "8PCX"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "8PCX"))
 					{
 						mdc8D.setNumProcAx8PCX((sbyte)mdc8D.getNumProcAx8PCX() + 1);
 					}
-					bool isAx8PDX = com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "8PDX");
+					bool isAx8PDX = com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "8PDX");
 					if (isAx8PDX && !mdc8D.isProcAx8PDX())
 					{
 						mdc8D.setProcAx8PDX(true);
 						mdc8D.setNumProcAx8PDX((sbyte)mdc8D.getNumProcAx8PDX() + 1);
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "8PDX"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "8PDX"))
 					{
 						mdc8D.setNumProcAx8PDX((sbyte)mdc8D.getNumProcAx8PDX() + 1);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "8PEX") && !mdc8D.isProcAx8PEX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "8PEX") && !mdc8D.isProcAx8PEX())
 					{
 						mdc8D.setProcAx8PEX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "8PFX") && !mdc8D.isProcAx8PFX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "8PFX") && !mdc8D.isProcAx8PFX())
 					{
 						mdc8D.setProcAx8PFX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "99PBX") && !mdc8D.isProcAx99PBX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "99PBX") && !mdc8D.isProcAx99PBX())
 					{
 						mdc8D.setProcAx99PBX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "99PCX") && !mdc8D.isProcAx99PCX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "99PCX") && !mdc8D.isProcAx99PCX())
 					{
 						mdc8D.setProcAx99PCX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "99PDX") && !mdc8D.isProcAx99PDX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "99PDX") && !mdc8D.isProcAx99PDX())
 					{
 						mdc8D.setProcAx99PDX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "99PEX") && !mdc8D.isProcAx99PEX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "99PEX") && !mdc8D.isProcAx99PEX())
 					{
 						mdc8D.setProcAx99PEX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(array[i].getAx(), "99PFX") && !mdc8D.isProcAx99PFX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(manProcs[i].getAx(), "99PFX") && !mdc8D.isProcAx99PFX())
 					{
 						mdc8D.setProcAx99PFX(true);
 					}
@@ -576,11 +576,11 @@ namespace com.drg51.module
 			}
 			if (drgM.getManProc() != null)
 			{
-				for (int num2 = 0; num2 < drgM.getManProc().Length; num2 = (short)(num2 + 1))
+				for (int iProc = 0; iProc < drgM.getManProc().Length; iProc = (short)(iProc + 1))
 				{
 					// 8QE stops the loop at once. No later procedure can displace it, whatever its
 					// group.
-					if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QE"))
+					if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8QE"))
 					{
 						if (chosenRank < 1 && chosenRank != 0)
 						{
@@ -590,7 +590,7 @@ namespace com.drg51.module
 						chosenRank = 1;
 						break;
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QF"))
+					if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8QF"))
 					{
 						if (chosenRank >= 2 || chosenRank == 0)
 						{
@@ -598,7 +598,7 @@ namespace com.drg51.module
 							chosenRank = 2;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QD") || (mdc8D.isProcAx8PCX() && mdc8D.isProcAx8PDX()) || (mdc8D.isProcAx8PCX() && mdc8D.isProcAx8PEX()) || (mdc8D.isProcAx8PDX() && mdc8D.isProcAx8PEX()) || (sbyte)mdc8D.getNumProcAx8PCX() > 1 || (sbyte)mdc8D.getNumProcAx8PDX() > 1)
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8QD") || (mdc8D.isProcAx8PCX() && mdc8D.isProcAx8PDX()) || (mdc8D.isProcAx8PCX() && mdc8D.isProcAx8PEX()) || (mdc8D.isProcAx8PDX() && mdc8D.isProcAx8PEX()) || (sbyte)mdc8D.getNumProcAx8PCX() > 1 || (sbyte)mdc8D.getNumProcAx8PDX() > 1)
 					{
 						if (chosenRank >= 3 || chosenRank == 0)
 						{
@@ -606,7 +606,7 @@ namespace com.drg51.module
 							chosenRank = 3;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QB"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8QB"))
 					{
 						// The group for an 8QB procedure depends on whether any procedure in the
 						// case is in 8PH.
@@ -624,7 +624,7 @@ namespace com.drg51.module
 							chosenRank = 5;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PD"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PD"))
 					{
 						if (chosenRank >= 6 || chosenRank == 0)
 						{
@@ -632,7 +632,7 @@ namespace com.drg51.module
 							chosenRank = 6;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PW"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PW"))
 					{
 						if (chosenRank >= 7 || chosenRank == 0)
 						{
@@ -640,7 +640,7 @@ namespace com.drg51.module
 							chosenRank = 7;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PF"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PF"))
 					{
 						if (chosenRank >= 8 || chosenRank == 0)
 						{
@@ -648,7 +648,7 @@ namespace com.drg51.module
 							chosenRank = 8;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PZ"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PZ"))
 					{
 						if (chosenRank >= 9 || chosenRank == 0)
 						{
@@ -656,7 +656,7 @@ namespace com.drg51.module
 							chosenRank = 9;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PX"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PX"))
 					{
 						if (chosenRank >= 10 || chosenRank == 0)
 						{
@@ -664,7 +664,7 @@ namespace com.drg51.module
 							chosenRank = 10;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PY"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PY"))
 					{
 						if (chosenRank >= 11 || chosenRank == 0)
 						{
@@ -672,7 +672,7 @@ namespace com.drg51.module
 							chosenRank = 11;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PA"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PA"))
 					{
 						if (chosenRank >= 12 || chosenRank == 0)
 						{
@@ -680,7 +680,7 @@ namespace com.drg51.module
 							chosenRank = 12;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PV"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PV"))
 					{
 						if (chosenRank >= 13 || chosenRank == 0)
 						{
@@ -688,7 +688,7 @@ namespace com.drg51.module
 							chosenRank = 13;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PE"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PE"))
 					{
 						if (chosenRank >= 14 || chosenRank == 0)
 						{
@@ -696,7 +696,7 @@ namespace com.drg51.module
 							chosenRank = 14;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PB"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PB"))
 					{
 						if (chosenRank >= 15 || chosenRank == 0)
 						{
@@ -704,7 +704,7 @@ namespace com.drg51.module
 							chosenRank = 15;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PC"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PC"))
 					{
 						if (chosenRank >= 16 || chosenRank == 0)
 						{
@@ -712,7 +712,7 @@ namespace com.drg51.module
 							chosenRank = 16;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PG"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PG"))
 					{
 						if (chosenRank >= 17 || chosenRank == 0)
 						{
@@ -720,7 +720,7 @@ namespace com.drg51.module
 							chosenRank = 17;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PJ"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PJ"))
 					{
 						// Age is compared as a float. Age 17 goes to the younger group, and 17.5
 						// goes to the older one.
@@ -738,7 +738,7 @@ namespace com.drg51.module
 							chosenRank = 19;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PH"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PH"))
 					{
 						// The group for an 8PH procedure depends on whether any procedure in the
 						// case is in 8QA.
@@ -756,7 +756,7 @@ namespace com.drg51.module
 							chosenRank = 21;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PK"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PK"))
 					{
 						if (chosenRank >= 22 || chosenRank == 0)
 						{
@@ -764,7 +764,7 @@ namespace com.drg51.module
 							chosenRank = 22;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PU"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PU"))
 					{
 						if (chosenRank >= 23 || chosenRank == 0)
 						{
@@ -772,7 +772,7 @@ namespace com.drg51.module
 							chosenRank = 23;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QA"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8QA"))
 					{
 						if (chosenRank >= 24 || chosenRank == 0)
 						{
@@ -780,7 +780,7 @@ namespace com.drg51.module
 							chosenRank = 24;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PT"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PT"))
 					{
 						if (chosenRank >= 25 || chosenRank == 0)
 						{
@@ -788,7 +788,7 @@ namespace com.drg51.module
 							chosenRank = 25;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PL"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PL"))
 					{
 						if (chosenRank >= 26 || chosenRank == 0)
 						{
@@ -796,7 +796,7 @@ namespace com.drg51.module
 							chosenRank = 26;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PM"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PM"))
 					{
 						if (drgM.getAge() > 17f)
 						{
@@ -812,7 +812,7 @@ namespace com.drg51.module
 							chosenRank = 28;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8QC"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8QC"))
 					{
 						if (chosenRank >= 29 || chosenRank == 0)
 						{
@@ -820,7 +820,7 @@ namespace com.drg51.module
 							chosenRank = 29;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PS"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PS"))
 					{
 						if (chosenRank >= 30 || chosenRank == 0)
 						{
@@ -828,7 +828,7 @@ namespace com.drg51.module
 							chosenRank = 30;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PQ"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PQ"))
 					{
 						if (chosenRank >= 31 || chosenRank == 0)
 						{
@@ -836,7 +836,7 @@ namespace com.drg51.module
 							chosenRank = 31;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PP"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PP"))
 					{
 						if (chosenRank >= 32 || chosenRank == 0)
 						{
@@ -844,7 +844,7 @@ namespace com.drg51.module
 							chosenRank = 32;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PR"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PR"))
 					{
 						if (chosenRank >= 33 || chosenRank == 0)
 						{
@@ -852,7 +852,7 @@ namespace com.drg51.module
 							chosenRank = 33;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[num2].getPdc(), "8PN"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManProc()[iProc].getPdc(), "8PN"))
 					{
 						if (chosenRank >= 34 || chosenRank == 0)
 						{
@@ -867,7 +867,7 @@ namespace com.drg51.module
 						// helper gets the current rank, the lowest rank 34 and the current group
 						// code, and it returns the group and rank to carry forward. Its result
 						// replaces both values, even when they are unchanged.
-						com.drg5.model.Result26 result = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[num2], unchecked((byte)chosenRank), 34, drgM.getDc());
+						com.drg5.model.Result26 result = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[iProc], unchecked((byte)chosenRank), 34, drgM.getDc());
 						drgM.setDc(result.getCurDC());
 						chosenRank = unchecked((sbyte)result.getCurHierar());
 					}
