@@ -21,24 +21,24 @@ namespace com.drg51.module
 			61, 110, 135, 116, 104, 103, 143, 116, 104, 103,
 			239, 54, 237, 78
 		})]
-		internal static MDC13D initSdx(ManDxM[] array, MDC13D result)
+		internal static MDC13D initSdx(ManDxM[] manSdxDesc, MDC13D result)
 		{
-			if (array != null && array.Length > 0)
+			if (manSdxDesc != null && manSdxDesc.Length > 0)
 			{
 				// The counter is cast to sbyte each step, so past 127 entries it wraps negative
 				// and indexing throws.
-				for (int i = 0; i < array.Length; i = (sbyte)(i + 1))
+				for (int i = 0; i < manSdxDesc.Length; i = (sbyte)(i + 1))
 				{
-					if (Condition.chkAxAndPdc(array[i].getAx(), "99BX") && !result.isSdxAx99BX())
+					if (Condition.chkAxAndPdc(manSdxDesc[i].getAx(), "99BX") && !result.isSdxAx99BX())
 					{
 						result.setSdxAx99BX(true);
 						// The real index is narrowed to a byte; values above 255 wrap.
-						result.setNumSdxAx99BX((byte)array[i].getRealIndex());
+						result.setNumSdxAx99BX((byte)manSdxDesc[i].getRealIndex());
 					}
-					if (Condition.chkAxAndPdc(array[i].getAx(), "99CX") && !result.isSdxAx99CX())
+					if (Condition.chkAxAndPdc(manSdxDesc[i].getAx(), "99CX") && !result.isSdxAx99CX())
 					{
 						result.setSdxAx99CX(true);
-						result.setNumSdxAx99CX((byte)array[i].getRealIndex());
+						result.setNumSdxAx99CX((byte)manSdxDesc[i].getRealIndex());
 					}
 				}
 			}
@@ -52,33 +52,33 @@ namespace com.drg51.module
 			104, 135, 116, 104, 135, 116, 104, 135, 116, 104,
 			231, 41, 237, 91
 		})]
-		internal static MDC13D initProc(ManProcM[] array, MDC13D result)
+		internal static MDC13D initProc(ManProcM[] manProcs, MDC13D result)
 		{
-			if (array != null && array.Length > 0)
+			if (manProcs != null && manProcs.Length > 0)
 			{
-				for (int i = 0; i < array.Length; i = (sbyte)(i + 1))
+				for (int i = 0; i < manProcs.Length; i = (sbyte)(i + 1))
 				{
-					if (Condition.chkAxAndPdc(array[i].getAx(), "13PBX") && !result.isProcAx13PBX())
+					if (Condition.chkAxAndPdc(manProcs[i].getAx(), "13PBX") && !result.isProcAx13PBX())
 					{
 						result.setProcAx13PBX(true);
 					}
-					if (Condition.chkAxAndPdc(array[i].getAx(), "99PBX") && !result.isProcAx99PBX())
+					if (Condition.chkAxAndPdc(manProcs[i].getAx(), "99PBX") && !result.isProcAx99PBX())
 					{
 						result.setProcAx99PBX(true);
 					}
-					if (Condition.chkAxAndPdc(array[i].getAx(), "99PCX") && !result.isProcAx99PCX())
+					if (Condition.chkAxAndPdc(manProcs[i].getAx(), "99PCX") && !result.isProcAx99PCX())
 					{
 						result.setProcAx99PCX(true);
 					}
-					if (Condition.chkAxAndPdc(array[i].getAx(), "99PDX") && !result.isProcAx99PDX())
+					if (Condition.chkAxAndPdc(manProcs[i].getAx(), "99PDX") && !result.isProcAx99PDX())
 					{
 						result.setProcAx99PDX(true);
 					}
-					if (Condition.chkAxAndPdc(array[i].getAx(), "99PEX") && !result.isProcAx99PEX())
+					if (Condition.chkAxAndPdc(manProcs[i].getAx(), "99PEX") && !result.isProcAx99PEX())
 					{
 						result.setProcAx99PEX(true);
 					}
-					if (Condition.chkAxAndPdc(array[i].getAx(), "99PFX") && !result.isProcAx99PFX())
+					if (Condition.chkAxAndPdc(manProcs[i].getAx(), "99PFX") && !result.isProcAx99PFX())
 					{
 						result.setProcAx99PFX(true);
 					}
