@@ -27,15 +27,15 @@ namespace com.drg51.module
 			// A null or empty list leaves every flag false and every stored index at 255.
 			if (listSdxs != null && listSdxs.Length > 0)
 			{
-				int num = 0;
-				while (num < listSdxs.Length)
+				int iSdx = 0;
+				while (iSdx < listSdxs.Length)
 				{
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxs[num].getPdc(), "9E") && !ddK.isSdxPdc9E())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxs[iSdx].getPdc(), "9E") && !ddK.isSdxPdc9E())
 					{
 						ddK.setSdxPdc9E(true);
-						ddK.setNumSdxPdc9E((byte)num);
+						ddK.setNumSdxPdc9E((byte)iSdx);
 					}
-					num++;
+					iSdx++;
 				}
 			}
 			return ddK;
@@ -47,20 +47,20 @@ namespace com.drg51.module
 		{
 			if (listSdxsDesc != null && listSdxsDesc.Length > 0)
 			{
-				int num = 0;
-				while (num < listSdxsDesc.Length)
+				int iSdx = 0;
+				while (iSdx < listSdxsDesc.Length)
 				{
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxsDesc[num].getAx(), "99BX") && !ddK.isSdxAx99BX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxsDesc[iSdx].getAx(), "99BX") && !ddK.isSdxAx99BX())
 					{
 						ddK.setSdxAx99BX(true);
-						ddK.setNumSdxAx99BX((byte)listSdxsDesc[num].getRealIndex());
+						ddK.setNumSdxAx99BX((byte)listSdxsDesc[iSdx].getRealIndex());
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxsDesc[num].getAx(), "99CX") && !ddK.isSdxAx99CX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxsDesc[iSdx].getAx(), "99CX") && !ddK.isSdxAx99CX())
 					{
 						ddK.setSdxAx99CX(true);
-						ddK.setNumSdxAx99CX((byte)listSdxsDesc[num].getRealIndex());
+						ddK.setNumSdxAx99CX((byte)listSdxsDesc[iSdx].getRealIndex());
 					}
-					num++;
+					iSdx++;
 				}
 			}
 			return ddK;
@@ -72,58 +72,58 @@ namespace com.drg51.module
 		{
 			if (listProcs != null && listProcs.Length > 0)
 			{
-				int num = 0;
-				while (num < listProcs.Length)
+				int iProc = 0;
+				while (iProc < listProcs.Length)
 				{
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getPdc(), "9PB") && !ddK.isProcPdc9PB())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getPdc(), "9PB") && !ddK.isProcPdc9PB())
 					{
 						ddK.setProcPdc9PB(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getPdc(), "9PC") && !ddK.isProcPdc9PC())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getPdc(), "9PC") && !ddK.isProcPdc9PC())
 					{
 						ddK.setProcPdc9PC(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "9PCX") && !ddK.isProcAx9PCX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PCX") && !ddK.isProcAx9PCX())
 					{
 						ddK.setProcAx9PCX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "9PBX") && !ddK.isProcAx9PBX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PBX") && !ddK.isProcAx9PBX())
 					{
 						ddK.setProcAx9PBX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "9PDX") && !ddK.isProcAx9PDX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PDX") && !ddK.isProcAx9PDX())
 					{
 						ddK.setProcAx9PDX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "9PEX") && !ddK.isProcAx9PEX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PEX") && !ddK.isProcAx9PEX())
 					{
 						ddK.setProcAx9PEX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "9PFX") && !ddK.isProcAx9PFX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PFX") && !ddK.isProcAx9PFX())
 					{
 						ddK.setProcAx9PFX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "99PBX") && !ddK.isProcAx99PBX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PBX") && !ddK.isProcAx99PBX())
 					{
 						ddK.setProcAx99PBX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "99PCX") && !ddK.isProcAx99PCX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PCX") && !ddK.isProcAx99PCX())
 					{
 						ddK.setProcAx99PCX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "99PDX") && !ddK.isProcAx99PDX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PDX") && !ddK.isProcAx99PDX())
 					{
 						ddK.setProcAx99PDX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "99PEX") && !ddK.isProcAx99PEX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PEX") && !ddK.isProcAx99PEX())
 					{
 						ddK.setProcAx99PEX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[num].getAx(), "99PFX") && !ddK.isProcAx99PFX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PFX") && !ddK.isProcAx99PFX())
 					{
 						ddK.setProcAx99PFX(true);
 					}
-					num++;
+					iProc++;
 				}
 			}
 			return ddK;
@@ -163,11 +163,11 @@ namespace com.drg51.module
 			// improve the rank.
 			if (drgMObj.getManProc() != null && chosenRank == 0)
 			{
-				int num2 = 0;
-				while (num2 < drgMObj.getManProc().Length)
+				int iProc = 0;
+				while (iProc < drgMObj.getManProc().Length)
 				{
 					// Rank 3 is the best rank the loop can reach, so it stops at the first 9PJ.
-					if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PJ"))
+					if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PJ"))
 					{
 						if (chosenRank >= 3 || chosenRank == 0)
 						{
@@ -176,7 +176,7 @@ namespace com.drg51.module
 							break;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PD"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PD"))
 					{
 						// These rules read the principal diagnosis without a null check, so
 						// getManPdx must be set whenever a 9PD, 9PA, 9PB or 9PC procedure is
@@ -211,7 +211,7 @@ namespace com.drg51.module
 							chosenRank = 7;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PA"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PA"))
 					{
 						if (mDC9D.isProcAx9PDX())
 						{
@@ -241,7 +241,7 @@ namespace com.drg51.module
 							chosenRank = 10;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PF"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PF"))
 					{
 						if (chosenRank >= 11 || chosenRank == 0)
 						{
@@ -249,7 +249,7 @@ namespace com.drg51.module
 							chosenRank = 11;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PB") || com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PC"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PB") || com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PC"))
 					{
 						if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E") || mDC9D.isSdxPdc9E())
 						{
@@ -263,7 +263,7 @@ namespace com.drg51.module
 								}
 							}
 						}
-						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PB"))
+						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PB"))
 						{
 							if (chosenRank >= 13 || chosenRank == 0)
 							{
@@ -271,13 +271,13 @@ namespace com.drg51.module
 								chosenRank = 13;
 							}
 						}
-						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PC") && (chosenRank >= 14 || chosenRank == 0))
+						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PC") && (chosenRank >= 14 || chosenRank == 0))
 						{
 							drgMObj.setDc("0904");
 							chosenRank = 14;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PG") || com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PH"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PG") || com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PH"))
 					{
 						if (chosenRank >= 15 || chosenRank == 0)
 						{
@@ -285,7 +285,7 @@ namespace com.drg51.module
 							chosenRank = 15;
 						}
 					}
-					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[num2].getPdc(), "9PE"))
+					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PE"))
 					{
 						if (chosenRank >= 16 || chosenRank == 0)
 						{
@@ -299,11 +299,11 @@ namespace com.drg51.module
 						// the limit 16. It returns the group and rank, which may be unchanged.
 						com.drg5.model.Result26 result = new com.drg5.model.Result26();
 						// The assigned object is replaced at once by the call's result.
-						result = com.drg5.model.util.Condition.calProc26(drgMObj.getManProc()[num2], (byte)chosenRank, 16, drgMObj.getDc());
+						result = com.drg5.model.util.Condition.calProc26(drgMObj.getManProc()[iProc], (byte)chosenRank, 16, drgMObj.getDc());
 						drgMObj.setDc(result.getCurDC());
 						chosenRank = result.getCurHierar();
 					}
-					num2++;
+					iProc++;
 				}
 			}
 			// No procedure rule matched, so the group comes from the principal diagnosis category.
