@@ -14,63 +14,63 @@ namespace com.drg51.module
     {
       if (aSdxDesc != null && aSdxDesc.Length > 0)
       {
-        for (int num = 0; num < aSdxDesc.Length; num++)
+        for (int iSdx = 0; iSdx < aSdxDesc.Length; iSdx++)
         {
           // Only the first matching secondary diagnosis per category is recorded; later matches
           // keep the earlier index because of the negated flag check.
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14BX") && !mdc14D.isSdxAx14BX())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14BX") && !mdc14D.isSdxAx14BX())
           {
             mdc14D.setSdxAx14BX(true);
             // The real index is narrowed to a byte, so indices above 255 wrap.
-            mdc14D.setNumSdxAx14BX((byte)aSdxDesc[num].getRealIndex());
+            mdc14D.setNumSdxAx14BX((byte)aSdxDesc[iSdx].getRealIndex());
           }
           // This 14CX check runs before the one that sets the first slot, so one diagnosis is
           // never counted twice; the second slot only fills from a later diagnosis. Example: 14CX
           // at positions 2 and 5 gives slot one 2 and slot two 5.
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14CX") && mdc14D.isSdxAx14CX_1() && !mdc14D.isSdxAx14CX_2())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14CX") && mdc14D.isSdxAx14CX_1() && !mdc14D.isSdxAx14CX_2())
           {
             mdc14D.setSdxAx14CX_2(true);
-            mdc14D.setNumSdxAx14CX_2((byte)aSdxDesc[num].getRealIndex());
+            mdc14D.setNumSdxAx14CX_2((byte)aSdxDesc[iSdx].getRealIndex());
           }
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14CX") && !mdc14D.isSdxAx14CX_1())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14CX") && !mdc14D.isSdxAx14CX_1())
           {
             mdc14D.setSdxAx14CX_1(true);
-            mdc14D.setNumSdxAx14CX_1((byte)aSdxDesc[num].getRealIndex());
+            mdc14D.setNumSdxAx14CX_1((byte)aSdxDesc[iSdx].getRealIndex());
           }
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14DX") && !mdc14D.isSdxAx14DX())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14DX") && !mdc14D.isSdxAx14DX())
           {
             mdc14D.setSdxAx14DX(true);
-            mdc14D.setNumSdxAx14DX((byte)aSdxDesc[num].getRealIndex());
+            mdc14D.setNumSdxAx14DX((byte)aSdxDesc[iSdx].getRealIndex());
           }
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14EX") && !mdc14D.isSdxAx14EX())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14EX") && !mdc14D.isSdxAx14EX())
           {
             mdc14D.setSdxAx14EX(true);
-            mdc14D.setNumSdxAx14EX((byte)aSdxDesc[num].getRealIndex());
+            mdc14D.setNumSdxAx14EX((byte)aSdxDesc[iSdx].getRealIndex());
           }
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14FX") && !mdc14D.isSdxAx14FX())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14FX") && !mdc14D.isSdxAx14FX())
           {
             mdc14D.setSdxAx14FX(true);
-            mdc14D.setNumSdxAx14FX((byte)aSdxDesc[num].getRealIndex());
+            mdc14D.setNumSdxAx14FX((byte)aSdxDesc[iSdx].getRealIndex());
           }
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14KX") && !mdc14D.isSdxAx14KX())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14KX") && !mdc14D.isSdxAx14KX())
           {
             mdc14D.setSdxAx14KX(true);
-            mdc14D.setNumSdxAx14KX((byte)aSdxDesc[num].getRealIndex());
+            mdc14D.setNumSdxAx14KX((byte)aSdxDesc[iSdx].getRealIndex());
           }
           // 14GX, 14JX, 14HX and MDC 14 keep no index because no branch marks them as used.
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14GX") && !mdc14D.isSdxAx14GX())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14GX") && !mdc14D.isSdxAx14GX())
           {
             mdc14D.setSdxAx14GX(true);
           }
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14JX") && !mdc14D.isSdxAx14JX())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14JX") && !mdc14D.isSdxAx14JX())
           {
             mdc14D.setSdxAx14JX(true);
           }
-          if (Condition.chkAxAndPdc(aSdxDesc[num].getAx(), "14HX") && !mdc14D.isSdxAx14HX())
+          if (Condition.chkAxAndPdc(aSdxDesc[iSdx].getAx(), "14HX") && !mdc14D.isSdxAx14HX())
           {
             mdc14D.setSdxAx14HX(true);
           }
-          if (Condition.isEquals(aSdxDesc[num].getMdc(), "14") && !mdc14D.isSdxMdc14())
+          if (Condition.isEquals(aSdxDesc[iSdx].getMdc(), "14") && !mdc14D.isSdxMdc14())
           {
             mdc14D.setSdxMdc14(true);
           }
@@ -87,49 +87,49 @@ namespace com.drg51.module
     {
       if (aProc != null && aProc.Length > 0)
       {
-        for (int num = 0; num < aProc.Length; num++)
+        for (int iProc = 0; iProc < aProc.Length; iProc++)
         {
-          if (aProc[num].getProcGr() > 0 && !mdc14D.isProcOrp())
+          if (aProc[iProc].getProcGr() > 0 && !mdc14D.isProcOrp())
           {
             mdc14D.setProcOrp(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "14PBX") && !mdc14D.isProcAx14PBX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "14PBX") && !mdc14D.isProcAx14PBX())
           {
             mdc14D.setProcAx14PBX(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "14PCX") && !mdc14D.isProcAx14PCX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "14PCX") && !mdc14D.isProcAx14PCX())
           {
             mdc14D.setProcAx14PCX(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "14PDX") && !mdc14D.isProcAx14PDX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "14PDX") && !mdc14D.isProcAx14PDX())
           {
             mdc14D.setProcAx14PDX(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "14PEX") && !mdc14D.isProcAx14PEX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "14PEX") && !mdc14D.isProcAx14PEX())
           {
             mdc14D.setProcAx14PEX(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "14PFX") && !mdc14D.isProcAx14PFX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "14PFX") && !mdc14D.isProcAx14PFX())
           {
             mdc14D.setProcAx14PFX(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "14PGX") && !mdc14D.isProcAx14PGX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "14PGX") && !mdc14D.isProcAx14PGX())
           {
             mdc14D.setProcAx14PGX(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "14PHX") && !mdc14D.isProcAx14PHX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "14PHX") && !mdc14D.isProcAx14PHX())
           {
             mdc14D.setProcAx14PHX(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "14PJX") && !mdc14D.isProcAx14PJX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "14PJX") && !mdc14D.isProcAx14PJX())
           {
             mdc14D.setProcAx14PJX(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "99PCX") && !mdc14D.isProcAx99PCX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "99PCX") && !mdc14D.isProcAx99PCX())
           {
             mdc14D.setProcAx99PCX(true);
           }
-          if (Condition.chkAxAndPdc(aProc[num].getAx(), "99PDX") && !mdc14D.isProcAx99PDX())
+          if (Condition.chkAxAndPdc(aProc[iProc].getAx(), "99PDX") && !mdc14D.isProcAx99PDX())
           {
             mdc14D.setProcAx99PDX(true);
           }
