@@ -299,8 +299,7 @@ namespace com.drg51.module
 															// passed to Condition.calProc26 with the current
 															// rank, the value 16 and the current Dc. The
 															// returned class and rank are adopted as they stand.
-															Result26 result26 = new Result26();
-															result26 = Condition.calProc26(drgM.getManProc()[iProc], (byte) curHierar, 16, drgM.getDc());
+															Result26 result26 = Condition.calProc26(drgM.getManProc()[iProc], (byte) curHierar, 16, drgM.getDc());
 															drgM.setDc(result26.getCurDC());
 															curHierar = (sbyte) result26.getCurHierar();
 														}

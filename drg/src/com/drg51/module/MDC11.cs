@@ -273,8 +273,7 @@ namespace com.drg51.module
 						// Any procedure outside the listed classes is ranked by
 						// Condition.calProc26, with 15 passed as the weakest local rank. It may
 						// leave the current Dc and rank as they are.
-						Result26 result = new Result26();
-						result = Condition.calProc26(drgM.getManProc()[i], (byte) hierarchy, 15, drgM.getDc());
+						Result26 result = Condition.calProc26(drgM.getManProc()[i], (byte) hierarchy, 15, drgM.getDc());
 						drgM.setDc(result.getCurDC());
 						hierarchy = (sbyte) result.getCurHierar();
 					}

@@ -199,10 +199,9 @@ namespace com.drg51.module
 					}
 					else
 					{
-						Result26 result = new Result26();
 						// 10 is passed as the weakest rank used locally, so that unlisted
 						// procedures are ranked against this group's scale.
-						result = Condition.calProc26(drgM.getManProc()[i], (byte) hierarchy, 10, drgM.getDc());
+						Result26 result = Condition.calProc26(drgM.getManProc()[i], (byte) hierarchy, 10, drgM.getDc());
 						drgM.setDc(result.getCurDC());
 						hierarchy = (sbyte) result.getCurHierar();
 					}

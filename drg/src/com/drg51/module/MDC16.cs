@@ -122,7 +122,6 @@ namespace com.drg51.module
                     }
                     else if (drgmVO.getManProc()[i].getProcGr() > 0)
                     {
-                        new Result26();
                         var result26 = Condition.calProc26(drgmVO.getManProc()[i], (byte)bFindFlag, 3,
                             drgmVO.getDc());
                         drgmVO.setDc(result26.getCurDC());

@@ -186,13 +186,12 @@ namespace com.drg51.module
 					}
 					else
 					{
-						Result26 result26 = new Result26();
 						// Procedures outside every MDC4 group go to the shared calculation with
 						// the current rank and category and a ceiling of 7. The rank and category
 						// it returns replace the current ones, possibly unchanged.
-						Result26 result26_1 = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[index], (byte)chosenRank, 7, drgM.getDc());
-						drgM.setDc(result26_1.getCurDC());
-						chosenRank = (sbyte)result26_1.getCurHierar();
+						Result26 result26 = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[index], (byte)chosenRank, 7, drgM.getDc());
+						drgM.setDc(result26.getCurDC());
+						chosenRank = (sbyte)result26.getCurHierar();
 					}
 				}
 			}

@@ -559,9 +559,6 @@ namespace com.drg51.module{
                     }
                     else
                     {
-                        // This Result26 instance is never used; only the one returned by calProc26
-                        // is read.
-                        new Result26();
                         // Procedures that match no code in this category are handed to calProc26.
                         // It receives the current rank, the highest local rank (29) and the
                         // current group, and returns the group and rank to continue with. For

@@ -444,8 +444,7 @@ namespace com.drg51.module
 												// chapter's weakest rank. Both the code and the rank
 												// come back from that call and replace the current
 												// ones.
-												com.drg5.model.Result26 result = new com.drg5.model.Result26();
-												result = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[procIndex], (byte)hierarchy, 13, drgM.getDc());
+												com.drg5.model.Result26 result = com.drg5.model.util.Condition.calProc26(drgM.getManProc()[procIndex], (byte)hierarchy, 13, drgM.getDc());
 												drgM.setDc(result.getCurDC());
 												hierarchy = (sbyte)result.getCurHierar();
 											}

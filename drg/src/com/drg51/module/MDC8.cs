@@ -862,7 +862,6 @@ namespace com.drg51.module
 					}
 					else
 					{
-						new com.drg5.model.Result26();
 						// A procedure that matches no group here goes to the shared helper. The
 						// helper gets the current rank, the lowest rank 34 and the current group
 						// code, and it returns the group and rank to carry forward. Its result

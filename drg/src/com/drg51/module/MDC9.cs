@@ -297,9 +297,7 @@ namespace com.drg51.module
 					{
 						// Other procedures go to calProc26 with the current rank, the code, and
 						// the limit 16. It returns the group and rank, which may be unchanged.
-						com.drg5.model.Result26 result = new com.drg5.model.Result26();
-						// The assigned object is replaced at once by the call's result.
-						result = com.drg5.model.util.Condition.calProc26(drgMObj.getManProc()[iProc], (byte)chosenRank, 16, drgMObj.getDc());
+						com.drg5.model.Result26 result = com.drg5.model.util.Condition.calProc26(drgMObj.getManProc()[iProc], (byte)chosenRank, 16, drgMObj.getDc());
 						drgMObj.setDc(result.getCurDC());
 						chosenRank = result.getCurHierar();
 					}

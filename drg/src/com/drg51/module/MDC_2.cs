@@ -243,8 +243,7 @@ namespace com.drg51.module
 								// Procedures that match no category-2 code are delegated with the
 								// current rank and the upper bound 16. Its returned code and rank
 								// replace the local ones.
-								Result26 re = new Result26();
-								re = Condition.calProc26(drgM.getManProc()[i], (byte)curHierar, 16, drgM.getDc());
+								Result26 re = Condition.calProc26(drgM.getManProc()[i], (byte)curHierar, 16, drgM.getDc());
 								drgM.setDc(re.getCurDC());
 								curHierar = (sbyte)re.getCurHierar();
 							}
