@@ -237,9 +237,9 @@ namespace com.drg51.dao
 			// Rows are ordered by CCROW, so array position 0 holds the CCL of the lowest CCROW.
 			// With 3 rows the array has length 3 and is filled at indices 0, 1 and 2.
 			stringBuffer.append("ORDER BY P2.CCROW \n");
-			// The flag is set on every path that leaves the try block, so the finally block does
+			// completed is set on every path that leaves the try block, so the finally block does
 			// not close the connection. It is closed once, after the finally block.
-			bool flag = false;
+			bool completed = false;
 			try
 			{
 				connection = serviceLocator.getConnection(global::com.drg51.constant.Constant.CURRENTDB);
@@ -250,27 +250,27 @@ namespace com.drg51.dao
 					global::java.sql.ResultSet resultSet = preparedStatement.executeQuery();
 					if (resultSet != null)
 					{
-						int num = 0;
+						int index = 0;
 						while (resultSet.next())
 						{
-							string text = global::java.lang.String.instancehelper_trim(resultSet.getString("TOTAL"));
-							if (!Condition.isEmpty(text))
+							string total = global::java.lang.String.instancehelper_trim(resultSet.getString("TOTAL"));
+							if (!Condition.isEmpty(total))
 							{
 								// The array is created once, on the first row that has a TOTAL.
 								// Later rows only write into it at the next index.
 								if (cclMatrix == null)
 								{
-									cclMatrix = new string[global::java.lang.Integer.parseInt(text)];
+									cclMatrix = new string[global::java.lang.Integer.parseInt(total)];
 									string[] array = cclMatrix;
-									int num2 = num;
-									num = num2 + 1;
+									int num2 = index;
+									index = num2 + 1;
 									array[num2] = resultSet.getString("CCL");
 								}
 								else
 								{
 									string[] array2 = cclMatrix;
-									int num3 = num;
-									num = num3 + 1;
+									int num3 = index;
+									index = num3 + 1;
 									array2[num3] = resultSet.getString("CCL");
 								}
 							}
@@ -278,11 +278,11 @@ namespace com.drg51.dao
 					}
 					// Only the result set is closed here.
 					resultSet.close();
-					flag = true;
+					completed = true;
 				}
 				else
 				{
-					flag = true;
+					completed = true;
 				}
 			}
 			catch (global::System.Exception ex)
@@ -293,13 +293,13 @@ namespace com.drg51.dao
 					throw;
 				}
 				global::java.lang.Exception ex3 = ex2;
-				flag = true;
+				completed = true;
 				global::java.lang.Exception ex4 = ex3;
 				log.error("Exception : ", ex4);
 			}
 			finally
 			{
-				if (!flag && connection != null)
+				if (!completed && connection != null)
 				{
 					try
 					{
