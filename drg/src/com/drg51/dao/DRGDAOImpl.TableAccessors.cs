@@ -201,8 +201,7 @@ namespace com.drg51.dao
 				{
 					throw;
 				}
-				global::java.lang.Exception ex3 = ex2;
-				log.error("Exception : ", ex3);
+				log.error("Exception : ", ex2);
 			}
 			// The result is null when the code is not in C51I10. If an exception is thrown midway
 			// it is logged and the partly filled object is returned.
@@ -261,17 +260,11 @@ namespace com.drg51.dao
 								if (cclMatrix == null)
 								{
 									cclMatrix = new string[global::java.lang.Integer.parseInt(total)];
-									string[] array = cclMatrix;
-									int num2 = index;
-									index = num2 + 1;
-									array[num2] = resultSet.getString("CCL");
+									cclMatrix[index++] = resultSet.getString("CCL");
 								}
 								else
 								{
-									string[] array2 = cclMatrix;
-									int num3 = index;
-									index = num3 + 1;
-									array2[num3] = resultSet.getString("CCL");
+									cclMatrix[index++] = resultSet.getString("CCL");
 								}
 							}
 						}
@@ -292,10 +285,8 @@ namespace com.drg51.dao
 				{
 					throw;
 				}
-				global::java.lang.Exception ex3 = ex2;
 				completed = true;
-				global::java.lang.Exception ex4 = ex3;
-				log.error("Exception : ", ex4);
+				log.error("Exception : ", ex2);
 			}
 			finally
 			{
@@ -308,9 +299,7 @@ namespace com.drg51.dao
 					catch (global::java.sql.SQLException ex5)
 					{
 						global::java.sql.SQLException ex6 = ByteCodeHelper.MapException<global::java.sql.SQLException>(ex5, ByteCodeHelper.MapFlags.NoRemapping);
-						global::java.sql.SQLException ex7 = ex6;
-						global::java.sql.SQLException ex8 = ex7;
-						log.error("Exception : ", ex8);
+						log.error("Exception : ", ex6);
 					}
 				}
 			}
@@ -325,9 +314,7 @@ namespace com.drg51.dao
 				catch (global::java.sql.SQLException ex9)
 				{
 					global::java.sql.SQLException ex10 = ByteCodeHelper.MapException<global::java.sql.SQLException>(ex9, ByteCodeHelper.MapFlags.NoRemapping);
-					global::java.sql.SQLException ex11 = ex10;
-					global::java.sql.SQLException ex12 = ex11;
-					log.error("Exception : ", ex12);
+					log.error("Exception : ", ex10);
 				}
 			}
 		}
@@ -574,8 +561,7 @@ namespace com.drg51.dao
 				{
 					throw;
 				}
-				global::java.lang.Exception ex3 = ex2;
-				log.error("Exception : ", ex3);
+				log.error("Exception : ", ex2);
 			}
 			return manPdxM;
 		}
@@ -631,8 +617,7 @@ namespace com.drg51.dao
 				{
 					throw;
 				}
-				global::java.lang.Exception ex3 = ex2;
-				log.error("Exception : ", ex3);
+				log.error("Exception : ", ex2);
 			}
 			// If an exception is thrown, it is logged and whatever was filled before it is
 			// returned.
