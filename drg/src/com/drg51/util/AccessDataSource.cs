@@ -50,21 +50,18 @@ namespace com.drg51.util
 				catch (global::java.lang.InstantiationException ex)
 				{
 					global::java.lang.InstantiationException ex2 = global::IKVM.Runtime.ByteCodeHelper.MapException<global::java.lang.InstantiationException>(ex, global::IKVM.Runtime.ByteCodeHelper.MapFlags.NoRemapping);
-					global::java.lang.InstantiationException ex3 = ex2;
-					ex3.printStackTrace();
+					ex2.printStackTrace();
 				}
 			}
 			catch (global::java.lang.IllegalAccessException ex4)
 			{
 				global::java.lang.IllegalAccessException ex5 = global::IKVM.Runtime.ByteCodeHelper.MapException<global::java.lang.IllegalAccessException>(ex4, global::IKVM.Runtime.ByteCodeHelper.MapFlags.NoRemapping);
-				global::java.lang.IllegalAccessException ex6 = ex5;
-				ex6.printStackTrace();
+				ex5.printStackTrace();
 			}
 			catch (global::java.lang.ClassNotFoundException ex7)
 			{
 				global::java.lang.ClassNotFoundException ex8 = global::IKVM.Runtime.ByteCodeHelper.MapException<global::java.lang.ClassNotFoundException>(ex7, global::IKVM.Runtime.ByteCodeHelper.MapFlags.NoRemapping);
-				global::java.lang.ClassNotFoundException ex9 = ex8;
-				ex9.printStackTrace();
+				ex8.printStackTrace();
 			}
 			// Either a live connection or null, never an exception for a missing driver class.
 			return connection;
