@@ -20,13 +20,13 @@ namespace com.drg51.dao
         public virtual ManSdxM[] SdxMdc(string[] sdx, string mdc, string pdc)
         {
             if (sdx == null) return null;
-            ManSdxM[] array = new ManSdxM[sdx.Length];
+            ManSdxM[] manSdx = new ManSdxM[sdx.Length];
             try
             {
                 for (int i = 0; i < sdx.Length; i++)
                 {
-                    array[i] = new ManSdxM();
-                    array[i].setCode(String.instancehelper_trim(sdx[i]));
+                    manSdx[i] = new ManSdxM();
+                    manSdx[i].setCode(String.instancehelper_trim(sdx[i]));
                     HashMap nameArguments = new HashMap();
                     nameArguments.put("CODE", String.instancehelper_trim(sdx[i]));
                     List records = c51ax.getRecords(nameArguments, new SortOrdering("CODE"));
@@ -35,16 +35,16 @@ namespace com.drg51.dao
                         GenericRecord genericRecord = (GenericRecord)records.get(i2);
                         // A missing or blank AX becomes "", so the joined list keeps one slot per
                         // record.
-                        string text2 = String.instancehelper_trim(Condition.isEmpty(genericRecord.stringValueForKey("AX")) ? "" : genericRecord.stringValueForKey("AX"));
-                        if (array[i].getAx() == null)
+                        string ax = String.instancehelper_trim(Condition.isEmpty(genericRecord.stringValueForKey("AX")) ? "" : genericRecord.stringValueForKey("AX"));
+                        if (manSdx[i].getAx() == null)
                         {
-                            array[i].setAx(text2);
+                            manSdx[i].setAx(ax);
                         }
                         else
                         {
                             // Several AX records are joined with ":" in CODE order, e.g. "A", "B"
                             // and "C" become "A:B:C".
-                            array[i].setAx(new StringBuilder().append(array[i].getAx()).append(":").append(text2).toString());
+                            manSdx[i].setAx(new StringBuilder().append(manSdx[i].getAx()).append(":").append(ax).toString());
                         }
                     }
                     // The same trimmed CODE key is used to read the attribute table after the AX
@@ -55,28 +55,28 @@ namespace com.drg51.dao
                         GenericRecord record2 = (GenericRecord)records2.get(j);
                         // The stored CODE replaces the trimmed input code. If several records
                         // match, each field holds the value from the last one.
-                        array[i].setCode(record2.stringValueForKey("CODE"));
+                        manSdx[i].setCode(record2.stringValueForKey("CODE"));
                         // A null SEX, ACCPDX or AGEDUSE becomes a single space, so charAt(0)
                         // always has a character to read.
-                        array[i].setSex(String.instancehelper_charAt(FormatUtil.replaceNull(record2.stringValueForKey("SEX"), " "), 0));
-                        array[i].setAccPdx(String.instancehelper_charAt(FormatUtil.replaceNull(record2.stringValueForKey("ACCPDX"), " "), 0));
-                        array[i].setAgedUse(String.instancehelper_charAt(FormatUtil.replaceNull(record2.stringValueForKey("AGEDUSE"), " "), 0));
-                        array[i].setAgedMin(record2.intValueForKey("AGEDMIN"));
-                        array[i].setAgeMin(record2.intValueForKey("AGEMIN"));
-                        array[i].setAgeMax(record2.intValueForKey("AGEMAX"));
-                        array[i].setMdc(record2.stringValueForKey("MDC"));
-                        array[i].setPdc(record2.stringValueForKey("PDC"));
-                        array[i].setTrauma(record2.stringValueForKey("TRAUMA"));
-                        array[i].setCc(record2.intValueForKey("CC"));
-                        array[i].setMainCC(record2.stringValueForKey("MAINCC"));
-                        array[i].setCcRow(record2.intValueForKey("CCROW"));
+                        manSdx[i].setSex(String.instancehelper_charAt(FormatUtil.replaceNull(record2.stringValueForKey("SEX"), " "), 0));
+                        manSdx[i].setAccPdx(String.instancehelper_charAt(FormatUtil.replaceNull(record2.stringValueForKey("ACCPDX"), " "), 0));
+                        manSdx[i].setAgedUse(String.instancehelper_charAt(FormatUtil.replaceNull(record2.stringValueForKey("AGEDUSE"), " "), 0));
+                        manSdx[i].setAgedMin(record2.intValueForKey("AGEDMIN"));
+                        manSdx[i].setAgeMin(record2.intValueForKey("AGEMIN"));
+                        manSdx[i].setAgeMax(record2.intValueForKey("AGEMAX"));
+                        manSdx[i].setMdc(record2.stringValueForKey("MDC"));
+                        manSdx[i].setPdc(record2.stringValueForKey("PDC"));
+                        manSdx[i].setTrauma(record2.stringValueForKey("TRAUMA"));
+                        manSdx[i].setCc(record2.intValueForKey("CC"));
+                        manSdx[i].setMainCC(record2.stringValueForKey("MAINCC"));
+                        manSdx[i].setCcRow(record2.intValueForKey("CCROW"));
                     }
                     // Codes with no matching record keep these fields as "" instead of null. Their
                     // other fields stay at ManSdxM defaults.
-                    if (array[i].getAx() == null) array[i].setAx("");
-                    if (array[i].getPdc() == null) array[i].setPdc("");
-                    if (array[i].getTrauma() == null) array[i].setTrauma("");
-                    if (array[i].getMainCC() == null) array[i].setMainCC("");
+                    if (manSdx[i].getAx() == null) manSdx[i].setAx("");
+                    if (manSdx[i].getPdc() == null) manSdx[i].setPdc("");
+                    if (manSdx[i].getTrauma() == null) manSdx[i].setTrauma("");
+                    if (manSdx[i].getMainCC() == null) manSdx[i].setMainCC("");
                     nameArguments.clear();
                     records.clear();
                     records2.clear();
@@ -91,7 +91,7 @@ namespace com.drg51.dao
                 if (e == null) throw;
                 log.error("Exception : ", e);
             }
-            return array;
+            return manSdx;
         }
 
         /// <summary>
@@ -143,16 +143,16 @@ namespace com.drg51.dao
                     {
                         GenericRecord genericRecord = (GenericRecord)records.get(i);
                         // DCCOL is read as an int, so the text is a whole number such as "12".
-                        string text = new StringBuilder().append(genericRecord.intValueForKey("DCCOL")).toString();
-                        if (!Condition.isEmpty(text) && String.instancehelper_indexOf(text, ".") > -1)
+                        string dcCol = new StringBuilder().append(genericRecord.intValueForKey("DCCOL")).toString();
+                        if (!Condition.isEmpty(dcCol) && String.instancehelper_indexOf(dcCol, ".") > -1)
                         {
                             // Anything from the first "." onward is dropped, e.g. "12.0" becomes
                             // "12".
-                            result = String.instancehelper_substring(text, 0, String.instancehelper_indexOf(text, "."));
+                            result = String.instancehelper_substring(dcCol, 0, String.instancehelper_indexOf(dcCol, "."));
                         }
-                        else if (!Condition.isEmpty(text) && String.instancehelper_indexOf(text, ".") == -1)
+                        else if (!Condition.isEmpty(dcCol) && String.instancehelper_indexOf(dcCol, ".") == -1)
                         {
-                            result = text;
+                            result = dcCol;
                         }
                     }
                 }
@@ -172,7 +172,7 @@ namespace com.drg51.dao
         /// </summary>
         public virtual bool inExclusionList(string mainCC, string pdx)
         {
-            int num = 0;
+            bool excluded = false;
             try
             {
                 HashMap nameArguments = new HashMap();
@@ -186,7 +186,7 @@ namespace com.drg51.dao
                         GenericRecord genericRecord = (GenericRecord)records.get(i);
                         if (!Condition.isEmpty(genericRecord.stringValueForKey("NOTFOR10")))
                         {
-                            num = 1;
+                            excluded = true;
                         }
                     }
                 }
@@ -197,7 +197,7 @@ namespace com.drg51.dao
                 if (e == null) throw;
                 log.error("Exception : ", e);
             }
-            return num != 0;
+            return excluded;
         }
 
         /// <summary>
@@ -219,9 +219,9 @@ namespace com.drg51.dao
                     {
                         GenericRecord genericRecord = (GenericRecord)records.get(i);
                         // Only FDRG is trimmed. The PDRG and DRG keys are used as given.
-                        string text = String.instancehelper_trim(genericRecord.stringValueForKey("FDRG"));
+                        string fdrg = String.instancehelper_trim(genericRecord.stringValueForKey("FDRG"));
                         HashMap nameArguments2 = new HashMap();
-                        nameArguments2.put("DRG", text);
+                        nameArguments2.put("DRG", fdrg);
                         List records2 = c51drg.getRecords(nameArguments2, new SortOrdering("DRG"));
                         if (records2 != null)
                         {
@@ -231,7 +231,7 @@ namespace com.drg51.dao
                                 // The DRG is overwritten only when an FDRG has at least one DRG
                                 // record. With several mappings, the last FDRG that has records
                                 // wins.
-                                drgM.setDrg(text);
+                                drgM.setDrg(fdrg);
                                 drgM.setRw(genericRecord2.doubleValueForKey("RW"));
                                 drgM.setWtlos(genericRecord2.doubleValueForKey("WTLOS"));
                                 drgM.setOt(genericRecord2.doubleValueForKey("OT"));
@@ -276,7 +276,7 @@ namespace com.drg51.dao
         /// </summary>
         public virtual double adjRw(string caseAdj, string dcType, double losOt)
         {
-            double num = 0.0;
+            double prw = 0.0;
             try
             {
                 HashMap nameArguments = new HashMap();
@@ -292,7 +292,7 @@ namespace com.drg51.dao
                         // exactly, e.g. 3.0 matches 3.0 but 2.9999 does not.
                         if (genericRecord.doubleValueForKey("LOSOT") == losOt)
                         {
-                            num = Condition.isEmpty(genericRecord.valueForKey("PRW")) ? 0.0 : genericRecord.doubleValueForKey("PRW");
+                            prw = Condition.isEmpty(genericRecord.valueForKey("PRW")) ? 0.0 : genericRecord.doubleValueForKey("PRW");
                             break;
                         }
                     }
@@ -304,7 +304,7 @@ namespace com.drg51.dao
                 if (e == null) throw;
                 log.error("Exception : ", e);
             }
-            return num;
+            return prw;
         }
 
         /// <summary>
@@ -313,7 +313,7 @@ namespace com.drg51.dao
         /// </summary>
         public virtual bool isC51I10(string code)
         {
-            int num = 0;
+            bool exists = false;
             try
             {
                 HashMap nameArguments = new HashMap();
@@ -321,7 +321,7 @@ namespace com.drg51.dao
                 List records = c51i10.getRecords(nameArguments, new SortOrdering("CODE"));
                 // The records list must be non-null here. A null list throws, and that exception
                 // is logged, so the method returns false.
-                if (records.size() > 0) num = 1;
+                if (records.size() > 0) exists = true;
                 nameArguments.clear();
                 records.clear();
             }
@@ -331,7 +331,7 @@ namespace com.drg51.dao
                 if (e == null) throw;
                 log.error("Exception : ", e);
             }
-            return num != 0;
+            return exists;
         }
 
         /// <summary>
@@ -340,13 +340,13 @@ namespace com.drg51.dao
         /// </summary>
         public virtual bool isProc(string code)
         {
-            int num = 0;
+            bool exists = false;
             try
             {
                 HashMap nameArguments = new HashMap();
                 nameArguments.put("CODE", Condition.isEmpty(code) ? "" : String.instancehelper_trim(code));
                 List records = c51proc.getRecords(nameArguments, new SortOrdering("CODE"));
-                if (records.size() > 0) num = 1;
+                if (records.size() > 0) exists = true;
                 nameArguments.clear();
                 records.clear();
             }
@@ -356,7 +356,7 @@ namespace com.drg51.dao
                 if (e == null) throw;
                 log.error("Exception : ", e);
             }
-            return num != 0;
+            return exists;
         }
     }
 }
