@@ -29,25 +29,25 @@ namespace com.drg51.util
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		public static int setDifTest(global::java.util.Calendar calendar1, global::java.util.Calendar calendar2)
 		{
-			int num = 0;
+			int days = 0;
 			// Walks the later calendar back month by month, adding each month's day count, until
 			// it reaches the earlier year. This mutates calendar1.
 			while (calendar1.get(1) > calendar2.get(1))
 			{
-				num += calendar1.get(5);
+				days += calendar1.get(5);
 				calendar1.add(2, -1);
 				calendar1.set(5, calendar1.getActualMaximum(5));
 			}
 			while (calendar1.get(2) > calendar2.get(2))
 			{
-				num += calendar1.get(5);
+				days += calendar1.get(5);
 				calendar1.add(2, -1);
 				calendar1.set(5, calendar1.getActualMaximum(5));
 			}
 			// Example: 3 Feb 2021 against 28 Dec 2020 adds 3 for February, 31 for January, then 31
 			// - 28, giving 37.
-			num += calendar1.get(5) - calendar2.get(5);
-			return num;
+			days += calendar1.get(5) - calendar2.get(5);
+			return days;
 		}
 
 		[LineNumberTable(17)]
@@ -130,7 +130,7 @@ namespace com.drg51.util
 		{
 			try
 			{
-				int num = 0;
+				int days = 0;
 				// Counts whole days forward until the first date is no longer before the second;
 				// if the first date is not before the second, the result is 0, not negative.
 				global::java.util.Calendar calendar = global::java.util.Calendar.getInstance(new global::java.util.Locale("th", "TH"));
@@ -139,10 +139,10 @@ namespace com.drg51.util
 				calendar2.setTime(secondDate);
 				while (calendar.before(calendar2))
 				{
-					num++;
+					days++;
 					calendar.add(5, 1);
 				}
-				return num;
+				return days;
 			}
 			catch (global::System.Exception ex)
 			{

@@ -32,7 +32,7 @@ namespace com.drg5.model.util
 		{
 			try
 			{
-				int num = 0;
+				int days = 0;
 				// Under the th_TH locale Java may pick a Buddhist calendar. Day steps are the same
 				// length, so the count does not change.
 				java.util.Calendar instance = java.util.Calendar.getInstance(new java.util.Locale("th", "TH"));
@@ -41,11 +41,11 @@ namespace com.drg5.model.util
 				instance2.setTime(secondDate);
 				while (instance.before(instance2))
 				{
-					num++;
+					days++;
 					// Field 5 is DAY_OF_MONTH, so this adds one day.
 					instance.add(5, 1);
 				}
-				return num;
+				return days;
 			}
 			catch (global::System.Exception ex)
 			{
@@ -62,12 +62,12 @@ namespace com.drg5.model.util
 		[LineNumberTable(new byte[] { 58, 98, 130, 138, 104, 238, 59, 240, 72, 130, 138, 104, 238, 59, 240, 71, 114 })]
 		public static int setDifTest(java.util.Calendar calendar1, java.util.Calendar calendar2)
 		{
-			int num = 0;
+			int days = 0;
 			// Field 1 is YEAR. This walks calendar1 back a month at a time, adding each month's
 			// day count, until the years match.
 			while (calendar1.get(1) > calendar2.get(1))
 			{
-				num += calendar1.get(5);
+				days += calendar1.get(5);
 				calendar1.add(2, -1);
 				// Snaps to the last day of the previous month, so its full length is counted on
 				// the next pass.
@@ -77,11 +77,11 @@ namespace com.drg5.model.util
 			// calendar1 to 28 Feb, then 28 - 20 = 8, for a total of 13.
 			while (calendar1.get(2) > calendar2.get(2))
 			{
-				num += calendar1.get(5);
+				days += calendar1.get(5);
 				calendar1.add(2, -1);
 				calendar1.set(5, calendar1.getActualMaximum(5));
 			}
-			return num + (calendar1.get(5) - calendar2.get(5));
+			return days + (calendar1.get(5) - calendar2.get(5));
 		}
 
 		[LineNumberTable(new byte[] { 159, 166, 117, 103, 117, 103, 130, 104, 98, 147, 144, 112, 147, 144, 98, 106, 104, 238, 61, 240, 69, 151, 147, 98, 106, 104, 238, 61, 240, 69, 212, 112, 234, 84, 112, 232, 86 })]
@@ -96,50 +96,50 @@ namespace com.drg5.model.util
 			instance.setTime(firstDate);
 			java.util.Calendar instance2 = java.util.Calendar.getInstance(new java.util.Locale("en", "EN"));
 			instance2.setTime(secondDate);
-			int num = 0;
+			int result = 0;
 			// In the same month the plain day difference is used, made positive so the order does
 			// not matter.
 			if (instance.get(1) == instance2.get(1))
 			{
 				if (instance.get(2) == instance2.get(2))
 				{
-					num = instance.get(5) - instance2.get(5);
-					if (num < 0)
+					result = instance.get(5) - instance2.get(5);
+					if (result < 0)
 					{
-						num = java.lang.Math.abs(num);
+						result = java.lang.Math.abs(result);
 					}
 				}
 				else if (instance.get(2) > instance2.get(2))
 				{
 					while (instance.get(2) > instance2.get(2))
 					{
-						num += instance.get(5);
+						result += instance.get(5);
 						instance.add(2, -1);
 						instance.set(5, instance.getActualMaximum(5));
 					}
-					num += instance.get(5) - instance2.get(5);
+					result += instance.get(5) - instance2.get(5);
 				}
 				else if (instance.get(2) < instance2.get(2))
 				{
 					while (instance2.get(2) > instance.get(2))
 					{
-						num += instance2.get(5);
+						result += instance2.get(5);
 						instance2.add(2, -1);
 						instance2.set(5, instance2.getActualMaximum(5));
 					}
-					num += instance2.get(5) - instance.get(5);
+					result += instance2.get(5) - instance.get(5);
 				}
 			}
 			else if (instance.get(1) > instance2.get(1))
 			{
 				// Across years, the later calendar is always passed first, as setDifTest requires.
-				num = DateUtil.setDifTest(instance, instance2);
+				result = DateUtil.setDifTest(instance, instance2);
 			}
 			else if (instance.get(1) < instance2.get(1))
 			{
-				num = DateUtil.setDifTest(instance2, instance);
+				result = DateUtil.setDifTest(instance2, instance);
 			}
-			return num;
+			return result;
 		}
 
 		[LineNumberTable((ushort)17)]
