@@ -160,12 +160,11 @@ namespace com.drg51.drgcal
                 m2 = 0;
             }
 
-            // Calendar field 1 is the year, 2 the month and 5 the day of month. The date of birth
-            // is cut to midnight, and admission and discharge keep their dates with the parsed
-            // times. These calls change the caller's Calendar objects.
-            dob.set(dob.get(1), dob.get(2), dob.get(5), 0, 0, 0);
-            admitDate.set(admitDate.get(1), admitDate.get(2), admitDate.get(5), h, m, 0);
-            dscDate.set(dscDate.get(1), dscDate.get(2), dscDate.get(5), h2, m2, 0);
+            // The date of birth is cut to midnight, and admission and discharge keep their dates
+            // with the parsed times. These calls change the caller's Calendar objects.
+            dob.set(dob.get(global::java.util.Calendar.YEAR), dob.get(global::java.util.Calendar.MONTH), dob.get(global::java.util.Calendar.DAY_OF_MONTH), 0, 0, 0);
+            admitDate.set(admitDate.get(global::java.util.Calendar.YEAR), admitDate.get(global::java.util.Calendar.MONTH), admitDate.get(global::java.util.Calendar.DAY_OF_MONTH), h, m, 0);
+            dscDate.set(dscDate.get(global::java.util.Calendar.YEAR), dscDate.get(global::java.util.Calendar.MONTH), dscDate.get(global::java.util.Calendar.DAY_OF_MONTH), h2, m2, 0);
             data.setDob(dob.getTime());
             data.setDateAdm(admitDate.getTime());
             data.setDateDsc(dscDate.getTime());

@@ -32,21 +32,21 @@ namespace com.drg51.util
 			int days = 0;
 			// Walks the later calendar back month by month, adding each month's day count, until
 			// it reaches the earlier year. This mutates calendar1.
-			while (calendar1.get(1) > calendar2.get(1))
+			while (calendar1.get(global::java.util.Calendar.YEAR) > calendar2.get(global::java.util.Calendar.YEAR))
 			{
-				days += calendar1.get(5);
-				calendar1.add(2, -1);
-				calendar1.set(5, calendar1.getActualMaximum(5));
+				days += calendar1.get(global::java.util.Calendar.DAY_OF_MONTH);
+				calendar1.add(global::java.util.Calendar.MONTH, -1);
+				calendar1.set(global::java.util.Calendar.DAY_OF_MONTH, calendar1.getActualMaximum(global::java.util.Calendar.DAY_OF_MONTH));
 			}
-			while (calendar1.get(2) > calendar2.get(2))
+			while (calendar1.get(global::java.util.Calendar.MONTH) > calendar2.get(global::java.util.Calendar.MONTH))
 			{
-				days += calendar1.get(5);
-				calendar1.add(2, -1);
-				calendar1.set(5, calendar1.getActualMaximum(5));
+				days += calendar1.get(global::java.util.Calendar.DAY_OF_MONTH);
+				calendar1.add(global::java.util.Calendar.MONTH, -1);
+				calendar1.set(global::java.util.Calendar.DAY_OF_MONTH, calendar1.getActualMaximum(global::java.util.Calendar.DAY_OF_MONTH));
 			}
 			// Example: 3 Feb 2021 against 28 Dec 2020 adds 3 for February, 31 for January, then 31
 			// - 28, giving 37.
-			days += calendar1.get(5) - calendar2.get(5);
+			days += calendar1.get(global::java.util.Calendar.DAY_OF_MONTH) - calendar2.get(global::java.util.Calendar.DAY_OF_MONTH);
 			return days;
 		}
 
@@ -74,12 +74,11 @@ namespace com.drg51.util
 			global::java.util.Calendar calendar2 = global::java.util.Calendar.getInstance(new global::java.util.Locale("en", "EN"));
 			calendar2.setTime(secondDate);
 			int result = 0;
-			// Calendar fields 1, 2 and 5 are YEAR, MONTH and DAY_OF_MONTH.
-			if (calendar.get(1) == calendar2.get(1))
+			if (calendar.get(global::java.util.Calendar.YEAR) == calendar2.get(global::java.util.Calendar.YEAR))
 			{
-				if (calendar.get(2) == calendar2.get(2))
+				if (calendar.get(global::java.util.Calendar.MONTH) == calendar2.get(global::java.util.Calendar.MONTH))
 				{
-					result = calendar.get(5) - calendar2.get(5);
+					result = calendar.get(global::java.util.Calendar.DAY_OF_MONTH) - calendar2.get(global::java.util.Calendar.DAY_OF_MONTH);
 					if (result < 0)
 					{
 						// Same month, so the absolute day difference is the answer in either
@@ -87,35 +86,35 @@ namespace com.drg51.util
 						result = global::java.lang.Math.abs(result);
 					}
 				}
-				else if (calendar.get(2) > calendar2.get(2))
+				else if (calendar.get(global::java.util.Calendar.MONTH) > calendar2.get(global::java.util.Calendar.MONTH))
 				{
 					// Steps the later date back into the earlier date's month, summing full
 					// months. The order of the arguments decides which branch runs, but the result
 					// is always non-negative.
-					while (calendar.get(2) > calendar2.get(2))
+					while (calendar.get(global::java.util.Calendar.MONTH) > calendar2.get(global::java.util.Calendar.MONTH))
 					{
-						result += calendar.get(5);
-						calendar.add(2, -1);
-						calendar.set(5, calendar.getActualMaximum(5));
+						result += calendar.get(global::java.util.Calendar.DAY_OF_MONTH);
+						calendar.add(global::java.util.Calendar.MONTH, -1);
+						calendar.set(global::java.util.Calendar.DAY_OF_MONTH, calendar.getActualMaximum(global::java.util.Calendar.DAY_OF_MONTH));
 					}
-					result += calendar.get(5) - calendar2.get(5);
+					result += calendar.get(global::java.util.Calendar.DAY_OF_MONTH) - calendar2.get(global::java.util.Calendar.DAY_OF_MONTH);
 				}
-				else if (calendar.get(2) < calendar2.get(2))
+				else if (calendar.get(global::java.util.Calendar.MONTH) < calendar2.get(global::java.util.Calendar.MONTH))
 				{
-					while (calendar2.get(2) > calendar.get(2))
+					while (calendar2.get(global::java.util.Calendar.MONTH) > calendar.get(global::java.util.Calendar.MONTH))
 					{
-						result += calendar2.get(5);
-						calendar2.add(2, -1);
-						calendar2.set(5, calendar2.getActualMaximum(5));
+						result += calendar2.get(global::java.util.Calendar.DAY_OF_MONTH);
+						calendar2.add(global::java.util.Calendar.MONTH, -1);
+						calendar2.set(global::java.util.Calendar.DAY_OF_MONTH, calendar2.getActualMaximum(global::java.util.Calendar.DAY_OF_MONTH));
 					}
-					result += calendar2.get(5) - calendar.get(5);
+					result += calendar2.get(global::java.util.Calendar.DAY_OF_MONTH) - calendar.get(global::java.util.Calendar.DAY_OF_MONTH);
 				}
 			}
-			else if (calendar.get(1) > calendar2.get(1))
+			else if (calendar.get(global::java.util.Calendar.YEAR) > calendar2.get(global::java.util.Calendar.YEAR))
 			{
 				result = setDifTest(calendar, calendar2);
 			}
-			else if (calendar.get(1) < calendar2.get(1))
+			else if (calendar.get(global::java.util.Calendar.YEAR) < calendar2.get(global::java.util.Calendar.YEAR))
 			{
 				result = setDifTest(calendar2, calendar);
 			}
@@ -140,7 +139,7 @@ namespace com.drg51.util
 				while (calendar.before(calendar2))
 				{
 					days++;
-					calendar.add(5, 1);
+					calendar.add(global::java.util.Calendar.DAY_OF_MONTH, 1);
 				}
 				return days;
 			}

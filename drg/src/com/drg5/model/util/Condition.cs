@@ -151,8 +151,7 @@ namespace com.drg5.model.util
 		}
 
 		/// <summary>
-		/// Returns completed years at admission as a float; either date null gives 0. Fields 1, 2
-		/// and 5 are year, month and day of month.
+		/// Returns completed years at admission as a float; either date null gives 0.
 		/// </summary>
 		public static float calAge(Date dateAdm, Date dob)
 		{
@@ -166,28 +165,28 @@ namespace com.drg5.model.util
 				int years = 0;
 				// When the admission year is not after the birth year, years stays 0, including
 				// when admission comes before birth.
-				if (admCal.get(1) - dobCal.get(1) > 0)
+				if (admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR) > 0)
 				{
 					// One year is taken off when the birthday has not been reached yet. Example:
 					// born 21 Mar 2000, admitted 20 Mar 2005 gives 4.
-					if (admCal.get(2) > dobCal.get(2))
+					if (admCal.get(Calendar.MONTH) > dobCal.get(Calendar.MONTH))
 					{
-						years = admCal.get(1) - dobCal.get(1);
+						years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR);
 					}
-					else if (admCal.get(2) == dobCal.get(2))
+					else if (admCal.get(Calendar.MONTH) == dobCal.get(Calendar.MONTH))
 					{
-						if (admCal.get(5) >= dobCal.get(5))
+						if (admCal.get(Calendar.DAY_OF_MONTH) >= dobCal.get(Calendar.DAY_OF_MONTH))
 						{
-							years = admCal.get(1) - dobCal.get(1);
+							years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR);
 						}
 						else
 						{
-							years = admCal.get(1) - dobCal.get(1) - 1;
+							years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR) - 1;
 						}
 					}
 					else
 					{
-						years = admCal.get(1) - dobCal.get(1) - 1;
+						years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR) - 1;
 					}
 				}
 				// The results of diffDate2 are discarded, so this block never changes the returned
@@ -197,12 +196,12 @@ namespace com.drg5.model.util
 					Calendar birthday = Calendar.getInstance();
 					Calendar admission = Calendar.getInstance();
 					admission.setTimeInMillis(admCal.getTimeInMillis());
-					admission.set(1, admCal.get(1));
+					admission.set(Calendar.YEAR, admCal.get(Calendar.YEAR));
 					birthday.setTimeInMillis(dobCal.getTimeInMillis());
-					birthday.set(1, admCal.get(1));
+					birthday.set(Calendar.YEAR, admCal.get(Calendar.YEAR));
 					if (birthday.getTimeInMillis() > admission.getTimeInMillis())
 					{
-						birthday.add(1, -1);
+						birthday.add(Calendar.YEAR, -1);
 						DateUtil.diffDate2(birthday.getTime(), admission.getTime());
 					}
 					else if (birthday.getTimeInMillis() != admission.getTimeInMillis())
@@ -401,26 +400,26 @@ namespace com.drg5.model.util
 				Calendar dobCal = Calendar.getInstance(TimeZone.getTimeZone("GMT+7"), new Locale("th", "TH"));
 				dobCal.setTime(dob);
 				int years = 0;
-				if (admCal.get(1) - dobCal.get(1) > 0)
+				if (admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR) > 0)
 				{
-					if (admCal.get(2) > dobCal.get(2))
+					if (admCal.get(Calendar.MONTH) > dobCal.get(Calendar.MONTH))
 					{
-						years = admCal.get(1) - dobCal.get(1);
+						years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR);
 					}
-					else if (admCal.get(2) == dobCal.get(2))
+					else if (admCal.get(Calendar.MONTH) == dobCal.get(Calendar.MONTH))
 					{
-						if (admCal.get(5) >= dobCal.get(5))
+						if (admCal.get(Calendar.DAY_OF_MONTH) >= dobCal.get(Calendar.DAY_OF_MONTH))
 						{
-							years = admCal.get(1) - dobCal.get(1);
+							years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR);
 						}
 						else
 						{
-							years = admCal.get(1) - dobCal.get(1) - 1;
+							years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR) - 1;
 						}
 					}
 					else
 					{
-						years = admCal.get(1) - dobCal.get(1) - 1;
+						years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR) - 1;
 					}
 				}
 				result = years;
@@ -444,42 +443,42 @@ namespace com.drg5.model.util
 				int months = 0;
 				int days = 0;
 				int years = 0;
-				if (admCal.get(1) - dobCal.get(1) > 0)
+				if (admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR) > 0)
 				{
-					if (admCal.get(2) > dobCal.get(2))
+					if (admCal.get(Calendar.MONTH) > dobCal.get(Calendar.MONTH))
 					{
-						years = admCal.get(1) - dobCal.get(1);
+						years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR);
 					}
-					else if (admCal.get(2) == dobCal.get(2))
+					else if (admCal.get(Calendar.MONTH) == dobCal.get(Calendar.MONTH))
 					{
-						if (admCal.get(5) >= dobCal.get(5))
+						if (admCal.get(Calendar.DAY_OF_MONTH) >= dobCal.get(Calendar.DAY_OF_MONTH))
 						{
-							years = admCal.get(1) - dobCal.get(1);
+							years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR);
 						}
 						else
 						{
-							years = admCal.get(1) - dobCal.get(1) - 1;
+							years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR) - 1;
 						}
 					}
 					else
 					{
-						years = admCal.get(1) - dobCal.get(1) - 1;
+						years = admCal.get(Calendar.YEAR) - dobCal.get(Calendar.YEAR) - 1;
 					}
 				}
 				// Example: born 15 May 2000, admitted 10 Aug 2003 gives (3*12 + 12 + 7 - 4 - 1) % 12 = 2.
 				// A month whose day of month is not yet reached does not count.
-				months = (years * 12 + 12 + admCal.get(2) - dobCal.get(2) - (admCal.get(5) < dobCal.get(5) ? 1 : 0)) % 12;
+				months = (years * 12 + 12 + admCal.get(Calendar.MONTH) - dobCal.get(Calendar.MONTH) - (admCal.get(Calendar.DAY_OF_MONTH) < dobCal.get(Calendar.DAY_OF_MONTH) ? 1 : 0)) % 12;
 				// Days are only set for a whole-year age with 0 months.
 				if (years > 0 && months == 0)
 				{
-					days = admCal.get(5) - dobCal.get(5);
+					days = admCal.get(Calendar.DAY_OF_MONTH) - dobCal.get(Calendar.DAY_OF_MONTH);
 					// Admitted in the month after the birthday month, before the birth day: the
 					// days left in that month count too, so born 20 May, admitted 10 Jun gives 21.
 					if (days < 0)
 					{
 						Calendar prev = (Calendar)admCal.clone();
-						prev.add(2, -1);
-						days += prev.getActualMaximum(5);
+						prev.add(Calendar.MONTH, -1);
+						days += prev.getActualMaximum(Calendar.DAY_OF_MONTH);
 					}
 				}
 				age.setAgeDay(days);
@@ -547,9 +546,9 @@ namespace com.drg5.model.util
 				cal2 = Calendar.getInstance(tz);
 			}
 			cal1.setTime(date1);
-			long millis1 = date1.getTime() + (long)cal1.get(15) + (long)cal1.get(16);
+			long millis1 = date1.getTime() + (long)cal1.get(Calendar.ZONE_OFFSET) + (long)cal1.get(Calendar.DST_OFFSET);
 			cal2.setTime(date2);
-			long millis2 = date2.getTime() + (long)cal2.get(15) + (long)cal2.get(16);
+			long millis2 = date2.getTime() + (long)cal2.get(Calendar.ZONE_OFFSET) + (long)cal2.get(Calendar.DST_OFFSET);
 			int hours1 = (int)(millis1 / 3600000L);
 			int hours2 = (int)(millis2 / 3600000L);
 			int days1 = hours1 / 24;
@@ -557,35 +556,35 @@ namespace com.drg5.model.util
 			int dayDiff = days2 - days1;
 			// Adds one week when the second date's weekday comes earlier in the week than the
 			// first's.
-			int weekAdjust = ((cal2.get(7) - cal1.get(7) >= 0) ? 0 : 1);
+			int weekAdjust = ((cal2.get(Calendar.DAY_OF_WEEK) - cal1.get(Calendar.DAY_OF_WEEK) >= 0) ? 0 : 1);
 			int weekDiff = dayDiff / 7 + weekAdjust;
 			int yearDiff = 0;
-			if (cal2.get(1) - cal1.get(1) > 0)
+			if (cal2.get(Calendar.YEAR) - cal1.get(Calendar.YEAR) > 0)
 			{
-				if (cal2.get(2) > cal1.get(2))
+				if (cal2.get(Calendar.MONTH) > cal1.get(Calendar.MONTH))
 				{
-					yearDiff = cal2.get(1) - cal1.get(1);
+					yearDiff = cal2.get(Calendar.YEAR) - cal1.get(Calendar.YEAR);
 				}
-				else if (cal2.get(2) == cal1.get(2))
+				else if (cal2.get(Calendar.MONTH) == cal1.get(Calendar.MONTH))
 				{
-					if (cal2.get(5) >= cal1.get(5))
+					if (cal2.get(Calendar.DAY_OF_MONTH) >= cal1.get(Calendar.DAY_OF_MONTH))
 					{
-						yearDiff = cal2.get(1) - cal1.get(1);
+						yearDiff = cal2.get(Calendar.YEAR) - cal1.get(Calendar.YEAR);
 					}
 					else
 					{
-						yearDiff = cal2.get(1) - cal1.get(1) - 1;
+						yearDiff = cal2.get(Calendar.YEAR) - cal1.get(Calendar.YEAR) - 1;
 					}
 				}
 				else
 				{
-					yearDiff = cal2.get(1) - cal1.get(1) - 1;
+					yearDiff = cal2.get(Calendar.YEAR) - cal1.get(Calendar.YEAR) - 1;
 				}
 			}
-			int monthDelta = cal2.get(2) - cal1.get(2);
+			int monthDelta = cal2.get(Calendar.MONTH) - cal1.get(Calendar.MONTH);
 			// Whole months past the last whole year; a month whose day is not yet reached does not
 			// count. For example 15 Apr to 20 Mar gives 11.
-			int monthDiff = (monthDelta + 12 - (cal2.get(5) < cal1.get(5) ? 1 : 0)) % 12;
+			int monthDiff = (monthDelta + 12 - (cal2.get(Calendar.DAY_OF_MONTH) < cal1.get(Calendar.DAY_OF_MONTH) ? 1 : 0)) % 12;
 			java.lang.System.@out.println();
 			java.lang.System.@out.println(new StringBuilder().append("DateTime 1: ").append(sdate1).toString());
 			java.lang.System.@out.println(new StringBuilder().append("DateTime 2: ").append(sdate2).toString());

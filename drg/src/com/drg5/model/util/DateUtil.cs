@@ -42,8 +42,7 @@ namespace com.drg5.model.util
 				while (instance.before(instance2))
 				{
 					days++;
-					// Field 5 is DAY_OF_MONTH, so this adds one day.
-					instance.add(5, 1);
+					instance.add(java.util.Calendar.DAY_OF_MONTH, 1);
 				}
 				return days;
 			}
@@ -63,25 +62,25 @@ namespace com.drg5.model.util
 		public static int setDifTest(java.util.Calendar calendar1, java.util.Calendar calendar2)
 		{
 			int days = 0;
-			// Field 1 is YEAR. This walks calendar1 back a month at a time, adding each month's
-			// day count, until the years match.
-			while (calendar1.get(1) > calendar2.get(1))
+			// This walks calendar1 back a month at a time, adding each month's day count, until
+			// the years match.
+			while (calendar1.get(java.util.Calendar.YEAR) > calendar2.get(java.util.Calendar.YEAR))
 			{
-				days += calendar1.get(5);
-				calendar1.add(2, -1);
+				days += calendar1.get(java.util.Calendar.DAY_OF_MONTH);
+				calendar1.add(java.util.Calendar.MONTH, -1);
 				// Snaps to the last day of the previous month, so its full length is counted on
 				// the next pass.
-				calendar1.set(5, calendar1.getActualMaximum(5));
+				calendar1.set(java.util.Calendar.DAY_OF_MONTH, calendar1.getActualMaximum(java.util.Calendar.DAY_OF_MONTH));
 			}
-			// Field 2 is MONTH. For example, 5 Mar to 20 Feb in a non-leap year: adding 5 moves
-			// calendar1 to 28 Feb, then 28 - 20 = 8, for a total of 13.
-			while (calendar1.get(2) > calendar2.get(2))
+			// For example, 5 Mar to 20 Feb in a non-leap year: adding 5 moves calendar1 to 28 Feb,
+			// then 28 - 20 = 8, for a total of 13.
+			while (calendar1.get(java.util.Calendar.MONTH) > calendar2.get(java.util.Calendar.MONTH))
 			{
-				days += calendar1.get(5);
-				calendar1.add(2, -1);
-				calendar1.set(5, calendar1.getActualMaximum(5));
+				days += calendar1.get(java.util.Calendar.DAY_OF_MONTH);
+				calendar1.add(java.util.Calendar.MONTH, -1);
+				calendar1.set(java.util.Calendar.DAY_OF_MONTH, calendar1.getActualMaximum(java.util.Calendar.DAY_OF_MONTH));
 			}
-			return days + (calendar1.get(5) - calendar2.get(5));
+			return days + (calendar1.get(java.util.Calendar.DAY_OF_MONTH) - calendar2.get(java.util.Calendar.DAY_OF_MONTH));
 		}
 
 		[LineNumberTable(new byte[] { 159, 166, 117, 103, 117, 103, 130, 104, 98, 147, 144, 112, 147, 144, 98, 106, 104, 238, 61, 240, 69, 151, 147, 98, 106, 104, 238, 61, 240, 69, 212, 112, 234, 84, 112, 232, 86 })]
@@ -99,43 +98,43 @@ namespace com.drg5.model.util
 			int result = 0;
 			// In the same month the plain day difference is used, made positive so the order does
 			// not matter.
-			if (instance.get(1) == instance2.get(1))
+			if (instance.get(java.util.Calendar.YEAR) == instance2.get(java.util.Calendar.YEAR))
 			{
-				if (instance.get(2) == instance2.get(2))
+				if (instance.get(java.util.Calendar.MONTH) == instance2.get(java.util.Calendar.MONTH))
 				{
-					result = instance.get(5) - instance2.get(5);
+					result = instance.get(java.util.Calendar.DAY_OF_MONTH) - instance2.get(java.util.Calendar.DAY_OF_MONTH);
 					if (result < 0)
 					{
 						result = java.lang.Math.abs(result);
 					}
 				}
-				else if (instance.get(2) > instance2.get(2))
+				else if (instance.get(java.util.Calendar.MONTH) > instance2.get(java.util.Calendar.MONTH))
 				{
-					while (instance.get(2) > instance2.get(2))
+					while (instance.get(java.util.Calendar.MONTH) > instance2.get(java.util.Calendar.MONTH))
 					{
-						result += instance.get(5);
-						instance.add(2, -1);
-						instance.set(5, instance.getActualMaximum(5));
+						result += instance.get(java.util.Calendar.DAY_OF_MONTH);
+						instance.add(java.util.Calendar.MONTH, -1);
+						instance.set(java.util.Calendar.DAY_OF_MONTH, instance.getActualMaximum(java.util.Calendar.DAY_OF_MONTH));
 					}
-					result += instance.get(5) - instance2.get(5);
+					result += instance.get(java.util.Calendar.DAY_OF_MONTH) - instance2.get(java.util.Calendar.DAY_OF_MONTH);
 				}
-				else if (instance.get(2) < instance2.get(2))
+				else if (instance.get(java.util.Calendar.MONTH) < instance2.get(java.util.Calendar.MONTH))
 				{
-					while (instance2.get(2) > instance.get(2))
+					while (instance2.get(java.util.Calendar.MONTH) > instance.get(java.util.Calendar.MONTH))
 					{
-						result += instance2.get(5);
-						instance2.add(2, -1);
-						instance2.set(5, instance2.getActualMaximum(5));
+						result += instance2.get(java.util.Calendar.DAY_OF_MONTH);
+						instance2.add(java.util.Calendar.MONTH, -1);
+						instance2.set(java.util.Calendar.DAY_OF_MONTH, instance2.getActualMaximum(java.util.Calendar.DAY_OF_MONTH));
 					}
-					result += instance2.get(5) - instance.get(5);
+					result += instance2.get(java.util.Calendar.DAY_OF_MONTH) - instance.get(java.util.Calendar.DAY_OF_MONTH);
 				}
 			}
-			else if (instance.get(1) > instance2.get(1))
+			else if (instance.get(java.util.Calendar.YEAR) > instance2.get(java.util.Calendar.YEAR))
 			{
 				// Across years, the later calendar is always passed first, as setDifTest requires.
 				result = DateUtil.setDifTest(instance, instance2);
 			}
-			else if (instance.get(1) < instance2.get(1))
+			else if (instance.get(java.util.Calendar.YEAR) < instance2.get(java.util.Calendar.YEAR))
 			{
 				result = DateUtil.setDifTest(instance2, instance);
 			}
