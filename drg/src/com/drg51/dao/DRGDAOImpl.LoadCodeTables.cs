@@ -1,22 +1,20 @@
 using System;
 using ds = gov.brivavik.tools.data;
 
-using stdLib = java.lang;
-
 namespace com.drg51.dao {
 
-    public partial class DRGDAOImpl : stdLib.Object, DRGDAO {
+    public partial class DRGDAOImpl : java.lang.Object, DRGDAO {
 
         public virtual void initialC51BMDC() {
             ServiceLocator locator = ServiceLocator.getInstance();
 
             java.sql.Connection con = null;
 
-            stdLib.StringBuffer strSql = new stdLib.StringBuffer();
+            java.lang.StringBuffer strSql = new java.lang.StringBuffer();
             strSql.append("SELECT * \n");
             strSql.append("FROM DRG_C51BMDC \n");
             try {
-                java.lang.System.@out.println(" Start Load D51BMDC " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51BMDC " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
                 con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
                 // If no connection is returned, nothing is loaded, the existing table is kept, and
                 // the finish line is still printed.
@@ -59,7 +57,7 @@ namespace com.drg51.dao {
                     }
                     rs.close();
                 }
-                java.lang.System.@out.println(" Finish Load D51BMDC " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51BMDC " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
                 // Every failure is logged and swallowed, so callers cannot tell a failed load from
@@ -84,11 +82,11 @@ namespace com.drg51.dao {
 
             java.sql.Connection con = null;
 
-            stdLib.StringBuffer strSql = new stdLib.StringBuffer();
+            java.lang.StringBuffer strSql = new java.lang.StringBuffer();
             strSql.append("SELECT * \n");
             strSql.append("FROM DRG_C51AX \n");
             try {
-                java.lang.System.@out.println(" Start Load D51AX " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51AX " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
                 con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
                 if (null != con) {
                     con.getAutoCommit();
@@ -123,7 +121,7 @@ namespace com.drg51.dao {
                     }
                     rs.close();
                 }
-                java.lang.System.@out.println(" Finish Load D51AX " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51AX " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
                 this.log.error("Exception : ", ex);
@@ -144,11 +142,11 @@ namespace com.drg51.dao {
 
             java.sql.Connection con = null;
 
-            stdLib.StringBuffer strSql = new stdLib.StringBuffer();
+            java.lang.StringBuffer strSql = new java.lang.StringBuffer();
             strSql.append("SELECT * \n");
             strSql.append("FROM DRG_C51PROC \n");
             try {
-                java.lang.System.@out.println(" Start Load D51PROC " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51PROC " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
                 con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
                 if (null != con) {
                     con.getAutoCommit();
@@ -193,7 +191,7 @@ namespace com.drg51.dao {
                     }
                     rs.close();
                 }
-                java.lang.System.@out.println(" Finish Load D51PROC " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51PROC " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
                 this.log.error("Exception : ", ex);
@@ -214,11 +212,11 @@ namespace com.drg51.dao {
 
             java.sql.Connection con = null;
 
-            stdLib.StringBuffer strSql = new stdLib.StringBuffer();
+            java.lang.StringBuffer strSql = new java.lang.StringBuffer();
             strSql.append("SELECT * \n");
             strSql.append("FROM DRG_C51DA \n");
             try {
-                java.lang.System.@out.println(" Start Load D51DA " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Start Load D51DA " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
                 con = locator.getConnection(com.drg51.constant.Constant.CURRENTDB);
                 if (null != con) {
                     con.getAutoCommit();
@@ -252,7 +250,7 @@ namespace com.drg51.dao {
                     }
                     rs.close();
                 }
-                java.lang.System.@out.println(" Finish Load D51DA " + this.timestampFormat.format(stdLib.Long.valueOf(java.lang.System.currentTimeMillis())));
+                java.lang.System.@out.println(" Finish Load D51DA " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
                 // Errors are logged and not rethrown, so a failed load of the dagger/asterisk
