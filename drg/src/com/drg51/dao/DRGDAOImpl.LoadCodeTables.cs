@@ -1,5 +1,5 @@
 using System;
-using ds = gov.brivavik.tools.data;
+using gov.brivavik.tools.data;
 
 namespace com.drg51.dao {
 
@@ -25,22 +25,22 @@ namespace com.drg51.dao {
                     java.util.ArrayList atts = new java.util.ArrayList();
                     // The third argument marks key attributes. Only CODE is a key here, so records
                     // are identified by code alone.
-                    atts.add(new ds.DataAttribute("CODE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
-                    atts.add(new ds.DataAttribute("MDCMALE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
-                    atts.add(new ds.DataAttribute("PDCMALE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
-                    atts.add(new ds.DataAttribute("MDCFEM", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
-                    atts.add(new ds.DataAttribute("PDCFEM", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
-                    atts.add(new ds.DataAttribute("DESC_", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("CODE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new DataAttribute("MDCMALE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("PDCMALE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("MDCFEM", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("PDCFEM", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("DESC_", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
                     // The static table is replaced only after the query has run, so if connecting
                     // or querying fails, the previous c51bmdc table stays in place. From here on,
                     // a failure leaves a new, empty table.
-                    DRGDAOImpl.c51bmdc = new ds.DataTable("c51bmdc", atts);
+                    DRGDAOImpl.c51bmdc = new DataTable("c51bmdc", atts);
                     if (null != rs) {
                         java.util.ArrayList records = new java.util.ArrayList();
                         while (rs.next()) {
-                            ds.GenericRecord record = new ds.GenericRecord(DRGDAOImpl.c51bmdc);
+                            GenericRecord record = new GenericRecord(DRGDAOImpl.c51bmdc);
                             for (int i = 0; i < atts.size(); i++) {
-                                ds.DataAttribute att = (ds.DataAttribute)atts.get(i);
+                                DataAttribute att = (DataAttribute)atts.get(i);
                                 // Attribute names double as column names. Renaming an attribute
                                 // without renaming the DRG_C51BMDC column makes getObject throw,
                                 // and the load stops at the first row.
@@ -52,7 +52,7 @@ namespace com.drg51.dao {
                         // read. A failure partway through therefore leaves the new table empty
                         // rather than half filled.
                         for (int i = 0; i < records.size(); i++) {
-                            DRGDAOImpl.c51bmdc.@add((ds.GenericRecord)records.get(i));
+                            DRGDAOImpl.c51bmdc.@add((GenericRecord)records.get(i));
                         }
                     }
                     rs.close();
@@ -95,20 +95,20 @@ namespace com.drg51.dao {
                     java.util.ArrayList atts = new java.util.ArrayList();
                     // CODE and AX together form the key. The same code may appear once for each
                     // axis value.
-                    atts.add(new ds.DataAttribute("CODE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
-                    atts.add(new ds.DataAttribute("AX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new DataAttribute("CODE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new DataAttribute("AX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
                     // CL is declared as Float, but the value stored is whatever object the driver
                     // returns for the column, unconverted.
-                    atts.add(new ds.DataAttribute("CL", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
+                    atts.add(new DataAttribute("CL", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
                     // As in initialC51BMDC, the old c51ax table survives a failed connect or query
                     // but is replaced by an empty one if reading rows fails.
-                    DRGDAOImpl.c51ax = new ds.DataTable("c51ax", atts);
+                    DRGDAOImpl.c51ax = new DataTable("c51ax", atts);
                     if (null != rs) {
                         java.util.ArrayList records = new java.util.ArrayList();
                         while (rs.next()) {
-                            ds.GenericRecord record = new ds.GenericRecord(DRGDAOImpl.c51ax);
+                            GenericRecord record = new GenericRecord(DRGDAOImpl.c51ax);
                             for (int i = 0; i < atts.size(); i++) {
-                                ds.DataAttribute att = (ds.DataAttribute)atts.get(i);
+                                DataAttribute att = (DataAttribute)atts.get(i);
                                 record.setValueForKey(rs.getObject(att.name()), att.name());
                             }
                             records.add(record);
@@ -116,7 +116,7 @@ namespace com.drg51.dao {
                         // Records are added only after the result set is fully read, so the table
                         // is never partly filled.
                         for (int i = 0; i < records.size(); i++) {
-                            DRGDAOImpl.c51ax.@add((ds.GenericRecord)records.get(i));
+                            DRGDAOImpl.c51ax.@add((GenericRecord)records.get(i));
                         }
                     }
                     rs.close();
@@ -155,28 +155,28 @@ namespace com.drg51.dao {
                     java.util.ArrayList atts = new java.util.ArrayList();
                     // The key spans CODE, ORP and ORPTYPE, so one procedure code can have several
                     // rows that differ in ORP or ORPTYPE.
-                    atts.add(new ds.DataAttribute("CODE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
-                    atts.add(new ds.DataAttribute("ORP", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
-                    atts.add(new ds.DataAttribute("ORPTYPE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
-                    atts.add(new ds.DataAttribute("SEX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
-                    atts.add(new ds.DataAttribute("SITE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("CODE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new DataAttribute("ORP", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new DataAttribute("ORPTYPE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new DataAttribute("SEX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("SITE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
                     // PROCGR, PCPART and EXTLEV are declared as Float, while the stored values are
                     // the raw driver objects for those columns.
-                    atts.add(new ds.DataAttribute("PROCGR", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
-                    atts.add(new ds.DataAttribute("PCPART", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
-                    atts.add(new ds.DataAttribute("EXTLEV", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
-                    atts.add(new ds.DataAttribute("DESC_", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
-                    atts.add(new ds.DataAttribute("DRGUSE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
-                    atts.add(new ds.DataAttribute("MAYUN", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("PROCGR", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
+                    atts.add(new DataAttribute("PCPART", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
+                    atts.add(new DataAttribute("EXTLEV", ikvm.@internal.ClassLiteral<java.lang.Float>.Value, false));
+                    atts.add(new DataAttribute("DESC_", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("DRGUSE", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("MAYUN", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
                     // The c51proc table is swapped in only after the query succeeds. A failure
                     // while reading rows leaves it empty.
-                    DRGDAOImpl.c51proc = new ds.DataTable("c51proc", atts);
+                    DRGDAOImpl.c51proc = new DataTable("c51proc", atts);
                     if (null != rs) {
                         java.util.ArrayList records = new java.util.ArrayList();
                         while (rs.next()) {
-                            ds.GenericRecord record = new ds.GenericRecord(DRGDAOImpl.c51proc);
+                            GenericRecord record = new GenericRecord(DRGDAOImpl.c51proc);
                             for (int i = 0; i < atts.size(); i++) {
-                                ds.DataAttribute att = (ds.DataAttribute)atts.get(i);
+                                DataAttribute att = (DataAttribute)atts.get(i);
                                 // Every attribute name here must exist as a column in DRG_C51PROC,
                                 // or the load aborts at the first row.
                                 record.setValueForKey(rs.getObject(att.name()), att.name());
@@ -186,7 +186,7 @@ namespace com.drg51.dao {
                         // Buffering first means a read error keeps partial procedure rows out of
                         // the table.
                         for (int i = 0; i < records.size(); i++) {
-                            DRGDAOImpl.c51proc.@add((ds.GenericRecord)records.get(i));
+                            DRGDAOImpl.c51proc.@add((GenericRecord)records.get(i));
                         }
                     }
                     rs.close();
@@ -225,19 +225,19 @@ namespace com.drg51.dao {
                     java.util.ArrayList atts = new java.util.ArrayList();
                     // DAGGER and ASTERISK together form the key, so a dagger code may pair with
                     // several asterisk codes, one row per pair.
-                    atts.add(new ds.DataAttribute("DAGGER", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
-                    atts.add(new ds.DataAttribute("ASTERISK", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
-                    atts.add(new ds.DataAttribute("PDX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
-                    atts.add(new ds.DataAttribute("SDX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("DAGGER", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new DataAttribute("ASTERISK", ikvm.@internal.ClassLiteral<java.lang.String>.Value, true));
+                    atts.add(new DataAttribute("PDX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
+                    atts.add(new DataAttribute("SDX", ikvm.@internal.ClassLiteral<java.lang.String>.Value, false));
                     // The c51da table replaces the previous one only after the query has
                     // succeeded.
-                    DRGDAOImpl.c51da = new ds.DataTable("c51da", atts);
+                    DRGDAOImpl.c51da = new DataTable("c51da", atts);
                     if (null != rs) {
                         java.util.ArrayList records = new java.util.ArrayList();
                         while (rs.next()) {
-                            ds.GenericRecord record = new ds.GenericRecord(DRGDAOImpl.c51da);
+                            GenericRecord record = new GenericRecord(DRGDAOImpl.c51da);
                             for (int i = 0; i < atts.size(); i++) {
-                                ds.DataAttribute att = (ds.DataAttribute)atts.get(i);
+                                DataAttribute att = (DataAttribute)atts.get(i);
                                 record.setValueForKey(rs.getObject(att.name()), att.name());
                             }
                             records.add(record);
@@ -245,7 +245,7 @@ namespace com.drg51.dao {
                         // Pairs are added only after every row has been read, so a failure
                         // mid-read leaves the table empty.
                         for (int i = 0; i < records.size(); i++) {
-                            DRGDAOImpl.c51da.@add((ds.GenericRecord)records.get(i));
+                            DRGDAOImpl.c51da.@add((GenericRecord)records.get(i));
                         }
                     }
                     rs.close();
