@@ -1,6 +1,6 @@
 // Stand-in for java.lang.Number and the boxed number classes, Character and Math: parsing and
 // printing as Java does it (invariant culture, Java's double-to-string form).
-using Inv = global::System.Globalization.CultureInfo;
+using CultureInfo = global::System.Globalization.CultureInfo;
 using NumberStyles = global::System.Globalization.NumberStyles;
 
 namespace java.lang
@@ -49,7 +49,7 @@ namespace java.lang
 
 		public static string toString(int i)
 		{
-			return i.ToString(Inv.InvariantCulture);
+			return i.ToString(CultureInfo.InvariantCulture);
 		}
 
 		public override int intValue() { return this.value; }
@@ -94,10 +94,10 @@ namespace java.lang
 			long result;
 			// Java takes an optional sign and decimal digits only.
 			bool ok = s.Length > 0 && s.IndexOfAny(new char[] { ' ', '\t', '\r', '\n' }) < 0
-				&& long.TryParse(s, NumberStyles.AllowLeadingSign, Inv.InvariantCulture, out result)
+				&& long.TryParse(s, NumberStyles.AllowLeadingSign, CultureInfo.InvariantCulture, out result)
 				&& result >= min && result <= max;
 			if (!ok) throw NumberFormatException.forInputString(s);
-			return long.Parse(s, NumberStyles.AllowLeadingSign, Inv.InvariantCulture);
+			return long.Parse(s, NumberStyles.AllowLeadingSign, CultureInfo.InvariantCulture);
 		}
 
 		public override int intValue() { return (int)this.value; }
@@ -119,7 +119,7 @@ namespace java.lang
 
 		public override int hashCode() { return (int)(this.value ^ (this.value >> 32)); }
 
-		public override string toString() { return this.value.ToString(Inv.InvariantCulture); }
+		public override string toString() { return this.value.ToString(CultureInfo.InvariantCulture); }
 	}
 
 	public sealed class Short : Number
@@ -149,7 +149,7 @@ namespace java.lang
 
 		public override int hashCode() { return this.value; }
 
-		public override string toString() { return this.value.ToString(Inv.InvariantCulture); }
+		public override string toString() { return this.value.ToString(CultureInfo.InvariantCulture); }
 	}
 
 	public sealed class Byte : Number
@@ -179,7 +179,7 @@ namespace java.lang
 
 		public override int hashCode() { return (sbyte)this.value; }
 
-		public override string toString() { return ((sbyte)this.value).ToString(Inv.InvariantCulture); }
+		public override string toString() { return ((sbyte)this.value).ToString(CultureInfo.InvariantCulture); }
 	}
 
 	public sealed class Double : Number, Comparable.__Interface
@@ -202,7 +202,7 @@ namespace java.lang
 			string t = String.instancehelper_trim(s);
 			if (t.EndsWith("d") || t.EndsWith("D") || t.EndsWith("f") || t.EndsWith("F")) t = t.Substring(0, t.Length - 1);
 			double result;
-			if (t.Length == 0 || !double.TryParse(t, NumberStyles.Float, Inv.InvariantCulture, out result))
+			if (t.Length == 0 || !double.TryParse(t, NumberStyles.Float, CultureInfo.InvariantCulture, out result))
 			{
 				if (t == "NaN") return double.NaN;
 				if (t == "Infinity" || t == "+Infinity") return double.PositiveInfinity;
@@ -216,7 +216,7 @@ namespace java.lang
 		// computerized scientific notation outside 10^-3 .. 10^7.
 		public static string toString(double d)
 		{
-			return Format(d, d.ToString("R", Inv.InvariantCulture));
+			return Format(d, d.ToString("R", CultureInfo.InvariantCulture));
 		}
 
 		internal static string Format(double d, string shortest)
@@ -233,7 +233,7 @@ namespace java.lang
 			int e = s.IndexOfAny(new char[] { 'E', 'e' });
 			if (e >= 0)
 			{
-				exp = int.Parse(s.Substring(e + 1), NumberStyles.AllowLeadingSign, Inv.InvariantCulture);
+				exp = int.Parse(s.Substring(e + 1), NumberStyles.AllowLeadingSign, CultureInfo.InvariantCulture);
 				s = s.Substring(0, e);
 			}
 			int point = s.IndexOf('.');
@@ -265,7 +265,7 @@ namespace java.lang
 			{
 				sb.Append(digits[0]).Append('.');
 				sb.Append(digits.Length > 1 ? digits.Substring(1) : "0");
-				sb.Append('E').Append((intLen - 1).ToString(Inv.InvariantCulture));
+				sb.Append('E').Append((intLen - 1).ToString(CultureInfo.InvariantCulture));
 			}
 			return sb.ToString();
 		}
@@ -311,7 +311,7 @@ namespace java.lang
 
 		public static string toString(float f)
 		{
-			return Double.Format(f, f.ToString("R", Inv.InvariantCulture));
+			return Double.Format(f, f.ToString("R", CultureInfo.InvariantCulture));
 		}
 
 		public override int intValue() { return (int)this.value; }

@@ -8,7 +8,7 @@ using DbException = global::System.Data.Common.DbException;
 using DateTime = global::System.DateTime;
 using SysType = global::System.Type;
 using SysException = global::System.Exception;
-using Inv = global::System.Globalization.CultureInfo;
+using CultureInfo = global::System.Globalization.CultureInfo;
 
 namespace java.sql
 {
@@ -196,7 +196,7 @@ namespace java.sql
 			var b = new global::MySql.Data.MySqlClient.MySqlConnectionStringBuilder();
 			int colon = rest.LastIndexOf(':');
 			b.Server = colon >= 0 ? rest.Substring(0, colon) : (rest.Length == 0 ? "localhost" : rest);
-			b.Port = colon >= 0 ? uint.Parse(rest.Substring(colon + 1), Inv.InvariantCulture) : 3306u;
+			b.Port = colon >= 0 ? uint.Parse(rest.Substring(colon + 1), CultureInfo.InvariantCulture) : 3306u;
 			if (database.Length > 0) b.Database = database;
 			foreach (string pair in query.Split('&'))
 			{
@@ -526,12 +526,12 @@ namespace java.sql
 			{
 				DateTime d = (DateTime)v;
 				return this.reader.GetDataTypeName(index).ToUpperInvariant() == "DATE"
-					? d.ToString("yyyy-MM-dd", Inv.InvariantCulture)
-					: d.ToString("yyyy-MM-dd HH:mm:ss", Inv.InvariantCulture);
+					? d.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
+					: d.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture);
 			}
 			if (v is string) return (string)v;
 			if (v is float || v is double) return java.lang.String.valueOf(this.javaObject(index));
-			return global::System.Convert.ToString(v, Inv.InvariantCulture);
+			return global::System.Convert.ToString(v, CultureInfo.InvariantCulture);
 		}
 
 		public string getString(int columnIndex)
@@ -560,7 +560,7 @@ namespace java.sql
 				}
 			}
 			if (v is bool) return (bool)v ? 1 : 0;
-			return global::System.Convert.ToDouble(v, Inv.InvariantCulture);
+			return global::System.Convert.ToDouble(v, CultureInfo.InvariantCulture);
 		}
 
 		public int getInt(int columnIndex)
@@ -589,7 +589,7 @@ namespace java.sql
 			if (v == null) return null;
 			DateTime d;
 			if (v is DateTime) d = (DateTime)v;
-			else if (!DateTime.TryParse(global::System.Convert.ToString(v, Inv.InvariantCulture), Inv.InvariantCulture, global::System.Globalization.DateTimeStyles.None, out d))
+			else if (!DateTime.TryParse(global::System.Convert.ToString(v, CultureInfo.InvariantCulture), CultureInfo.InvariantCulture, global::System.Globalization.DateTimeStyles.None, out d))
 			{
 				throw new SQLException("Value '" + v + "' can not be represented as java.sql.Date", "S1009");
 			}

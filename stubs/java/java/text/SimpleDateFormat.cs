@@ -2,7 +2,7 @@
 // parses the numeric pattern letters (y, M, d, H, h, m, s, S, a) and quoted or plain literals,
 // through a java.util.Calendar of the format's locale (so th_TH gives Buddhist years, as in Java).
 using Sb = global::System.Text.StringBuilder;
-using Inv = global::System.Globalization.CultureInfo;
+using CultureInfo = global::System.Globalization.CultureInfo;
 using Calendar = java.util.Calendar;
 
 namespace java.text
@@ -139,7 +139,7 @@ namespace java.text
 
 		private static string pad(int value, int width)
 		{
-			return value.ToString(Inv.InvariantCulture).PadLeft(width, '0');
+			return value.ToString(CultureInfo.InvariantCulture).PadLeft(width, '0');
 		}
 
 		public override java.util.Date parse(string source)
@@ -198,7 +198,7 @@ namespace java.text
 				int digitsStart = pos;
 				while (pos < source.Length && source[pos] >= '0' && source[pos] <= '9' && (!abutting || pos - digitsStart < t.Length)) pos++;
 				if (pos == digitsStart) throw new ParseException("Unparseable date: \"" + source + "\"", start);
-				int value = int.Parse(source.Substring(digitsStart, pos - digitsStart), Inv.InvariantCulture);
+				int value = int.Parse(source.Substring(digitsStart, pos - digitsStart), CultureInfo.InvariantCulture);
 				if (negative) value = -value;
 				switch (t[0])
 				{

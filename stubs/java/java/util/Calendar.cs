@@ -6,7 +6,7 @@ using DateTime = global::System.DateTime;
 using DateTimeKind = global::System.DateTimeKind;
 using TimeSpan = global::System.TimeSpan;
 using TimeZoneInfo = global::System.TimeZoneInfo;
-using Inv = global::System.Globalization.CultureInfo;
+using CultureInfo = global::System.Globalization.CultureInfo;
 
 namespace java.util
 {
@@ -54,7 +54,7 @@ namespace java.util
 		public override string toString()
 		{
 			DateTime local = TimeZone.getDefault().toLocal(this.millis);
-			return local.ToString("ddd MMM dd HH:mm:ss", Inv.InvariantCulture) + " " + TimeZone.getDefault().shortName() + " " + local.Year.ToString(Inv.InvariantCulture);
+			return local.ToString("ddd MMM dd HH:mm:ss", CultureInfo.InvariantCulture) + " " + TimeZone.getDefault().shortName() + " " + local.Year.ToString(CultureInfo.InvariantCulture);
 		}
 	}
 
