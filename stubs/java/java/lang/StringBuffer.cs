@@ -1,12 +1,10 @@
 // Stand-in for java.lang.StringBuffer and java.lang.StringBuilder over System.Text.StringBuilder,
 // appending values in Java's printed form.
-using Sb = global::System.Text.StringBuilder;
-
 namespace java.lang
 {
 	public abstract class AbstractStringBuilder : Object
 	{
-		internal readonly Sb sb = new Sb();
+		internal readonly global::System.Text.StringBuilder sb = new global::System.Text.StringBuilder();
 
 		internal void put(string s)
 		{

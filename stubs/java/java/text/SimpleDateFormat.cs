@@ -1,7 +1,6 @@
 // Stand-in for java.text.Format, DateFormat, SimpleDateFormat and ParseException: formats and
 // parses the numeric pattern letters (y, M, d, H, h, m, s, S, a) and quoted or plain literals,
 // through a java.util.Calendar of the format's locale (so th_TH gives Buddhist years, as in Java).
-using Sb = global::System.Text.StringBuilder;
 using CultureInfo = global::System.Globalization.CultureInfo;
 using Calendar = java.util.Calendar;
 
@@ -102,7 +101,7 @@ namespace java.text
 		public override string format(java.util.Date date)
 		{
 			this.calendar.setTime(date);
-			Sb sb = new Sb();
+			global::System.Text.StringBuilder sb = new global::System.Text.StringBuilder();
 			foreach (string t in this.tokens())
 			{
 				if (t[0] == '\'')
