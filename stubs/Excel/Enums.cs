@@ -1,4 +1,4 @@
-// Stand-in for the Excel enumerations of Microsoft.Office.Interop.Excel that 007 names, with only the
+// Stand-in for the Excel enumerations of Microsoft.Office.Interop.Excel that the program names, with only the
 // constants it uses (values as Excel has them).
 namespace Microsoft.Office.Interop.Excel
 {

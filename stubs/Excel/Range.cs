@@ -74,7 +74,7 @@ namespace Microsoft.Office.Interop.Excel
             }
         }
 
-        // xlVAlignCenter, the one alignment 007 sets.
+        // xlVAlignCenter, the one alignment the program sets.
         public object VerticalAlignment
         {
             set { Restyle("valign center", style => style.VerticalAlignment = NPOI.SS.UserModel.VerticalAlignment.Center); }
@@ -85,7 +85,7 @@ namespace Microsoft.Office.Interop.Excel
             get { return new Borders(this); }
         }
 
-        // Lines are xlContinuous, xlThin, in the automatic colour: the one kind 007 draws.
+        // Lines are xlContinuous, xlThin, in the automatic colour: the one kind the program draws.
         public object BorderAround(object LineStyle, XlBorderWeight Weight, XlColorIndex ColorIndex)
         {
             BorderStyle line = BorderStyle.Thin;

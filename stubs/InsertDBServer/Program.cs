@@ -1,5 +1,5 @@
 // Stand-in for the InsertDBService web service, the server that frmExportData2 uploads its .ecd export to
-// (the real one can't be had). It answers the SOAP doService call that 007's InsertDBService proxy makes:
+// (the real one can't be had). It answers the SOAP doService call that the program's InsertDBService proxy makes:
 // it keeps the uploaded file in a folder, opens it the way the program's own .ecd import does
 // (clsFunction.Decrypt, then the zip), counts the claims in M_REGISTERDATA.xml by PERSON_TYPE
 // ("1" = OPD, "2" = IPD, as frmExportData2.controlDT counts them) and answers code, message, opd, ipd.
