@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 
 ' The members of EclaimDS that its other parts lack, in the typed-DataSet generator's form, written
-' from the DataTable definitions in those parts (M_HC_OPHEART's column settings from 007's older copy). Rows
-' that 007's copy has read a null column as it does there; M_SEV7 and M_SEV12 rows as M_SEV6/M_SEV8
+' from the DataTable definitions in those parts (M_HC_OPHEART's column settings from eClaimFrameworkWinApp's older copy). Rows
+' that the older copy has read a null column as it does there; M_SEV7 and M_SEV12 rows as M_SEV6/M_SEV8
 ' rows do.
 
 Partial Public Class EclaimDS
