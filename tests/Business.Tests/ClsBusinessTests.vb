@@ -2,7 +2,7 @@ Imports Xunit
 Imports _eClaim.Framework.DataAccess
 Imports _eClaim.Framework.Business
 
-' The screens of 007 and the checks of 008 query through ClsBusiness.Lc_Business on MariaDB.
+' The program's screens and eClaimFrameworkWinAppTest's checks query through ClsBusiness.Lc_Business on MariaDB.
 Public Class ClsBusinessTests
     Implements IDisposable
 
@@ -51,7 +51,7 @@ Public Class ClsBusinessTests
         Assert.Equal("", biz.FnDRGName("T0399"))
     End Sub
 
-    ' 008 runs its checks with ExecuteQuery from a BackgroundWorker, never opening the connection.
+    ' eClaimFrameworkWinAppTest runs its checks with ExecuteQuery from a BackgroundWorker, never opening the connection.
     <Fact>
     Public Sub ExecuteQueryOpensTheConnectionItself()
         Exec("insert into l_specialdiag (code, cost) values ('T0301', 15000)")

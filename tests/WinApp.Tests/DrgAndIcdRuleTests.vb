@@ -51,7 +51,7 @@ Public Class DrgScreenRows
     End Sub
 End Class
 
-''' <summary>frmCheckDRG_Person, frmCheckDRG_Group and frmCheckICDRule over IPD claims saved with 004's writers.</summary>
+''' <summary>frmCheckDRG_Person, frmCheckDRG_Group and frmCheckICDRule over IPD claims saved with clsBusinessEntity's writers.</summary>
 Public Class DrgAndIcdRuleTests
     Implements IClassFixture(Of DrgScreenRows)
 

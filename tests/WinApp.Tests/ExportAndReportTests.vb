@@ -9,7 +9,7 @@ Imports _eClaim.Framework.Common
 
 ''' <summary>
 ''' Export, first-stage validation and reports (frmExportData2 and the screens it opens, frmReport,
-''' frmReportFund), on claims of hospital 10011 saved with 004's writers as the registration screen
+''' frmReportFund), on claims of hospital 10011 saved with clsBusinessEntity's writers as the registration screen
 ''' saves them. The claims are of scheme NHS, so the screens' lists of waiting claims hold no other
 ''' helper's rows.
 ''' </summary>
