@@ -45,7 +45,7 @@ namespace com.drg51.module
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		private static DRGM innerProcess(DRGM drgM)
 		{
-			int num = 0;
+			int pairsFound = 0;
 			drgM.setDetails("2. DAGGER-ASTERISK CHECKING\n");
 			if (drgM != null && !Condition.isEmpty(drgM.getPdx()) && drgM.getSdxArray() != null && drgM.getSdxArray().Length > 0)
 			{
@@ -57,18 +57,18 @@ namespace com.drg51.module
 				{
 					// A non-empty result is the code that replaces the principal, and the old
 					// principal moves into the first secondary slot.
-					string text = instance.manDa(drgM.getPdx(), sdxArray[i]);
-					if (!Condition.isEmpty(text))
+					string asterisk = instance.manDa(drgM.getPdx(), sdxArray[i]);
+					if (!Condition.isEmpty(asterisk))
 					{
 						sdxArray[i] = drgM.getPdx();
-						drgM.setPdx(text);
+						drgM.setPdx(asterisk);
 						// Hold the old principal's detail object so it can be swapped in step with
 						// the codes, keeping each code paired with its detail.
 						ManDxM manPdx = drgM.getManPdx();
 						drgM.setManPdx(drgM.getManSdx()[i]);
 						drgM.setManSdx(manPdx, i);
 						drgM.setDetails(new StringBuilder().append("\tdagger-asterisk pair : ").append(sdxArray[i]).append("-").append(drgM.getPdx()).append("\n").toString());
-						num++;
+						pairsFound++;
 						break;
 					}
 				}
@@ -76,7 +76,7 @@ namespace com.drg51.module
 			}
 			// This is logged whenever no swap happened, including when the guard above skipped the
 			// check.
-			if (num == 0)
+			if (pairsFound == 0)
 			{
 				drgM.setDetails("\tNo dagger-asterisk pair\n");
 			}
