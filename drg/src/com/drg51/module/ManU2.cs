@@ -101,12 +101,12 @@ namespace com.drg51.module
 		private static DRGM innerProcess(DRGM drgM)
 		{
 			drgM.setDetails("3. U2 CHECKING\n");
-			int num = 0;
+			int pairsFound = 0;
 			if (drgM != null && !Condition.isEmpty(drgM.getPdx()) && drgM.getSdxArray() != null && drgM.getSdxArray().Length > 0)
 			{
 				string[] sdxArray = drgM.getSdxArray();
 				ManDxM[] manSdx = drgM.getManSdx();
-				string[] array = new string[]
+				string[] neoplasmPrefixes = new string[]
 				{
 					"D00",
 					"D01",
@@ -153,15 +153,15 @@ namespace com.drg51.module
 								// After the swap, manSdx[i] holds the old principal, so the log
 								// reads old then new, for example "Z511-C509".
 								drgM.setDetails(new StringBuilder().append("\tU2 pair: ").append(manSdx[i].getCode()).append("-").append(drgM.getManPdx().getCode()).append("\n").toString());
-								num++;
+								pairsFound++;
 								break;
 							}
 							// Otherwise the listed D prefixes are tried. This break only leaves
 							// the prefix loop, but the new principal no longer matches Z510 or
 							// Z511, so no further swap follows.
-							for (int j = 0; j < array.Length; j++)
+							for (int j = 0; j < neoplasmPrefixes.Length; j++)
 							{
-								if (manSdx[i] != null && manSdx[i].getCode() != null && global::java.lang.String.instancehelper_startsWith(global::java.lang.String.instancehelper_trim(manSdx[i].getCode()), array[j]))
+								if (manSdx[i] != null && manSdx[i].getCode() != null && global::java.lang.String.instancehelper_startsWith(global::java.lang.String.instancehelper_trim(manSdx[i].getCode()), neoplasmPrefixes[j]))
 								{
 									string pdx2 = drgM.getPdx();
 									ManDxM manPdx2 = drgM.getManPdx();
@@ -170,7 +170,7 @@ namespace com.drg51.module
 									sdxArray[i] = pdx2;
 									manSdx[i] = manPdx2;
 									drgM.setDetails(new StringBuilder().append("\tU2 pair: ").append(manSdx[i].getCode()).append("-").append(drgM.getManPdx().getCode()).append("\n").toString());
-									num++;
+									pairsFound++;
 									break;
 								}
 							}
@@ -190,7 +190,7 @@ namespace com.drg51.module
 					drgM.setNextRecord(true);
 					drgM.setDetails("\tNo U2 pair:PDX is Z510 or Z511 and SDX is null\n");
 				}
-				if (num == 0)
+				if (pairsFound == 0)
 				{
 					drgM.setDetails("\tNo U2 pair\n");
 				}
