@@ -343,9 +343,9 @@ namespace com.icdauto06
 				&& !java.lang.String.instancehelper_equals((string)arrayList.get(position1), firstCode) 
 				&& java.lang.String.instancehelper_equals((string)arrayList.get(position2), firstCode))
 			{
-				object obj = arrayList.get(position1);
+				object displacedCode = arrayList.get(position1);
 				arrayList.set(position1, firstCode);
-				arrayList.set(position2, obj);
+				arrayList.set(position2, displacedCode);
 			}
 			this.marker = "here";
 			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.action);
@@ -376,14 +376,14 @@ namespace com.icdauto06
 			this.replacedCodes.clear();
 			this.reorderedCodes.clear();
 			this.inputCodes.clear();
-			string text = java.lang.String.instancehelper_toLowerCase(sInput);
+			string lowerInput = java.lang.String.instancehelper_toLowerCase(sInput);
 			// Dots are removed so that codes match the dot-free index terms. Spaces around the
 			// commas are removed so that codes compare equal to the codes in the rules.
-			string[] array = java.lang.String.instancehelper_split(java.lang.String.instancehelper_trim(text.Replace(".", "")), "\\s*,\\s*");
+			string[] codes = java.lang.String.instancehelper_split(java.lang.String.instancehelper_trim(lowerInput.Replace(".", "")), "\\s*,\\s*");
 			// split always returns at least one element, so the else branch never runs.
-			if (array.Length > 0)
+			if (codes.Length > 0)
 			{
-				this.inputCodes.addAll(Arrays.asList(array));
+				this.inputCodes.addAll(Arrays.asList(codes));
 			}
 			else
 			{
