@@ -72,17 +72,17 @@ namespace com.icdauto06
 			}
 			else
 			{
-				ArrayList arrayList = new ArrayList();
+				ArrayList nonEmptyCodes = new ArrayList();
 				// The loop runs to the input's size, but listICD is assumed to have the same
 				// length. It is the same list object whenever the helper in this pass ran.
 				for (int k = 0; k < list.size(); k++)
 				{
 					if (!java.lang.String.instancehelper_equals((string)this.listICD.get(k), ""))
 					{
-						arrayList.add(this.listICD.get(k));
+						nonEmptyCodes.add(this.listICD.get(k));
 					}
 				}
-				this.listICD = arrayList;
+				this.listICD = nonEmptyCodes;
 			}
 			return this.listICD;
 		}
@@ -128,15 +128,15 @@ namespace com.icdauto06
 			}
 			else
 			{
-				ArrayList arrayList = new ArrayList();
+				ArrayList nonEmptyCodes = new ArrayList();
 				for (int k = 0; k < list.size(); k++)
 				{
 					if (!java.lang.String.instancehelper_equals((string)this.listICD.get(k), ""))
 					{
-						arrayList.add(this.listICD.get(k));
+						nonEmptyCodes.add(this.listICD.get(k));
 					}
 				}
-				this.listICD = arrayList;
+				this.listICD = nonEmptyCodes;
 			}
 			return this.listICD;
 		}
@@ -181,15 +181,15 @@ namespace com.icdauto06
 			}
 			else
 			{
-				ArrayList arrayList = new ArrayList();
+				ArrayList nonEmptyCodes = new ArrayList();
 				for (int k = 0; k < list.size(); k++)
 				{
 					if (!java.lang.String.instancehelper_equals((string)this.listICD.get(k), ""))
 					{
-						arrayList.add(this.listICD.get(k));
+						nonEmptyCodes.add(this.listICD.get(k));
 					}
 				}
-				this.listICD = arrayList;
+				this.listICD = nonEmptyCodes;
 			}
 			return this.listICD;
 		}
