@@ -214,9 +214,8 @@ namespace com.icdauto06
  
 		private ArrayList mergeCode(ArrayList list, string input, int position1, int position2)
 		{
-			// This is the caller's list itself, not a copy, so changes show up at once to later
+			// list is the caller's list itself, not a copy, so changes show up at once to later
 			// pairs in the same pass.
-			ArrayList arrayList = list;
 			this.marker = "MergeCode";
 			IndexSearcher indexSearcher = this.getLucene();
 			Version version = Version.LUCENE_30;
@@ -243,17 +242,17 @@ namespace com.icdauto06
 			this.closeLucene(indexSearcher);
 			if (!java.lang.String.instancehelper_isEmpty(newCode))
 			{
-				arrayList.set(position1, newCode);
+				list.set(position1, newCode);
 				// The merged partner becomes "" instead of being removed, so the indexes i and j
 				// in the caller's loops still point at the same slots. The empty entries are
 				// dropped after the loops end.
-				arrayList.set(position2, "");
+				list.set(position2, "");
 			}
 			// The rule line is recorded even when the cut code was empty and the list was not
 			// changed.
 			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.action);
 			this.addRules(this.rule);
-			return arrayList;
+			return list;
 		}
  
 		private void addRules(string newRule)
@@ -263,7 +262,6 @@ namespace com.icdauto06
 
 		private ArrayList changeTo(ArrayList list, string input, int position1, int position2)
 		{
-			ArrayList arrayList = list;
 			IndexSearcher indexSearcher = this.getLucene();
 			Version version = Version.LUCENE_30;
     		Analyzer analyzer;
@@ -298,23 +296,22 @@ namespace com.icdauto06
 			this.closeLucene(indexSearcher);
 			if (!java.lang.String.instancehelper_isEmpty(newCode))
 			{
-				if (java.lang.String.instancehelper_equals((string)arrayList.get(position1), oldCode))
+				if (java.lang.String.instancehelper_equals((string)list.get(position1), oldCode))
 				{
-					arrayList.set(position1, newCode);
+					list.set(position1, newCode);
 				}
-				else if (java.lang.String.instancehelper_equals((string)arrayList.get(position2), oldCode))
+				else if (java.lang.String.instancehelper_equals((string)list.get(position2), oldCode))
 				{
-					arrayList.set(position2, newCode);
+					list.set(position2, newCode);
 				}
 			}
 			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.action);
 			this.addRules(this.rule);
-			return arrayList;
+			return list;
 		}
  
 		private ArrayList setPos(ArrayList list, string input, int position1, int position2)
 		{
-			ArrayList arrayList = list;
 			IndexSearcher indexSearcher = this.getLucene();
 			Version version = Version.LUCENE_30;
     		Analyzer analyzer;
@@ -340,17 +337,17 @@ namespace com.icdauto06
 			// Swap only when the second code is the one that must come first and the first code is
 			// not. A pair already in order is left as it is.
 			if (!java.lang.String.instancehelper_isEmpty(firstCode) 
-				&& !java.lang.String.instancehelper_equals((string)arrayList.get(position1), firstCode) 
-				&& java.lang.String.instancehelper_equals((string)arrayList.get(position2), firstCode))
+				&& !java.lang.String.instancehelper_equals((string)list.get(position1), firstCode) 
+				&& java.lang.String.instancehelper_equals((string)list.get(position2), firstCode))
 			{
-				object displacedCode = arrayList.get(position1);
-				arrayList.set(position1, firstCode);
-				arrayList.set(position2, displacedCode);
+				object displacedCode = list.get(position1);
+				list.set(position1, firstCode);
+				list.set(position2, displacedCode);
 			}
 			this.marker = "here";
 			this.rule = java.lang.String.instancehelper_concat(java.lang.String.instancehelper_concat(input, " "), this.action);
 			this.addRules(this.rule);
-			return arrayList;
+			return list;
 		}
 
 		public APIRule()
