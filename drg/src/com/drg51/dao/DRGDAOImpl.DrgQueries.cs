@@ -272,10 +272,10 @@ namespace com.drg51.dao {
 					HashMap map2 = new HashMap();
 					map.put("CODE1", code2);
 					map.put("CODE2", code1);
-					List list2 = c51pcom.getRecords( map, new SortOrdering("CODE") );
-					if(list2 != null){
-						for( int i=0; i<list2.size(); i++ ){
-	  						GenericRecord record = (GenericRecord)list2.get(i);
+					List reversedList = c51pcom.getRecords( map, new SortOrdering("CODE") );
+					if(reversedList != null){
+						for( int i=0; i<reversedList.size(); i++ ){
+	  						GenericRecord record = (GenericRecord)reversedList.get(i);
 	  						result = record.stringValueForKey("CODE");
 	  					}
 					}
