@@ -269,7 +269,6 @@ namespace com.drg51.dao {
 	  					result = record.stringValueForKey("CODE");
 	  				}
 				}else{
-					HashMap map2 = new HashMap();
 					map.put("CODE1", code2);
 					map.put("CODE2", code1);
 					List reversedList = c51pcom.getRecords( map, new SortOrdering("CODE") );
