@@ -51,15 +51,15 @@ namespace com.drg51.dao
                     java.util.Map pcdMap = new java.util.HashMap();
                     pcdMap.put("CODE", procCd[0].Trim());
 
-                    java.util.List list1 = c51proc.getRecords(pcdMap, new SortOrdering("CODE"));
+                    java.util.List records = c51proc.getRecords(pcdMap, new SortOrdering("CODE"));
                     // A code with no procedure row is skipped and adds nothing to the result.
-                    if (list1 != null && list1.size() > 0)
+                    if (records != null && records.size() > 0)
                     {
                         // Each matching row overwrites every field, so when several rows share a
                         // CODE the last one in CODE order wins.
-                        for (int i = 0; i < list1.size(); i++)
+                        for (int i = 0; i < records.size(); i++)
                         {
-                            GenericRecord record = (GenericRecord)list1.get(i);
+                            GenericRecord record = (GenericRecord)records.get(i);
 
                             manproc.setCode(record.stringValueForKey("CODE"));
                             manproc.setProcGr(record.intValueForKey("PROCGR"));
@@ -142,10 +142,10 @@ namespace com.drg51.dao
                         if (strPcd.IndexOf(">") > -1 || strPcd.IndexOf("=") > -1)
                         {
                             ////////////PdxPdc ProcGrp
-                            list1 = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
-                            for (int k = 0; k < list1.size(); k++)
+                            records = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
+                            for (int k = 0; k < records.size(); k++)
                             {
-                                GenericRecord record = (GenericRecord)list1.get(k);
+                                GenericRecord record = (GenericRecord)records.get(k);
                                 String pdc = record.stringValueForKey("PDC");
 
                                 if (manproc.getPdc() == null)
@@ -164,10 +164,10 @@ namespace com.drg51.dao
                             // resolved key already returned rows. No MDC filter is ever set in
                             // this overload.
                             pcdMap.put("CODE", procCd[0] + ">1");
-                            list1 = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
-                            for (int k = 0; k < list1.size(); k++)
+                            records = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
+                            for (int k = 0; k < records.size(); k++)
                             {
-                                GenericRecord record = (GenericRecord)list1.get(k);
+                                GenericRecord record = (GenericRecord)records.get(k);
                                 String pdc = record.stringValueForKey("PDC");
 
                                 if (manproc.getPdc() == null)
@@ -187,10 +187,10 @@ namespace com.drg51.dao
                             pcdMap.remove("MDC");
                             pcdMap.put("CODE", procCd[0]);
 
-                            list1 = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
-                            for (int k = 0; k < list1.size(); k++)
+                            records = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
+                            for (int k = 0; k < records.size(); k++)
                             {
-                                GenericRecord record = (GenericRecord)list1.get(k);
+                                GenericRecord record = (GenericRecord)records.get(k);
                                 String pdc = record.stringValueForKey("PDC");
 
                                 if (manproc.getPdc() == null)
@@ -202,7 +202,7 @@ namespace com.drg51.dao
                                     manproc.setPdc(manproc.getPdc() + ":" + pdc);
                                 }
                             }
-                            list1.clear();
+                            records.clear();
                         }
                         else
                         {
@@ -210,10 +210,10 @@ namespace com.drg51.dao
                             pcdMap.remove("MDC");
                             pcdMap.put("CODE", strPcd);
 
-                            list1 = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
-                            for (int k = 0; k < list1.size(); k++)
+                            records = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
+                            for (int k = 0; k < records.size(); k++)
                             {
-                                GenericRecord record = (GenericRecord)list1.get(k);
+                                GenericRecord record = (GenericRecord)records.get(k);
                                 String pdc = record.stringValueForKey("PDC");
 
                                 if (manproc.getPdc() == null)
@@ -239,10 +239,10 @@ namespace com.drg51.dao
                             pcdMap.remove("CODE");
                             pcdMap.put("CODE", manproc.getCode());
 
-                            list1 = c51ax.getRecords(pcdMap, new SortOrdering("CODE"));
-                            for (int k = 0; k < list1.size(); k++)
+                            records = c51ax.getRecords(pcdMap, new SortOrdering("CODE"));
+                            for (int k = 0; k < records.size(); k++)
                             {
-                                GenericRecord record = (GenericRecord)list1.get(k);
+                                GenericRecord record = (GenericRecord)records.get(k);
                                 String ax = record.stringValueForKey("AX");
 
                                 if (manproc.getAx() == null)
@@ -254,7 +254,7 @@ namespace com.drg51.dao
                                     manproc.setAx(manproc.getAx() + ":" + ax);
                                 }
                             }
-                            list1.clear();
+                            records.clear();
                         }
                         else
                         {
@@ -264,10 +264,10 @@ namespace com.drg51.dao
                         pcdMap.remove("CODE");
                         pcdMap.put("CODE", procCd[0]);
 
-                        list1 = c51ax.getRecords(pcdMap, new SortOrdering("CODE"));
-                        for (int k = 0; k < list1.size(); k++)
+                        records = c51ax.getRecords(pcdMap, new SortOrdering("CODE"));
+                        for (int k = 0; k < records.size(); k++)
                         {
-                            GenericRecord record = (GenericRecord)list1.get(k);
+                            GenericRecord record = (GenericRecord)records.get(k);
                             String ax = record.stringValueForKey("AX");
 
                             if (manproc.getAx() == null)
@@ -302,7 +302,7 @@ namespace com.drg51.dao
                         // The map and list are created again for each code, so clearing them only
                         // releases their contents.
                         pcdMap.clear();
-                        list1.clear();
+                        records.clear();
 
                         list.Add(manproc);
                     }
@@ -350,15 +350,15 @@ namespace com.drg51.dao
                 java.util.Map pcdMap = new java.util.HashMap();
                 pcdMap.put("CODE", procCd[0].Trim());
 
-                java.util.List list1 = null;
-                list1 = c51proc.getRecords(pcdMap, new SortOrdering("CODE"));
-                if (list1 != null && list1.size() > 0)
+                java.util.List records = null;
+                records = c51proc.getRecords(pcdMap, new SortOrdering("CODE"));
+                if (records != null && records.size() > 0)
                 {
                     // Each matching row overwrites every field, so when several rows share a CODE
                     // the last one in CODE order wins.
-                    for (int i = 0; i < list1.size(); i++)
+                    for (int i = 0; i < records.size(); i++)
                     {
-                        GenericRecord record = (GenericRecord)list1.get(i);
+                        GenericRecord record = (GenericRecord)records.get(i);
 
                         manproc.setCode(record.stringValueForKey("CODE"));
                         manproc.setProcGr(record.intValueForKey("PROCGR"));
@@ -439,12 +439,12 @@ namespace com.drg51.dao
                 // results are joined with ":".
                 if (strPcd.IndexOf(">") > -1 || strPcd.IndexOf("=") > -1)
                 {
-                    list1 = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
-                    if (list1 != null && list1.size() > 0)
+                    records = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
+                    if (records != null && records.size() > 0)
                     {
-                        for (int i = 0; i < list1.size(); i++)
+                        for (int i = 0; i < records.size(); i++)
                         {
-                            GenericRecord record = (GenericRecord)list1.get(i);
+                            GenericRecord record = (GenericRecord)records.get(i);
                             String pdc = record.stringValueForKey("PDC");
 
                             if (manproc.getPdc() == null)
@@ -461,10 +461,10 @@ namespace com.drg51.dao
                     {//12/29   보건소사업장은 +1 사용 함
                         pcdMap.remove("CODE");
                         pcdMap.put("CODE", procCd[0] + ">1");
-                        list1 = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
-                        for (int i = 0; i < list1.size(); i++)
+                        records = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
+                        for (int i = 0; i < records.size(); i++)
                         {
-                            GenericRecord record = (GenericRecord)list1.get(i);
+                            GenericRecord record = (GenericRecord)records.get(i);
                             String pdc = record.stringValueForKey("PDC");
 
                             if (manproc.getPdc() == null)
@@ -483,10 +483,10 @@ namespace com.drg51.dao
                     pcdMap.remove("MDC");
                     pcdMap.put("CODE", procCd[0]);
 
-                    java.util.List list2 = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
-                    for (int i = 0; i < list2.size(); i++)
+                    java.util.List bareCodeRecords = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
+                    for (int i = 0; i < bareCodeRecords.size(); i++)
                     {
-                        GenericRecord record = (GenericRecord)list2.get(i);
+                        GenericRecord record = (GenericRecord)bareCodeRecords.get(i);
                         String pdc = record.stringValueForKey("PDC");
                         if (manproc.getPdc() == null)
                         {
@@ -497,7 +497,7 @@ namespace com.drg51.dao
                             manproc.setPdc(manproc.getPdc() + ":" + pdc);
                         }
                     }
-                    list1.clear();
+                    records.clear();
                 }
                 else
                 {
@@ -505,10 +505,10 @@ namespace com.drg51.dao
                     pcdMap.remove("MDC");
                     pcdMap.put("CODE", strPcd);
 
-                    list1 = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
-                    for (int i = 0; i < list1.size(); i++)
+                    records = c51prpdc.getRecords(pcdMap, new SortOrdering("CODE"));
+                    for (int i = 0; i < records.size(); i++)
                     {
-                        GenericRecord record = (GenericRecord)list1.get(i);
+                        GenericRecord record = (GenericRecord)records.get(i);
                         String pdc = record.stringValueForKey("PDC");
 
                         if (manproc.getPdc() == null)
@@ -533,10 +533,10 @@ namespace com.drg51.dao
                     pcdMap.remove("CODE");
                     pcdMap.put("CODE", manproc.getCode());
 
-                    list1 = c51ax.getRecords(pcdMap, new SortOrdering("CODE"));
-                    for (int i = 0; i < list1.size(); i++)
+                    records = c51ax.getRecords(pcdMap, new SortOrdering("CODE"));
+                    for (int i = 0; i < records.size(); i++)
                     {
-                        GenericRecord record = (GenericRecord)list1.get(i);
+                        GenericRecord record = (GenericRecord)records.get(i);
                         String ax = record.stringValueForKey("AX");
 
                         if (manproc.getAx() == null)
@@ -548,7 +548,7 @@ namespace com.drg51.dao
                             manproc.setAx(manproc.getAx() + ":" + ax);
                         }
                     }
-                    list1.clear();
+                    records.clear();
                 }
                 else
                 {
@@ -558,10 +558,10 @@ namespace com.drg51.dao
                 pcdMap.remove("CODE");
                 pcdMap.put("CODE", procCd[0]);
 
-                list1 = c51ax.getRecords(pcdMap, new SortOrdering("CODE"));
-                for (int i = 0; i < list1.size(); i++)
+                records = c51ax.getRecords(pcdMap, new SortOrdering("CODE"));
+                for (int i = 0; i < records.size(); i++)
                 {
-                    GenericRecord record = (GenericRecord)list1.get(i);
+                    GenericRecord record = (GenericRecord)records.get(i);
                     String ax = record.stringValueForKey("AX");
 
                     if (manproc.getAx() == null)
@@ -594,7 +594,7 @@ namespace com.drg51.dao
                 }
 
                 pcdMap.clear();
-                list1.clear();
+                records.clear();
 
             }
             catch (Exception e)
