@@ -350,8 +350,7 @@ namespace com.drg51.dao
                 java.util.Map pcdMap = new java.util.HashMap();
                 pcdMap.put("CODE", procCd[0].Trim());
 
-                java.util.List records = null;
-                records = c51proc.getRecords(pcdMap, new SortOrdering("CODE"));
+                java.util.List records = c51proc.getRecords(pcdMap, new SortOrdering("CODE"));
                 if (records != null && records.size() > 0)
                 {
                     // Each matching row overwrites every field, so when several rows share a CODE
