@@ -18,9 +18,9 @@ namespace com.drg51.module
 		[LineNumberTable(new byte[] { 3, 104, 100, 116, 104, 103, 239, 60, 234, 72 })]
 		internal static MDC28D initSdx(ManDxM[] manSdxDesc, MDC28D md)
 		{
-			if (manSdxDesc != null && ((Array)manSdxDesc).Length > 0)
+			if (manSdxDesc != null && manSdxDesc.Length > 0)
 			{
-				for (int i = 0; i < ((Array)manSdxDesc).Length; i++)
+				for (int i = 0; i < manSdxDesc.Length; i++)
 				{
 					// The isSdxAx99CX test keeps the first matching diagnosis: its index is stored
 					// and later matches do not overwrite it.
@@ -45,9 +45,9 @@ namespace com.drg51.module
 		})]
 		internal static MDC28D initProc(ManProcM[] manProcDesc, MDC28D md)
 		{
-			if (manProcDesc != null && ((Array)manProcDesc).Length > 0)
+			if (manProcDesc != null && manProcDesc.Length > 0)
 			{
-				for (int i = 0; i < ((Array)manProcDesc).Length; i++)
+				for (int i = 0; i < manProcDesc.Length; i++)
 				{
 					// A single procedure may set both flags, since the two checks are not
 					// exclusive.
@@ -133,7 +133,7 @@ namespace com.drg51.module
 					drgM.setDc("2868");
 					drgM.setDrg("28689");
 				}
-				else if (drgM.getManProc() != null && ((Array)drgM.getManProc()).Length > 0)
+				else if (drgM.getManProc() != null && drgM.getManProc().Length > 0)
 				{
 					// chosenRank holds the rank of the group chosen so far; 0 means none yet. A procedure
 					// replaces the group only when none is set or its rank is equal to or lower

@@ -30,11 +30,11 @@ namespace com.drg51.module
 		internal static global::com.drg51.module.MDC6D initSdx(global::com.drg5.model.ManDxM[] mandx, global::com.drg51.module.MDC6D mdc6D)
 		{
 			// An empty or null list leaves mdc6D unchanged.
-			if (mandx != null && (int)mandx.Length > 0)
+			if (mandx != null && mandx.Length > 0)
 			{
 				// The counter is cast through sbyte, so more than 127 diagnoses would wrap the
 				// index negative.
-				for (int i = 0; i < (int)mandx.Length; i = (int)((sbyte)(i + 1)))
+				for (int i = 0; i < mandx.Length; i = (sbyte)(i + 1))
 				{
 					// Only the first matching diagnosis is recorded. The guard keeps a later match
 					// from overwriting the stored position.
@@ -85,11 +85,11 @@ namespace com.drg51.module
 		internal static global::com.drg51.module.MDC6D initProc(global::com.drg5.model.ManProcM[] manProcM, global::com.drg51.module.MDC6D mdc6D)
 		{
 			// A null or empty procedure array leaves all procedure flags false.
-			if (manProcM != null && (int)manProcM.Length > 0)
+			if (manProcM != null && manProcM.Length > 0)
 			{
 				// This uses the same sbyte wrap on the counter as initSdx, so the limit is 127
 				// procedures.
-				for (int i = 0; i < (int)manProcM.Length; i = (int)((sbyte)(i + 1)))
+				for (int i = 0; i < manProcM.Length; i = (sbyte)(i + 1))
 				{
 					if (Condition.chkAxAndPdc(manProcM[i].getAx(), "6PBX") && !mdc6D.isProcAx6PBX())
 					{
@@ -480,7 +480,7 @@ namespace com.drg51.module
 			{
 				// The counter is cast through short on each step, so more than 32767 procedures
 				// would wrap the index.
-				for (int j = 0; j < (int)drgM.getManProc().Length; j = (short)(j + 1))
+				for (int j = 0; j < drgM.getManProc().Length; j = (short)(j + 1))
 				{
 					// A 6PS match takes rank 3, which no later rule can beat, so the loop stops
 					// right away. If a rank of 1 or 2 were already held, the match is skipped and
