@@ -101,7 +101,7 @@ namespace java.sql
 		{
 			java.util.Calendar c = java.util.Calendar.getInstance();
 			c.setTimeInMillis(this.getTime());
-			return c.get(1).ToString("0000") + "-" + (c.get(2) + 1).ToString("00") + "-" + c.get(5).ToString("00");
+			return c.get(java.util.Calendar.YEAR).ToString("0000") + "-" + (c.get(java.util.Calendar.MONTH) + 1).ToString("00") + "-" + c.get(java.util.Calendar.DAY_OF_MONTH).ToString("00");
 		}
 	}
 
