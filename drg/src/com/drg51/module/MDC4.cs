@@ -99,23 +99,23 @@ namespace com.drg51.module
 		/// </summary>
 		private static DRGM innerProcess(DRGM drgM)
 		{
-			MDC4D mDC4D = new MDC4D();
+			MDC4D mdc4D = new MDC4D();
 			int chosenRank = 0;
-			mDC4D = initSdx(drgM.getManSdxDesc(), mDC4D);
-			mDC4D = initProc(drgM.getManProc(), mDC4D);
+			mdc4D = initSdx(drgM.getManSdxDesc(), mdc4D);
+			mdc4D = initProc(drgM.getManProc(), mdc4D);
 			// Entry needs a 99PDX procedure, a 4BX principal diagnosis or a 4BX secondary
 			// diagnosis. A stay under 21 days never qualifies here.
-			if (mDC4D.isProcAx99PDX() || com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "4BX") || mDC4D.isSdxAx4BX())
+			if (mdc4D.isProcAx99PDX() || com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "4BX") || mdc4D.isSdxAx4BX())
 			{
 				if (drgM.getLos() >= 21)
 				{
 					// A secondary diagnosis is marked as used only when it alone qualified the
 					// case, with no 99PDX procedure and no 4BX principal diagnosis.
-					if (!mDC4D.isProcAx99PDX() && !com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "4BX") && mDC4D.isSdxAx4BX())
+					if (!mdc4D.isProcAx99PDX() && !com.drg5.model.util.Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "4BX") && mdc4D.isSdxAx4BX())
 					{
-						drgM.setManSdxUsedTrue((sbyte)mDC4D.getNumSdxAx4BX());
+						drgM.setManSdxUsedTrue((sbyte)mdc4D.getNumSdxAx4BX());
 					}
-					if (mDC4D.isProcAx99PCX())
+					if (mdc4D.isProcAx99PCX())
 					{
 						// chosenRank is always 0 at this point, so the category is always assigned.
 						if (chosenRank >= 1 || chosenRank == 0)
@@ -256,28 +256,28 @@ namespace com.drg51.module
 					// The paired conditions go from most specific to least specific. The case
 					// needing both diagnoses and both procedures has to be tested before the
 					// single-pair cases, or it would never be reached.
-					if (mDC4D.isSdxAx99BX() && mDC4D.isSdxAx99CX() && mDC4D.isProcAx99PEX() && mDC4D.isProcAx99PFX())
+					if (mdc4D.isSdxAx99BX() && mdc4D.isSdxAx99CX() && mdc4D.isProcAx99PEX() && mdc4D.isProcAx99PFX())
 					{
 						drgM.setDc("0465");
 						// Only the secondary diagnoses that justified the category are marked as
 						// used.
-						drgM.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgM.getManSdx(), (byte)mDC4D.getNumSdxAx99BX(), (byte)mDC4D.getNumSdxAx99CX()));
+						drgM.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgM.getManSdx(), (byte)mdc4D.getNumSdxAx99BX(), (byte)mdc4D.getNumSdxAx99CX()));
 					}
-					else if (mDC4D.isSdxAx99CX() && mDC4D.isProcAx99PFX())
+					else if (mdc4D.isSdxAx99CX() && mdc4D.isProcAx99PFX())
 					{
 						drgM.setDc("0466");
-						drgM.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgM.getManSdx(), (byte)mDC4D.getNumSdxAx99CX()));
+						drgM.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgM.getManSdx(), (byte)mdc4D.getNumSdxAx99CX()));
 					}
-					else if (mDC4D.isSdxAx99BX() && mDC4D.isProcAx99PEX())
+					else if (mdc4D.isSdxAx99BX() && mdc4D.isProcAx99PEX())
 					{
 						drgM.setDc("0467");
-						drgM.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgM.getManSdx(), (byte)mDC4D.getNumSdxAx99BX()));
+						drgM.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgM.getManSdx(), (byte)mdc4D.getNumSdxAx99BX()));
 					}
-					else if (mDC4D.isProcAx4PCX())
+					else if (mdc4D.isProcAx4PCX())
 					{
 						drgM.setDc("0468");
 					}
-					else if (mDC4D.isProcAx99PBX())
+					else if (mdc4D.isProcAx99PBX())
 					{
 						drgM.setDc("0469");
 					}

@@ -22,7 +22,7 @@ namespace com.drg51.module
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[LineNumberTableAttribute(new byte[] { 160, 66, 104, 132, 116, 104, 103, 231, 59, 234, 73 })]
-		internal static com.drg51.module.MDC9D initSdxPdc(com.drg5.model.ManDxM[] listSdxs, com.drg51.module.MDC9D ddK)
+		internal static com.drg51.module.MDC9D initSdxPdc(com.drg5.model.ManDxM[] listSdxs, com.drg51.module.MDC9D mdc9D)
 		{
 			// A null or empty list leaves every flag false and every stored index at 255.
 			if (listSdxs != null && listSdxs.Length > 0)
@@ -30,121 +30,121 @@ namespace com.drg51.module
 				int iSdx = 0;
 				while (iSdx < listSdxs.Length)
 				{
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxs[iSdx].getPdc(), "9E") && !ddK.isSdxPdc9E())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxs[iSdx].getPdc(), "9E") && !mdc9D.isSdxPdc9E())
 					{
-						ddK.setSdxPdc9E(true);
-						ddK.setNumSdxPdc9E((byte)iSdx);
+						mdc9D.setSdxPdc9E(true);
+						mdc9D.setNumSdxPdc9E((byte)iSdx);
 					}
 					iSdx++;
 				}
 			}
-			return ddK;
+			return mdc9D;
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[LineNumberTableAttribute(new byte[] { 160, 80, 110, 135, 116, 104, 103, 143, 116, 104, 103, 239, 54, 237, 78 })]
-		internal static com.drg51.module.MDC9D initSdx(com.drg5.model.ManDxM[] listSdxsDesc, com.drg51.module.MDC9D ddK)
+		internal static com.drg51.module.MDC9D initSdx(com.drg5.model.ManDxM[] listSdxsDesc, com.drg51.module.MDC9D mdc9D)
 		{
 			if (listSdxsDesc != null && listSdxsDesc.Length > 0)
 			{
 				int iSdx = 0;
 				while (iSdx < listSdxsDesc.Length)
 				{
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxsDesc[iSdx].getAx(), "99BX") && !ddK.isSdxAx99BX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxsDesc[iSdx].getAx(), "99BX") && !mdc9D.isSdxAx99BX())
 					{
-						ddK.setSdxAx99BX(true);
-						ddK.setNumSdxAx99BX((byte)listSdxsDesc[iSdx].getRealIndex());
+						mdc9D.setSdxAx99BX(true);
+						mdc9D.setNumSdxAx99BX((byte)listSdxsDesc[iSdx].getRealIndex());
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxsDesc[iSdx].getAx(), "99CX") && !ddK.isSdxAx99CX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listSdxsDesc[iSdx].getAx(), "99CX") && !mdc9D.isSdxAx99CX())
 					{
-						ddK.setSdxAx99CX(true);
-						ddK.setNumSdxAx99CX((byte)listSdxsDesc[iSdx].getRealIndex());
+						mdc9D.setSdxAx99CX(true);
+						mdc9D.setNumSdxAx99CX((byte)listSdxsDesc[iSdx].getRealIndex());
 					}
 					iSdx++;
 				}
 			}
-			return ddK;
+			return mdc9D;
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[LineNumberTableAttribute(new byte[] { 160, 99, 110, 103, 116, 104, 135, 116, 104, 135, 116, 104, 135, 116, 104, 135, 116, 104, 135, 116, 104, 135, 116, 104, 135, 116, 104, 135, 116, 104, 135, 116, 104, 135, 116, 104, 135, 116, 104, 231, 17, 237, 115 })]
-		internal static com.drg51.module.MDC9D initProc(com.drg5.model.ManProcM[] listProcs, com.drg51.module.MDC9D ddK)
+		internal static com.drg51.module.MDC9D initProc(com.drg5.model.ManProcM[] listProcs, com.drg51.module.MDC9D mdc9D)
 		{
 			if (listProcs != null && listProcs.Length > 0)
 			{
 				int iProc = 0;
 				while (iProc < listProcs.Length)
 				{
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getPdc(), "9PB") && !ddK.isProcPdc9PB())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getPdc(), "9PB") && !mdc9D.isProcPdc9PB())
 					{
-						ddK.setProcPdc9PB(true);
+						mdc9D.setProcPdc9PB(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getPdc(), "9PC") && !ddK.isProcPdc9PC())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getPdc(), "9PC") && !mdc9D.isProcPdc9PC())
 					{
-						ddK.setProcPdc9PC(true);
+						mdc9D.setProcPdc9PC(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PCX") && !ddK.isProcAx9PCX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PCX") && !mdc9D.isProcAx9PCX())
 					{
-						ddK.setProcAx9PCX(true);
+						mdc9D.setProcAx9PCX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PBX") && !ddK.isProcAx9PBX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PBX") && !mdc9D.isProcAx9PBX())
 					{
-						ddK.setProcAx9PBX(true);
+						mdc9D.setProcAx9PBX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PDX") && !ddK.isProcAx9PDX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PDX") && !mdc9D.isProcAx9PDX())
 					{
-						ddK.setProcAx9PDX(true);
+						mdc9D.setProcAx9PDX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PEX") && !ddK.isProcAx9PEX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PEX") && !mdc9D.isProcAx9PEX())
 					{
-						ddK.setProcAx9PEX(true);
+						mdc9D.setProcAx9PEX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PFX") && !ddK.isProcAx9PFX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "9PFX") && !mdc9D.isProcAx9PFX())
 					{
-						ddK.setProcAx9PFX(true);
+						mdc9D.setProcAx9PFX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PBX") && !ddK.isProcAx99PBX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PBX") && !mdc9D.isProcAx99PBX())
 					{
-						ddK.setProcAx99PBX(true);
+						mdc9D.setProcAx99PBX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PCX") && !ddK.isProcAx99PCX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PCX") && !mdc9D.isProcAx99PCX())
 					{
-						ddK.setProcAx99PCX(true);
+						mdc9D.setProcAx99PCX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PDX") && !ddK.isProcAx99PDX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PDX") && !mdc9D.isProcAx99PDX())
 					{
-						ddK.setProcAx99PDX(true);
+						mdc9D.setProcAx99PDX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PEX") && !ddK.isProcAx99PEX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PEX") && !mdc9D.isProcAx99PEX())
 					{
-						ddK.setProcAx99PEX(true);
+						mdc9D.setProcAx99PEX(true);
 					}
-					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PFX") && !ddK.isProcAx99PFX())
+					if (com.drg5.model.util.Condition.chkAxAndPdc(listProcs[iProc].getAx(), "99PFX") && !mdc9D.isProcAx99PFX())
 					{
-						ddK.setProcAx99PFX(true);
+						mdc9D.setProcAx99PFX(true);
 					}
 					iProc++;
 				}
 			}
-			return ddK;
+			return mdc9D;
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[LineNumberTableAttribute(new byte[] { 160, 155, 102, 98, 109, 109, 141, 104, 106, 104, 103, 107, 164, 103, 107, 226, 70, 113, 103, 109, 37, 135, 106, 107, 98, 133, 109, 37, 138, 107, 37, 135, 104, 106, 107, 98, 165, 106, 107, 98, 197, 104, 106, 107, 98, 165, 106, 107, 98, 229, 69, 109, 37, 138, 104, 106, 107, 98, 165, 107, 37, 135, 104, 107, 107, 99, 102, 42, 138, 97, 103, 6, 202, 165, 107, 107, 99, 197, 109, 37, 135, 107, 107, 99, 133, 109, 37, 135, 109, 37, 138, 107, 37, 135, 104, 107, 107, 99, 102, 42, 138, 98, 44, 202, 165, 109, 37, 135, 107, 107, 99, 133, 104, 42, 138, 107, 107, 99, 197, 109, 37, 135, 109, 37, 135, 107, 107, 99, 165, 109, 37, 135, 104, 107, 99, 162, 102, 105, 40, 134, 108, 232, 159, 120, 242, 160, 140, 102, 119, 112, 107, 37, 135, 112, 107, 37, 135, 112, 107, 37, 135, 112, 107, 37, 138, 112, 112, 107, 103, 46, 143, 112, 107, 103, 39, 143, 112, 107, 103, 39, 140, 104, 109, 104, 141, 139, 103, 107, 37, 135, 112, 107, 37, 135, 109, 141, 141, 107, 37, 135, 109, 141, 173, 203, 117, 103, 137 })]
 		private static com.drg5.model.DRGM innerProcess(com.drg5.model.DRGM drgMObj)
 		{
-			com.drg51.module.MDC9D mDC9D = new com.drg51.module.MDC9D();
+			com.drg51.module.MDC9D mdc9D = new com.drg51.module.MDC9D();
 			int chosenRank = 0;
 			// All three scans must run before any rule below, because the rules read flags
 			// gathered from the whole case.
-			mDC9D = com.drg51.module.MDC9.initSdxPdc(drgMObj.getManSdx(), mDC9D);
-			mDC9D = com.drg51.module.MDC9.initSdx(drgMObj.getManSdxDesc(), mDC9D);
-			mDC9D = com.drg51.module.MDC9.initProc(drgMObj.getManProc(), mDC9D);
+			mdc9D = com.drg51.module.MDC9.initSdxPdc(drgMObj.getManSdx(), mdc9D);
+			mdc9D = com.drg51.module.MDC9.initSdx(drgMObj.getManSdxDesc(), mdc9D);
+			mdc9D = com.drg51.module.MDC9.initProc(drgMObj.getManProc(), mdc9D);
 			// A stay of 21 days or more with 99PDX takes precedence over every procedure rule.
 			// Once chosenRank is 1 or 2, the procedure loop is skipped.
-			if (mDC9D.isProcAx99PDX() && drgMObj.getLos() >= 21)
+			if (mdc9D.isProcAx99PDX() && drgMObj.getLos() >= 21)
 			{
-				if (mDC9D.isProcAx99PCX())
+				if (mdc9D.isProcAx99PCX())
 				{
 					// chosenRank is always 0 here, so the guard always passes.
 					if (chosenRank >= 1 || chosenRank == 0)
@@ -183,7 +183,7 @@ namespace com.drg51.module
 						// present.
 						if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getAx(), "9BX"))
 						{
-							if (mDC9D.isProcAx9PBX())
+							if (mdc9D.isProcAx9PBX())
 							{
 								if (chosenRank >= 4 || chosenRank == 0)
 								{
@@ -197,7 +197,7 @@ namespace com.drg51.module
 								chosenRank = 5;
 							}
 						}
-						else if (mDC9D.isProcAx9PBX())
+						else if (mdc9D.isProcAx9PBX())
 						{
 							if (chosenRank >= 6 || chosenRank == 0)
 							{
@@ -213,7 +213,7 @@ namespace com.drg51.module
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PA"))
 					{
-						if (mDC9D.isProcAx9PDX())
+						if (mdc9D.isProcAx9PDX())
 						{
 							if (chosenRank >= 8 || chosenRank == 0)
 							{
@@ -221,7 +221,7 @@ namespace com.drg51.module
 								chosenRank = 8;
 							}
 						}
-						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E") || mDC9D.isSdxPdc9E())
+						else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E") || mdc9D.isSdxPdc9E())
 						{
 							if (chosenRank >= 9 || chosenRank == 0)
 							{
@@ -231,7 +231,7 @@ namespace com.drg51.module
 								// marked as used. The stored index is the first 9E match.
 								if (!com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E"))
 								{
-									drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mDC9D.getNumSdxPdc9E()));
+									drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mdc9D.getNumSdxPdc9E()));
 								}
 							}
 						}
@@ -251,7 +251,7 @@ namespace com.drg51.module
 					}
 					else if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PB") || com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManProc()[iProc].getPdc(), "9PC"))
 					{
-						if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E") || mDC9D.isSdxPdc9E())
+						if (com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E") || mdc9D.isSdxPdc9E())
 						{
 							if (chosenRank >= 12 || chosenRank == 0)
 							{
@@ -259,7 +259,7 @@ namespace com.drg51.module
 								chosenRank = 12;
 								if (!com.drg5.model.util.Condition.chkAxAndPdc(drgMObj.getManPdx().getPdc(), "9E"))
 								{
-									drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mDC9D.getNumSdxPdc9E()));
+									drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mdc9D.getNumSdxPdc9E()));
 								}
 							}
 						}
@@ -328,28 +328,28 @@ namespace com.drg51.module
 				{
 					// The rules are checked in order, so the combination needing all four flags
 					// has to stay ahead of the two pair rules that each need a subset.
-					if (mDC9D.isSdxAx99BX() && mDC9D.isSdxAx99CX() && mDC9D.isProcAx99PEX() && mDC9D.isProcAx99PFX())
+					if (mdc9D.isSdxAx99BX() && mdc9D.isSdxAx99CX() && mdc9D.isProcAx99PEX() && mdc9D.isProcAx99PFX())
 					{
 						drgMObj.setDc("0960");
 						// Both contributing secondaries are marked, using the real indexes
 						// recorded from the descending list.
-						drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mDC9D.getNumSdxAx99BX(), (byte)mDC9D.getNumSdxAx99CX()));
+						drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mdc9D.getNumSdxAx99BX(), (byte)mdc9D.getNumSdxAx99CX()));
 					}
-					else if (mDC9D.isSdxAx99CX() && mDC9D.isProcAx99PFX())
+					else if (mdc9D.isSdxAx99CX() && mdc9D.isProcAx99PFX())
 					{
 						drgMObj.setDc("0961");
-						drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mDC9D.getNumSdxAx99CX()));
+						drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mdc9D.getNumSdxAx99CX()));
 					}
-					else if (mDC9D.isSdxAx99BX() && mDC9D.isProcAx99PEX())
+					else if (mdc9D.isSdxAx99BX() && mdc9D.isProcAx99PEX())
 					{
 						drgMObj.setDc("0962");
-						drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mDC9D.getNumSdxAx99BX()));
+						drgMObj.setManSdxUsed(com.drg5.model.util.Condition.setSdxUsed(drgMObj.getManSdx(), (byte)mdc9D.getNumSdxAx99BX()));
 					}
-					else if (mDC9D.isProcAx9PCX())
+					else if (mdc9D.isProcAx9PCX())
 					{
 						drgMObj.setDc("0963");
 					}
-					else if (mDC9D.isProcAx99PBX())
+					else if (mdc9D.isProcAx99PBX())
 					{
 						drgMObj.setDc("0964");
 					}
