@@ -266,11 +266,11 @@ namespace com.drg51.module
     {
       MDC14D mdc14D = new MDC14D();
       int chosenRank = 0;
-      MDC14D mdc14 = MDC14.initSdx(drgM.getManSdxDesc(), mdc14D);
-      MDC14D exsistsAx99 = MDC14.initProc(drgM.getManProc(), mdc14);
+      mdc14D = MDC14.initSdx(drgM.getManSdxDesc(), mdc14D);
+      mdc14D = MDC14.initProc(drgM.getManProc(), mdc14D);
       // Error group check runs before every other rule, so any stay it matches gets 26529 with
       // error 3 and is passed to the next record, whatever its procedures or length of stay.
-      if (MDC14.isDrg26529(drgM, exsistsAx99))
+      if (MDC14.isDrg26529(drgM, mdc14D))
       {
         // This condition is always true because chosenRank is still zero here; the group is unconditional
         // once isDrg26529 matches.
@@ -286,9 +286,9 @@ namespace com.drg51.module
       {
         // Long-stay rule takes priority over the principal-diagnosis branches: with a 99PDX
         // procedure and at least 21 days, chosenRank becomes nonzero and the branches below are skipped.
-        if (exsistsAx99.isProcAx99PDX() && drgM.getLos() >= 21)
+        if (mdc14D.isProcAx99PDX() && drgM.getLos() >= 21)
         {
-          if (exsistsAx99.isProcAx99PCX())
+          if (mdc14D.isProcAx99PCX())
           {
             if (chosenRank >= 1 || chosenRank == 0)
             {
@@ -309,49 +309,49 @@ namespace com.drg51.module
         if (drgM.getManPdx().getPdc() != null && chosenRank == 0)
         {
           if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14A"))
-            drgM = MDC14.path1(drgM, exsistsAx99);
+            drgM = MDC14.path1(drgM, mdc14D);
           else if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14B"))
           {
-            if (exsistsAx99.isSdxAx14BX())
+            if (mdc14D.isSdxAx14BX())
             {
-              drgM = MDC14.path1(drgM, exsistsAx99);
+              drgM = MDC14.path1(drgM, mdc14D);
               // Marking the used diagnosis comes after path1, so it adds to whatever path1drg
               // already marked.
-              drgM.setManSdxUsedTrue((sbyte)exsistsAx99.getNumSdxAx14BX());
+              drgM.setManSdxUsedTrue((sbyte)mdc14D.getNumSdxAx14BX());
             }
-            else if (exsistsAx99.isSdxAx14EX())
+            else if (mdc14D.isSdxAx14EX())
             {
-              drgM = MDC14.path2(drgM, exsistsAx99);
-              drgM.setManSdxUsedTrue((sbyte)exsistsAx99.getNumSdxAx14EX());
+              drgM = MDC14.path2(drgM, mdc14D);
+              drgM.setManSdxUsedTrue((sbyte)mdc14D.getNumSdxAx14EX());
             }
             else
-              drgM = MDC14.path3(drgM, exsistsAx99);
+              drgM = MDC14.path3(drgM, mdc14D);
           }
           else if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14C"))
           {
-            if (exsistsAx99.isSdxAx14BX())
+            if (mdc14D.isSdxAx14BX())
             {
-              drgM = MDC14.path1(drgM, exsistsAx99);
-              drgM.setManSdxUsedTrue((sbyte)exsistsAx99.getNumSdxAx14BX());
+              drgM = MDC14.path1(drgM, mdc14D);
+              drgM.setManSdxUsedTrue((sbyte)mdc14D.getNumSdxAx14BX());
             }
             else
-              drgM = MDC14.path2(drgM, exsistsAx99);
+              drgM = MDC14.path2(drgM, mdc14D);
           }
           else if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14D"))
-            drgM = MDC14.path2(drgM, exsistsAx99);
+            drgM = MDC14.path2(drgM, mdc14D);
           else if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14E"))
-            drgM = MDC14.path3(drgM, exsistsAx99);
+            drgM = MDC14.path3(drgM, mdc14D);
           else if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14F"))
           {
-            if (exsistsAx99.isProcAx14PDX())
+            if (mdc14D.isProcAx14PDX())
             {
               // The subgroup ending 1 is used only when a 14KX secondary diagnosis is present, and
               // that diagnosis is then marked as used.
-              if (exsistsAx99.isSdxAx14KX())
+              if (mdc14D.isSdxAx14KX())
               {
                 drgM.setDc("1412");
                 drgM.setDrg("14121");
-                drgM.setManSdxUsed(Condition.setSdxUsed(drgM.getManSdx(), exsistsAx99.getNumSdxAx14KX()));
+                drgM.setManSdxUsed(Condition.setSdxUsed(drgM.getManSdx(), mdc14D.getNumSdxAx14KX()));
               }
               else
               {
@@ -373,14 +373,14 @@ namespace com.drg51.module
           else if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14H") || Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14K") || Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14L"))
           {
             // A 14PFX procedure takes 14H, 14K and 14L to 1406 before their own procedure checks.
-            if (exsistsAx99.isProcAx14PFX())
+            if (mdc14D.isProcAx14PFX())
             {
               drgM.setDc("1406");
               drgM.setDrg("14069");
             }
             else if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14H"))
             {
-              if (exsistsAx99.isProcAx14PEX())
+              if (mdc14D.isProcAx14PEX())
               {
                 drgM.setDc("1405");
                 drgM.setDrg("14059");
@@ -393,7 +393,7 @@ namespace com.drg51.module
             }
             else if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14K"))
             {
-              if (exsistsAx99.isProcAx14PEX())
+              if (mdc14D.isProcAx14PEX())
               {
                 drgM.setDc("1410");
                 drgM.setDrg("14109");
@@ -406,7 +406,7 @@ namespace com.drg51.module
             }
             else if (Condition.chkAxAndPdc(drgM.getManPdx().getPdc(), "14L"))
             {
-              if (exsistsAx99.isProcAx14PEX())
+              if (mdc14D.isProcAx14PEX())
               {
                 drgM.setDc("1411");
                 drgM.setDrg("14119");
