@@ -70,11 +70,11 @@ namespace com.drg51.module
 					// branches reset it to the raw secondary count.
 					drgM.setManSdxUsed(new bool[sdxMDC.Length]);
 					drgM.setDetails("\tSecondary Diagnosis:-\n");
-					for (short index = 0; (int)index < sdxMDC.Length; index = (short)(index + 1))
+					for (short index = 0; index < sdxMDC.Length; index = (short)(index + 1))
 					{
 						// For a bad code the raw input string is printed, because the looked-up
 						// entry has no code to show.
-						drgM.setDetails("\t" + (!Condition.isEmpty(sdxMDC[(int)index].getCode()) ? sdxMDC[(int)index].getCode() + " -> Good code" : String.valueOf(drgM.getSdxArray()[(int)index]) + " -> Bad code") + "\n");
+						drgM.setDetails("\t" + (!Condition.isEmpty(sdxMDC[index].getCode()) ? sdxMDC[index].getCode() + " -> Good code" : String.valueOf(drgM.getSdxArray()[index]) + " -> Bad code") + "\n");
 					}
 				}
 			}
@@ -89,12 +89,12 @@ namespace com.drg51.module
 				for (int index1 = 0; index1 < length; ++index1)
 				{
 					string sdxCode = sortedSdx[index1];
-					for (int index2 = 0; (int)index2 < drgM.getManSdx().Length; ++index2)
+					for (int index2 = 0; index2 < drgM.getManSdx().Length; ++index2)
 					{
-						if (Condition.isEquals(sdxCode, drgM.getManSdx()[(int)index2].getCode()))
+						if (Condition.isEquals(sdxCode, drgM.getManSdx()[index2].getCode()))
 						{
-							drgM.getManSdx()[(int)index2].setRealIndex((byte)index2);
-							descList.add((object)drgM.getManSdx()[(int)index2]);
+							drgM.getManSdx()[index2].setRealIndex((byte)index2);
+							descList.add(drgM.getManSdx()[index2]);
 						}
 					}
 				}
@@ -117,9 +117,9 @@ namespace com.drg51.module
 				drgM.setDetails("\tProcedure:-\n");
 				if (procMDC != null && procMDC.Length > 0)
 				{
-					for (short index = 0; (int)index < procMDC.Length; index = (short)(index + 1))
+					for (short index = 0; index < procMDC.Length; index = (short)(index + 1))
 					{
-						drgM.setDetails("\t" + (!Condition.isEmpty(procMDC[(int)index].getCode()) ? procMDC[(int)index].getCode() + " -> Good code" : String.valueOf(procMDC[(int)index].getCode()) + " -> Bad code") + "\n");
+						drgM.setDetails("\t" + (!Condition.isEmpty(procMDC[index].getCode()) ? procMDC[index].getCode() + " -> Good code" : String.valueOf(procMDC[index].getCode()) + " -> Bad code") + "\n");
 					}
 				}
 			}
@@ -134,16 +134,16 @@ namespace com.drg51.module
 			{
 				MDC28 mdc28 = new MDC28();
 				drgM = ((MasterModule)mdc28).process(drgM);
-				preMdcRank = (short)1;
+				preMdcRank = 1;
 			}
 			else if (drgM.getManProc() != null)
 			{
 				short index = 0;
-				while ((int)index < drgM.getManProc().Length)
+				while (index < drgM.getManProc().Length)
 				{
-					if (drgM.getManProc()[(int)index].getPdc() != null)
+					if (drgM.getManProc()[index].getPdc() != null)
 					{
-						if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "0CX") && Condition.chkAxAndPdc(drgM.getManProc()[(int)index].getPdc(), "0PA"))
+						if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "0CX") && Condition.chkAxAndPdc(drgM.getManProc()[index].getPdc(), "0PA"))
 						{
 							// The rank keeps the lowest-numbered match. A rank-1 match ends the
 							// loop at once. A later rank-2 or rank-4 match can only replace a
@@ -152,24 +152,24 @@ namespace com.drg51.module
 							{
 								drgM.setDc("0001");
 								drgM.setDrg("00019");
-								preMdcRank = (short)1;
+								preMdcRank = 1;
 								break;
 							}
 						}
-						else if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "0DX") && Condition.chkAxAndPdc(drgM.getManProc()[(int)index].getPdc(), "0PB"))
+						else if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "0DX") && Condition.chkAxAndPdc(drgM.getManProc()[index].getPdc(), "0PB"))
 						{
 							if (preMdcRank >= 2 || preMdcRank == 0)
 							{
 								drgM.setDc("0002");
 								drgM.setDrg("00029");
-								preMdcRank = (short)2;
+								preMdcRank = 2;
 							}
 						}
-						else if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "0EX") && Condition.chkAxAndPdc(drgM.getManProc()[(int)index].getPdc(), "0PD") && (preMdcRank >= 4 || preMdcRank == 0))
+						else if (Condition.chkAxAndPdc(drgM.getManPdx().getAx(), "0EX") && Condition.chkAxAndPdc(drgM.getManProc()[index].getPdc(), "0PD") && (preMdcRank >= 4 || preMdcRank == 0))
 						{
 							drgM.setDc("0004");
 							drgM.setDrg("00049");
-							preMdcRank = (short)4;
+							preMdcRank = 4;
 						}
 					}
 					index = (short)(index + 1);
@@ -191,22 +191,22 @@ namespace com.drg51.module
 				}
 				if (drgM.getManSdx() != null && drgM.getManSdx().Length > 0)
 				{
-					for (short index = 0; (int)index < drgM.getManSdx().Length; index = (short)(index + 1))
+					for (short index = 0; index < drgM.getManSdx().Length; index = (short)(index + 1))
 					{
-						if (traumaCounts.containsKey((object)drgM.getManSdx()[(int)index].getTrauma()))
+						if (traumaCounts.containsKey(drgM.getManSdx()[index].getTrauma()))
 						{
-							int[] count = (int[])traumaCounts.get((object)drgM.getManSdx()[(int)index].getTrauma());
+							int[] count = (int[])traumaCounts.get(drgM.getManSdx()[index].getTrauma());
 							// Remove and put is the same as replacing the count, because put on an
 							// existing key overwrites its value.
-							traumaCounts.remove((object)drgM.getManSdx()[(int)index].getTrauma());
-							traumaCounts.put((object)drgM.getManSdx()[(int)index].getTrauma(), (object)new int[1]
+							traumaCounts.remove(drgM.getManSdx()[index].getTrauma());
+							traumaCounts.put(drgM.getManSdx()[index].getTrauma(), new int[1]
 							{
 								count[0] + 1
 							});
 						}
-						else if (!String.instancehelper_equals("", drgM.getManSdx()[(int)index].getTrauma()) && !String.instancehelper_equals(Character.toString('0'), drgM.getManSdx()[(int)index].getTrauma()) && !String.instancehelper_equals(Character.toString('N'), drgM.getManSdx()[(int)index].getTrauma()))
+						else if (!String.instancehelper_equals("", drgM.getManSdx()[index].getTrauma()) && !String.instancehelper_equals(Character.toString('0'), drgM.getManSdx()[index].getTrauma()) && !String.instancehelper_equals(Character.toString('N'), drgM.getManSdx()[index].getTrauma()))
 						{
-							traumaCounts.put((object)drgM.getManSdx()[(int)index].getTrauma(), (object)new int[1]
+							traumaCounts.put(drgM.getManSdx()[index].getTrauma(), new int[1]
 							{
 								1
 							});
@@ -222,7 +222,7 @@ namespace com.drg51.module
 				}
 				if (traumaCounts.size() > 1)
 				{
-					multiTrauma = (short)1;
+					multiTrauma = 1;
 				}
 				else if (drgM.getSdxArray() != null && drgM.getSdxArray().Length > 0)
 				{
@@ -232,18 +232,18 @@ namespace com.drg51.module
 				}
 				if (drgM.getManProc() != null && drgM.getManProc().Length > 0 && multiTrauma == 0)
 				{
-					for (short index1 = 0; (int)index1 < drgM.getManProc().Length; index1 = (short)(index1 + 1))
+					for (short index1 = 0; index1 < drgM.getManProc().Length; index1 = (short)(index1 + 1))
 					{
-						if (drgM.getManProc()[(int)index1].getProcGr() > 0)
+						if (drgM.getManProc()[index1].getProcGr() > 0)
 						{
-							for (short index2 = (short)(index1 + 1); (int)index2 < drgM.getManProc().Length; index2 = (short)(index2 + 1))
+							for (short index2 = (short)(index1 + 1); index2 < drgM.getManProc().Length; index2 = (short)(index2 + 1))
 							{
 								// Two operating-room-group procedures on different sites, each
 								// site between 'A' and 'Z' (65 to 90), also count as multiple
 								// trauma.
-								if (drgM.getManProc()[(int)index2].getProcGr() > 0 && ((int)(short)drgM.getManProc()[(int)index1].getSite() >= 65 & (int)(short)drgM.getManProc()[(int)index1].getSite() <= 90 & (int)(short)drgM.getManProc()[(int)index2].getSite() >= 65 & (int)(short)drgM.getManProc()[(int)index2].getSite() <= 90 & !(drgM.getManProc()[(int)index1].getSite() == drgM.getManProc()[(int)index2].getSite())))
+								if (drgM.getManProc()[index2].getProcGr() > 0 && ((short)drgM.getManProc()[index1].getSite() >= 65 & (short)drgM.getManProc()[index1].getSite() <= 90 & (short)drgM.getManProc()[index2].getSite() >= 65 & (short)drgM.getManProc()[index2].getSite() <= 90 & !(drgM.getManProc()[index1].getSite() == drgM.getManProc()[index2].getSite())))
 								{
-									multiTrauma = (short)1;
+									multiTrauma = 1;
 								}
 							}
 						}
