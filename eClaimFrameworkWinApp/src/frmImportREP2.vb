@@ -257,9 +257,9 @@ Public Class frmImportREP2
                     stream = file.OpenRead
 
 
-                    Dim num2 As Long = stream.Length
-                    Dim b As Byte() = New Byte(CInt((num2 - 1)) + 1 - 1) {}
-                    stream.Read(b, 0, CInt(num2))
+                    Dim fileLength As Long = stream.Length
+                    Dim b As Byte() = New Byte(fileLength - 1) {}
+                    stream.Read(b, 0, CInt(fileLength))
                     stream.Close()
 
                     Dim c As Byte() = clsFunction.Decrypt(b)
@@ -602,9 +602,9 @@ Public Class frmImportREP2
                         stream.Close()
                         Continue For
                     End If
-                    Dim num2 As Long = stream.Length
-                    Dim b As Byte() = New Byte(CInt((num2 - 1)) + 1 - 1) {}
-                    stream.Read(b, 0, CInt(num2))
+                    Dim fileLength As Long = stream.Length
+                    Dim b As Byte() = New Byte(fileLength - 1) {}
+                    stream.Read(b, 0, CInt(fileLength))
                     stream.Close()
 
                     Dim c As Byte() = clsFunction.Decrypt(b)
