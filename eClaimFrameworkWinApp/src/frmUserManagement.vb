@@ -283,6 +283,7 @@ Public Class frmUserManagement
                     .Columns(2).HeaderText = "auth"
                     .Columns(0).Width = 200
                     .Columns(1).Width = 200
+                    .Columns(1).Visible = False
                     .Columns(2).Visible = False
                 End With
 

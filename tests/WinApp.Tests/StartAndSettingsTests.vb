@@ -177,6 +177,7 @@ Public Class StartAndSettingsTests
             frm.TabControl1.SelectedTab = frm.TabPage3
             Dim row As DataGridViewRow = frm.dgvUserNameList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "t7user")
             frm.dgvUserNameList.CurrentCell = row.Cells(0)
+            Assert.False(row.Cells(1).Visible, "the list shows no password")
             frm.cmdClearAll.PerformClick()
             frm.chkIPD.Checked = True
             frm.chkSetting.Checked = True
