@@ -56,7 +56,7 @@ namespace oracle.jdbc.driver
 		}
 
 		public OracleBlobInputStream(oracle.sql.BLOB blob)
-		: this(blob, ((PhysicalConnection) blob.getJavaSqlConnection()).getDefaultStreamChunkSize(), 1L)
+		: this(blob, ((PhysicalConnection) blob.getInternalConnection()).getDefaultStreamChunkSize(), 1L)
 		{
 		}
 
@@ -66,7 +66,7 @@ namespace oracle.jdbc.driver
 		}
 
 		public OracleBlobInputStream(oracle.sql.BFILE bfile)
-		: this(bfile, ((PhysicalConnection) bfile.getJavaSqlConnection()).getDefaultStreamChunkSize(), 1L)
+		: this(bfile, ((PhysicalConnection) bfile.getInternalConnection()).getDefaultStreamChunkSize(), 1L)
 		{
 		}
 

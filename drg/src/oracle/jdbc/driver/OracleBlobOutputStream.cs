@@ -70,7 +70,7 @@ namespace oracle.jdbc.driver
 		}
 
 		public OracleBlobOutputStream(oracle.sql.BLOB blob)
-		: this(blob, ((PhysicalConnection) blob.getJavaSqlConnection()).getDefaultStreamChunkSize())
+		: this(blob, ((PhysicalConnection) blob.getInternalConnection()).getDefaultStreamChunkSize())
 		{
 		}
 

@@ -109,7 +109,7 @@ namespace oracle.jdbc.driver
 			"java.sql.SQLException"
 		})]
 		public OracleClobOutputStream(global::oracle.sql.CLOB clob) : this(clob, ((global::oracle.jdbc.driver.PhysicalConnection
-			)(object)clob.getJavaSqlConnection()).getDefaultStreamChunkSize(), 1L)
+			)(object)clob.getInternalConnection()).getDefaultStreamChunkSize(), 1L)
 		{
 		}
 
