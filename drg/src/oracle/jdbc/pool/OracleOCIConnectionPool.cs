@@ -534,7 +534,15 @@ namespace oracle.jdbc.pool
 			else if ((System.Object) str == (System.Object) PROXYTYPE_DISTINGUISHED_NAME)
 				p.put("user", p.getProperty(PROXY_DISTINGUISHED_NAME));
 			else if ((System.Object) str == (System.Object) PROXYTYPE_CERTIFICATE)
-				p.put("user", java.lang.String.valueOf(p.getProperty(PROXY_USER_NAME)));
+			{
+				// The certificate bytes go as two lowercase hex digits each, as the thin driver
+				// sends them: 0x0A gives "0a".
+				byte[] cert = (byte[]) p.get(PROXY_CERTIFICATE);
+				java.lang.StringBuffer hex = new java.lang.StringBuffer();
+				for (int i = 0; i < cert.Length; i++)
+					hex.append(java.lang.Integer.toHexString(256 | cert[i]).Substring(1));
+				p.put("user", hex.toString());
+			}
 			else
 				DatabaseError.throwSqlException(107, "null properties");
 			p.put(IS_CONNECTION_POOLING, "true");
