@@ -121,7 +121,7 @@ namespace oracle.sql
 			107, 111, 203, 137
 		})]
 		[Throws(new string[] { "java.sql.SQLException" })]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static global::java.sql.Timestamp toTimestamp(global::java.sql.Connection c, byte[] barr)
 		{
 			int length = barr.Length;
@@ -144,8 +144,8 @@ namespace oracle.sql
 				array[i] = barr[i];
 			}
 			// TimeZone.setDefault is process-wide. The current default is saved here and put back
-			// after the conversion, so other threads converting at the same time can see the
-			// temporary zone.
+			// after the conversion. The conversions of this class are synchronized on the class,
+			// so they do not see each other's temporary zone, but other code can.
 			global::java.util.TimeZone timeZone = global::java.util.TimeZone.getDefault();
 			// Fills the shared dbtz calendar on first use. The stored bytes are wall-clock fields
 			// in the database zone, so that zone must be loaded before dbtz is read below.
@@ -363,7 +363,7 @@ namespace oracle.sql
 			130, 127, 5, 110, 172, 136, 113, 122, 109, 107,
 			110, 110, 142, 139
 		})]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static byte[] toBytes(global::java.sql.Connection c1, global::java.sql.Time t, global::java.util.Calendar c2)
 		{
 			if (t == null)
@@ -394,7 +394,7 @@ namespace oracle.sql
 			return array;
 		}
 		
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		[Obsolete]
 		[Throws(new string[] { "java.sql.SQLException" })]
 		[LineNumberTable(new byte[]
@@ -439,7 +439,7 @@ namespace oracle.sql
 			69, 110, 132, 194, 136, 113, 122, 109, 107, 110,
 			110, 238, 70, 131, 109, 115, 115, 177, 139
 		})]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static byte[] toBytes(global::java.sql.Connection c1, global::java.sql.Timestamp t, global::java.util.Calendar c2)
 		{
 			if (t == null)
@@ -489,7 +489,7 @@ namespace oracle.sql
 			107
 		})]
 		[Obsolete]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static byte[] toBytes(global::java.sql.Connection c1, global::oracle.sql.DATE date, global::java.util.Calendar c2)
 		{
 			if (date == null)
@@ -526,7 +526,7 @@ namespace oracle.sql
 		}
 		
 		[Throws(new string[] { "java.sql.SQLException" })]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		[LineNumberTable(new byte[]
 		{
 			164, 136, 99, 130, 171, 166, 134, 231, 72, 114,
@@ -551,8 +551,8 @@ namespace oracle.sql
 			c2.set(1, (global::oracle.sql.TIMESTAMPLTZ.CENTURY_DEFAULT - 100) * 100 + global::oracle.sql.TIMESTAMPLTZ.DECADE_DEFAULT % 100);
 			c2.set(2, oracle.sql.TIMESTAMPLTZ.MONTH_DEFAULT - 1);
 			c2.set(5, oracle.sql.TIMESTAMPLTZ.DAY_DEFAULT);
-			// dbtz is shared by all threads and is not locked here. Its fields are only stable
-			// until another conversion sets them.
+			// dbtz is shared by all threads. The method lock keeps its fields stable until this
+			// conversion has read them.
 			oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c1, c2, oracle.sql.TIMESTAMPLTZ.dbtz);
 			array[0] = (byte)(oracle.sql.TIMESTAMPLTZ.dbtz.get(1) / 100 + 100);
 			array[1] = (byte)(oracle.sql.TIMESTAMPLTZ.dbtz.get(1) % 100 + 100);
@@ -574,7 +574,7 @@ namespace oracle.sql
 			132, 130, 105, 105, 169, 172, 117, 126, 113, 111,
 			114, 114, 146, 102
 		})]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static byte[] toBytes(global::java.sql.Connection c1, global::java.util.Calendar c2, global::java.sql.Date d)
 		{
 			if (d == null)
@@ -601,7 +601,7 @@ namespace oracle.sql
 			return array;
 		}
 		
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		[Throws(new string[] { "java.sql.SQLException" })]
 		[LineNumberTable(new byte[]
 		{
@@ -655,7 +655,7 @@ namespace oracle.sql
 			3, 132, 162, 140, 117, 126, 113, 111, 114, 114,
 			146, 102
 		})]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static byte[] toBytes(global::java.sql.Connection c1, global::java.util.Calendar c2, global::oracle.sql.DATE date)
 		{
 			if (date == null)
@@ -684,7 +684,7 @@ namespace oracle.sql
 		/// Builds a calendar in the session time zone. With no session zone set, the calendar uses
 		/// the process default zone.
 		/// </summary>
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		[LineNumberTable(new byte[]
 		{
 			167, 15, 172, 99, 168, 102, 103, 167
@@ -731,7 +731,7 @@ namespace oracle.sql
 			107, 111, 203, 136
 		})]
 		[Throws(new string[] { "java.sql.SQLException" })]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static global::java.sql.Timestamp toTimestamp(global::java.sql.Connection c1, byte[] barr, global::java.util.Calendar c2)
 		{
 			int length = barr.Length;
@@ -792,8 +792,9 @@ namespace oracle.sql
 		[Throws(new string[] { "java.sql.SQLException" })]
 		private static void getDbTimeZone(global::java.sql.Connection conn)
 		{
-			// This lock object is the same class monitor that a static synchronized method would
-			// use, so other static synchronized members of this class are serialized with it.
+			// This lock object is the class monitor that a static synchronized Java method would
+			// use. The synchronized conversion methods here lock the class's Type and call this
+			// only while holding that lock.
 			object classLock = global::ikvm.@internal.ClassLiteral<global::oracle.sql.TIMESTAMPLTZ>.Value;
 			System.Threading.Monitor.Enter(classLock);
 			try
@@ -827,7 +828,7 @@ namespace oracle.sql
 			164, 92, 104, 134, 199, 104, 106, 105, 106, 106,
 			106, 131, 137, 104, 107, 107, 169
 		})]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static string toString(global::java.sql.Connection c, byte[] barr)
 		{
 			global::java.sql.Timestamp timestamp = global::oracle.sql.TIMESTAMPLTZ.toTimestamp(c, barr);
@@ -861,7 +862,7 @@ namespace oracle.sql
 			106, 131, 137, 104, 107, 107, 207
 		})]
 		[Obsolete]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		[Throws(new string[] { "java.sql.SQLException" })]
 		public static string toString(global::java.sql.Connection c1, byte[] barr, global::java.util.Calendar c2)
 		{
@@ -894,7 +895,7 @@ namespace oracle.sql
 			200, 237, 69
 		})]
 		[Throws(new string[] { "java.sql.SQLException" })]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static global::java.sql.Date toDate(global::java.sql.Connection c1, byte[] barr, global::java.util.Calendar c2)
 		{
 			int length = barr.Length;
@@ -937,7 +938,7 @@ namespace oracle.sql
 			173, 205, 142, 198
 		})]
 		[Throws(new string[] { "java.sql.SQLException" })]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static global::java.sql.Date toDate(global::java.sql.Connection c, byte[] barr)
 		{
 			int length = barr.Length;
@@ -978,7 +979,7 @@ namespace oracle.sql
 			166, 200, 173, 143, 109, 112, 110, 113, 113, 209,
 			173, 230, 71
 		})]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		[Throws(new string[] { "java.sql.SQLException" })]
 		public static global::java.sql.Time toTime(global::java.sql.Connection c, byte[] barr)
 		{
@@ -1021,7 +1022,7 @@ namespace oracle.sql
 			235, 70
 		})]
 		[Throws(new string[] { "java.sql.SQLException" })]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static global::java.sql.Time toTime(global::java.sql.Connection c1, byte[] barr, global::java.util.Calendar c2)
 		{
 			int length = barr.Length;
@@ -1246,7 +1247,7 @@ namespace oracle.sql
 			104, 108, 106, 109, 109, 173, 200, 140, 235, 70
 		})]
 		[Throws(new string[] { "java.sql.SQLException" })]
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		public static global::oracle.sql.DATE toDATE(global::java.sql.Connection c1, byte[] barr, global::java.util.Calendar c2)
 		{
 			// The array is always sized for 11 bytes, so both the 7-byte and the 11-byte forms
@@ -1278,7 +1279,7 @@ namespace oracle.sql
 			return this.getBytes();
 		}
 		
-		[MethodImpl(MethodImplOptions.NoInlining)]
+		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 		[LineNumberTable(new byte[]
 		{
 			164, 31, 131, 104, 141, 139, 103, 38, 198, 166,
