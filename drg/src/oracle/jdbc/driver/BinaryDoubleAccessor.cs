@@ -224,9 +224,7 @@ namespace oracle.jdbc.driver
 		}), LineNumberTable((ushort)228)]
 		override internal object getObject(int paramInt, java.util.Map paramMap)
 		{
-            // This overload does not check for NULL: a NULL value comes back as 0.0 rather than
-            // null.
-            return new java.lang.Double(this.getDouble(paramInt));
+            return this.getObject(paramInt);
 		}
 
 		[ThrowsAttribute(new string[] {
