@@ -391,7 +391,7 @@ namespace oracle.jdbc.driver {
                 case 2:
                 case 178:
                     byte[] valueArray2 = this.clientCharSet.convertWithReplacement(new string(charr, i1, i3));
-                    ByteCodeHelper.arraycopy_primitive_1(valueArray2, 0, barr, 0, valueArray2.Length);
+                    ByteCodeHelper.arraycopy_primitive_1(valueArray2, 0, barr, i2, valueArray2.Length);
                     num1 = valueArray2.Length;
                     break;
                 case 31:
