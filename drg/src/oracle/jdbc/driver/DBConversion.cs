@@ -486,7 +486,11 @@ namespace oracle.jdbc.driver {
                 case ISO_LATIN_1_CHARSET:
                 case 178:
                     byteCount = iarr[0];
-                    num2 = csdb.toCharWithReplacement(barr, 0, charr, i2, byteCount);
+                    if (i3 > charr.Length - i2)
+                        i3 = charr.Length - i2;
+                    if (i3 < byteCount)
+                        byteCount = i3;
+                    num2 = csdb.toCharWithReplacement(barr, i1, charr, i2, byteCount);
                     // The count returned here is characters produced, and it is subtracted from
                     // the remaining byte count. For these single-byte sets the two numbers are
                     // equal.
