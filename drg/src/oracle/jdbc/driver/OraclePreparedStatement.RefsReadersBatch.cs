@@ -92,7 +92,7 @@ namespace oracle.jdbc.driver
 			{
 				if ((object)parameterNames[i] == (object)name)
 				{
-					setObjectInternal(i + 1, value);
+					setObjectInternal(i + 1, value, sqlType, scale);
 					found = 1;
 				}
 			}
