@@ -378,12 +378,12 @@ namespace oracle.jdbc.driver
 			int charsRead = 0;
 			try
 			{
-				charsRead = reader.read(chars, 0, length);
-				// A reader already at end returns -1. This is treated as zero chars and binds an
-				// empty string.
-				if (charsRead == -1)
+				// One read may return fewer chars than asked, so reading goes on until length chars
+				// or the end of the reader. A reader already at end binds an empty string.
+				int n;
+				while (charsRead < length && (n = reader.read(chars, charsRead, length - charsRead)) != -1)
 				{
-					charsRead = 0;
+					charsRead += n;
 				}
 			}
 			catch (global::java.io.IOException ex)
@@ -420,10 +420,12 @@ namespace oracle.jdbc.driver
 			int charsRead = 0;
 			try
 			{
-				charsRead = reader.read(chars, 0, length);
-				if (charsRead == -1)
+				// One read may return fewer chars than asked, so reading goes on until length chars
+				// or the end of the reader. A reader already at end binds an empty string.
+				int n;
+				while (charsRead < length && (n = reader.read(chars, charsRead, length - charsRead)) != -1)
 				{
-					charsRead = 0;
+					charsRead += n;
 				}
 			}
 			catch (global::java.io.IOException ex)
