@@ -96,10 +96,10 @@ namespace oracle.sql
 			{
 				failUTFConversion();
 			}
-			// The first byte read is placed in the high half of the result, in the same order
-			// encode writes it below.
-			int high = (sbyte)bytes[next++];
+			// The first byte read is the low half of the result, in the same order encode
+			// writes it below.
 			int low = (sbyte)bytes[next++];
+			int high = (sbyte)bytes[next++];
 			int result = (high << 8 & 65280) | (low & 255);
 			walker.next = next;
 			return result;
@@ -115,8 +115,8 @@ namespace oracle.sql
 			else
 			{
 				need(buffer, 2);
-				buffer.bytes[buffer.next++] = (byte)(value >> 8 & 255);
 				buffer.bytes[buffer.next++] = (byte)(value & 255);
+				buffer.bytes[buffer.next++] = (byte)(value >> 8 & 255);
 			}
 		}
 	}
