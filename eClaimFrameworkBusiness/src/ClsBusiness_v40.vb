@@ -363,9 +363,9 @@ Partial Public Class ClsBusiness
                     If strRW = "More" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) > " & strRW_Num)
                     If strRW = "Equal" Then _sqlBuilder.Append(" AND IIf(IsNull([r.RW_LORNETRO]), 0, CDbl([r.RW_LORNETRO])) = " & strRW_Num)
                 ElseIf clsDataAccess.Lc_DataAcc.TypeDBValue = eClaimDBType.MySQL Then
-                    If strRW = "Less" Then _sqlBuilder.Append(" AND convert(r.RW_LORNETRO,decimal) < " & strRW_Num)
-                    If strRW = "More" Then _sqlBuilder.Append(" AND convert(r.RW_LORNETRO,decimal) > " & strRW_Num)
-                    If strRW = "Equal" Then _sqlBuilder.Append(" AND convert(r.RW_LORNETRO,decimal) = " & strRW_Num)
+                    If strRW = "Less" Then _sqlBuilder.Append(" AND convert(r.RW_LORNETRO,decimal(10,4)) < " & strRW_Num)
+                    If strRW = "More" Then _sqlBuilder.Append(" AND convert(r.RW_LORNETRO,decimal(10,4)) > " & strRW_Num)
+                    If strRW = "Equal" Then _sqlBuilder.Append(" AND convert(r.RW_LORNETRO,decimal(10,4)) = " & strRW_Num)
 
                 End If
             End If

@@ -131,4 +131,13 @@ Public Class ClsBusinessTests
         Assert.Empty(biz.newValidate(claim.Rows.Add("T0300000001", "T03PRJ", "A01")))
     End Sub
 
+    ' frmReportFund: an RW filter of "more than 1.2" keeps the claim of RW 1.4 and drops that of RW 1.1.
+    <Fact>
+    Public Sub SearchDataReportFundFiltersOnTheFractionalRw()
+        Exec("insert into m_registerdata (eclaim_no, pid, person_type, dateadm, timeadm, titles, fname, lname, maininscl, rw_lornetro) values " &
+             "('T0300000001', 'T03PID', '2', '25670101', '0800', '01 Mr', 'A', 'B', 'UCS', '1.4'), ('T0300000002', 'T03PID', '2', '25670101', '0800', '01 Mr', 'C', 'D', 'UCS', '1.1')")
+        Dim dt As DataTable = biz.SearchDataReportFund("", "T03PID", "", "More", 1.2, "", "UCS", "", "", "", "", "", "", "")
+        Assert.Equal({"T0300000001"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("eclaim_no").ToString).ToArray)
+    End Sub
+
 End Class
