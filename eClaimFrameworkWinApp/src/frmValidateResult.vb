@@ -9,8 +9,8 @@ Public Class frmValidateResult
     End Property
 
     Public Function loadResult(ByVal eclaim_no As String, ByVal tran_id As String) As Boolean
-        ' Any failure, such as no register row, is swallowed; rows added before it stay listed and
-        ' still count toward the result.
+        ' Any failure, such as no register row, stops the load with its message; rows added before
+        ' it stay listed and still count toward the result.
         Try
             ' Clearing first keeps a reload from appending to earlier results.
             lsvValidateResult.Items.Clear()
@@ -81,7 +81,7 @@ Public Class frmValidateResult
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ผลการตรวจสอบ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         Return haveResult

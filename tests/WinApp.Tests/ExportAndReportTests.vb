@@ -362,4 +362,14 @@ Public Class ExportAndReportTests
         Assert.Equal({"T11D", "OP01", "รหัสปฏิเสธทดสอบ 11"}, f.lsvDenyResult.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text).ToArray)
     End Sub
 
+    ' A claim number with no register row: the load stops, and says so.
+    <Fact>
+    Public Sub ValidationResultOfAnUnknownClaimShowsTheError()
+        Using d As New Dialogs
+            Dim f As New frmValidateResult
+            Assert.False(f.loadResult("11011NONE", ""))
+            Assert.Contains(d.Seen, Function(s) s.StartsWith("ผลการตรวจสอบ"))
+        End Using
+    End Sub
+
 End Class
