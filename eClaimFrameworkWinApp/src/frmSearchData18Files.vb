@@ -33,7 +33,7 @@ Public Class frmSearchData18Files
     End Sub
 
     ''' <summary>
-    ''' Any exception stops the search silently and leaves the list partly filled.
+    ''' Any exception stops the search with its message and leaves the list partly filled.
     ''' </summary>
     Private Sub cmdSearchData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearchData.Click
         Dim dtSearchData18Files As DataSet = Nothing
@@ -86,7 +86,7 @@ Public Class frmSearchData18Files
             dtSearchData18Files.Dispose()
             dtSearchData18Files = Nothing
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ผลการค้นหา", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
