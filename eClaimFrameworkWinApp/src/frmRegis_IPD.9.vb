@@ -32,8 +32,9 @@ Partial Public Class frmRegis_IPD
             Dim intseq As Int16 = 1
             Dim strserial_number As String
             For Each row As DataRow In dt.Rows
-                ' An exception inside one row ends only that row. Boxes and tables it already
-                ' updated stay changed, and the loop goes on with the next row.
+                ' An exception inside one row ends only that row and is shown with the row's code.
+                ' Boxes and tables it already updated stay changed, and the loop goes on with the
+                ' next row.
                 Try
                     strName = "" : strCost = "" : strUnit = ""
                     intCode = row("code").ToString()
@@ -328,7 +329,7 @@ Partial Public Class frmRegis_IPD
                             txtCost_SEV12U.Text = EclaimModule.Reg.SEV12U
                     End Select
                 Catch ex As Exception
-
+                    MessageBox.Show(intCode & " : " & ex.Message)
                 End Try
             Next
             'ADD 20200326

@@ -10,8 +10,8 @@ Partial Public Class frmRegis_OPD
     ''' <summary>
     ''' Walks the imported charge rows and routes each one by its TYPE column into list views, the
     ''' CA and ICU/med-supply tables, or the cost text boxes. Each row has its own Try, so a row
-    ''' that throws is skipped silently and the rest are still processed. For example, Rows(0) on an
-    ''' empty lookup throws IndexOutOfRangeException and only that row is lost.
+    ''' that throws is skipped, its code and error are shown, and the rest are still processed. For
+    ''' example, Rows(0) on an empty lookup throws IndexOutOfRangeException and only that row is lost.
     ''' </summary>
     Public Sub searchADP(ByVal dt As DataTable, ByVal adpDate As String, ByVal adpID As String)
         Dim totalcopay, rateCost As Decimal
@@ -729,7 +729,7 @@ Partial Public Class frmRegis_OPD
                             txtCost_SEV12U.Text = Reg.SEV12U
                     End Select
                 Catch ex As Exception
-
+                    MessageBox.Show(Instrument_code & " : " & ex.Message)
                 End Try
 
             Next

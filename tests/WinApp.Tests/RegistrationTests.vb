@@ -360,6 +360,28 @@ Public Class RegistrationTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The same on both screens, with a second instrument row whose code has no rate: that row is
+    ''' left out of the claim and the user is told so, with its code.
+    ''' </summary>
+    <Theory>
+    <InlineData(GetType(frmRegis_OPD))>
+    <InlineData(GetType(frmRegis_IPD))>
+    Public Sub ImportedRecord_PutsASpecialCodeOnThePatient_AndNamesARowItLeavesOut(ByVal form As Type)
+        TestDatabase.Sql("insert into m_12_registerdata(hn,an,seq,dateadm,timeadm,datedsc,timedsc,person_type,pid,fname,lname,dob,sex,inscl,idtype,nations) values('H8000008','A8000008','1','25670310','0930','25670312','1000','1','3100600123468','สมบัติ','ทดสอบแปด','25230501','1','UCS','1','099')")
+        Dim id = Value("select id from m_12_registerdata where hn='H8000008'")
+        TestDatabase.Sql("insert into m_12_adp(id,code,type,qty,rate,totpay,totcopay) values('" & id & "','XXXX2','2','1','500',500,0),('" & id & "','T8NORATE','2','1','300',300,0)")
+        Using d As New Dialogs
+            Dim f = CType(Activator.CreateInstance(form), PatientForm)
+            f.Show()
+            f.search12F(id)
+            Assert.Equal({0D, 500D}, {CDec(Txt(f, "txtCost_SEV02").Text), CDec(Txt(f, "txtCost_SEV02U").Text)})
+            Assert.Single(d.Seen)
+            Assert.Contains("T8NORATE", d.Seen(0))
+            f.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub IpdTotalAddsUpTheCostsWhileThePPBoxIsEmpty()
         Using d As New Dialogs
