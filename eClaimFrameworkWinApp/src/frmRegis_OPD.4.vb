@@ -431,14 +431,12 @@ Partial Public Class frmRegis_OPD
                     For ippcom As Integer = 0 To dtPPCom.Rows.Count - 1
                         ' This check runs after the register row, diagnoses, procedures and
                         ' high-cost rows are already written, so a rejection here leaves those
-                        ' saved. Substring(6, 8) and Substring(6, 11) throw for an ITEMNAME
-                        ' shorter than 14 or 17 characters; Or evaluates both sides, so a
-                        ' 15-character name throws on the second. The Catch below shows the
-                        ' message and stops the save.
+                        ' saved. Mid takes the name after the "code " prefix of ITEMNAME and
+                        ' gives a shorter text, not an error, for a short name.
                         Dim Child_DOB As String = dtPPCom.Rows(ippcom)("CHILD_DOB")
 
                         Dim Item_ppcom As String = dtPPCom.Rows(ippcom)("ITEMNAME")
-                        If Item_ppcom.Substring(6, 8) = "ฝากครรภ์" Or Item_ppcom.Substring(6, 11) = "End Of Life" Then
+                        If Mid(Item_ppcom, 7, 8) = "ฝากครรภ์" Or Mid(Item_ppcom, 7, 11) = "End Of Life" Then
                             If Child_DOB = "0:00:00" Then
                                 MessageBox.Show("ข้อมูลวันที่ หน้า F6ไม่ถูกต้อง ส่งเสริมป้องกันโรค ", "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 Exit Sub

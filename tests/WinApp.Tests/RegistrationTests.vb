@@ -208,6 +208,25 @@ Public Class RegistrationTests
         End Using
     End Sub
 
+    ''' <summary>An OPD claim keeps its preventive items whose names are short (10 and 15 characters with the code).</summary>
+    <Fact>
+    Public Sub OpdClaimIsSavedWithItsPreventiveItemsOfShortNames()
+        Using d = Answering("H8000009")
+            Dim f As New frmRegis_OPD
+            f.Show()
+            EnterClaim(f, "H8000009", "3100600123468", "สมชาย")
+            For Each name In {"30001 ตรวจ", "30002 ตรวจเลือด"}
+                Dim pp = EclaimModule.dtPPCom.NewM_PPCOMRow
+                pp.GR_ITEMNAME = "1 ทดสอบแปด" : pp.ITEMNAME = name : pp.UNIT = " " : pp.COST = " " : pp.CHECKSTATUS = " " : pp.CHILD_DOB = New Date(2024, 3, 10)
+                EclaimModule.dtPPCom.AddM_PPCOMRow(pp)
+            Next
+            Btn(f, "cmdSave").PerformClick()
+            Assert.Equal("30001 ตรวจ,30002 ตรวจเลือด", Value("select group_concat(itemname order by itemname) from m_ppcom where eclaim_no=(select eclaim_no from m_registerdata where hn='H8000009')"))
+            Assert.Contains(d.Seen, Function(s) s.Contains("เสร็จเรียบร้อยแล้ว"))
+            f.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub IpdClaimIsSavedFoundReloadedAndEditedAgain()
         Using d = Answering("H8000002")
