@@ -155,6 +155,9 @@ Partial Public Class frmImport12File
                     use_status.Value = cols(13)
                     total.Value = clsFunction.CastDec(cols(14))
                     qtyday.Value = clsFunction.CastInt(cols(15))
+                    For Each p As OleDbParameter In cmd.Parameters
+                        If p.Value Is Nothing Then p.Value = DBNull.Value
+                    Next
                     cmd.ExecuteNonQuery()
                 Loop
 
@@ -259,6 +262,9 @@ Partial Public Class frmImport12File
                     total.Value = clsFunction.CastDec(cols(19))
                     sigcode.Value = cols(20)
                     sigtext.Value = cols(21)
+                    For Each p As OleDbParameter In cmd.Parameters
+                        If p.Value Is Nothing Then p.Value = DBNull.Value
+                    Next
                     cmd.ExecuteNonQuery()
                 Loop
 
