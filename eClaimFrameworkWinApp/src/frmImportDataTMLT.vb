@@ -73,7 +73,7 @@ Public Class frmImportDataTMLT
         Try
             Dim validateFiles() = {"CODE", "NAME", "UNIT", "COST", "GYEAR", "EXPDATE", "STARTDATE", "FLAG", "TYPE_INSERT", "LABCODE", "TMLTCODE", "TMLTNAME", _
                                    "HCODE_PRICE", "LOINC", "TYPE_L", "MAININSCL"}
-            Dim dt As DataTable = CType(dgvPreviewTMTL.DataSource, DataTable)
+            Dim dt As DataTable = sdt
             Dim matchfiles() = (From c As DataColumn In dt.Columns
                                       Select c.ColumnName).ToArray()
             Console.WriteLine(dt.Columns.Cast(Of DataColumn)())

@@ -22,8 +22,8 @@ Public Class frmImportDrugCatalog
             Exit Sub
         End If
         preview(txtFilename.Text)
-        ' validateDT reads the grid's DataSource, so it must run after preview has bound sdt. Its
-        ' result overrides the Enabled = True that preview sets.
+        ' validateDT reads sdt, the table import reads, so it must run after preview has filled
+        ' it. Its result overrides the Enabled = True that preview sets.
         btnImport.Enabled = validateDT()
         If btnImport.Enabled = False Then
             Exit Sub
@@ -104,7 +104,7 @@ Public Class frmImportDrugCatalog
 "DATECHANGE",
 "DATEUPDATE",
 "DATEEFFECTIVE"}
-            Dim DT As DataTable = dgvPreview.DataSource
+            Dim DT As DataTable = sdt
             Dim DTColumns() As String = DT.Columns.Cast(Of DataColumn).Select(Function(x) x.ColumnName).ToArray()
             ' Collects every required header that is absent, so one message names all of them.
             Dim fail() As String = (From c In s Where Array.IndexOf(DTColumns, c) = -1 Select c).ToArray

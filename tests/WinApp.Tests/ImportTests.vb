@@ -509,6 +509,25 @@ Public Class ImportTests
         Assert.Equal(1, Rows("select * from m_sumfund where filename_send = 'eclaim_10010_OP43_25670101'").Rows.Count)
     End Sub
 
+    ''' <summary>
+    ''' After a good preview the grid keeps its table; a later read that fails leaves the screen's
+    ''' table new and empty (Mono has no OLE DB, so the read itself cannot run here). The column
+    ''' check must refuse it, since Import reads that table, not the grid.
+    ''' </summary>
+    <Fact>
+    Public Sub CatalogueImports_ReadFailingAfterAGoodPreview_IsRefusedByTheColumnCheck()
+        Using frm As New frmImportDrugCatalog, d As New Dialogs
+            frm.Show()
+            frm.dgvPreview.DataSource = Table("Sheet0", "HOSPDRUGCODE,PRODUCTCAT,TMTID,SPECPREP,GENERICNAME,TRADENAME,DFSCODE,DOSAGEFORM,STRENGTH,CONTENT,UNITPRICE,DISTRIBUTOR,MANUFACTURER,ISED_APPROVED,NDC24_APPROVED,PACKSIZE,PACKPRICE,UPDATEFLAG,DATECHANGE,DATEUPDATE,DATEEFFECTIVE")
+            Assert.False(CBool(frm.GetType.GetMethod("validateDT", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing)))
+        End Using
+        Using frm As New frmImportDataTMLT, d As New Dialogs
+            frm.Show()
+            frm.dgvPreviewTMTL.DataSource = Table("Sheet0", "CODE,NAME,UNIT,COST,GYEAR,EXPDATE,STARTDATE,FLAG,TYPE_INSERT,LABCODE,TMLTCODE,TMLTNAME,HCODE_PRICE,LOINC,TYPE_L,MAININSCL")
+            Assert.False(CBool(frm.GetType.GetMethod("validateDT", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing)))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub HospDrug_AddAndDeleteADrug()
         Const code = "100109000000000000000003"
