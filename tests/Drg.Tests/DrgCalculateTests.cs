@@ -30,6 +30,9 @@ namespace Drg.Tests
 			"INSERT INTO drg_c51cclm (ccrow,ccl) VALUES (2,'1')",
 			"INSERT INTO drg_c51cclm (ccrow,ccl) VALUES (3,'4')",
 			"INSERT INTO drg_c51drg (mdc,dc,drg,rw,wtlos,ot,mdf,drgname) VALUES ('20','2050','20504',3,8,16,0,'test DRG 4')",
+			// Procedure 9991 with extension levels up to 3, and PDC rows for its levels 2 and 1.
+			"INSERT INTO drg_c51proc (code,orp,orptype,sex,site,procgr,pcpart,extlev,desc_,drguse,mayun) VALUES ('9991','O','1','B',NULL,1,0,3,'test procedure','Y','N')",
+			"INSERT INTO drg_c51prpdc (code,mdc,pdc) VALUES ('9991>2','20','20X'),('9991>1','20','20Y')",
 		};
 
 		private static readonly string[] Cleanup =
@@ -38,6 +41,8 @@ namespace Drg.Tests
 			"DELETE FROM drg_c51dc WHERE dc = '2050'",
 			"DELETE FROM drg_c51cclm WHERE ccrow IN (1,2,3)",
 			"DELETE FROM drg_c51drg WHERE drg IN ('20502','20504')",
+			"DELETE FROM drg_c51proc WHERE code = '9991'",
+			"DELETE FROM drg_c51prpdc WHERE code IN ('9991>2','9991>1')",
 		};
 
 		public DrgRows()
@@ -124,6 +129,15 @@ namespace Drg.Tests
 
 			Assert.Equal(3, result.getErr());
 			Assert.Equal("26519", result.getDrg());
+		}
+
+		[Fact]
+		public void ProcedureLevelWithinExtlevReadsItsOwnPdcRows()
+		{
+			// Done twice, outside MDC 08: the rows of "9991>2" come first, then those of "9991>1".
+			com.drg5.model.ManProcM[] procs = com.drg51.@delegate.BusinessDelegate.getInstance().getProcMDC(new[] { "9991>2" }, "20", "20A");
+
+			Assert.Equal("20X:20Y", procs[0].getPdc());
 		}
 	}
 }

@@ -116,10 +116,9 @@ namespace com.drg51.dao
                                     strPcd = procCd[0] + ">" + manproc.getExtLv();
                                 else
                                 {
-                                    // Any other case is forced to level 1. This includes level 1
-                                    // itself, and a level above 1 under MDC "08" when it fits
-                                    // within EXTLEV.
-                                    i = 1;
+                                    // Here i keeps its parsed value, as in the single-code
+                                    // overload, so "1234>2" with EXTLEV 3 outside MDC "08" gives
+                                    // "1234>2", and a suffix of 0 or 1 is kept as written.
                                     strPcd = procCd[0] + ">" + i;
                                 } 
                             }
