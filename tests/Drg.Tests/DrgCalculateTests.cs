@@ -61,7 +61,7 @@ namespace Drg.Tests
 			Run(Cleanup);
 		}
 
-		private static void Run(string[] statements)
+		internal static void Run(string[] statements)
 		{
 			using (var connection = new MySqlConnection(Server))
 			{
@@ -138,6 +138,37 @@ namespace Drg.Tests
 			com.drg5.model.ManProcM[] procs = com.drg51.@delegate.BusinessDelegate.getInstance().getProcMDC(new[] { "9991>2" }, "20", "20A");
 
 			Assert.Equal("20X:20Y", procs[0].getPdc());
+		}
+	}
+
+	public class DrgTableLoadTests : IClassFixture<DrgRows>
+	{
+		[Theory]
+		[InlineData("DCV")]
+		[InlineData("ADJRW")]
+		[InlineData("PRPDC")]
+		[InlineData("BMDC")]
+		[InlineData("AX")]
+		[InlineData("PROC")]
+		[InlineData("DA")]
+		public void TableThatCannotBeReadFailsItsLoad(string table)
+		{
+			com.drg51.dao.DRGDAOImpl dao = com.drg51.dao.DRGDAOImpl.getDRGDAOImpl();
+			var loads = new System.Collections.Generic.Dictionary<string, Action>
+			{
+				{ "DCV", dao.initialC51DCV }, { "DRG", dao.initialC51DRG }, { "ADJRW", dao.initialC51ADJRW },
+				{ "PRPDC", dao.initialC51PRPDC }, { "BMDC", dao.initialC51BMDC }, { "AX", dao.initialC51AX },
+				{ "PROC", dao.initialC51PROC }, { "DA", dao.initialC51DA },
+			};
+			DrgRows.Run(new[] { "RENAME TABLE drg_c51" + table + " TO drg_c51" + table + "_off" });
+			try
+			{
+				Assert.ThrowsAny<java.sql.SQLException>(loads[table]);
+			}
+			finally
+			{
+				DrgRows.Run(new[] { "RENAME TABLE drg_c51" + table + "_off TO drg_c51" + table });
+			}
 		}
 	}
 }

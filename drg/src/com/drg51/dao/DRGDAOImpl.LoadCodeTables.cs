@@ -60,9 +60,9 @@ namespace com.drg51.dao {
                 java.lang.System.@out.println(" Finish Load D51BMDC " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
-                // Every failure is logged and swallowed, so callers cannot tell a failed load from
-                // a successful one. They see only an empty or stale table.
+                // Every failure is logged and then rethrown to the caller.
                 this.log.error("Exception : ", ex);
+                throw;
             }
             finally {
                 // The connection is closed on every path, including after a failure or when the
@@ -125,6 +125,7 @@ namespace com.drg51.dao {
             }
             catch (java.lang.Exception ex) {
                 this.log.error("Exception : ", ex);
+                throw;
             }
             finally {
                 if (con != null) {
@@ -195,6 +196,7 @@ namespace com.drg51.dao {
             }
             catch (java.lang.Exception ex) {
                 this.log.error("Exception : ", ex);
+                throw;
             }
             finally {
                 if (con != null) {
@@ -253,9 +255,9 @@ namespace com.drg51.dao {
                 java.lang.System.@out.println(" Finish Load D51DA " + this.timestampFormat.format(java.lang.Long.valueOf(java.lang.System.currentTimeMillis())));
             }
             catch (java.lang.Exception ex) {
-                // Errors are logged and not rethrown, so a failed load of the dagger/asterisk
-                // pairs is visible only in the log.
+                // Errors are logged and then rethrown to the caller.
                 this.log.error("Exception : ", ex);
+                throw;
             }
             finally {
                 if (con != null) {

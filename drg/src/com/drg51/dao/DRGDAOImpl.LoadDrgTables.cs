@@ -14,8 +14,7 @@ namespace com.drg51.dao{
 
         /// <summary>
         /// Loads DRG_C51DCV into the shared c51dcv table, one record per row, with PDRG and FDRG as
-        /// the only columns. Failures are logged rather than thrown, so callers cannot tell an
-        /// empty table from a failed load.
+        /// the only columns. Failures are logged and then rethrown to the caller.
         /// </summary>
         public  virtual  void  initialC51DCV()   
         {
@@ -99,6 +98,7 @@ namespace com.drg51.dao{
                     }
                     java.lang.Exception e = mapped;
                     log.error("Exception : ",e);
+                    throw;
                 }finally
                 {
                     // The connection is closed whether the load succeeded or not. A failure while
@@ -297,8 +297,8 @@ namespace com.drg51.dao{
 
 
                                 // Every attribute is read by name from SELECT *, so all six
-                                // columns must exist in DRG_C51ADJRW, or the whole load is logged
-                                // and skipped.
+                                // columns must exist in DRG_C51ADJRW, or the load fails and the
+                                // error is logged and rethrown.
                                 c51adjrwrec.setValueForKey(rs.getObject(((DataAttribute)c51adjrwAttribute.get(i)).name()),((DataAttribute)c51adjrwAttribute.get(i)).name());
 
 
@@ -328,6 +328,7 @@ namespace com.drg51.dao{
                     }
                     java.lang.Exception e = mapped;
                     log.error("Exception : ",e);
+                    throw;
                 }finally
                 {
                     if (con != null)
@@ -419,6 +420,7 @@ namespace com.drg51.dao{
                     }
                     java.lang.Exception e = mapped;
                     log.error("Exception : ",e);
+                    throw;
                 }finally
                 {
                     if (con != null)

@@ -321,8 +321,7 @@ namespace com.drg51.dao
 
 		/// <summary>
 		/// Each table getter loads its table on first use and returns the cached shared copy after
-		/// that. If the load of C51PCOM, C51CCEX, C51DC or C51I10 fails, its error is thrown to the
-		/// caller; for the other tables the field stays null and null is returned.
+		/// that. If a table's load fails, its error is thrown to the caller.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[LineNumberTable(new byte[] { 163, 27, 103, 102, 134 })]
