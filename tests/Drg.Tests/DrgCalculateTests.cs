@@ -145,6 +145,7 @@ namespace Drg.Tests
 	{
 		[Theory]
 		[InlineData("DCV")]
+		[InlineData("DRG")]
 		[InlineData("ADJRW")]
 		[InlineData("PRPDC")]
 		[InlineData("BMDC")]

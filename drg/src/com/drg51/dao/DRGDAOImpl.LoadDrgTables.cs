@@ -122,8 +122,8 @@ namespace com.drg51.dao{
         }
 
         /// <summary>
-        /// Loads DRG_C51DRG into c51drg, keyed by DRG. It keeps the same empty-table and log-only
-        /// failure behaviour as the other loaders.
+        /// Loads DRG_C51DRG into c51drg, keyed by DRG. Failures are logged and then rethrown, as in
+        /// the other loaders.
         /// </summary>
         public  virtual  void  initialC51DRG()   
         {
@@ -223,14 +223,15 @@ namespace com.drg51.dao{
                 }catch(global::System.Exception ex)
                 {
                     java.lang.Exception mapped = ByteCodeHelper.MapException<java.lang.Exception>(ex, ByteCodeHelper.MapFlags.None);
-                    // Only exceptions that can be mapped to a Java exception are swallowed and
-                    // logged. Any others still propagate to the caller.
+                    // Exceptions that can be mapped to a Java exception are logged and rethrown.
+                    // Any others propagate to the caller unchanged.
                     if (mapped == null)
                     {
                         throw;
                     }
                     java.lang.Exception e = mapped;
                     log.error("Exception : ",e);
+                    throw;
                 }finally
                 {
                     if (con != null)
