@@ -321,7 +321,8 @@ namespace com.drg51.dao
 
 		/// <summary>
 		/// Each table getter loads its table on first use and returns the cached shared copy after
-		/// that. If a table's load fails, its error is thrown to the caller.
+		/// that. If a table's load fails, its error is thrown to the caller; only the CCL matrix's load
+		/// logs it and goes on.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		[LineNumberTable(new byte[] { 163, 27, 103, 102, 134 })]
