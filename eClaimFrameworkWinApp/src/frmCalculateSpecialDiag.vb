@@ -286,6 +286,9 @@ Public Class frmCalculateSpecialDiag
         diaggroup = dvgDisplayServiceDetail.Rows(index).Cells(5).Value.ToString
         ' Only the exact text "1" marks the item as price-limited.
         limitcost = (dvgDisplayServiceDetail.Rows(index).Cells(6).Value.ToString = "1")
+        ' The item picked before may have left its reference total. Only a price-limited item
+        ' gets a new one, from its quantity.
+        txtService_RATECOST.Text = "0.00"
         chk_cancer = dvgDisplayServiceDetail.Rows(index).Cells(7).Value.ToString
 
         dvgDisplayServiceDetail.DataSource = Nothing

@@ -306,7 +306,7 @@ Public Class ClaimItemTests
     ''' </summary>
     <Fact>
     Public Sub SpecialDiag_FindsComputesAddsDeletes_TotalsEachGroup_AndIsSavedWithTheClaim()
-        TestDatabase.Sql("insert into l_specialdiag (code, name, unit, cost, diaggroup, costtype) values ('T9SDA', 'T9 item A', 'u', 120, '7', '1'), ('T9SDB', 'T9 special B', 'u', 50, '8', '1')")
+        TestDatabase.Sql("insert into l_specialdiag (code, name, unit, cost, diaggroup, costtype) values ('T9SDA', 'T9 item A', 'u', 120, '7', '1'), ('T9SDB', 'T9 special B', 'u', 50, '8', '0')")
         EclaimModule.lviServiceDetail = Nothing
         Dim regis As New frmRegis_OPD
         Dim f As New frmCalculateSpecialDiag
@@ -333,6 +333,10 @@ Public Class ClaimItemTests
             Assert.Equal("90.00", f.txtService_TOTCOPAY.Text)
             f.cmdAdd_Service.PerformClick()
 
+            ' A is picked and given a quantity again, then B, which is not price-limited, instead.
+            f.txtServiceCode.Text = "T9SDA"
+            Pick(f.dvgDisplayServiceDetail, 0)
+            f.txtService_QTY.Text = "3"
             f.txtServiceCode.Text = "T9SDB"
             Pick(f.dvgDisplayServiceDetail, 0)
             f.txtService_QTY.Text = "2"
@@ -341,8 +345,13 @@ Public Class ClaimItemTests
             f.cmdAdd_Service.PerformClick()
             Assert.Equal(2, f.lsvServiceDetailList.Items.Count)
             Assert.Equal("460.00", f.txtTotal_TOTPAY1.Text)
-
+            ' Opened again for editing, B's larger claim is not capped.
             f.lsvServiceDetailList.Items(1).Selected = True
+            Raise(f.lsvServiceDetailList, "OnDoubleClick", EventArgs.Empty)
+            f.txtService_TOTPAY1.Text = "500"
+            Raise(f.txtService_TOTPAY1, "OnLeave", EventArgs.Empty)
+            Assert.Equal({"500.00", "0.00"}, {f.txtService_TOTPAY1.Text, f.txtService_TOTCOPAY.Text})
+
             f.cmdDel_Service.PerformClick()
             Assert.Equal("360.00", f.txtTotal_TOTPAY1.Text)
             Assert.Contains("กรุณาเลือกรหัสรายการก่อน", Assert.Single(d.Seen))
