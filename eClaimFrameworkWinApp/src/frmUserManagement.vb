@@ -133,7 +133,11 @@ Public Class frmUserManagement
                 If Ls_GetSplitUsername(0) = "True" Then
 
                     Lb_Update = Lc_BusinessEntity.Update_StatusUsername(MisOldUserName.Text, MisNewPwd.Text, Ls_GetSplitUsername(1))
-                    MessageBox.Show("แก้ไขรหัส Password เรียบร้อยแล้ว ", "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    If Lb_Update = True Then
+                        MessageBox.Show("แก้ไขรหัส Password เรียบร้อยแล้ว ", "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Else
+                        MessageBox.Show("แก้ไขรหัส Password ไม่สำเร็จ ", "ผลการทำงาน", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    End If
 
                     ClearChangePassword()
 

@@ -197,6 +197,38 @@ Public Class StartAndSettingsTests
     End Sub
 
     <Fact>
+    Public Sub UserChangesItsPassword_AndAChangeTheDatabaseRefusesIsNotReportedAsDone()
+        UseConfigCopy()
+        TestDatabase.Sql("delete from l_username where username in ('t7adm', 't7user')")
+        TestDatabase.Sql("insert into l_username (ontimes, username, aid, auth, passwords, isnormal) values (null, 't7adm', 'A700000001', 'T|T|T|T|T|T', 't7pass1', '2'), (null, 't7user', 'A700000002', 'T|T|T|T|T|T', 't7pw22', '1')")
+        Dim frm As New frmUserManagement
+        Try
+            frm.Show()
+            frm.MisUserAdmin.Text = "t7adm"
+            frm.MisPWDAdmin.Text = "t7pass1"
+            frm.cmdLoginAdmin.PerformClick()
+            frm.TabControl1.SelectedTab = frm.TabPage5
+            For Each pwds In {({"t7pw22", "t7pw33"}), ({"t7pw33", "t7pw44"})}
+                frm.MisOldUserName.Text = "t7user"
+                frm.MisOldPwd.Text = pwds(0)
+                frm.MisNewPwd.Text = pwds(1)
+                frm.MisNewPwdAgain.Text = pwds(1)
+                Using d As New Dialogs With {.OnDialog = AddressOf ClickYes}
+                    frm.cmdChangPWD.PerformClick()
+                    Assert.Contains(If(pwds(0) = "t7pw22", "เรียบร้อยแล้ว", "ไม่สำเร็จ"), d.Seen.Last())
+                End Using
+                ' The second change is refused by the database.
+                TestDatabase.Sql("create trigger if not exists t7_refuse before update on l_username for each row signal sqlstate '45000'")
+            Next
+            Assert.Equal("t7pw33", Value("select passwords from l_username where username = 't7user'"))
+        Finally
+            frm.Dispose()
+            TestDatabase.Sql("drop trigger if exists t7_refuse")
+            TestDatabase.Sql("delete from l_username where username in ('t7adm', 't7user')")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub HospitalCodeAndDoctorsAreSavedAndShownWhenTheScreensOpenAgain()
         Dim config As String = UseConfigCopy()
         TestDatabase.Sql("drop table if exists t7_confighcode_keep")
