@@ -5742,11 +5742,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property TMTID() As String
             Get
-                Try 
+                If Me.IsTMTIDNull Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableL_DRUG_CATALOG.TMTIDColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'TMTID' in table 'L_DRUG_CATALOG' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableL_DRUG_CATALOG.TMTIDColumn) = value
@@ -5757,11 +5757,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SPECPREP() As String
             Get
-                Try 
+                If Me.IsSPECPREPNull Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableL_DRUG_CATALOG.SPECPREPColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'SPECPREP' in table 'L_DRUG_CATALOG' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableL_DRUG_CATALOG.SPECPREPColumn) = value
@@ -5802,11 +5802,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property DSFCODE() As String
             Get
-                Try 
+                If Me.IsDSFCODENull Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableL_DRUG_CATALOG.DSFCODEColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'DSFCODE' in table 'L_DRUG_CATALOG' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableL_DRUG_CATALOG.DSFCODEColumn) = value
@@ -5832,11 +5832,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property STRENGTH() As String
             Get
-                Try 
+                If Me.IsSTRENGTHNull Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableL_DRUG_CATALOG.STRENGTHColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'STRENGTH' in table 'L_DRUG_CATALOG' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableL_DRUG_CATALOG.STRENGTHColumn) = value
@@ -5922,11 +5922,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property NDC24() As String
             Get
-                Try 
+                If Me.IsNDC24Null Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableL_DRUG_CATALOG.NDC24Column),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'NDC24' in table 'L_DRUG_CATALOG' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableL_DRUG_CATALOG.NDC24Column) = value
@@ -5937,11 +5937,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property PACKSIZE() As String
             Get
-                Try 
+                If Me.IsPACKSIZENull Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableL_DRUG_CATALOG.PACKSIZEColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'PACKSIZE' in table 'L_DRUG_CATALOG' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableL_DRUG_CATALOG.PACKSIZEColumn) = value
@@ -6027,11 +6027,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property FILENAME() As String
             Get
-                Try 
+                If Me.IsFILENAMENull Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableL_DRUG_CATALOG.FILENAMEColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'FILENAME' in table 'L_DRUG_CATALOG' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableL_DRUG_CATALOG.FILENAMEColumn) = value
@@ -6042,11 +6042,11 @@ Partial Public Class EclaimDS
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property FLAG() As String
             Get
-                Try 
+                If Me.IsFLAGNull Then
+                    Return String.Empty
+                Else
                     Return CType(Me(Me.tableL_DRUG_CATALOG.FLAGColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'FLAG' in table 'L_DRUG_CATALOG' is DBNull.", e)
-                End Try
+                End If
             End Get
             Set
                 Me(Me.tableL_DRUG_CATALOG.FLAGColumn) = value

@@ -131,10 +131,11 @@ Public Class frmImportDataTMLT
                 itemrow.UNIT = rw.Item("UNIT").ToString.Trim()
                 itemrow.COST = clsFunction.CastDec(rw.Item("COST").ToString)
                 itemrow.GYEAR = rw.Item("GYEAR").ToString.Trim()
-                ' An empty cell leaves the date unset. Otherwise the text must match d/MM/yyyy
-                ' under en-US, for example 5/06/2020, or the row fails.
-                If Not rw.Item("EXPDATE").ToString = "" Then itemrow.EXPDATE = Date.ParseExact(rw.Item("EXPDATE").ToString, "d/MM/yyyy", culture)
-                If Not rw.Item("STARTDATE").ToString = "" Then itemrow.STARTDATE = Date.ParseExact(rw.Item("STARTDATE").ToString, "d/MM/yyyy", culture)
+                ' An empty cell leaves the date unset, and a cell the sheet holds as a date comes
+                ' as a Date and is taken as it is. Otherwise the text must match d/MM/yyyy under
+                ' en-US, for example 5/06/2020, or the row fails.
+                If Not rw.Item("EXPDATE").ToString = "" Then itemrow.EXPDATE = If(TypeOf rw.Item("EXPDATE") Is Date, CDate(rw.Item("EXPDATE")), Date.ParseExact(rw.Item("EXPDATE").ToString, "d/MM/yyyy", culture))
+                If Not rw.Item("STARTDATE").ToString = "" Then itemrow.STARTDATE = If(TypeOf rw.Item("STARTDATE") Is Date, CDate(rw.Item("STARTDATE")), Date.ParseExact(rw.Item("STARTDATE").ToString, "d/MM/yyyy", culture))
                 itemrow.FLAG = rw.Item("FLAG").ToString.Trim()
                 itemrow.TYPE_INSERT = rw.Item("TYPE_INSERT").ToString.Trim()
                 itemrow.LABCode = rw.Item("LABCODE").ToString.Trim()

@@ -167,15 +167,16 @@ Public Class frmImportDrugCatalog
                 row.UPDATEFLAG = dr("UPDATEFLAG").ToString.Trim
                 ' DATECHANGE and DATEUPDATE are optional and left unset when blank. DATEEFFECTIVE
                 ' is required: a blank or non-matching value throws and the message becomes the
-                ' row's STATUS. With en-US the year is Gregorian, so "05/01/2021" is 5 January
-                ' 2021.
+                ' row's STATUS. A cell the sheet holds as a date comes as a Date and is taken as
+                ' it is; text is read with en-US, where the year is Gregorian, so "05/01/2021" is
+                ' 5 January 2021.
                 If dr("DATECHANGE").ToString <> "" Then
-                    row.DATECHANGE = Date.ParseExact(dr("DATECHANGE").ToString, "dd/MM/yyyy", ci)
+                    row.DATECHANGE = If(TypeOf dr("DATECHANGE") Is Date, CDate(dr("DATECHANGE")), Date.ParseExact(dr("DATECHANGE").ToString, "dd/MM/yyyy", ci))
                 End If
                 If dr("DATEUPDATE").ToString <> "" Then
-                    row.DATEUPDATE = Date.ParseExact(dr("DATEUPDATE").ToString, "dd/MM/yyyy", ci)
+                    row.DATEUPDATE = If(TypeOf dr("DATEUPDATE") Is Date, CDate(dr("DATEUPDATE")), Date.ParseExact(dr("DATEUPDATE").ToString, "dd/MM/yyyy", ci))
                 End If
-                row.DATEEFFECTIVE = Date.ParseExact(dr("DATEEFFECTIVE").ToString, "dd/MM/yyyy", ci)
+                row.DATEEFFECTIVE = If(TypeOf dr("DATEEFFECTIVE") Is Date, CDate(dr("DATEEFFECTIVE")), Date.ParseExact(dr("DATEEFFECTIVE").ToString, "dd/MM/yyyy", ci))
 
                 ' Adding the row to the typed table enforces its required-field checks before the
                 ' database insert. Both errors are caught below.

@@ -528,6 +528,38 @@ Public Class ImportTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Import of the drug catalogue and of the TMLT lab list. Date cells the sheet holds as dates
+    ''' come from the provider as Date values, not as text (the read itself cannot run here, so the
+    ''' read table is handed to the screen).
+    ''' </summary>
+    <Fact>
+    Public Sub CatalogueImports_TakeDateCellsThatComeAsDates()
+        TestDatabase.Sql("insert ignore into l_databaseversion (version) values ('25630601')")
+        TestDatabase.Sql("insert into l_labcat (maininscl) values ('T5X')")
+        Dim day As New Date(2021, 1, 5)
+        Dim drugs = Table("Sheet0", "HOSPDRUGCODE,PRODUCTCAT,TMTID,SPECPREP,GENERICNAME,TRADENAME,DFSCODE,DOSAGEFORM,STRENGTH,CONTENT,UNITPRICE,DISTRIBUTOR,MANUFACTURER,ISED_APPROVED,NDC24_APPROVED,PACKSIZE,PACKPRICE,UPDATEFLAG")
+        Dim labs = Table("Sheet0", "CODE,NAME,UNIT,COST,GYEAR,FLAG,TYPE_INSERT,LABCODE,TMLTCODE,TMLTNAME,HCODE_PRICE,LOINC,TYPE_L,MAININSCL")
+        For Each c In {"DATECHANGE", "DATEUPDATE", "DATEEFFECTIVE"}
+            drugs.Columns.Add(c, GetType(Date))
+        Next
+        labs.Columns.Add("EXPDATE", GetType(Date))
+        labs.Columns.Add("STARTDATE", GetType(Date))
+        drugs.Rows.Add("T5DRUG1", "1", "", "", "T5 GENERIC", "T5 TRADE", "", "TABLET", "", "", "10", "", "", "E", "", "", "100", "A", day, day, day)
+        labs.Rows.Add("T5LAB1", "T5 lab", "test", "80", "2564", "", "1", "T5LC1", "T5TMLT1", "T5 tmlt", "75", "", "SEV7", "T5X", day, day)
+        For Each screen As Form In {New frmImportDrugCatalog, New frmImportDataTMLT}
+            Dim sheet = If(TypeOf screen Is frmImportDrugCatalog, drugs, labs)
+            Using frm = screen, d As New Dialogs
+                frm.Show()
+                frm.GetType.GetField("sdt", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(frm, sheet)
+                frm.GetType.GetMethod("import", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing)
+                Assert.Equal("Success", sheet.Rows(0)("STATUS"))
+            End Using
+        Next
+        Assert.Equal(day, CDate(Rows("select dateeffective from l_drug_catalog where hospdrugcode = 'T5DRUG1'").Rows(0)(0)))
+        Assert.Equal(day, CDate(Rows("select startdate from l_sev7 where code = 'T5LAB1'").Rows(0)(0)))
+    End Sub
+
     <Fact>
     Public Sub HospDrug_AddAndDeleteADrug()
         Const code = "100109000000000000000003"
