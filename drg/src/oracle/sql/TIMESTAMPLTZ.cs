@@ -144,8 +144,9 @@ namespace oracle.sql
 				array[i] = barr[i];
 			}
 			// TimeZone.setDefault is process-wide. The current default is saved here and put back
-			// after the conversion. The conversions of this class are synchronized on the class,
-			// so they do not see each other's temporary zone, but other code can.
+			// after the conversion, also when it throws. The conversions of this class are
+			// synchronized on the class, so they do not see each other's temporary zone, but other
+			// code can.
 			global::java.util.TimeZone timeZone = global::java.util.TimeZone.getDefault();
 			// Fills the shared dbtz calendar on first use. The stored bytes are wall-clock fields
 			// in the database zone, so that zone must be loaded before dbtz is read below.
@@ -169,9 +170,16 @@ namespace oracle.sql
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(14, 0);
 			// Moves the wall-clock fields from the database zone into the session calendar. The
 			// instant is read from sessCalendar afterwards, not from dbtz.
-			global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, global::oracle.sql.TIMESTAMPLTZ.dbtz, sessCalendar);
-			long millis = sessCalendar.getTime().getTime();
-			global::java.util.TimeZone.setDefault(timeZone);
+			long millis;
+			try
+			{
+				global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, global::oracle.sql.TIMESTAMPLTZ.dbtz, sessCalendar);
+				millis = sessCalendar.getTime().getTime();
+			}
+			finally
+			{
+				global::java.util.TimeZone.setDefault(timeZone);
+			}
 			global::java.sql.Timestamp timestamp = new global::java.sql.Timestamp(millis);
 			int nanos = 0;
 			if (barr.Length == oracle.sql.TIMESTAMPLTZ.SIZE_TIMESTAMPLTZ)
@@ -967,9 +975,16 @@ namespace oracle.sql
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(12, array[5] - 1);
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(13, array[6] - 1);
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(14, 0);
-			global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, global::oracle.sql.TIMESTAMPLTZ.dbtz, sessCalendar);
-			long millis = sessCalendar.getTime().getTime();
-			global::java.util.TimeZone.setDefault(@default);
+			long millis;
+			try
+			{
+				global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, global::oracle.sql.TIMESTAMPLTZ.dbtz, sessCalendar);
+				millis = sessCalendar.getTime().getTime();
+			}
+			finally
+			{
+				global::java.util.TimeZone.setDefault(@default);
+			}
 			return new global::java.sql.Date(millis);
 		}
 		
@@ -1010,8 +1025,14 @@ namespace oracle.sql
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(11, array[4] - 1);
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(12, array[5] - 1);
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(13, array[6] - 1);
-			global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, global::oracle.sql.TIMESTAMPLTZ.dbtz, sessCalendar);
-			global::java.util.TimeZone.setDefault(@default);
+			try
+			{
+				global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, global::oracle.sql.TIMESTAMPLTZ.dbtz, sessCalendar);
+			}
+			finally
+			{
+				global::java.util.TimeZone.setDefault(@default);
+			}
 			return new global::java.sql.Time(sessCalendar.get(11), sessCalendar.get(12), sessCalendar.get(13));
 		}
 		
@@ -1314,9 +1335,16 @@ namespace oracle.sql
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(11, array[4] - 1);
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(12, array[5] - 1);
 			global::oracle.sql.TIMESTAMPLTZ.dbtz.set(13, array[6] - 1);
-			global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, global::oracle.sql.TIMESTAMPLTZ.dbtz, sessCalendar);
-			long millis = sessCalendar.getTime().getTime();
-			global::java.util.TimeZone.setDefault(@default);
+			long millis;
+			try
+			{
+				global::oracle.sql.TIMESTAMPLTZ.TimeZoneAdjust(c, global::oracle.sql.TIMESTAMPLTZ.dbtz, sessCalendar);
+				millis = sessCalendar.getTime().getTime();
+			}
+			finally
+			{
+				global::java.util.TimeZone.setDefault(@default);
+			}
 			return new global::oracle.sql.DATE(new global::java.sql.Date(millis));
 		}
 		
