@@ -535,7 +535,7 @@ Public Class ImportTests
     ''' </summary>
     <Fact>
     Public Sub CatalogueImports_TakeDateCellsThatComeAsDates()
-        TestDatabase.Sql("insert ignore into l_databaseversion (version) values ('25630601')")
+        TestDatabase.Sql("insert into l_databaseversion (version) values ('25630601')")
         TestDatabase.Sql("insert into l_labcat (maininscl) values ('T5X')")
         Dim day As New Date(2021, 1, 5)
         Dim drugs = Table("Sheet0", "HOSPDRUGCODE,PRODUCTCAT,TMTID,SPECPREP,GENERICNAME,TRADENAME,DFSCODE,DOSAGEFORM,STRENGTH,CONTENT,UNITPRICE,DISTRIBUTOR,MANUFACTURER,ISED_APPROVED,NDC24_APPROVED,PACKSIZE,PACKPRICE,UPDATEFLAG")
@@ -547,15 +547,20 @@ Public Class ImportTests
         labs.Columns.Add("STARTDATE", GetType(Date))
         drugs.Rows.Add("T5DRUG1", "1", "", "", "T5 GENERIC", "T5 TRADE", "", "TABLET", "", "", "10", "", "", "E", "", "", "100", "A", day, day, day)
         labs.Rows.Add("T5LAB1", "T5 lab", "test", "80", "2564", "", "1", "T5LC1", "T5TMLT1", "T5 tmlt", "75", "", "SEV7", "T5X", day, day)
-        For Each screen As Form In {New frmImportDrugCatalog, New frmImportDataTMLT}
-            Dim sheet = If(TypeOf screen Is frmImportDrugCatalog, drugs, labs)
-            Using frm = screen, d As New Dialogs
-                frm.Show()
-                frm.GetType.GetField("sdt", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(frm, sheet)
-                frm.GetType.GetMethod("import", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing)
-                Assert.Equal("Success", sheet.Rows(0)("STATUS"))
-            End Using
-        Next
+        Try
+            For Each screen As Form In {New frmImportDrugCatalog, New frmImportDataTMLT}
+                Dim sheet = If(TypeOf screen Is frmImportDrugCatalog, drugs, labs)
+                Using frm = screen, d As New Dialogs
+                    frm.Show()
+                    frm.GetType.GetField("sdt", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(frm, sheet)
+                    frm.GetType.GetMethod("import", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing)
+                    Assert.Equal("Success", sheet.Rows(0)("STATUS"))
+                End Using
+            Next
+        Finally
+            ' The version row would make the patch screen take later patches as old.
+            TestDatabase.Sql("delete from l_databaseversion where version = '25630601'")
+        End Try
         Assert.Equal(day, CDate(Rows("select dateeffective from l_drug_catalog where hospdrugcode = 'T5DRUG1'").Rows(0)(0)))
         Assert.Equal(day, CDate(Rows("select startdate from l_sev7 where code = 'T5LAB1'").Rows(0)(0)))
     End Sub
