@@ -208,18 +208,21 @@ Public Class StartAndSettingsTests
             frm.MisPWDAdmin.Text = "t7pass1"
             frm.cmdLoginAdmin.PerformClick()
             frm.TabControl1.SelectedTab = frm.TabPage5
-            For Each pwds In {({"t7pw22", "t7pw33"}), ({"t7pw33", "t7pw44"})}
-                frm.MisOldUserName.Text = "t7user"
-                frm.MisOldPwd.Text = pwds(0)
-                frm.MisNewPwd.Text = pwds(1)
-                frm.MisNewPwdAgain.Text = pwds(1)
-                Using d As New Dialogs With {.OnDialog = AddressOf ClickYes}
-                    frm.cmdChangPWD.PerformClick()
-                    Assert.Contains(If(pwds(0) = "t7pw22", "เรียบร้อยแล้ว", "ไม่สำเร็จ"), d.Seen.Last())
-                End Using
-                ' The second change is refused by the database.
-                TestDatabase.Sql("create trigger if not exists t7_refuse before update on l_username for each row signal sqlstate '45000'")
-            Next
+            ' Changes the password and returns the last message shown.
+            Dim change = Function(oldPwd As String, newPwd As String) As String
+                             frm.MisOldUserName.Text = "t7user"
+                             frm.MisOldPwd.Text = oldPwd
+                             frm.MisNewPwd.Text = newPwd
+                             frm.MisNewPwdAgain.Text = newPwd
+                             Using d As New Dialogs With {.OnDialog = AddressOf ClickYes}
+                                 frm.cmdChangPWD.PerformClick()
+                                 Return d.Seen.Last()
+                             End Using
+                         End Function
+            Assert.Contains("เรียบร้อยแล้ว", change("t7pw22", "t7pw33"))
+            ' The second change is refused by the database.
+            TestDatabase.Sql("create trigger t7_refuse before update on l_username for each row signal sqlstate '45000'")
+            Assert.Contains("ไม่สำเร็จ", change("t7pw33", "t7pw44"))
             Assert.Equal("t7pw33", Value("select passwords from l_username where username = 't7user'"))
         Finally
             frm.Dispose()
